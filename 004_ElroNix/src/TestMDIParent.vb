@@ -1,0 +1,24 @@
+Public Class testMDIParent
+
+    ''' <summary>
+    ''' Every click creates and shows another child window; existing ones are not reused.
+    ''' </summary>
+    Private Sub AufrufChild_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AufrufChild.Click
+        Dim neuirg As testMDIChild
+
+        neuirg = New testMDIChild
+        neuirg.MdiParent = Me
+        neuirg.Show()
+    End Sub
+
+    Private Sub testMDIParent_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Dim c As Control
+        ' The MDI area is an MdiClient control that ignores the form's BackColor, so it is colored
+        ' directly.
+        For Each c In Me.Controls
+            If TypeOf c Is MdiClient Then
+                c.BackColor = Color.WhiteSmoke
+            End If
+        Next
+    End Sub
+End Class

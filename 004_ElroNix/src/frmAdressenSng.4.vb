@@ -1,0 +1,7 @@
+Partial Public Class frmAdressenSng
+    Inherits System.Windows.Forms.Form
+#Region "Designer"
+
+#End Region
+
+End Class

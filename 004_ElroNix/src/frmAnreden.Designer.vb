@@ -1,0 +1,465 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmAnreden
+    Inherits System.Windows.Forms.Form
+
+    'Das Formular überschreibt den Löschvorgang, um die Komponentenliste zu bereinigen.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Wird vom Windows Form-Designer benötigt.
+    Private components As System.ComponentModel.IContainer
+
+    'Hinweis: Die folgende Prozedur ist für den Windows Form-Designer erforderlich.
+    'Das Bearbeiten ist mit dem Windows Form-Designer möglich.  
+    'Das Bearbeiten mit dem Code-Editor ist nicht möglich.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmAnreden))
+        Me.panKopf = New System.Windows.Forms.Panel()
+        Me.panFuss = New System.Windows.Forms.Panel()
+        Me.btnAbbrechen = New System.Windows.Forms.Button()
+        Me.btnDelete = New System.Windows.Forms.Button()
+        Me.btnInsert = New System.Windows.Forms.Button()
+        Me.btnOK = New System.Windows.Forms.Button()
+        Me.scDGV__Daten = New System.Windows.Forms.SplitContainer()
+        Me.dgvDatenAnzeige = New System.Windows.Forms.DataGridView()
+        Me.scDaten__Steuerung = New System.Windows.Forms.SplitContainer()
+        Me.gbDaten = New System.Windows.Forms.GroupBox()
+        Me.panDaten = New System.Windows.Forms.Panel()
+        Me.cbStdBriefgruss = New System.Windows.Forms.ComboBox()
+        Me.lblStdBriefgruss = New System.Windows.Forms.Label()
+        Me.lblAnrede = New System.Windows.Forms.Label()
+        Me.lblAnredeKurzbezeichnung = New System.Windows.Forms.Label()
+        Me.cbStdBriefanrede = New System.Windows.Forms.ComboBox()
+        Me.lblStdBriefanrede = New System.Windows.Forms.Label()
+        Me.txbAnredeKurzbezeichnung = New System.Windows.Forms.TextBox()
+        Me.txbAnrede = New System.Windows.Forms.TextBox()
+        Me.gbSteuerung = New System.Windows.Forms.GroupBox()
+        Me.pan_Steuerung = New System.Windows.Forms.Panel()
+        Me.nudSRF = New System.Windows.Forms.NumericUpDown()
+        Me.chbSperreAPP = New System.Windows.Forms.CheckBox()
+        Me.chbSperre = New System.Windows.Forms.CheckBox()
+        Me.lblSRF = New System.Windows.Forms.Label()
+        Me.ttGruppe = New System.Windows.Forms.ToolTip(Me.components)
+        Me.chbPrivatanrede = New System.Windows.Forms.CheckBox()
+        Me.panFuss.SuspendLayout()
+        CType(Me.scDGV__Daten, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.scDGV__Daten.Panel1.SuspendLayout()
+        Me.scDGV__Daten.Panel2.SuspendLayout()
+        Me.scDGV__Daten.SuspendLayout()
+        CType(Me.dgvDatenAnzeige, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.scDaten__Steuerung, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.scDaten__Steuerung.Panel1.SuspendLayout()
+        Me.scDaten__Steuerung.Panel2.SuspendLayout()
+        Me.scDaten__Steuerung.SuspendLayout()
+        Me.gbDaten.SuspendLayout()
+        Me.panDaten.SuspendLayout()
+        Me.gbSteuerung.SuspendLayout()
+        Me.pan_Steuerung.SuspendLayout()
+        CType(Me.nudSRF, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'panKopf
+        '
+        Me.panKopf.BackColor = System.Drawing.SystemColors.ActiveCaption
+        Me.panKopf.Dock = System.Windows.Forms.DockStyle.Top
+        Me.panKopf.Location = New System.Drawing.Point(0, 0)
+        Me.panKopf.Name = "panKopf"
+        Me.panKopf.Size = New System.Drawing.Size(662, 40)
+        Me.panKopf.TabIndex = 0
+        Me.panKopf.Visible = False
+        '
+        'panFuss
+        '
+        Me.panFuss.BackColor = System.Drawing.SystemColors.ActiveCaption
+        Me.panFuss.Controls.Add(Me.btnAbbrechen)
+        Me.panFuss.Controls.Add(Me.btnDelete)
+        Me.panFuss.Controls.Add(Me.btnInsert)
+        Me.panFuss.Controls.Add(Me.btnOK)
+        Me.panFuss.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.panFuss.Location = New System.Drawing.Point(0, 557)
+        Me.panFuss.Name = "panFuss"
+        Me.panFuss.Size = New System.Drawing.Size(662, 32)
+        Me.panFuss.TabIndex = 1
+        '
+        'btnAbbrechen
+        '
+        Me.btnAbbrechen.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.btnAbbrechen.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btnAbbrechen.Location = New System.Drawing.Point(502, 3)
+        Me.btnAbbrechen.Name = "btnAbbrechen"
+        Me.btnAbbrechen.Size = New System.Drawing.Size(76, 26)
+        Me.btnAbbrechen.TabIndex = 6
+        Me.btnAbbrechen.Text = "Abbrechen"
+        Me.btnAbbrechen.UseVisualStyleBackColor = True
+        '
+        'btnDelete
+        '
+        Me.btnDelete.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.btnDelete.Location = New System.Drawing.Point(82, 3)
+        Me.btnDelete.Name = "btnDelete"
+        Me.btnDelete.Size = New System.Drawing.Size(76, 26)
+        Me.btnDelete.TabIndex = 5
+        Me.btnDelete.Text = "Löschen"
+        Me.btnDelete.UseVisualStyleBackColor = True
+        '
+        'btnInsert
+        '
+        Me.btnInsert.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.btnInsert.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btnInsert.Location = New System.Drawing.Point(3, 3)
+        Me.btnInsert.Name = "btnInsert"
+        Me.btnInsert.Size = New System.Drawing.Size(76, 26)
+        Me.btnInsert.TabIndex = 4
+        Me.btnInsert.Text = "Neu"
+        Me.btnInsert.UseVisualStyleBackColor = True
+        '
+        'btnOK
+        '
+        Me.btnOK.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.btnOK.Location = New System.Drawing.Point(582, 3)
+        Me.btnOK.Name = "btnOK"
+        Me.btnOK.Size = New System.Drawing.Size(76, 26)
+        Me.btnOK.TabIndex = 7
+        Me.btnOK.Text = "OK"
+        Me.btnOK.UseVisualStyleBackColor = True
+        '
+        'scDGV__Daten
+        '
+        Me.scDGV__Daten.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.scDGV__Daten.FixedPanel = System.Windows.Forms.FixedPanel.Panel2
+        Me.scDGV__Daten.Location = New System.Drawing.Point(0, 40)
+        Me.scDGV__Daten.Name = "scDGV__Daten"
+        Me.scDGV__Daten.Orientation = System.Windows.Forms.Orientation.Horizontal
+        '
+        'scDGV__Daten.Panel1
+        '
+        Me.scDGV__Daten.Panel1.Controls.Add(Me.dgvDatenAnzeige)
+        '
+        'scDGV__Daten.Panel2
+        '
+        Me.scDGV__Daten.Panel2.Controls.Add(Me.scDaten__Steuerung)
+        Me.scDGV__Daten.Size = New System.Drawing.Size(662, 517)
+        Me.scDGV__Daten.SplitterDistance = 219
+        Me.scDGV__Daten.TabIndex = 2
+        '
+        'dgvDatenAnzeige
+        '
+        Me.dgvDatenAnzeige.AllowUserToAddRows = False
+        Me.dgvDatenAnzeige.AllowUserToDeleteRows = False
+        Me.dgvDatenAnzeige.AllowUserToOrderColumns = True
+        Me.dgvDatenAnzeige.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.dgvDatenAnzeige.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.dgvDatenAnzeige.Location = New System.Drawing.Point(0, 0)
+        Me.dgvDatenAnzeige.MultiSelect = False
+        Me.dgvDatenAnzeige.Name = "dgvDatenAnzeige"
+        Me.dgvDatenAnzeige.ReadOnly = True
+        Me.dgvDatenAnzeige.RowHeadersVisible = False
+        Me.dgvDatenAnzeige.Size = New System.Drawing.Size(662, 219)
+        Me.dgvDatenAnzeige.TabIndex = 0
+        '
+        'scDaten__Steuerung
+        '
+        Me.scDaten__Steuerung.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.scDaten__Steuerung.Location = New System.Drawing.Point(0, 0)
+        Me.scDaten__Steuerung.Name = "scDaten__Steuerung"
+        '
+        'scDaten__Steuerung.Panel1
+        '
+        Me.scDaten__Steuerung.Panel1.Controls.Add(Me.gbDaten)
+        Me.scDaten__Steuerung.Panel1.Padding = New System.Windows.Forms.Padding(3)
+        '
+        'scDaten__Steuerung.Panel2
+        '
+        Me.scDaten__Steuerung.Panel2.Controls.Add(Me.gbSteuerung)
+        Me.scDaten__Steuerung.Panel2.Padding = New System.Windows.Forms.Padding(3)
+        Me.scDaten__Steuerung.Size = New System.Drawing.Size(662, 294)
+        Me.scDaten__Steuerung.SplitterDistance = 313
+        Me.scDaten__Steuerung.TabIndex = 0
+        Me.scDaten__Steuerung.TabStop = False
+        '
+        'gbDaten
+        '
+        Me.gbDaten.Controls.Add(Me.panDaten)
+        Me.gbDaten.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.gbDaten.Location = New System.Drawing.Point(3, 3)
+        Me.gbDaten.Name = "gbDaten"
+        Me.gbDaten.Size = New System.Drawing.Size(307, 288)
+        Me.gbDaten.TabIndex = 0
+        Me.gbDaten.TabStop = False
+        Me.gbDaten.Text = "Anreden"
+        '
+        'panDaten
+        '
+        Me.panDaten.AutoScroll = True
+        Me.panDaten.Controls.Add(Me.cbStdBriefgruss)
+        Me.panDaten.Controls.Add(Me.lblStdBriefgruss)
+        Me.panDaten.Controls.Add(Me.lblAnrede)
+        Me.panDaten.Controls.Add(Me.lblAnredeKurzbezeichnung)
+        Me.panDaten.Controls.Add(Me.cbStdBriefanrede)
+        Me.panDaten.Controls.Add(Me.lblStdBriefanrede)
+        Me.panDaten.Controls.Add(Me.txbAnredeKurzbezeichnung)
+        Me.panDaten.Controls.Add(Me.txbAnrede)
+        Me.panDaten.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.panDaten.Location = New System.Drawing.Point(3, 16)
+        Me.panDaten.Name = "panDaten"
+        Me.panDaten.Size = New System.Drawing.Size(301, 269)
+        Me.panDaten.TabIndex = 0
+        '
+        'cbStdBriefgruss
+        '
+        Me.cbStdBriefgruss.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.cbStdBriefgruss.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.Append
+        Me.cbStdBriefgruss.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
+        Me.cbStdBriefgruss.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cbStdBriefgruss.DropDownWidth = 150
+        Me.cbStdBriefgruss.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cbStdBriefgruss.FormattingEnabled = True
+        Me.cbStdBriefgruss.Location = New System.Drawing.Point(3, 158)
+        Me.cbStdBriefgruss.Name = "cbStdBriefgruss"
+        Me.cbStdBriefgruss.Size = New System.Drawing.Size(294, 22)
+        Me.cbStdBriefgruss.TabIndex = 31
+        Me.ttGruppe.SetToolTip(Me.cbStdBriefgruss, resources.GetString("cbStdBriefgruss.ToolTip"))
+        '
+        'lblStdBriefgruss
+        '
+        Me.lblStdBriefgruss.AutoSize = True
+        Me.lblStdBriefgruss.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblStdBriefgruss.Location = New System.Drawing.Point(4, 141)
+        Me.lblStdBriefgruss.Name = "lblStdBriefgruss"
+        Me.lblStdBriefgruss.Size = New System.Drawing.Size(109, 14)
+        Me.lblStdBriefgruss.TabIndex = 32
+        Me.lblStdBriefgruss.Text = "Standard-Briefgruß"
+        '
+        'lblAnrede
+        '
+        Me.lblAnrede.AutoSize = True
+        Me.lblAnrede.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblAnrede.Location = New System.Drawing.Point(3, 47)
+        Me.lblAnrede.Name = "lblAnrede"
+        Me.lblAnrede.Size = New System.Drawing.Size(47, 14)
+        Me.lblAnrede.TabIndex = 30
+        Me.lblAnrede.Text = "Anrede"
+        '
+        'lblAnredeKurzbezeichnung
+        '
+        Me.lblAnredeKurzbezeichnung.AutoSize = True
+        Me.lblAnredeKurzbezeichnung.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblAnredeKurzbezeichnung.Location = New System.Drawing.Point(3, 1)
+        Me.lblAnredeKurzbezeichnung.Name = "lblAnredeKurzbezeichnung"
+        Me.lblAnredeKurzbezeichnung.Size = New System.Drawing.Size(72, 14)
+        Me.lblAnredeKurzbezeichnung.TabIndex = 29
+        Me.lblAnredeKurzbezeichnung.Text = "Anrede KBZ"
+        '
+        'cbStdBriefanrede
+        '
+        Me.cbStdBriefanrede.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.cbStdBriefanrede.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.Append
+        Me.cbStdBriefanrede.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
+        Me.cbStdBriefanrede.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cbStdBriefanrede.DropDownWidth = 150
+        Me.cbStdBriefanrede.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cbStdBriefanrede.FormattingEnabled = True
+        Me.cbStdBriefanrede.Location = New System.Drawing.Point(2, 109)
+        Me.cbStdBriefanrede.Name = "cbStdBriefanrede"
+        Me.cbStdBriefanrede.Size = New System.Drawing.Size(294, 22)
+        Me.cbStdBriefanrede.TabIndex = 3
+        Me.ttGruppe.SetToolTip(Me.cbStdBriefanrede, resources.GetString("cbStdBriefanrede.ToolTip"))
+        '
+        'lblStdBriefanrede
+        '
+        Me.lblStdBriefanrede.AutoSize = True
+        Me.lblStdBriefanrede.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblStdBriefanrede.Location = New System.Drawing.Point(3, 92)
+        Me.lblStdBriefanrede.Name = "lblStdBriefanrede"
+        Me.lblStdBriefanrede.Size = New System.Drawing.Size(122, 14)
+        Me.lblStdBriefanrede.TabIndex = 26
+        Me.lblStdBriefanrede.Text = "Standard-Briefanrede"
+        '
+        'txbAnredeKurzbezeichnung
+        '
+        Me.txbAnredeKurzbezeichnung.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.txbAnredeKurzbezeichnung.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txbAnredeKurzbezeichnung.Location = New System.Drawing.Point(2, 18)
+        Me.txbAnredeKurzbezeichnung.MaxLength = 3
+        Me.txbAnredeKurzbezeichnung.Name = "txbAnredeKurzbezeichnung"
+        Me.txbAnredeKurzbezeichnung.Size = New System.Drawing.Size(295, 22)
+        Me.txbAnredeKurzbezeichnung.TabIndex = 1
+        Me.ttGruppe.SetToolTip(Me.txbAnredeKurzbezeichnung, "Die Anrede-Kurzbezeichnung sind 3-stellig und" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "darf nicht mehrfach vorkommen")
+        '
+        'txbAnrede
+        '
+        Me.txbAnrede.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.txbAnrede.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txbAnrede.Location = New System.Drawing.Point(2, 63)
+        Me.txbAnrede.MaxLength = 40
+        Me.txbAnrede.Name = "txbAnrede"
+        Me.txbAnrede.Size = New System.Drawing.Size(294, 22)
+        Me.txbAnrede.TabIndex = 2
+        Me.ttGruppe.SetToolTip(Me.txbAnrede, "Die Anrede ist max. 50-stellig und darf" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "nicht mehrfach vorkommen")
+        '
+        'gbSteuerung
+        '
+        Me.gbSteuerung.Controls.Add(Me.pan_Steuerung)
+        Me.gbSteuerung.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.gbSteuerung.Location = New System.Drawing.Point(3, 3)
+        Me.gbSteuerung.Name = "gbSteuerung"
+        Me.gbSteuerung.Size = New System.Drawing.Size(339, 288)
+        Me.gbSteuerung.TabIndex = 0
+        Me.gbSteuerung.TabStop = False
+        Me.gbSteuerung.Text = "Steuerung"
+        '
+        'pan_Steuerung
+        '
+        Me.pan_Steuerung.AutoScroll = True
+        Me.pan_Steuerung.Controls.Add(Me.chbPrivatanrede)
+        Me.pan_Steuerung.Controls.Add(Me.nudSRF)
+        Me.pan_Steuerung.Controls.Add(Me.chbSperreAPP)
+        Me.pan_Steuerung.Controls.Add(Me.chbSperre)
+        Me.pan_Steuerung.Controls.Add(Me.lblSRF)
+        Me.pan_Steuerung.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.pan_Steuerung.Location = New System.Drawing.Point(3, 16)
+        Me.pan_Steuerung.Name = "pan_Steuerung"
+        Me.pan_Steuerung.Size = New System.Drawing.Size(333, 269)
+        Me.pan_Steuerung.TabIndex = 0
+        '
+        'nudSRF
+        '
+        Me.nudSRF.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.nudSRF.Location = New System.Drawing.Point(3, 19)
+        Me.nudSRF.Name = "nudSRF"
+        Me.nudSRF.Size = New System.Drawing.Size(327, 20)
+        Me.nudSRF.TabIndex = 1
+        Me.ttGruppe.SetToolTip(Me.nudSRF, resources.GetString("nudSRF.ToolTip"))
+        '
+        'chbSperreAPP
+        '
+        Me.chbSperreAPP.AutoSize = True
+        Me.chbSperreAPP.Location = New System.Drawing.Point(3, 92)
+        Me.chbSperreAPP.Name = "chbSperreAPP"
+        Me.chbSperreAPP.Size = New System.Drawing.Size(183, 17)
+        Me.chbSperreAPP.TabIndex = 4
+        Me.chbSperreAPP.Text = "Sperre für Ansprechpartner (ASP)"
+        Me.ttGruppe.SetToolTip(Me.chbSperreAPP, "Anstatt Einträge zu löschen, können" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "Sie diese besser sperren." & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "Diese Sperre g" &
+        "ilt nur für Ansprechpartner" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "Vorteil: Kann jederzeit wieder aktiviert werden")
+        Me.chbSperreAPP.UseVisualStyleBackColor = True
+        '
+        'chbSperre
+        '
+        Me.chbSperre.AutoSize = True
+        Me.chbSperre.Location = New System.Drawing.Point(3, 67)
+        Me.chbSperre.Name = "chbSperre"
+        Me.chbSperre.Size = New System.Drawing.Size(111, 17)
+        Me.chbSperre.TabIndex = 3
+        Me.chbSperre.Text = "Allgemeine Sperre"
+        Me.ttGruppe.SetToolTip(Me.chbSperre, "Anstatt Einträge zu löschen, können" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "Sie diese besser sperren." & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "Vorteil: Kann jeder" &
+        "zeit wieder aktiviert werden")
+        Me.chbSperre.UseVisualStyleBackColor = True
+        '
+        'lblSRF
+        '
+        Me.lblSRF.AutoSize = True
+        Me.lblSRF.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblSRF.Location = New System.Drawing.Point(3, 1)
+        Me.lblSRF.Name = "lblSRF"
+        Me.lblSRF.Size = New System.Drawing.Size(27, 14)
+        Me.lblSRF.TabIndex = 1
+        Me.lblSRF.Text = "SRF"
+        '
+        'ttGruppe
+        '
+        Me.ttGruppe.AutoPopDelay = 5000
+        Me.ttGruppe.InitialDelay = 300
+        Me.ttGruppe.IsBalloon = True
+        Me.ttGruppe.ReshowDelay = 10
+        Me.ttGruppe.ToolTipIcon = System.Windows.Forms.ToolTipIcon.Info
+        Me.ttGruppe.ToolTipTitle = "Anreden"
+        '
+        'chbPrivatanrede
+        '
+        Me.chbPrivatanrede.AutoSize = True
+        Me.chbPrivatanrede.Location = New System.Drawing.Point(3, 138)
+        Me.chbPrivatanrede.Name = "chbPrivatanrede"
+        Me.chbPrivatanrede.Size = New System.Drawing.Size(86, 17)
+        Me.chbPrivatanrede.TabIndex = 5
+        Me.chbPrivatanrede.Text = "Privatanrede"
+        Me.ttGruppe.SetToolTip(Me.chbPrivatanrede, "Handelt es sich um eine Anrede privater" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "Natur, dann wird dies hier gekennzeichnet")
+        Me.chbPrivatanrede.UseVisualStyleBackColor = True
+        Me.chbPrivatanrede.Visible = False
+        '
+        'frmAnreden
+        '
+        Me.AcceptButton = Me.btnOK
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.CancelButton = Me.btnAbbrechen
+        Me.ClientSize = New System.Drawing.Size(662, 589)
+        Me.Controls.Add(Me.scDGV__Daten)
+        Me.Controls.Add(Me.panFuss)
+        Me.Controls.Add(Me.panKopf)
+        Me.HelpButton = True
+        Me.MinimizeBox = False
+        Me.Name = "frmAnreden"
+        Me.Text = "frmAnreden"
+        Me.panFuss.ResumeLayout(False)
+        Me.scDGV__Daten.Panel1.ResumeLayout(False)
+        Me.scDGV__Daten.Panel2.ResumeLayout(False)
+        CType(Me.scDGV__Daten, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.scDGV__Daten.ResumeLayout(False)
+        CType(Me.dgvDatenAnzeige, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.scDaten__Steuerung.Panel1.ResumeLayout(False)
+        Me.scDaten__Steuerung.Panel2.ResumeLayout(False)
+        CType(Me.scDaten__Steuerung, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.scDaten__Steuerung.ResumeLayout(False)
+        Me.gbDaten.ResumeLayout(False)
+        Me.panDaten.ResumeLayout(False)
+        Me.panDaten.PerformLayout()
+        Me.gbSteuerung.ResumeLayout(False)
+        Me.pan_Steuerung.ResumeLayout(False)
+        Me.pan_Steuerung.PerformLayout()
+        CType(Me.nudSRF, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents panKopf As System.Windows.Forms.Panel
+    Friend WithEvents panFuss As System.Windows.Forms.Panel
+    Friend WithEvents scDGV__Daten As System.Windows.Forms.SplitContainer
+    Friend WithEvents scDaten__Steuerung As System.Windows.Forms.SplitContainer
+    Friend WithEvents gbDaten As System.Windows.Forms.GroupBox
+    Friend WithEvents gbSteuerung As System.Windows.Forms.GroupBox
+    Friend WithEvents panDaten As System.Windows.Forms.Panel
+    Friend WithEvents pan_Steuerung As System.Windows.Forms.Panel
+    Friend WithEvents dgvDatenAnzeige As System.Windows.Forms.DataGridView
+    Friend WithEvents txbAnredeKurzbezeichnung As System.Windows.Forms.TextBox
+    Friend WithEvents txbAnrede As System.Windows.Forms.TextBox
+    Friend WithEvents cbStdBriefanrede As System.Windows.Forms.ComboBox
+    Friend WithEvents lblStdBriefanrede As System.Windows.Forms.Label
+    Friend WithEvents lblSRF As System.Windows.Forms.Label
+    Friend WithEvents chbSperre As System.Windows.Forms.CheckBox
+    Friend WithEvents lblAnrede As System.Windows.Forms.Label
+    Friend WithEvents lblAnredeKurzbezeichnung As System.Windows.Forms.Label
+    Friend WithEvents btnDelete As System.Windows.Forms.Button
+    Friend WithEvents btnInsert As System.Windows.Forms.Button
+    Friend WithEvents btnOK As System.Windows.Forms.Button
+    Friend WithEvents btnAbbrechen As System.Windows.Forms.Button
+    Friend WithEvents ttGruppe As System.Windows.Forms.ToolTip
+    Friend WithEvents cbStdBriefgruss As System.Windows.Forms.ComboBox
+    Friend WithEvents lblStdBriefgruss As System.Windows.Forms.Label
+    Friend WithEvents chbSperreAPP As System.Windows.Forms.CheckBox
+    Friend WithEvents nudSRF As System.Windows.Forms.NumericUpDown
+    Friend WithEvents chbPrivatanrede As System.Windows.Forms.CheckBox
+End Class

@@ -1,0 +1,4 @@
+Partial Public Class frmArtikelSng
+  Inherits Form
+
+End Class

@@ -1,0 +1,63 @@
+Partial Class frmArtikelSng_20160905
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lbxZu As System.Windows.Forms.ListBox
+    Friend WithEvents chbVKMe As System.Windows.Forms.CheckBox
+    Friend WithEvents chbEKMe As System.Windows.Forms.CheckBox
+    Friend WithEvents lblFlaeche As System.Windows.Forms.Label
+    Friend WithEvents cbFlaecheMeIdent As System.Windows.Forms.ComboBox
+    Friend WithEvents cbAnzahlMeIdent As System.Windows.Forms.ComboBox
+    Friend WithEvents lblAnzahl As System.Windows.Forms.Label
+    Friend WithEvents cbVolumenMeIdent As System.Windows.Forms.ComboBox
+    Friend WithEvents lblVolumen As System.Windows.Forms.Label
+    Friend WithEvents cbGewichtMeIdent As System.Windows.Forms.ComboBox
+    Friend WithEvents lblGewicht As System.Windows.Forms.Label
+    Friend WithEvents lblPro As System.Windows.Forms.Label
+    Friend WithEvents cbAnzahlMeIdentPro As System.Windows.Forms.ComboBox
+    Friend WithEvents chbDrucken As System.Windows.Forms.CheckBox
+    Friend WithEvents scArtikelVarianten As System.Windows.Forms.SplitContainer
+    Friend WithEvents gbArtikelVarianten As System.Windows.Forms.GroupBox
+    Friend WithEvents scLager As System.Windows.Forms.SplitContainer
+    Friend WithEvents gbLager As System.Windows.Forms.GroupBox
+    Friend WithEvents gbAusnahmen As System.Windows.Forms.GroupBox
+    Friend WithEvents dgvLager As System.Windows.Forms.DataGridView
+    Friend WithEvents dgvLagerAusnahmen As System.Windows.Forms.DataGridView
+    Friend WithEvents gbInterneArtikelinfo As System.Windows.Forms.GroupBox
+    Friend WithEvents txbInterneArtikelbezeichnung1 As System.Windows.Forms.TextBox
+    Friend WithEvents txbInterneArtikelbezeichnung2 As System.Windows.Forms.TextBox
+    Friend WithEvents gbInterneBeschreibung As System.Windows.Forms.GroupBox
+    Friend WithEvents rtbInterneArtBeschreibung As System.Windows.Forms.RichTextBox
+    Friend WithEvents chbDruckenIntern As System.Windows.Forms.CheckBox
+    Friend WithEvents gbSteuerung1 As System.Windows.Forms.GroupBox
+    Friend WithEvents _03nbFlaeche As NumericBox.NumericBox
+    Friend WithEvents _03nbAnzahl As NumericBox.NumericBox
+    Friend WithEvents _03nbVolumen As NumericBox.NumericBox
+    Friend WithEvents _03nbGewicht As NumericBox.NumericBox
+    Friend WithEvents ttFENBETO As System.Windows.Forms.ToolTip
+    Friend WithEvents cmstNotizen As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents cmstNotizen_miNeu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstNotizen_miBearbeiten As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstNotizen_miKopieren As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstNotizen_miLoeschen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstNotizen_sep1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmstNotizen_miMenuleiste As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents gbNotizenArtikel As System.Windows.Forms.GroupBox
+    Friend WithEvents dgvNotizen As System.Windows.Forms.DataGridView
+    Friend WithEvents tpKundenpreise As System.Windows.Forms.TabPage
+    Friend WithEvents gbKundenpreise As System.Windows.Forms.GroupBox
+    Friend WithEvents scGroupdAdressen__KdPreise As System.Windows.Forms.SplitContainer
+    Friend WithEvents gbGroupedAdressen As System.Windows.Forms.GroupBox
+    Friend WithEvents gbKdPreise As System.Windows.Forms.GroupBox
+    Friend WithEvents lbxGrouped As System.Windows.Forms.ListBox
+    Friend WithEvents cmstKundenpreise As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents cmstKundenpreise_miNeu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstKundenpreise_miBearbeiten As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstKundenpreise_miKopieren As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstKundenpreise_miLoeschen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents dgvKundenPreise As System.Windows.Forms.DataGridView
+    Friend WithEvents tpArtikelPreiseStd As System.Windows.Forms.TabPage
+    Friend WithEvents gbArtikelPreiseStd As System.Windows.Forms.GroupBox
+    Friend WithEvents dgvArtikelPreiseStd As System.Windows.Forms.DataGridView
+    Friend WithEvents cmstArtikelPreiseStd As System.Windows.Forms.ContextMenuStrip
+
+End Class

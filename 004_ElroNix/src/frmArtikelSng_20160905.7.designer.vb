@@ -1,0 +1,57 @@
+Partial Class frmArtikelSng_20160905
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cmstArtikelPreiseStd_miNeu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstArtikelPreiseStd_miBearbeiten As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstArtikelPreiseStd_miKopieren As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstArtikelPreiseStd_miLoeschen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tpSonderpreise As System.Windows.Forms.TabPage
+    Friend WithEvents gbSonderpreise As System.Windows.Forms.GroupBox
+    Friend WithEvents dgvSonderPreise As System.Windows.Forms.DataGridView
+    Friend WithEvents cmstSonderPreise As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents cmstSonderPreise_miNeu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstSonderPreise_miBearbeiten As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstSonderPreise_miKopieren As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstSonderPreise_miLoeschen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tpArtikelrabatte As System.Windows.Forms.TabPage
+    Friend WithEvents gbArtikelrabatte As System.Windows.Forms.GroupBox
+    Friend WithEvents gbRabattsteuerung As System.Windows.Forms.GroupBox
+    Friend WithEvents gbRabatte As System.Windows.Forms.GroupBox
+    Friend WithEvents scRabattBasis__RabattArt As System.Windows.Forms.SplitContainer
+    Friend WithEvents cbRabattBasis As System.Windows.Forms.ComboBox
+    Friend WithEvents lblRabattBasis As System.Windows.Forms.Label
+    Friend WithEvents cbRabattArt As System.Windows.Forms.ComboBox
+    Friend WithEvents lbRabattArt As System.Windows.Forms.Label
+    Friend WithEvents cbRabattVerfahren As System.Windows.Forms.ComboBox
+    Friend WithEvents lblRabattVerfahren As System.Windows.Forms.Label
+    Friend WithEvents dgvArtikelRabatte As System.Windows.Forms.DataGridView
+    Friend WithEvents cmstArtikelRabatte As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents cmstArtikelRabatte_miNeu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstArtikelRabatte_miBearbeiten As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstArtikelRabatte_miKopieren As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstArtikelRabatte_miLoeschen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstArtikelRabatte_sep1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmstArtikelRabatte_miAnzeigeArt As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstArtikelPreiseStd_Sep1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmstSonderPreise_Sep1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmstSonderPreise_miAnzeigeArt As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstArtikelPreiseStd_miAnzeigeArt As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstKundenpreise_Sep1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmstKundenpreise_miAnzeigeArt As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AUS_LagerAusnahmeIdent As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents AUS_LagerIdent As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents AUS_Gruppe As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents AUS_BuchungsIdent As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents AUS_Datum1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents AUS_Datum2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents AUS_LagerWert As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cmstArtikelVarianten As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents cmstArtikelVarianten_miNeu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstArtikelVarianten_miBearbeiten As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstArtikelVarianten_miKopieren As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstArtikelVarianten_miLoeschen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstLager As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents cmstLager_miNeu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstLager_miBearbeiten As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstLager_miKopieren As System.Windows.Forms.ToolStripMenuItem
+End Class

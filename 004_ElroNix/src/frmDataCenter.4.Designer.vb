@@ -1,0 +1,51 @@
+Partial Class frmDataCenter
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents mstDataCenter_miMenuleiste As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mstDataCenter_miDatenbank As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mstDataCenter_miBackup As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mstDataCenter_miRestore As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mstDataCenter_MiReorg As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RechnerToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TabellenkalkulationToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mstDataCenter_miEinstellungen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mstDataCenter_miAdressen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mstDataCenter_miArtikel As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mstDataCenter_miAllgemeines As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mstDataCenter_miLieferanten As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mstDataCenter_miBuchungen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mstDataCenter_miFENBETO As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mstDataCenter_miInfozeile As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstDataCenterNotizen As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents cmstDataCenterNotizen_miAdressen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstDataCenterNotizen_miArtikel As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstDataCenterNotizen_miLieferanten As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstDataCenterNotizen_Sep1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmstDataCenterNotizen_miZA_AdressenNr As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstDataCenterNotizen_miZA_ArtikelNr As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstDataCenterNotizen_miZA_LieferantenNr As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstDataCenterNotizen_miZA_WahlFeld As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstDataCenterNotizen_miSep2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmstDataCenterAA As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents cmstDataCenterAA_miOVKundenAA As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstDataCenterAA_miZA_AdressenNr As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstDataCenterAA_miZA_WahlFeld As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstDataCenterAP As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents cmstDataCenterAP_miOVKundenAP As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstDataCenterAP_miSep As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmstDataCenterAP_miZA_AdressenNr As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstDataCenterAP_miZA_WahlFeld As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstDataCenterFENBETO As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents cmstDataCenterFENBETO_miAnzeigen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstDataCenterFENBETO_Sep As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmstDataCenterFENBETO_miZA_ArtikelNr As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstDataCenterFENBETO_Sep2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmstDataCenterFENBETO_miZA_WahlFeld As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mstDC_RefTab_miBB As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mstDC_RefTab_miSkontos As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstDataCenterOP As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents cmstDatenCenterOP_miAnzeigeRG As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstDatenCenterOP_miSep As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmstDatenCenterOP_miZA_RechNr As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstDatenCenterOP_miZA_Wahlfeld As System.Windows.Forms.ToolStripMenuItem
+End Class

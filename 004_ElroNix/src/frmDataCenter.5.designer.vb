@@ -1,0 +1,51 @@
+Partial Class frmDataCenter
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cmstDatenCenterOP_miAnzeigeJournal As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstDatenCenterOP_miZA_KundenNr As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstDatenCenterOP_miSep3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmstDaten_miDrucken As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstDaten_Sep1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmstDaten_miVorschau As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mstDataCenter_miDrucken As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstDataCenterAA_miSep2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmstDataCenterAA_miAlleBuchungen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstDaten_Sep3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmstDaten_miAdressenAlleBuchungen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstDaten_miArtikelAlleBuchungen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstDaten_miLiefererAlleBuchungen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstDaten_miAdressenAlleArtikel As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstDaten_miArtikelAlleAdressen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents sstDataCenter_tsslDatum As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents timUhrzeit As System.Windows.Forms.Timer
+    Friend WithEvents mstDataCenter_miAV As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnRefresh As System.Windows.Forms.Button
+    Friend WithEvents mstDC_RefTab_miJournalTexte As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mstDC_RefTab_miLaender As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mstDC_RefTab_miSteuersaetze As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstDataCenterFENBETO_miBearbeiten As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstDataCenterLager As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents cmstDataCenterLager_miOVArtikel As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstDatenCenterLager_miSep As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmstDataCenterLager_miZA_ArtikelNr As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstDataCenterLager_miSep2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmstDataCenterLager_miZA_Wahlfeld As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstDataCenterLager_miEinzelansicht As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstDataCenterLager_miAlleBuchungen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mstDC_RefTab_miZustellungsvermerke As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mstDC_RefTab_miMahntexte As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstDataCenterMahnungen As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents cmstDCMahnungen_miMPAktivieren As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstDCMahnungen_miMPAbbrechen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstDCMahnungen_Sep1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmstDCMahnungen_miMPReaktivieren As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstDCMahnungen_miMPBearbeiten As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstDCMahnungen_Sep2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmstDCMahnungen_miMPNextMahnstufe As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstDCMahnungen_miMPMahnstufeDirektSetzen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstDCMahnungen_Sep3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmstDCMahnungen_miMPLoeschen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstDCMahnungen_miMPPreviousMahnstufe As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmstDCMahnungen_Sep4 As System.Windows.Forms.ToolStripSeparator
+End Class

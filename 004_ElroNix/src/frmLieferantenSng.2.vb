@@ -1,0 +1,33 @@
+Partial Public Class frmLieferantenSng
+    Inherits System.Windows.Forms.Form
+
+    'Wird vom Windows Form-Designer benötigt.
+
+    Private bolIstKleiner As Boolean = False
+    Private bolPingPongPlz As Boolean = False
+    Private bolPingPongPFPlz As Boolean = False
+    Private intLoadGroup As Integer = 1
+    Private bolStart As Boolean = False
+    Private bolSizeReset As Boolean = False
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+    'Das Formular überschreibt den Löschvorgang, um die Komponentenliste zu bereinigen.
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            ' Only managed components are released on explicit disposal; components may be
+            ' Nothing, so it is checked first.
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            ' Runs in Finally so the base form is always disposed, even if disposing the
+            ' components throws.
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+End Class

@@ -1,0 +1,55 @@
+Option Compare Text
+
+Imports Microsoft.VisualBasic
+Imports System.Data.Sql
+
+Module modDBInfo
+
+    Sub subInstanzen()
+        Dim srvtable As DataTable = _
+          SqlDataSourceEnumerator.Instance.GetDataSources()
+        Dim row As DataRow
+        Dim col As DataColumn
+
+        For Each row In srvtable.Rows
+            For Each col In srvtable.Columns
+                ' Opens one message box per column for every server found.
+                MessageBox.Show(col.ColumnName.ToString() _
+                                    & ": " & row(col).ToString())
+            Next col
+        Next row
+    End Sub
+
+    Public Function fctDBInstanzen() As String
+        Dim s As String = Nothing
+        s = s & "Folgende MSSQL-Instanzen konnten festgestellt werden: " & vbNewLine
+
+        Dim srvtable As DataTable = _
+                   SqlDataSourceEnumerator.Instance.GetDataSources()
+        Dim ZE As Integer = 0
+        Dim row As DataRow
+        Dim txt1 As String
+        Dim sname2 As String
+
+        For i As Integer = 0 To srvtable.Rows.Count - 1
+            ZE += 1
+            row = srvtable.Rows(i)
+            txt1 = CStr(row("ServerName"))
+            sname2 = ""
+            ' Rows without an instance name are left out, but ZE has already counted them, so
+            ' listed numbers can skip.
+            If row("InstanceName") IsNot System.DBNull.Value Then
+                ' The leading backslash matches the ServerName\InstanceName form of a server
+                ' address.
+                sname2 = CStr("\" & row("InstanceName"))
+                s = s & "Server-Name " & ZE.ToString & ": " & vbTab & txt1.ToString & vbNewLine
+                s = s & "Instanzen-Name " & ZE.ToString & ": " & vbTab & sname2.ToString & vbNewLine
+            End If
+            row = Nothing
+        Next
+
+        Return s
+
+    End Function
+
+End Module
