@@ -1362,3 +1362,17 @@ Partial Public Class ElroNixDataSet
         End Property
     End Class
 End Class
+
+Namespace ElroNixDataSetTableAdapters
+
+    '''<summary>
+    '''Adapter for usp_RepLagerMulti; repLagerMulti fills its data itself, so only the designer's members stand here.
+    '''</summary>
+    <Global.System.ComponentModel.DesignerCategoryAttribute("code"),  _
+     Global.System.ComponentModel.ToolboxItem(true)>  _
+    Partial Public Class usp_RepLagerMultiTableAdapter
+        Inherits Global.System.ComponentModel.Component
+
+        Public Property ClearBeforeFill() As Boolean
+    End Class
+End Namespace

@@ -5,7 +5,6 @@ Partial Public Class frmAdressenSng
 
 #Region "Properties"
 
-    Public Property AdressenIdent As Integer
 
 
     ''' <summary>

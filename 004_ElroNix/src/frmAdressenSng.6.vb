@@ -8,9 +8,6 @@ Partial Public Class frmAdressenSng
 #End Region
 
 #Region "Übergabeparameter"
-    Public Property AdressenIdent() As Int32
-    Public Property AdressenNummer() As String
-    Public Property Aktion() As String
 #End Region
 
     ''' <summary>

@@ -3,7 +3,6 @@ Option Compare Text
 Partial Public Class frmAlternativAdressenQuickSng
     Inherits System.Windows.Forms.Form
 
-    Public Property intBuchungsArt As Integer
 
     Private Sub cbPostleitzahl_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles cbPostleitzahl.MouseDown
         Try

@@ -5,7 +5,6 @@ Imports System.Data.SqlClient
 Partial Public Class frmAlternativAdressenSng
     Inherits System.Windows.Forms.Form
 
-    Public Property AAGruppe As String
 
     Public Property DirektAnzeige() As Boolean
         Get

@@ -7,8 +7,6 @@ Partial Public Class frmArtikelQuickSng
     '===================================================================
 
 #Region "Eigenschaften"
-    Public Property strAktion As String
-    Public Property OnlyRead As Boolean
 #End Region 'Eigenschaften
 #End Region 'Deklarationen
 

@@ -11,14 +11,6 @@ Partial Public Class frmArtikelQuickSng
     'Variablen
 
 #Region "Properties"
-    ''' <summary>
-    ''' Holds the new article key once fctIncludeRecord has run.
-    ''' </summary>
-    Public Property intArtikelIdent As Integer
-    ''' <summary>
-    ''' The value "NEW" selects the NEW set of layout keys in subLesenSettings.
-    ''' </summary>
-    Public Property strAktion As String
 #End Region
 
 #End Region

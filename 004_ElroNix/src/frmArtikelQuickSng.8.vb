@@ -3,7 +3,6 @@ Option Compare Text
 Partial Public Class frmArtikelQuickSng
     Inherits System.Windows.Forms.Form
 
-    Public Property strAktion As String
 
     'Zusatzdaten1 Control bei Bedarf
 

@@ -17,11 +17,6 @@ Partial Public Class frmArtikelSng
 
     ' FENBETO
 
-    ''' <summary>
-    ''' Win32 combo-box message (0x142) that sets the selection in the edit part. With 0, 0 the
-    ''' cursor is placed at the start.
-    ''' </summary>
-    Private Const CB_SETEDITSEL As Integer = 322
 
     ' ----------------------------------------------------------------------------------------------
     '   Name :      subMerkmaleAktualisieren

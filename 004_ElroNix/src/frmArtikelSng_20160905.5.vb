@@ -3,9 +3,6 @@ Option Compare Text
 Partial Public Class frmArtikelSng_20160905
     Inherits System.Windows.Forms.Form
 
-    Public Property OnlyRead As Boolean
-    Public Property TP As String
-    Public Property TP_OnlyRead As Boolean
 
 
     Private Sub ArtikelSng_Load(sender As Object, e As EventArgs)

@@ -12,7 +12,6 @@ Imports ElroNix.modDrucken
 Partial Public Class frmBuchungenSng
     Inherits System.Windows.Forms.Form
 
-    Public Property strAktion As String
 
 #Region "Nummerierung"
 

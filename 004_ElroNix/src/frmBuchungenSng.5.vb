@@ -5,11 +5,6 @@ Imports NumericBox.NumericBox
 Partial Public Class frmBuchungenSng
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Chooses the picker in the address overview: 6 opens the supplier list, and every other value
-    ''' opens the customer list.
-    ''' </summary>
-    Public Property byteBuchungsArt As Byte
 
 #Region "Windows Form-Designer generierter Code"
 

@@ -6,22 +6,6 @@ Imports ElroNix.modDB
 Partial Public Class frmBuchungsDetailsSng
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Document type. Load handles 2, 3, 4, 6, 8 and 10; any other value keeps the designer icon
-    ''' and default layout.
-    ''' </summary>
-    Public Property byteBuchungsArtIdent As Byte
-    Public Property strAktion As String
-    ''' <summary>
-    ''' A value of 2 shows the line total gross; any other value shows it net.
-    ''' </summary>
-    Public Property BuchungsBasisIdent As Byte
-    ''' <summary>
-    ''' The ADS values are decimal places for the numeric boxes and for rounding and formatting.
-    ''' </summary>
-    Public Property ADSMenge As Byte
-    Public Property ADSPreisBrutto As Byte
-    Public Property ADSPreisNetto As Byte
 
     Public Property ADSUStProz() As Byte
         Get

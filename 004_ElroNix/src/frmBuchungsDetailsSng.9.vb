@@ -4,14 +4,8 @@ Imports System.Data.SqlClient
 Partial Public Class frmBuchungsDetailsSng
     Inherits System.Windows.Forms.Form
 
-    Public Property byteBuchungsArtIdent As Byte
-    Public Property strAktion As String
 
-    Public Property BuchungsBasisIdent As Byte ' Preisanzeige Brutto oder Netto
-    Public Property ADSPreisBrutto As Byte
-    Public Property ADSPreisNetto As Byte
 
-    Public Property dsBuchungsStammSng As DataSet
 
     Public Sub subPreisermittlung()
 

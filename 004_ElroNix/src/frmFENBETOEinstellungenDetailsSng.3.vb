@@ -11,11 +11,6 @@ Partial Public Class frmFENBETOEinstellungenDetailsSng
 
 #Region "Member"
 
-    ''' <summary>
-    ''' OK or CANCEL from the buttons. Closing any other way leaves it unchanged, Nothing unless a
-    ''' button set it.
-    ''' </summary>
-    Private strClose As String
 
 #End Region
 
