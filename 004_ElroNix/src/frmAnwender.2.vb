@@ -76,4 +76,11 @@ Partial Public Class frmAnwender
 
     End Sub
 
+    ''' <summary>
+    ''' Admin-Schutz für den jeweils aktuellen Anwender.
+    ''' </summary>
+    Private Sub bsAnwender_PositionChanged(sender As Object, e As EventArgs)
+        If bs.Current IsNot Nothing Then subAdminEinstellung()
+    End Sub
+
 End Class

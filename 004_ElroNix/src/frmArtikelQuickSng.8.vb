@@ -147,7 +147,7 @@ Partial Public Class frmArtikelQuickSng
                         ' Decimale. Math.Round rounds midpoints to even by default, so 0.125
                         ' becomes 0.12.
                         If cbMwstEK.Text = 0 Then
-                            nbPreisEKBrutto.Text = (Math.Round(nbPreisEKNetto.Text, nbPreisEKBrutto.Decimale)).ToString("N" & nbPreisEKBrutto.Decimale)
+                            nbPreisEKBrutto.Text = (Math.Round(CDec(nbPreisEKNetto.Text), nbPreisEKBrutto.Decimale)).ToString("N" & nbPreisEKBrutto.Decimale)
                         Else
                             nbPreisEKBrutto.Text = (Math.Round((nbPreisEKNetto.Text * (1 + (cbMwstEK.Text / 100))), nbPreisEKBrutto.Decimale).ToString("N" & nbPreisEKBrutto.Decimale))
                         End If
@@ -156,7 +156,7 @@ Partial Public Class frmArtikelQuickSng
                 Else
                     If Not EKBruttoSperre Then
                         If cbMwstEK.Text = 0 Then
-                            nbPreisEKNetto.Text = (Math.Round(nbPreisEKBrutto.Text, nbPreisEKNetto.Decimale)).ToString("N" & nbPreisEKNetto.Decimale)
+                            nbPreisEKNetto.Text = (Math.Round(CDec(nbPreisEKBrutto.Text), nbPreisEKNetto.Decimale)).ToString("N" & nbPreisEKNetto.Decimale)
                         Else
                             nbPreisEKNetto.Text = Math.Round((nbPreisEKBrutto.Text / (1 + (cbMwstEK.Text / 100))), nbPreisEKNetto.Decimale).ToString("N" & nbPreisEKNetto.Decimale)
                         End If
@@ -181,7 +181,7 @@ Partial Public Class frmArtikelQuickSng
                     If Not VKNettoSperre Then
 
                         If cbMwstVK.Text = 0 Then
-                            nbPreisVKBrutto.Text = (Math.Round(nbPreisVKNetto.Text, nbPreisVKBrutto.Decimale)).ToString("N" & nbPreisVKBrutto.Decimale)
+                            nbPreisVKBrutto.Text = (Math.Round(CDec(nbPreisVKNetto.Text), nbPreisVKBrutto.Decimale)).ToString("N" & nbPreisVKBrutto.Decimale)
                         Else
                             nbPreisVKBrutto.Text = (Math.Round((nbPreisVKNetto.Text * (1 + (cbMwstVK.Text / 100))), nbPreisVKBrutto.Decimale).ToString("N" & nbPreisVKBrutto.Decimale))
                         End If
@@ -191,7 +191,7 @@ Partial Public Class frmArtikelQuickSng
                     If Not VKBruttoSperre Then
 
                         If cbMwstVK.Text = 0 Then
-                            nbPreisVKNetto.Text = (Math.Round(nbPreisVKBrutto.Text, nbPreisVKNetto.Decimale)).ToString("N" & nbPreisVKNetto.Decimale)
+                            nbPreisVKNetto.Text = (Math.Round(CDec(nbPreisVKBrutto.Text), nbPreisVKNetto.Decimale)).ToString("N" & nbPreisVKNetto.Decimale)
                         Else
                             nbPreisVKNetto.Text = Math.Round((nbPreisVKBrutto.Text / (1 + (cbMwstVK.Text / 100))), nbPreisVKNetto.Decimale).ToString("N" & nbPreisVKNetto.Decimale)
                         End If

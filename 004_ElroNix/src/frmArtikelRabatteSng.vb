@@ -500,7 +500,7 @@ Public Class frmArtikelRabatteSng
                     ' list values are compared the same way. The discount value is not part of the
                     ' match.
                     If cbQualID1.SelectedValue = IIf(IsDBNull(dRowView("ArtikelvariantenIdent")), 0, dRowView("ArtikelvariantenIdent")) And
-                        fctMengeneinheitText(cbMe.SelectedValue) = IIf(IsDBNull(dRowView("Me")), 0, dRowView("Me")) And
+                        fctMengeneinheitText(cbMe.SelectedValue, False) = IIf(IsDBNull(dRowView("Me")), 0, dRowView("Me")) And
                         CDec(nbWertBis.Text) = IIf(IsDBNull(dRowView("MengeBis")), 0, dRowView("MengeBis")) And
                         fctCheckDateMin(dtxbGueltigVon.Text) = fctCheckDateMin(dRowView("GueltigVon")) And
                         fctCheckDateMax(dtxbGueltigBis.Text) = fctCheckDateMax(dRowView("GueltigBis")) And

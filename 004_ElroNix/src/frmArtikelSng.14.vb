@@ -861,6 +861,17 @@ Partial Public Class frmArtikelSng
 
     End Sub
 
+    ''' <summary>
+    ''' frmKundenpreiseArtikelSng speichert selbst; die Listenzeile gilt danach als unverändert.
+    ''' </summary>
+    Private Sub sbpKundenpreise_bndtfwkEntfernen(sender As Object, e As DataRowChangeEventArgs)
+        If e.Action = DataRowAction.Add Or e.Action = DataRowAction.Change Then e.Row.AcceptChanges()
+    End Sub
+
+    Private Sub sbpKundenpreise_RowDeleted(sender As Object, e As DataRowChangeEventArgs)
+        e.Row.AcceptChanges()
+    End Sub
+
 #End Region
 
 End Class

@@ -341,9 +341,9 @@ Partial Public Class frmArtikelSng
                                 ttFENBETO.SetToolTip(txbMerkmal, strHilfe)
                             End If
                             ' Handlers are attached only after the stored value is loaded, so
-                            ' filling the box does not raise txb_TextChanged. Keep this order when
+                            ' filling the box does not raise subSetFENBETOChange. Keep this order when
                             ' adding new box types.
-                            AddHandler txbMerkmal.TextChanged, AddressOf txb_TextChanged
+                            AddHandler txbMerkmal.TextChanged, AddressOf subSetFENBETOChange
                             AddHandler txbMerkmal.Leave, AddressOf subMerkmaleAktualisieren
                             AddHandler txbMerkmal.Leave, AddressOf subFENBETOUpdate
                             scHMM_MeMM.Panel1.Controls.Add(txbMerkmal)
@@ -395,10 +395,10 @@ Partial Public Class frmArtikelSng
                             ' SelectedValueChanged. A free-text DropDown reports every keystroke
                             ' through TextChanged. Both run the update handlers on Leave.
                             If cbMerkmal.DropDownStyle = ComboBoxStyle.DropDownList Then
-                                AddHandler cbMerkmal.SelectedValueChanged, AddressOf cb_SelectedValueChanged
+                                AddHandler cbMerkmal.SelectedValueChanged, AddressOf subSetFENBETOChange
                                 AddHandler cbMerkmal.Leave, AddressOf subMerkmaleAktualisieren
                             Else
-                                AddHandler cbMerkmal.TextChanged, AddressOf cb_TextChanged
+                                AddHandler cbMerkmal.TextChanged, AddressOf subSetFENBETOChange
                                 AddHandler cbMerkmal.Leave, AddressOf subMerkmaleAktualisieren
                             End If
                             AddHandler cbMerkmal.Leave, AddressOf subFENBETOUpdate
@@ -458,7 +458,7 @@ Partial Public Class frmArtikelSng
                                 Next
                                 ttFENBETO.SetToolTip(nubMerkmal, strHilfe)
                             End If
-                            AddHandler nubMerkmal.TextChanged, AddressOf nub_TextChanged
+                            AddHandler nubMerkmal.TextChanged, AddressOf subSetFENBETOChange
                             AddHandler nubMerkmal.Leave, AddressOf subMerkmaleAktualisieren
                             AddHandler nubMerkmal.Leave, AddressOf subFENBETOUpdate
                             scHMM_MeMM.Panel1.Controls.Add(nubMerkmal)
@@ -505,7 +505,7 @@ Partial Public Class frmArtikelSng
                                 Next
                                 ttFENBETO.SetToolTip(rtbMerkmal, strHilfe)
                             End If
-                            AddHandler rtbMerkmal.TextChanged, AddressOf rtb_TextChanged
+                            AddHandler rtbMerkmal.TextChanged, AddressOf subSetFENBETOChange
                             AddHandler rtbMerkmal.Leave, AddressOf subMerkmaleAktualisieren
                             AddHandler rtbMerkmal.Leave, AddressOf subFENBETOUpdate
                             scHMM_MeMM.Panel1.Controls.Add(rtbMerkmal)
@@ -544,7 +544,7 @@ Partial Public Class frmArtikelSng
                                 Next
                                 ttFENBETO.SetToolTip(txbMerkmal, strHilfe)
                             End If
-                            AddHandler txbMerkmal.TextChanged, AddressOf _10txb_TextChanged
+                            AddHandler txbMerkmal.TextChanged, AddressOf subSetFENBETOChange
                             AddHandler txbMerkmal.Leave, AddressOf subMerkmaleAktualisieren
                             AddHandler txbMerkmal.Leave, AddressOf subFENBETOUpdate
                             scHMM_MeMM.Panel1.Controls.Add(txbMerkmal)
@@ -590,7 +590,7 @@ Partial Public Class frmArtikelSng
                                 Next
                                 ttFENBETO.SetToolTip(dtxbMerkmal, strHilfe)
                             End If
-                            AddHandler dtxbMerkmal.TextChanged, AddressOf dtxb_TextChanged
+                            AddHandler dtxbMerkmal.TextChanged, AddressOf subSetFENBETOChange
                             AddHandler dtxbMerkmal.Leave, AddressOf subMerkmaleAktualisieren
                             AddHandler dtxbMerkmal.Leave, AddressOf subFENBETOUpdate
 
@@ -650,7 +650,7 @@ Partial Public Class frmArtikelSng
                             ' Checked is set before CheckedChanged is wired. If wired earlier,
                             ' loading the stored value would already run subMerkmaleAktualisieren
                             ' and subFENBETOUpdate.
-                            AddHandler chkMerkmal.CheckedChanged, AddressOf chk_CheckedChanged
+                            AddHandler chkMerkmal.CheckedChanged, AddressOf subSetFENBETOChange
                             AddHandler chkMerkmal.CheckedChanged, AddressOf subMerkmaleAktualisieren
                             AddHandler chkMerkmal.CheckedChanged, AddressOf subFENBETOUpdate
                             scHMM_MeMM.Panel1.Controls.Add(chkMerkmal)
@@ -692,7 +692,7 @@ Partial Public Class frmArtikelSng
                                     Next
                                     ttFENBETO.SetToolTip(txbMe, strHilfe)
                                 End If
-                                AddHandler txbMe.TextChanged, AddressOf txbMe_TextChanged
+                                AddHandler txbMe.TextChanged, AddressOf subSetFENBETOChange
                                 AddHandler txbMe.Leave, AddressOf subMerkmaleAktualisieren
                                 AddHandler txbMe.Leave, AddressOf subFENBETOUpdate
                                 scHMM_MeMM.Panel2.Controls.Add(txbMe)
@@ -736,10 +736,10 @@ Partial Public Class frmArtikelSng
                                 End If
 
                                 If cbMe.DropDownStyle = ComboBoxStyle.DropDownList Then
-                                    AddHandler cbMe.SelectedValueChanged, AddressOf cbMe_SelectedValueChanged
+                                    AddHandler cbMe.SelectedValueChanged, AddressOf subSetFENBETOChange
                                     AddHandler cbMe.Leave, AddressOf subMerkmaleAktualisieren
                                 Else
-                                    AddHandler cbMe.TextChanged, AddressOf cbMe_TextChanged
+                                    AddHandler cbMe.TextChanged, AddressOf subSetFENBETOChange
                                     AddHandler cbMe.Leave, AddressOf subMerkmaleAktualisieren
                                 End If
 
@@ -762,7 +762,7 @@ Partial Public Class frmArtikelSng
                 Dim strPath As String = "frmArtikelSng_FENBETO_" & cbFENBETO.SelectedValue.ToString & "_scHMM_MeMM_Panel2MinSize"
                 scHMM_MeMM.Panel2MinSize = If(fctReadInt32(strPath, "A"c, Nothing) = 0, scHMM_MeMM.Panel2MinSize, fctReadInt32(strPath, "A"c, Nothing))
 
-                AddHandler scHMM_MeMM.Enter, AddressOf pnl_Enter
+                AddHandler scHMM_MeMM.Enter, AddressOf subscHMM_MeMM_Enter
                 ' Each ComboBox gets the focus and then loses it again to btnOK. Where that focus
                 ' change takes effect, its Leave handlers (subMerkmaleAktualisieren, subFENBETOUpdate)
                 ' run once.

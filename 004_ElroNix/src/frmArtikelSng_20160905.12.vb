@@ -455,7 +455,7 @@ Partial Public Class frmArtikelSng_20160905
         Me.Close()
     End Sub
 
-    Private Sub frmArtikelSng_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub frmArtikelSng_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
             ' e.Cancel = True keeps the form open after a failed validation or a save conflict.
             ' subSchreibenSettings runs only when closing goes ahead.

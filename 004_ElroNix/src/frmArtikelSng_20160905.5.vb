@@ -5,7 +5,7 @@ Partial Public Class frmArtikelSng_20160905
 
 
 
-    Private Sub ArtikelSng_Load(sender As Object, e As EventArgs)
+    Private Sub ArtikelSng_Load(sender As Object, e As EventArgs) Handles Me.Load
         'Unter Verwendung eines Try-Befehls wird der Fehler abgefangen und kontrolliert verarbeitet
         'Dient der Verständlichkeit für den Anwender im Klartext und der Programmierung
 
@@ -103,7 +103,7 @@ Partial Public Class frmArtikelSng_20160905
         End Try
     End Sub
 
-    Private Sub frmArtikelSng_Shown(sender As Object, e As EventArgs)
+    Private Sub frmArtikelSng_Shown(sender As Object, e As EventArgs) Handles Me.Shown
 
         'Unter Verwendung eines Try - Befehls wird der Fehler abgefangen und kontrolliert verarbeitet
         'Dient der Verständlichkeit für den Anwender im Klartext und der Programmierung
@@ -392,6 +392,17 @@ Partial Public Class frmArtikelSng_20160905
                              "Lager-Mengeneinheit" & vbCrLf &
                              "  - Lager", "Anpassung Einheiten", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
+    End Sub
+
+    ''' <summary>
+    ''' frmKundenpreiseArtikelSng speichert selbst; die Listenzeile gilt danach als unverändert.
+    ''' </summary>
+    Private Sub subKundenPreise_Changed(sender As Object, e As DataRowChangeEventArgs)
+        If e.Action = DataRowAction.Add Or e.Action = DataRowAction.Change Then e.Row.AcceptChanges()
+    End Sub
+
+    Private Sub subKundenPreise_Deleted(sender As Object, e As DataRowChangeEventArgs)
+        e.Row.AcceptChanges()
     End Sub
 
 End Class

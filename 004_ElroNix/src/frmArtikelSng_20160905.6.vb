@@ -427,7 +427,7 @@ Partial Public Class frmArtikelSng_20160905
                 End If
                 Dim strMen As String = "frmArtikelSng_" & "FENBETO_" & cbFENBETO.SelectedValue.ToString & "_" & "scHMM_MeMM" & "_" & "Panel2MinSize"
                 scHMM_MeMM.Panel2MinSize = If(fctReadInt32(strMen, "A"c, Nothing) = 0, scHMM_MeMM.Panel2MinSize, fctReadInt32(strMen, "A"c, Nothing))
-                AddHandler scHMM_MeMM.Enter, AddressOf subScont_Enterd
+                AddHandler scHMM_MeMM.Enter, AddressOf subscHMM_MeMM_Enter
                 For Each ctrl As Control In scHMM_MeMM.Panel1.Controls
                     If TypeOf ctrl Is ComboBox Then
                         Dim aCB As ComboBox = CType(ctrl, ComboBox)

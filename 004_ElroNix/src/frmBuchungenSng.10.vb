@@ -67,7 +67,7 @@ Partial Public Class frmBuchungenSng
 
 #Region "Events"
 
-    Private Sub SummenRabattTextChanged()
+    Private Sub SummenRabattTextChanged() Handles _03nbSummenRabatt.TextChanged
         'Angaben in der Buchungsmaske
         Try
             If intStart = 1 Then ' nur bei laufendem Start

@@ -420,9 +420,9 @@ Partial Public Class frmDataCenter
             Call subOverview_SetSearchColumn()
 
             '-------------------------------------------------------------------------------------------------------------------------------------
-            AddHandler dgvDaten.SelectionChanged, AddressOf dgvEinzelAuswahl
+            AddHandler dgvDaten.SelectionChanged, AddressOf subRecordwechsel
 
-            AddHandler dgvDaten.LostFocus, AddressOf dgvLostfocus
+            AddHandler dgvDaten.LostFocus, AddressOf subSpaltendaten
             AddHandler dgvDaten.CellDoubleClick, AddressOf dgvDaten_CellDoubleClick
             AddHandler dgvDaten.KeyDown, AddressOf dgvDaten_KeyDown
             AddHandler dgvDaten.CellMouseDown, AddressOf dgvDaten_CellMouseDown
@@ -433,9 +433,9 @@ Partial Public Class frmDataCenter
             '-------------------------------------------------------------------------------------------------------------------------------------
 
             With dsDatenPool.Tables(strDatenGruppe)
-                AddHandler .TableNewRow, AddressOf datneuEingabe
-                AddHandler .RowChanged, AddressOf datChanged
-                AddHandler .RowDeleted, AddressOf datDelete
+                AddHandler .TableNewRow, AddressOf subRecordwechsel
+                AddHandler .RowChanged, AddressOf subRecordwechsel
+                AddHandler .RowDeleted, AddressOf subRecordwechsel
             End With
 
             ' The last saved view is restored after binding and handler setup, so it works on the

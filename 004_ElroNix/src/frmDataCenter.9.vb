@@ -235,9 +235,9 @@ Partial Public Class frmDataCenter
                 Next
             End If
             '
-            AddHandler dgvDaten.SelectionChanged, AddressOf dgvArtikel_SelectionChanged
-            AddHandler dgvDaten.ColumnWidthChanged, AddressOf dgvColumn_ColumnWidthChanged
-            AddHandler dgvDaten.ColumnDisplayIndexChanged, AddressOf dgvColumn_ColumnDisplayIndexChanged
+            AddHandler dgvDaten.SelectionChanged, AddressOf subRecordwechsel
+            AddHandler dgvDaten.ColumnWidthChanged, AddressOf subSpaltendaten
+            AddHandler dgvDaten.ColumnDisplayIndexChanged, AddressOf subSpaltendaten
             AddHandler dgvDaten.CellDoubleClick, AddressOf dgvDaten_CellDoubleClick
             AddHandler dgvDaten.KeyDown, AddressOf dgvDaten_KeyDown
             AddHandler dgvDaten.CellMouseDown, AddressOf dgvDaten_CellMouseDown
@@ -441,8 +441,8 @@ boxNext:
             '
             Call subOverview_SetSpaltenEigenschaften("FENBETO")
             bolStoppFENBETO = False
-            AddHandler dgvDaten.SelectionChanged, AddressOf dgv_SelectionChanged
-            AddHandler dgvDaten.LostFocus, AddressOf dgv_OnExit
+            AddHandler dgvDaten.SelectionChanged, AddressOf subRecordwechsel
+            AddHandler dgvDaten.LostFocus, AddressOf subSpaltendatenFENBETO
             AddHandler dgvDaten.CellDoubleClick, AddressOf dgvDaten_CellDoubleClick
             AddHandler dgvDaten.KeyDown, AddressOf dgvDaten_KeyDown
             AddHandler dgvDaten.CellMouseDown, AddressOf dgvDaten_CellMouseDown

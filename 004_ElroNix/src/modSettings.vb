@@ -50,7 +50,7 @@ Module modSettings
                             ' Size.ToString gives "{Width=800, Height=600}". Splitting on ",", "="
                             ' and "}" puts the width at index 1 and the height at index 3, stored
                             ' as "800;600:False".
-                            Dim strSize As String() = My.Settings(objItem.Name).ToString().Split(",", "=", "}")
+                            Dim strSize As String() = My.Settings(objItem.Name).ToString().Split(","c, "="c, "}"c)
                             row.Item("Wert") = strSize(1) & ";" & strSize(3) & ":" & "False"
                         End If
 
@@ -69,7 +69,7 @@ Module modSettings
                         Else
                             ' Point.ToString gives "{X=10,Y=20}", so indexes 1 and 3 hold X and Y,
                             ' stored as "10;20".
-                            Dim strPoint As String() = My.Settings(objItem.Name).ToString().Split(",", "=", "}")
+                            Dim strPoint As String() = My.Settings(objItem.Name).ToString().Split(","c, "="c, "}"c)
                             row.Item("Wert") = strPoint(1) & ";" & strPoint(3)
                         End If
                         row.Item("Bereich") = "A"
@@ -251,7 +251,7 @@ Module modSettings
     ''' </summary>
     Public Sub subWriteSize(ByVal SetName As String, ByVal SetWert As System.Drawing.Size, Optional ByVal SetBereich As Char = "A", Optional ByVal SetUGName As String = Nothing)
         Dim strWert As String = SetWert.ToString()
-        Dim strSize As String() = strWert.Split(",", "=", "}")
+        Dim strSize As String() = strWert.Split(","c, "="c, "}"c)
         Dim strSetting As String = strSize(1) & ";" & strSize(3) & ":" & "True"
         subSchreibenSetting("Size", SetName, strSetting, SetBereich, SetUGName)
     End Sub
@@ -271,7 +271,7 @@ Module modSettings
     ''' </summary>
     Public Sub subWritePoint(ByVal SetName As String, ByVal SetWert As System.Drawing.Point, Optional ByVal SetBereich As Char = "A", Optional ByVal SetUGName As String = Nothing)
         Dim strWert As String = SetWert.ToString()
-        Dim strPoint As String() = strWert.Split(",", "=", "}")
+        Dim strPoint As String() = strWert.Split(","c, "="c, "}"c)
         Dim strSetting As String = strPoint(1) & ";" & strPoint(3)
         subSchreibenSetting("Point", SetName, strSetting, SetBereich, SetUGName)
     End Sub
