@@ -24,8 +24,13 @@ Module modDBInfo
         Dim s As String = Nothing
         s = s & "Folgende MSSQL-Instanzen konnten festgestellt werden: " & vbNewLine
 
-        Dim srvtable As DataTable = _
-                   SqlDataSourceEnumerator.Instance.GetDataSources()
+        Dim srvtable As DataTable
+        Try
+            srvtable = SqlDataSourceEnumerator.Instance.GetDataSources()
+        Catch ex As Exception
+            ' Kein Verzeichnis der Instanzen (z.B. Mono: nicht implementiert)
+            Return s
+        End Try
         Dim ZE As Integer = 0
         Dim row As DataRow
         Dim txt1 As String
