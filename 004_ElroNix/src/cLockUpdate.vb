@@ -32,19 +32,16 @@ Public Class cLockUpdate
 
     ' call this to turn updates on or off
     Public Shared Sub LockWindow(ByVal hWnd As IntPtr, ByVal wLock As Boolean)
-        Dim rc As New RECT
+        ' Managed, without user32: layout is suspended and resumed, then the window repainted.
+        Dim ctl As Control = Control.FromHandle(hWnd)
+        If ctl Is Nothing Then Exit Sub
         If wLock Then ' disable redrawing
-            SendMessage(hWnd, WM_SETREDRAW, IntPtr.Zero, IntPtr.Zero)
+            ctl.SuspendLayout()
         Else ' enable redrawing
-            ' Re-enabling does not repaint by itself, so the client area is invalidated and
-            ' repainted at once, child windows included.
-            SendMessage(hWnd, WM_SETREDRAW, New IntPtr(-1), IntPtr.Zero)
-            ' RedrawWindow takes its rectangle in client coordinates, which is what GetClientRect
-            ' returns.
-            GetClientRect(hWnd, rc)
-            ' Each flag is a separate bit, so + equals Or: 1+4+&H80+&H100 = &H185.
-            RedrawWindow(hWnd, rc, IntPtr.Zero, RDW_INVALIDATE + RDW_ERASE + _
-                     RDW_ALLCHILDREN + RDW_UPDATENOW)
+            ' Re-enabling does not repaint by itself, so the window is repainted at once, child
+            ' windows included.
+            ctl.ResumeLayout()
+            ctl.Refresh()
         End If
     End Sub
 End Class

@@ -272,7 +272,7 @@ Partial Public Class frmArtikelSng
                                     ' selection.
                                     iRow = cbFENBETOMerkmale.FindString(strDefaultWert.Trim(SplitChars))
                                     cbFENBETOMerkmale.SelectedIndex = iRow
-                                    PostMessage(cbFENBETOMerkmale.Handle, CB_SETEDITSEL, 0, 0)  ' z.Z. zeigt SetEditSel nicht den Text der Combobox funktioniert nur über ein Post
+                                    cbFENBETOMerkmale.BeginInvoke(New MethodInvoker(Sub() cbFENBETOMerkmale.Select(0, 0)))  ' z.Z. zeigt SetEditSel nicht den Text der Combobox funktioniert nur über ein Post
                                 Case Else
                             End Select
                         End If
