@@ -61,7 +61,7 @@ Public Class CApp
                 s = s & vbCrLf & ex.Message
             End If
 
-            System.Windows.MessageBox.Show(s, ProgramName)
+            MessageBox.Show(s, ProgramName)
         End If
     End Sub
 

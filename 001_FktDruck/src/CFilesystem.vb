@@ -18,7 +18,7 @@ Class CFilesystem
     End Function
 
     ''' <summary>
-    ''' Does nothing, and shows no message, when the file does not exist. The WPF clipboard must be
+    ''' Does nothing, and shows no message, when the file does not exist. The clipboard must be
     ''' used from an STA thread.
     ''' </summary>
     Friend Shared Sub CopyFileToClipoard(parFullFilename As String)
@@ -26,7 +26,7 @@ Class CFilesystem
         If FileExists(parFullFilename) Then
             Dim d As New System.Collections.Specialized.StringCollection
             d.Add(parFullFilename)
-            System.Windows.Clipboard.SetFileDropList(d)
+            Clipboard.SetFileDropList(d)
         End If
 
     End Sub
