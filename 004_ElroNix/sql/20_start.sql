@@ -445,4 +445,11 @@ SELECT f.FENBETOIdent, f.FENBETONummer, f.Bezeichnung, f.GlobalFENBETO, IFNULL(f
  FROM tblFENBETO f LEFT JOIN tblFENBETOHauptgruppen h ON h.FENBETOHauptgruppenIdent = f.HauptGruppenIdent
  WHERE IFNULL(f.DelFlag, 0) = 0 AND IFNULL(f.Sperre, 0) = 0 ORDER BY f.HauptGruppenIdent, f.SRF, f.Bezeichnung$$
 
+-- Features of a bar shown in its overview (AnzeigeDC); frmDataCenter builds the overview's SQL from these rows
+CREATE PROCEDURE usp_SelectFENBETOMetaSQLScript(p_FENBETOIdent SMALLINT)
+SELECT FENBETOMerkmalIdent, FENBETOIdent, FENBETOMerkmalNummer, LabelText, IFNULL(LabelAusrichtung, 0) AS LabelAusrichtung, GridLabelText,
+  IFNULL(GridLabelAusrichtung, 0) AS GridLabelAusrichtung, IFNULL(WertAusrichtung, 0) AS WertAusrichtung, IFNULL(BoxTypMe, 0) AS BoxTypMe, Hilfe
+ FROM tblFENBETOMeta WHERE FENBETOIdent = p_FENBETOIdent AND AnzeigeDC = 1 AND IFNULL(DelFlag, 0) = 0 AND IFNULL(Sperre, 0) = 0
+ ORDER BY SRF, FENBETOMerkmalNummer$$
+
 DELIMITER ;
