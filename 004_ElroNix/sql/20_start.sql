@@ -363,12 +363,14 @@ CREATE PROCEDURE usp_SelectBuchungen_AngebotDC() CALL usp_SelectBuchungenDCArt(8
 CREATE PROCEDURE usp_SelectBuchungen_AuftBestDC() CALL usp_SelectBuchungenDCArt(10)$$
 
 -- Open invoices: Soll and Haben from the journal; before the first journal entry the whole invoice is open.
--- SkontoDatum/SkontoBetrag: the first cash-discount step of the invoice's payment terms.
+-- SkontoDatum/SkontoBetrag: the first cash-discount step of the invoice's payment terms; SkontoBetrag only until SkontoDatum
+-- (frmOffenePostenSng books the invoice entry at SkontoBetrag when it is set, else at GesamtUmsatz).
 CREATE PROCEDURE usp_SelectOffenePostenDC()
 SELECT b.BuchungsIdent, b.BuchungsNummer, b.BuchungsDatum, b.MatchCode, b.BuchungsstatusIdent, s.BuchungsStatus, b.AdressenIdent,
   a.AdressenNummer AS Adressennummer, a.Adresse, k.SkontoBezeichnung AS SkontoText,
   CASE WHEN k.SkontoZeitraum1 > 0 THEN b.BuchungsDatum + INTERVAL k.SkontoZeitraum1 DAY END AS SkontoDatum,
-  CASE WHEN k.SkontoSatz1 > 0 THEN ROUND(b.GesamtUmsatz * (100 - k.SkontoSatz1) / 100, 2) END AS SkontoBetrag,
+  CASE WHEN k.SkontoSatz1 > 0 AND CURDATE() <= b.BuchungsDatum + INTERVAL IFNULL(k.SkontoZeitraum1, 0) DAY
+   THEN ROUND(b.GesamtUmsatz * (100 - k.SkontoSatz1) / 100, 2) END AS SkontoBetrag,
   j.Soll, j.Haben, IFNULL(j.Soll, b.GesamtUmsatz) - IFNULL(j.Haben, 0) AS OffenerBetrag, b.GesamtUmsatz
  FROM tblBuchungen b
   LEFT JOIN (SELECT BuchungsIdent, SUM(Soll) AS Soll, SUM(Haben) AS Haben FROM tblJournal WHERE IFNULL(DelFlag, 0) = 0 GROUP BY BuchungsIdent) j
@@ -404,21 +406,41 @@ SELECT IFNULL(MAX(CASE WHEN Name = 'StrgLagerLID1Name' THEN Wert END), 'LID1') A
   IFNULL(MAX(Name = 'StrgLagerQualID2Aktiv' AND Wert = 'True'), 0) AS StrgLagerQualID2Aktiv
  FROM tblSettings WHERE Bereich = 'S'$$
 
--- MahnStatus: Aktiv / Abgebrochen / Inaktiv; DoNextLevel tells whether the next level is due; Cnt_JB: journal entries;
--- OP: open amount (the invoice amount before the first journal entry); RechBetrag: invoice amount
+-- Open amount of an invoice: the journal balance, the invoice amount before the first entry, 0 once it is deleted
+CREATE FUNCTION udf_OffenerBetrag(p_BuchungsIdent INT) RETURNS DECIMAL(19,4) READS SQL DATA
+RETURN (SELECT IF(IFNULL(b.DelFlag, 0) = 1, 0, IFNULL((SELECT SUM(IFNULL(j.Soll, 0) - IFNULL(j.Haben, 0)) FROM tblJournal j
+   WHERE j.BuchungsIdent = b.BuchungsIdent AND IFNULL(j.DelFlag, 0) = 0), b.GesamtUmsatz))
+  FROM tblBuchungen b WHERE b.BuchungsIdent = p_BuchungsIdent)$$
+
+-- Dunning processes. First the proposals (MPAktiv 0, level 0) are brought up to date: one for each invoice that is open past
+-- its payment term (ZahlungsZiel) and never had a process, unless the customer's Mahnsperre holds today; proposals of
+-- invoices no longer open go. MahnStatus: Vorschlag / Aktiv / Abbruch / Bezahlt (nothing open); DoNextLevel (active
+-- processes): Mahnstufe erhöhen (TageNeueStufe passed) / Mahnzeit läuft / Erledigt; Cnt_JB: journal entries;
+-- OP: open amount (udf_OffenerBetrag); RechBetrag: invoice amount
 CREATE PROCEDURE usp_SelectMahnungenDC()
-SELECT m.MahnungIdent, m.BuchungsIdent, b.BuchungsNummer, b.BuchungsDatum, b.BuchungsstatusIdent, s.BuchungsStatus, b.MatchCode, m.AdressenIdent,
-  a.AdressenNummer AS Adressennummer, a.Adresse,
-  CASE WHEN m.MPAbbruch = 1 THEN 'Abgebrochen' WHEN m.MPAktiv = 1 THEN 'Aktiv' WHEN IFNULL(m.MPAktiv, 0) = 0 THEN 'Inaktiv' END AS MahnStatus,
-  m.MahntextIdent, m.Mahnstufe, m.MahnstufenDatum, m.MPAktiv, m.MPAbbruch, m.Mahntitel, m.Journalausgabe, m.Mahnkosten, m.TageNeueStufe,
-  CASE WHEN m.MPAktiv = 1 AND IFNULL(m.MPAbbruch, 0) = 0 THEN
-   IF(m.MahnstufenDatum + INTERVAL IFNULL(m.TageNeueStufe, 0) DAY <= NOW(), 'Nächste Mahnstufe fällig', 'Mahnzeit läuft') END AS DoNextLevel,
-  (SELECT COUNT(*) FROM tblJournal j WHERE j.BuchungsIdent = m.BuchungsIdent AND IFNULL(j.DelFlag, 0) = 0) AS Cnt_JB,
-  IFNULL((SELECT SUM(j.Soll) - SUM(j.Haben) FROM tblJournal j WHERE j.BuchungsIdent = m.BuchungsIdent AND IFNULL(j.DelFlag, 0) = 0),
-   b.GesamtUmsatz) AS OP, b.GesamtUmsatz AS RechBetrag
- FROM tblMahnungen m LEFT JOIN tblBuchungen b ON b.BuchungsIdent = m.BuchungsIdent LEFT JOIN tblAdressen a ON a.AdressenIdent = m.AdressenIdent
-  LEFT JOIN tblBuchungsStatus s ON s.BuchungsstatusIdent = b.BuchungsstatusIdent
- WHERE IFNULL(m.DelFlag, 0) = 0 ORDER BY m.BuchungsIdent$$
+BEGIN
+  DELETE FROM tblMahnungen WHERE IFNULL(MPAktiv, 0) = 0 AND IFNULL(MPAbbruch, 0) = 0 AND IFNULL(DelFlag, 0) = 0
+    AND IFNULL(udf_OffenerBetrag(BuchungsIdent), 0) <= 0;
+  INSERT INTO tblMahnungen (DelFlag, BuchungsIdent, AdressenIdent, MahntextIdent, Mahnstufe, MPAktiv, MPAbbruch, DatenAnlageVon)
+  SELECT 0, b.BuchungsIdent, b.AdressenIdent, 0, 0, 0, 0, 'System' FROM tblBuchungen b
+    LEFT JOIN tblSkontos k ON k.SkontoIdent = b.SkontoIdent LEFT JOIN tblAdressen a ON a.AdressenIdent = b.AdressenIdent
+   WHERE b.BuchungsArtIdent = 2 AND IFNULL(b.DelFlag, 0) = 0 AND b.BuchungsDatum + INTERVAL IFNULL(k.ZahlungsZiel, 0) DAY < CURDATE()
+     AND NOT (IFNULL(a.Mahnsperre, 0) = 1 AND CURDATE() BETWEEN IFNULL(a.MahnsperreVon, CURDATE()) AND IFNULL(a.MahnsperreBis, CURDATE()))
+     AND NOT EXISTS (SELECT 1 FROM tblMahnungen x WHERE x.BuchungsIdent = b.BuchungsIdent) AND udf_OffenerBetrag(b.BuchungsIdent) > 0;
+  SELECT m.MahnungIdent, m.BuchungsIdent, b.BuchungsNummer, b.BuchungsDatum, b.BuchungsstatusIdent, s.BuchungsStatus, b.MatchCode, m.AdressenIdent,
+    a.AdressenNummer AS Adressennummer, a.Adresse,
+    CASE WHEN m.MPAbbruch = 1 THEN 'Abbruch' WHEN udf_OffenerBetrag(m.BuchungsIdent) <= 0 THEN 'Bezahlt' WHEN m.MPAktiv = 1 THEN 'Aktiv'
+     ELSE 'Vorschlag' END AS MahnStatus,
+    m.MahntextIdent, m.Mahnstufe, m.MahnstufenDatum, m.MPAktiv, m.MPAbbruch, m.Mahntitel, m.Journalausgabe, m.Mahnkosten, m.TageNeueStufe,
+    CASE WHEN m.MPAktiv = 1 AND IFNULL(m.MPAbbruch, 0) = 0 THEN
+     CASE WHEN udf_OffenerBetrag(m.BuchungsIdent) <= 0 THEN 'Erledigt'
+      WHEN m.MahnstufenDatum + INTERVAL IFNULL(m.TageNeueStufe, 0) DAY <= NOW() THEN 'Mahnstufe erhöhen' ELSE 'Mahnzeit läuft' END END AS DoNextLevel,
+    (SELECT COUNT(*) FROM tblJournal j WHERE j.BuchungsIdent = m.BuchungsIdent AND IFNULL(j.DelFlag, 0) = 0) AS Cnt_JB,
+    udf_OffenerBetrag(m.BuchungsIdent) AS OP, b.GesamtUmsatz AS RechBetrag
+   FROM tblMahnungen m LEFT JOIN tblBuchungen b ON b.BuchungsIdent = m.BuchungsIdent LEFT JOIN tblAdressen a ON a.AdressenIdent = m.AdressenIdent
+    LEFT JOIN tblBuchungsStatus s ON s.BuchungsstatusIdent = b.BuchungsstatusIdent
+   WHERE IFNULL(m.DelFlag, 0) = 0 ORDER BY m.BuchungsIdent;
+END$$
 
 CREATE PROCEDURE usp_SelectArtikelVariantenDC()
 SELECT v.ArtikelvariantenIdent, v.ArtikelIdent, v.LieferantenIdent, v.QualID1, l.AdressenKurzkennung AS AdressenKurzKennung, v.ArtNrLieferant,
