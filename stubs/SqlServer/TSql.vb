@@ -188,6 +188,8 @@ Friend Module TSql
                     Dim v = If(args.IndexOf("View", StringComparison.OrdinalIgnoreCase) >= 0, "V", "U")
                     t.RemoveRange(i, e - i + 1) : t.Insert(i, New Tok("o"c, "(sysobjects.xtype = '" & v & "')"))
                 End If
+            ElseIf x.Is("DELETE") AndAlso k > 0 AndAlso (t(k).Kind = "q"c OrElse (t(k).Kind = "w"c AndAlso Not t(k).Is("FROM"))) Then
+                t.Insert(k, New Tok("w"c, "FROM ")) ' T-SQL's DELETE table WHERE ...
             ElseIf x.Is("@@IDENTITY") Then
                 x.Text = "LAST_INSERT_ID()"
             ElseIf x.Text = "+" AndAlso ((k > 0 AndAlso t(k).Kind = "s"c) OrElse Prev(t, i, "s"c)) Then

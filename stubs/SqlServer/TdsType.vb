@@ -94,6 +94,11 @@ Friend Class TdsType
     ''' <summary>The type a result column of MariaDB goes out as.</summary>
     Public Shared Function [Of](c As Common.DbColumn) As TdsType
         Dim t = If(c.DataType, GetType(String)), size = If(c.ColumnSize, 0)
+        ' Computed columns: COUNT and whole-number arithmetic are int in T-SQL, BIGINT(21)/DECIMAL(p,0) in MariaDB
+        If String.IsNullOrEmpty(c.BaseTableName) Then
+            If t Is GetType(Long) AndAlso size = 21 Then Return New TdsType(INTN, 4)
+            If t Is GetType(Decimal) AndAlso If(c.NumericScale, 0) = 0 Then Return New TdsType(INTN, If(If(c.NumericPrecision, 99) <= 9, 4, 8))
+        End If
         If t Is GetType(Boolean) Then Return New TdsType(BITN, 1)
         If t Is GetType(Byte) Then Return New TdsType(INTN, 1)
         If t Is GetType(SByte) OrElse t Is GetType(Short) Then Return New TdsType(INTN, 2)

@@ -42,8 +42,8 @@ if ls "$ROOT"/004_ElroNix/sql/*.sql >/dev/null 2>&1 && [ -z "$($SQL -N -e "SHOW 
 fi
 
 if ! (exec 3<>/dev/tcp/127.0.0.1/$PORT) 2>/dev/null; then
-  if [ ! -f "$EXE" ] || [ -n "$(find "$ROOT/stubs/SqlServer" -name '*.vb*' -newer "$EXE")" ]; then
-    dotnet build -c Release -v q --nologo "$ROOT/stubs/SqlServer/SqlServer.vbproj" >/dev/null
+  if [ ! -f "$EXE" ] || [ -n "$(find "$ROOT/stubs/SqlServer" -name '*.vb*' -not -path '*/obj/*' -newer "$EXE")" ]; then
+    out=$(dotnet build -c Release -v q --nologo "$ROOT/stubs/SqlServer/SqlServer.vbproj" 2>&1) || { echo "$out" >&2; exit 1; }
   fi
   setsid mono "$EXE" --port "$PORT" --socket "$SOCK" </dev/null >>"$DATA/standin.log" 2>&1 &
   for i in $(seq 60); do (exec 3<>/dev/tcp/127.0.0.1/$PORT) 2>/dev/null && exit 0; sleep 0.5; done
