@@ -57,6 +57,6 @@ Module Program
     Public Function MariaDb(database As String) As String
         Return New MySqlConnectionStringBuilder With {.Server = Socket, .ConnectionProtocol = MySqlConnectionProtocol.UnixSocket,
             .UserID = User, .Database = database, .AllowUserVariables = True, .ConvertZeroDateTime = True,
-            .Pooling = False, .CharacterSet = "utf8mb4", .DefaultCommandTimeout = 0}.ConnectionString
+            .Pooling = False, .NoBackslashEscapes = True, .CharacterSet = "utf8mb4", .DefaultCommandTimeout = 0}.ConnectionString
     End Function
 End Module

@@ -318,12 +318,12 @@ Friend Class TdsSession
             ReturnValues(0, New List(Of RpcParam), Nothing)
             Return
         End If
-        Dim vals As New Dictionary(Of String, Object)
-        Using c As New MySqlCommand("SELECT @RETURN_VALUE, @TSQL" & String.Concat(outs.Values.Select(Function(v) ", " & v)), db)
+        Dim names = {"@RETURN_VALUE", "@TSQL"}.Concat(outs.Values).ToList(), vals As New Dictionary(Of String, Object)
+        Using c As New MySqlCommand("SELECT " & String.Join(", ", names), db)
             Using rd = c.ExecuteReader()
                 rd.Read()
-                For i = 0 To rd.FieldCount - 1
-                    vals(If(i = 0, "@RETURN_VALUE", If(i = 1, "@TSQL", outs.Values(i - 2)))) = rd.GetValue(i)
+                For i = 0 To names.Count - 1
+                    vals(names(i)) = rd.GetValue(i)
                 Next
             End Using
         End Using
