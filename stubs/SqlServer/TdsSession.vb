@@ -200,8 +200,8 @@ Friend Class TdsSession
                         Using rd = c.ExecuteReader()
                             If Not SendResults(rd, doneToken) Then
                                 rd.Close()
-                                Dim verb = p.Sql.TrimStart().Split(" "c)(0).ToUpperInvariant()
-                                w.Done(doneToken, &H11, If(verb = "INSERT", &HC3, If(verb = "DELETE", &HC4, If(verb = "UPDATE", &HC5, 0))), Math.Max(0, rd.RecordsAffected))
+                                Dim verb = Array.IndexOf({"INSERT", "DELETE", "UPDATE"}, p.Sql.TrimStart().Split(" "c)(0).ToUpperInvariant())
+                                w.Done(doneToken, If(verb < 0, 1, &H11), If(verb < 0, 0, &HC3 + verb), Math.Max(0, rd.RecordsAffected))
                             End If
                         End Using
                     End Using
