@@ -229,10 +229,12 @@ Friend Class TdsSession
             Next
             If browse Then BrowseInfo(cols)
             Dim n = 0L
+            Dim vals(types.Length - 1) As Object
             While Not fmtOnly AndAlso rd.Read()
+                rd.GetValues(vals) ' before the row starts, so a value MariaDB can't give ends no row halfway
                 w.Out.Write(CByte(&HD1))
                 For i = 0 To types.Length - 1
-                    types(i).WriteValue(w.Out, rd.GetValue(i))
+                    types(i).WriteValue(w.Out, vals(i))
                 Next
                 n += 1
             End While
