@@ -362,7 +362,7 @@ Friend Class TdsSession
         Else
             path = path.Substring(1, path.Length - 2).Replace("''", "'")
         End If
-        Dim args = "--no-defaults --socket=""" & Program.Socket & """ --user=""" & Program.User & """"
+        Dim args = "--no-defaults --default-character-set=utf8mb4 --socket=""" & Program.Socket & """ --user=""" & Program.User & """"
         Dim backup = p.Kind = "backup"
         Dim si As New ProcessStartInfo(If(backup, "mariadb-dump", "mariadb"),
             args & If(backup, " --routines --single-transaction --add-drop-database --databases """ & p.Name & """ --result-file=""" & path & """", "")) With {

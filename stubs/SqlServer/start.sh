@@ -9,7 +9,7 @@ RUN=/run/elronix-mariadb
 SOCK=$RUN/mysqld.sock
 PORT=${ELRONIX_SQL_PORT:-1433}
 EXE=$ROOT/stubs/SqlServer/bin/Release/net48/SqlServer.exe
-SQL="mariadb --no-defaults --socket=$SOCK -uroot"
+SQL="mariadb --no-defaults --default-character-set=utf8mb4 --socket=$SOCK -uroot"
 
 need=""
 command -v mariadbd >/dev/null || need="$need mariadb-server"
