@@ -220,7 +220,7 @@ CREATE TABLE tblArtikel (
   ArtikelstatusIdent TINYINT UNSIGNED, WarenGruppenIdent SMALLINT, FENBETOIdent SMALLINT, Artikelbezeichnung1 VARCHAR(70), Artikelbezeichnung2 VARCHAR(70),
   InterneArtikelbezeichnung1 VARCHAR(70), InterneArtikelbezeichnung2 VARCHAR(70), Serienbezeichnung VARCHAR(50), Beschreibung LONGTEXT,
   InterneBeschreibung LONGTEXT, DruckenBeschreibung TINYINT(1) DEFAULT 0, DruckenBeschreibungIntern TINYINT(1) DEFAULT 0, InfoBasis TINYINT(1) DEFAULT 0,
-  UmsatzsteuerNummer TINYINT UNSIGNED, VKMeIdent SMALLINT, EKMeIdent SMALLINT, LagerMeIdent SMALLINT, MeStaffelAktiv TINYINT(1) DEFAULT 0,
+  UmsatzsteuerNummer TINYINT UNSIGNED, VKMeIdent SMALLINT, EKMeIdent SMALLINT, LagerMeIdent SMALLINT, BasisMeIdent SMALLINT, MeStaffelAktiv TINYINT(1) DEFAULT 0,
   Lagerhaltig TINYINT(1) DEFAULT 0, AutoBestellung TINYINT(1) DEFAULT 0, AutoBestandsanpassung TINYINT(1) DEFAULT 0, BuchungUnterbestand TINYINT(1) DEFAULT 0,
   Artikelrabatt TINYINT(1) DEFAULT 0, ArtikelrabattArt TINYINT UNSIGNED, ArtikelrabattBasis TINYINT UNSIGNED, ArtikelrabattVerfahren TINYINT UNSIGNED,
   ArtikelrabattVon DATETIME(3), ArtikelrabattBis DATETIME(3), Provision TINYINT(1) DEFAULT 0, ProvisionVon DATETIME(3), ProvisionBis DATETIME(3),
@@ -294,7 +294,7 @@ CREATE TABLE tblFENBETOMeta (
 
 CREATE TABLE tblFENBETOData (
   FENBETODataIdent INT NOT NULL, DatenQuelle TINYINT UNSIGNED NOT NULL, FENBETOMerkmalIdent INT NOT NULL, DelFlag TINYINT(1) DEFAULT 0,
-  FENBETOIdent SMALLINT, Wert VARCHAR(4000), WertMe VARCHAR(20),
+  FENBETOIdent SMALLINT, Wert VARCHAR(4000), WertMe VARCHAR(20), WertRTB LONGTEXT,
   DatenAnlageAm DATETIME(3) DEFAULT CURRENT_TIMESTAMP(3), DatenAnlageVon VARCHAR(50), DatenAnpassungAm DATETIME(3), DatenAnpassungVon VARCHAR(50),
   PRIMARY KEY (FENBETODataIdent, DatenQuelle, FENBETOMerkmalIdent));
 

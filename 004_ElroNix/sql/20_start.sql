@@ -146,10 +146,11 @@ SELECT Bankleitzahl, Bankkurzname FROM tblBanken ORDER BY Bankleitzahl$$
 CREATE PROCEDURE usp_SelectAdressenOption()
 SELECT AdressenIdent, AdressenNummer, Adresse, Adresse2, Matchcode FROM tblAdressen WHERE IFNULL(DelFlag, 0) = 0 ORDER BY Adresse, Adresse2$$
 
--- FENBETO bars of one main group (1 Adressen, 2 Artikel, 3 Lieferanten)
+-- FENBETO bars of one main group (1 Adressen, 2 Artikel, 3 Lieferanten), after the empty choice (ident 0, 40_artikel.sql)
 CREATE PROCEDURE usp_SelectFENBETOOptionGruppe(p_Gruppe TINYINT UNSIGNED)
 SELECT FENBETOIdent, Bezeichnung, FENBETONummer, GlobalFENBETO, SRF FROM tblFENBETO
- WHERE HauptGruppenIdent = p_Gruppe AND IFNULL(DelFlag, 0) = 0 AND IFNULL(Sperre, 0) = 0 ORDER BY SRF, Bezeichnung$$
+ WHERE (HauptGruppenIdent = p_Gruppe OR FENBETOIdent = 0) AND IFNULL(DelFlag, 0) = 0 AND IFNULL(Sperre, 0) = 0
+ ORDER BY FENBETOIdent > 0, SRF, Bezeichnung$$
 CREATE PROCEDURE usp_SelectFENBETOAdressenOption() CALL usp_SelectFENBETOOptionGruppe(1)$$
 CREATE PROCEDURE usp_SelectFENBETOArtikelOption() CALL usp_SelectFENBETOOptionGruppe(2)$$
 CREATE PROCEDURE usp_SelectFENBETOLieferantenOption() CALL usp_SelectFENBETOOptionGruppe(3)$$
@@ -443,7 +444,7 @@ SELECT f.FENBETOIdent, f.FENBETONummer, f.Bezeichnung, f.GlobalFENBETO, IFNULL(f
   h.Hauptgruppe AS HauptGruppe,
   (SELECT COUNT(*) FROM tblFENBETOMeta m WHERE m.FENBETOIdent = f.FENBETOIdent AND IFNULL(m.DelFlag, 0) = 0) AS Anzahl
  FROM tblFENBETO f LEFT JOIN tblFENBETOHauptgruppen h ON h.FENBETOHauptgruppenIdent = f.HauptGruppenIdent
- WHERE IFNULL(f.DelFlag, 0) = 0 AND IFNULL(f.Sperre, 0) = 0 ORDER BY f.HauptGruppenIdent, f.SRF, f.Bezeichnung$$
+ WHERE f.FENBETOIdent > 0 AND IFNULL(f.DelFlag, 0) = 0 AND IFNULL(f.Sperre, 0) = 0 ORDER BY f.HauptGruppenIdent, f.SRF, f.Bezeichnung$$
 
 -- Features of a bar shown in its overview (AnzeigeDC); frmDataCenter builds the overview's SQL from these rows
 CREATE PROCEDURE usp_SelectFENBETOMetaSQLScript(p_FENBETOIdent SMALLINT)
