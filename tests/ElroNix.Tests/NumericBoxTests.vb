@@ -41,10 +41,10 @@ Public Class NumericBoxTests
         Assert.Equal(","c, nb.Taste("."c).KeyChar)
         Assert.True(nb.Taste("a"c).Handled)
         nb.Text = "-5"
-        Using d As New Dialoge(DialogResult.No, DialogResult.Yes)
+        Using d As New Bediener(DialogResult.No, DialogResult.Yes)
             Assert.False(nb.CheckValue())
             Assert.True(nb.CheckValue())
-            Assert.Equal({"negativ", "negativ"}, d.Texte.Select(Function(t) t.Split(Chr(10))(0)))
+            Assert.Equal({"negativ", "negativ"}, d.Meldungen.Select(Function(t) t.Split(Chr(10))(0)))
         End Using
         Assert.Equal("0,00 ", nb.Text)
 
@@ -61,11 +61,11 @@ Public Class NumericBoxTests
         Dim nb = Neu()
         nb.MinimumValue = 1
         nb.MaximumValue = 10
-        Using f As New Form, d As New Dialoge()
+        Using f As New Form, d As New Bediener()
             f.Controls.Add(nb)
             nb.Text = "11"
             Assert.False(f.ValidateChildren())
-            Assert.Equal({"außerhalb"}, d.Texte)
+            Assert.Equal({"außerhalb"}, d.Meldungen)
             nb.Text = "10"
             Assert.True(f.ValidateChildren())
             nb.MaximumValue = 1

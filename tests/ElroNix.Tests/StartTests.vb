@@ -1,0 +1,101 @@
+Imports ElroNix
+
+''' <summary>Start, login and the main window (issue 5), from an empty database.</summary>
+Public Class StartTests
+
+    Private Shared ReadOnly Uebersichten As String(,) = {
+        {"Stammdaten", "Artikel"}, {"Stammdaten", "Adressen"}, {"Stammdaten", "Lieferanten"},
+        {"Referenzen", "Notizen"}, {"Referenzen", "AlternativAdressen"}, {"Referenzen", "Ansprechpartner"},
+        {"Referenzen", "Lager"}, {"Referenzen", "Wiedervorlagen"},
+        {"Verkauf", "Rechnungen"}, {"Verkauf", "Gutschriften"}, {"Verkauf", "Angebote"}, {"Verkauf", "Lieferscheine"},
+        {"Verkauf", "AuftBest"}, {"Einkauf", "Bestellungen"}, {"Finanzen", "OffenePosten"}, {"Finanzen", "Mahnungen"}}
+
+    <Fact>
+    Public Sub Demo_Start_zeigt_jede_Uebersicht_und_kommt_zur_letzten_Gruppe_zurueck()
+        NeueDatenbank()
+        Using b As New Bediener
+            b.Wenn(Of frmDataCenter)(
+                Sub(dc)
+                    Assert.EndsWith("Demo-Version, gültig bis zum " & Today.AddDays(30).ToString("dd.MM.yyyy"), dc.Text)
+                    For i = 0 To Uebersichten.GetLength(0) - 1
+                        Klick(dc, Uebersichten(i, 0), Uebersichten(i, 1))
+                        Assert.Equal(Uebersichten(i, 1), dc.strDatenGruppe)
+                        Assert.True(Gitter(dc).Columns.Count > 1, Uebersichten(i, 1))
+                    Next
+                    Klick(dc, "Verkauf", "Angebote")
+                    dc.Close()
+                End Sub)
+            Starten(b)
+            Assert.DoesNotContain(b.Meldungen, Function(m) m <> "Die Anwendung schließen?")
+        End Using
+        Assert.Equal(Today.AddDays(30), CDate(Wert("SELECT DemoEndedatum FROM tblAnwenderLizenzen")))
+        Assert.False(CBool(Wert("SELECT LogInAktiv FROM tblAnwenderDetails WHERE AnwenderdetailsIdent = 1")))
+
+        Using b As New Bediener
+            b.Wenn(Of frmDataCenter)(
+                Sub(dc)
+                    Assert.Equal("Angebote", dc.strDatenGruppe)
+                    dc.Close()
+                End Sub)
+            Starten(b)
+        End Using
+    End Sub
+
+    Private Shared Sub Lizenz(ende As Date)
+        Ausfuehren("INSERT INTO tblAnwenderLizenzen (InstallationsDatum, DemoEndedatum, DemoExtension, ResetNr, KeyInformation) " &
+                   "VALUES (@p0, @p1, 0, 0, '')", ende.AddDays(-30), ende)
+    End Sub
+
+    ''' <summary>Starts and tells whether the main window opened; the message boxes shown go to meldungen.</summary>
+    Private Shared Function Oeffnet(meldungen As List(Of String), Optional vorStart As Action(Of frmAnmeldung) = Nothing) As Boolean
+        Dim geoeffnet = False
+        Using b As New Bediener
+            b.Wenn(Of frmDataCenter)(Sub(dc)
+                                         geoeffnet = True
+                                         dc.Close()
+                                     End Sub)
+            Starten(b, vorStart)
+            meldungen.AddRange(b.Meldungen)
+        End Using
+        Return geoeffnet
+    End Function
+
+    <Fact>
+    Public Sub Abgelaufene_Demo_startet_nicht_und_drei_Tage_vorher_kommt_die_Warnung()
+        NeueDatenbank()
+        Lizenz(Today.AddDays(-1))
+        Dim m As New List(Of String)
+        Assert.False(Oeffnet(m))
+        Assert.StartsWith("Der Demo-Zeitraum ist abgelaufen!", m.Single())
+
+        Ausfuehren("UPDATE tblAnwenderLizenzen SET DemoEndedatum = @p0", Today.AddDays(3))
+        m.Clear()
+        Assert.True(Oeffnet(m))
+        Assert.StartsWith("Der Demo-Zeitraum läuft in Kürze ab!", m(0))
+    End Sub
+
+    <Fact>
+    Public Sub Ein_angemeldeter_Anwender_belegt_den_einzigen_Demo_Platz()
+        NeueDatenbank()
+        Lizenz(Today.AddDays(30))
+        Ausfuehren("UPDATE tblAnwenderDetails SET LogInAktiv = 1, LogInAktivCurrentTime = @p0 WHERE AnwenderdetailsIdent = 1", Date.Now)
+        Dim m As New List(Of String)
+        Assert.False(Oeffnet(m))
+        Assert.StartsWith("Die Anzahl der Anmeldungen wurde", m.Single())
+    End Sub
+
+    <Fact>
+    Public Sub Ein_Schluessel_wird_abgelehnt()
+        NeueDatenbank()
+        Dim m As New List(Of String)
+        Assert.False(Oeffnet(m, Sub(f)
+                                    f.rbAnmeldung.Checked = True
+                                    f.txbOne.Text = "ABCD"
+                                    f.txbTwo.Text = "EFGH"
+                                    f.txbThree.Text = "JK12"
+                                End Sub))
+        Assert.Collection(m, Sub(t) Assert.StartsWith("Der 12-stellige Code ist weder gültig", t),
+                          Sub(t) Assert.StartsWith("Der eingegebene Lizenz-Schlüssel ist ungültig", t))
+        Assert.Equal(0, CInt(Wert("SELECT COUNT(*) FROM tblAnwenderLizenzen")))
+    End Sub
+End Class
