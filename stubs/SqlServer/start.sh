@@ -4,8 +4,9 @@
 # SQL Server port. Each part is installed, created or started only when it is missing or not running.
 set -e
 ROOT=$(cd "$(dirname "$0")/../.." && pwd)
-DATA=${ELRONIX_MARIADB_DATA:-/var/lib/elronix-mariadb}
-RUN=/run/elronix-mariadb
+# Another ELRONIX_SQL_PORT gets its own MariaDB instance too (e.g. one each for work trees side by side).
+DATA=${ELRONIX_MARIADB_DATA:-/var/lib/elronix-mariadb${ELRONIX_SQL_PORT:+-$ELRONIX_SQL_PORT}}
+RUN=/run/elronix-mariadb${ELRONIX_SQL_PORT:+-$ELRONIX_SQL_PORT}
 SOCK=$RUN/mysqld.sock
 PORT=${ELRONIX_SQL_PORT:-1433}
 EXE=$ROOT/stubs/SqlServer/bin/Release/net48/SqlServer.exe

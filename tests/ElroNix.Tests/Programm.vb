@@ -12,6 +12,12 @@ Public Module Programm
 
     Private ReadOnly Wurzel As String = FindeWurzel()
 
+    ''' <summary>ELRONIX_SQL_PORT points the program at a stand-in on another port (start.sh takes the same).</summary>
+    Sub New()
+        Dim port = Environment.GetEnvironmentVariable("ELRONIX_SQL_PORT")
+        If Not String.IsNullOrEmpty(port) Then ElroNix.My.MySettings.Default("SQLServerName") = "localhost," & port
+    End Sub
+
     Private Function FindeWurzel() As String
         Dim d = New IO.DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
         Do Until IO.File.Exists(IO.Path.Combine(d.FullName, "ElroNix.slnx"))
