@@ -50,12 +50,19 @@ CREATE PROCEDURE usp_SelectAnwenderDetailsKomplex()
 SELECT AnwenderdetailsIdent, DelFlag, LogInName, Passwort, NewPWAfterReset, MultiLogIn, LogInAktiv, LogInSperre, LetzterLogIn,
   ZugriffsrechteUmkehr, Sperre, ZRAnwenderVerweis, AnredeIdent, BerufsbezeichnungsIdent, TitelIdent, Nachname, Vorname, Abteilung,
   DruckenAbteilung, Position, Funktion, Telefon, TelefonDW, Telefon2, Telefon2DW, MobilTelefon, FAX, FAXDW, eMailAdresse,
-  BriefanredeIdent, BriefgrussIdent, Geburtstag, Unterschrift, Bemerkung, DatenAnlageAm, DatenAnlageVon, DatenAnpassungAm, DatenAnpassungVon
+  BriefanredeIdent, BriefgrussIdent, Geburtstag, Unterschrift, Bemerkung
  FROM tblAnwenderDetails ORDER BY AnwenderdetailsIdent$$
 
+-- Ident 0 is the empty choice ('---'): no user (frmAnwender: no rights reference; frmWiedervorlagenSng leaves it out).
+-- The ident stays smallint like the columns it is chosen for.
 CREATE PROCEDURE usp_SelectAnwenderDetailsOption()
-SELECT AnwenderdetailsIdent, LogInName, NULLIF(CONCAT_WS(' ', Nachname, Vorname), '') AS Name, DelFlag, Sperre
-  FROM tblAnwenderDetails ORDER BY LogInName$$
+BEGIN
+  DECLARE Keiner SMALLINT DEFAULT 0;
+  SELECT Keiner AS AnwenderdetailsIdent, '---' AS LogInName, '---' AS Name, 0 AS DelFlag, 0 AS Sperre
+  UNION ALL
+  SELECT AnwenderdetailsIdent, LogInName, NULLIF(CONCAT_WS(' ', Nachname, Vorname), ''), DelFlag, Sperre FROM tblAnwenderDetails
+   ORDER BY AnwenderdetailsIdent > 0, LogInName;
+END$$
 
 CREATE PROCEDURE usp_SelectAnwenderZRNamenKomplex()
 SELECT ZRKennung, DelFlag, ZRName, ZRNameUG1, ZRNameUG2, Beschreibung, ZRReadAktiv, ZRWriteAktiv, ZRNewAktiv, ZRDeleteAktiv, ZRExecuteAktiv,

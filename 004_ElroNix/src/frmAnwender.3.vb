@@ -461,7 +461,8 @@ lblTitel:
             '2011-12-27
             chbLoginSperre.DataBindings.Add("Checked", bs, "LogInSperre", True)
 
-            dtxbLetzterLogin.DataBindings.Add("Value", bs, "LetzterLogIn", True)
+            ' Shown only: the box holds the date without the time, and the login writes this column
+            dtxbLetzterLogin.DataBindings.Add("Value", bs, "LetzterLogIn", True, DataSourceUpdateMode.Never)
             chbSperre.DataBindings.Add("Checked", bs, "Sperre", True)
 
             chbZRUmkehr.DataBindings.Add("Checked", bs, "ZugriffsrechteUmkehr", True)

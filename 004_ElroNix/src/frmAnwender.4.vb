@@ -95,6 +95,7 @@ Partial Public Class frmAnwender
             bolStart = False
             dgvDatenAnzeige.Enabled = False
             bs.AddNew()
+            bs.MoveLast() ' Mono's AddNew leaves the position on the row before
 
             Text = arrFormText(1)
             ' Ident 0 only holds the place until subNewRecord writes in the key returned by the
@@ -113,6 +114,8 @@ Partial Public Class frmAnwender
             chbNewPWAfterReset.Enabled = False
             bs.Current("NewPWAfterReset") = True
             txbLogInName.Enabled = True
+            ' The box may already be checked from the row before, so CheckedChanged doesn't open the password.
+            txbPasswort.Enabled = True
 
             cbAnrede.SelectedValue = 0
             bs.Current("AnredeIdent") = 0
@@ -141,7 +144,6 @@ Partial Public Class frmAnwender
             Text = arrFormText(1)
 
             bolStart = True
-            ClosingFehlgeleitet = True
             txbLogInName.Focus()
 
         Catch ex As Exception

@@ -71,6 +71,7 @@ Partial Public Class frmAnwender
 
             'Validierung auf Passwort eingeben (Feld Passwort)
             If Not (Me.txbPasswort.Text.Trim.Length > 0) Then
+                txbPasswort.Enabled = True
                 MessageBox.Show("Das Feld Passwort muss gefüllt sein" & ControlChars.NewLine &
                                 "Der Anwender nutzt das Passwort zum " & ControlChars.NewLine &
                                 "erstmaligem Einloggen in das System",

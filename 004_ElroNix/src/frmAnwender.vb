@@ -178,6 +178,10 @@ Partial Public Class frmAnwender
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        ' Mono closes a modal form as soon as a button's DialogResult is set, before the button's Click
+        ' runs; Insert and Abbrechen close the form through their own handlers.
+        btnInsert.DialogResult = DialogResult.None
+        btnAbbrechen.DialogResult = DialogResult.None
     End Sub
 
 End Class

@@ -128,6 +128,10 @@ Partial Public Class frmAnwenderZugriffsrechte
     End Sub
 
     Private Sub Form_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' Mono closes a modal form as soon as a button's DialogResult is set, before the button's Click
+        ' runs; Insert and Abbrechen close the form through their own handlers.
+        btnInsert.DialogResult = DialogResult.None
+        btnAbbrechen.DialogResult = DialogResult.None
 
         'Initialisierungen
         arrFormText = _
@@ -145,7 +149,8 @@ Partial Public Class frmAnwenderZugriffsrechte
         Me.Text = arrFormText(0)
         modStyleAndEvents.subControlStyle(Me, False, False)
         dgvDatenAnzeige.Focus()
-        dgvDatenAnzeige.Rows(0).Selected = True
+        ' A new user has no rights yet
+        If dgvDatenAnzeige.Rows.Count > 0 Then dgvDatenAnzeige.Rows(0).Selected = True
         bolStart = True
 
         'Prüfung der zentralen Einstellung, ob Verbundrechte nich genutzt werden
@@ -172,6 +177,7 @@ Partial Public Class frmAnwenderZugriffsrechte
         Dim bolZRNew As Boolean = False
         Dim bolZRDelete As Boolean = False
         Dim bolZRExecute As Boolean = False
+        If bsZR.Current Is Nothing Then Exit Sub
 
         'Format Datasource ist AnwenderZRNamen (20140502)
         'Methode 1
@@ -736,6 +742,7 @@ Partial Public Class frmAnwenderZugriffsrechte
             dgvDatenAnzeige.Enabled = False
 
             bsZR.AddNew()
+            bsZR.MoveLast() ' Mono's AddNew leaves the position on the row before
             Me.Text = arrFormText(1)
             bsZR.Current("AnwenderZRIdent") = AnwenderIdent ' Link zu Details
             bsZR.Current("DelFlag") = False
@@ -777,7 +784,6 @@ Partial Public Class frmAnwenderZugriffsrechte
             Me.Text = arrFormText(1)
 
             bolStart = True
-            ClosingFehlgeleitet = True
 
             'Befüllung der Zugriffsgruppen-Kürzelliste, welche gerade von einem Anwender verwendet wird
             'Sortierung und Ausfilterung - Wegfilterung
