@@ -475,9 +475,10 @@ SELECT FENBETOIdent, DelFlag, FENBETONummer, Bezeichnung, HauptGruppenIdent, Glo
   MerkmaleDokument, SRF, Sperre, Bemerkung FROM tblFENBETO WHERE FENBETOIdent = p_FENBETOIdent$$
 CREATE OR REPLACE PROCEDURE usp_SelectFENBETOEinstellungenSng(p_FENBETOIdent SMALLINT) CALL usp_SelectFENBETOSng(p_FENBETOIdent)$$
 
--- The bars and their features in the settings (frmEinstellungen, tab FENBETO): those after the ident given, deleted or not
+-- The bars and their features in the settings (frmEinstellungen, tab FENBETO): those after the ident given, deleted or not;
+-- only the columns of its grids (the stored grid layout is restored before the data is bound)
 CREATE OR REPLACE PROCEDURE usp_SelectFENBETOEinstellungenMulti(p_FENBETOIdentLast INT, p_DelFlag TINYINT(1))
-SELECT f.FENBETOIdent, f.FENBETONummer, f.Bezeichnung, f.HauptGruppenIdent, h.Hauptgruppe AS HauptGruppe, f.GlobalFENBETO, f.SRF, f.Sperre
+SELECT f.FENBETOIdent, f.FENBETONummer, f.Bezeichnung, h.Hauptgruppe AS HauptGruppe, f.GlobalFENBETO, f.Sperre
  FROM tblFENBETO f LEFT JOIN tblFENBETOHauptgruppen h ON h.FENBETOHauptgruppenIdent = f.HauptGruppenIdent
  WHERE f.FENBETOIdent > IFNULL(p_FENBETOIdentLast, 0) AND IFNULL(f.DelFlag, 0) = IFNULL(p_DelFlag, 0) ORDER BY f.HauptGruppenIdent, f.SRF, f.FENBETONummer$$
 

@@ -343,3 +343,8 @@ INSERT IGNORE INTO tblTitel (TitelIdent, DelFlag, Titel, SRF, Sperre, SperreAPP)
 INSERT IGNORE INTO tblBerufsbezeichnungen (BerufsbezeichnungsIdent, DelFlag, Berufsbezeichnung, SRF, Sperre) VALUES (0, 0, '---', 0, 0);
 INSERT IGNORE INTO tblBriefanreden (BriefanredeIdent, DelFlag, BriefanredeKurzbezeichnung, Briefanrede, SRF, Sperre, SperreAPP) VALUES (0, 0, '', '---', 0, 0, 0);
 INSERT IGNORE INTO tblBriefgruesse (BriefgrussIdent, DelFlag, BriefgrussKurzbezeichnung, Briefgruss, SRF, Sperre, SperreAPP) VALUES (0, 0, '', '---', 0, 0, 0);
+
+-- System settings whose controls in frmEinstellungen hold no 0 (their first choice); position numbers step by it (frmBuchungenSng)
+INSERT INTO tblSettings (Name, AnwenderIdent, Typ, Bereich, Wert, Sperre, Aktiv)
+SELECT n, 1, 'Byte', 'S', w, 0, 1 FROM (SELECT 'DefPosStellen' AS n, '2' AS w UNION ALL SELECT 'DefPosNumericStufung', '1') d
+ WHERE NOT EXISTS (SELECT 1 FROM tblSettings s WHERE s.Name = d.n AND s.Bereich = 'S');

@@ -20,6 +20,10 @@ Partial Public Class frmEinstellungen
 
     Public Sub New()
         InitializeComponent()
+        ' Mono closes a modal form as soon as a button's DialogResult is set, before the button's Click
+        ' runs; Übernehmen and Abbrechen close the form through their own handlers.
+        btnUebernehmen.DialogResult = DialogResult.None
+        btnAbbrechen.DialogResult = DialogResult.None
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()>

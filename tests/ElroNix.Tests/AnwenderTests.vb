@@ -1,0 +1,235 @@
+Imports ElroNix
+
+''' <summary>Users and rights, settings, licence activation, backup and restore, system information (issue 13).</summary>
+Public Class AnwenderTests
+
+    ''' <summary>Runs tun on the form once bereit holds (Mono raises Shown only after the first steps were posted).</summary>
+    Private Shared Sub Sobald(Of T As Form)(b As Bediener, bereit As Func(Of T, Boolean), tun As Action(Of T))
+        b.Wenn(Of T)(Sub(f)
+                         If bereit(f) Then tun(f) Else Sobald(b, bereit, tun)
+                     End Sub)
+    End Sub
+
+    ''' <summary>Types into a box as the user does: focus in, text, focus out (the bindings and LostFocus write then).</summary>
+    Private Shared Sub Tippe(box As Control, text As String, weiter As Control)
+        box.Focus()
+        box.Text = text
+        weiter.Focus()
+    End Sub
+
+    Private Shared Sub Neu(f As frmAnwender, login As String, passwort As String, name As String)
+        f.btnInsert.PerformClick()
+        Tippe(f.txbLogInName, login, f.txbPasswort)
+        Tippe(f.txbPasswort, passwort, f.txbNachname)
+        Tippe(f.txbNachname, name, f.btnOK)
+        f.btnOK.PerformClick()
+    End Sub
+
+    Private Shared Sub Zeile(g As DataGridView, spalte As String, wert As String)
+        g.Focus()
+        g.CurrentCell = g.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(spalte).Value) = wert).Cells(spalte)
+    End Sub
+
+    <Fact>
+    Public Sub Anwender_mit_Zugriffsrechten_anlegen_aendern_und_loeschen()
+        NeueDatenbank()
+        Using b As New Bediener
+            b.Wenn(Of frmDataCenter)(Sub(dc)
+                                         dc.mstDataCenter_miAV.PerformClick()
+                                         dc.Close()
+                                     End Sub)
+            b.Wenn(Of frmAnwender)(
+                Sub(f)
+                    Neu(f, "meier", "geheim", "Meier")
+                    Neu(f, "schulz", "", "Schulz")
+                    Tippe(f.txbPasswort, "pw2", f.btnOK)
+                    f.btnOK.PerformClick()
+                    Neu(f, "meier", "x", "Doppelt")
+                    f.btnAbbrechen.PerformClick()
+                    Sobald(Of frmAnwenderZugriffsrechte)(b, Function(z) z.gbDaten.Enabled,
+                        Sub(z)
+                            For Each suche In {"Artikel", "Kunden"}
+                                b.Wenn(Of frmAnwenderZRNamenSMMulti)(Sub(n)
+                                                                         n.txbSuchbegriff.Text = suche
+                                                                         n.btnUebernehmen.PerformClick()
+                                                                     End Sub)
+                                z.btnInsert.PerformClick()
+                                z.chkWrite.Checked = True
+                                z.btnOK.PerformClick()
+                            Next
+                            Zeile(z.dgvDatenAnzeige, "ZRKennung", "SD_ADR")
+                            z.btnDelete.PerformClick()
+                            z.btnOK.PerformClick()
+                        End Sub)
+                    f.btnZR.PerformClick()
+                    Tippe(f.txbVorname, "Hans", f.btnOK)
+                    Zeile(f.dgvDatenAnzeige, "LogInName", "meier")
+                    f.btnDelete.PerformClick()
+                    f.btnOK.PerformClick()
+                End Sub)
+            Starten(b)
+            Assert.Contains(b.Meldungen, Function(m) m.StartsWith("Das Feld Passwort muss gefüllt sein"))
+            Assert.Contains(b.Meldungen, Function(m) m.StartsWith("Der Anmelde-Name ist schon vorhanden!"))
+        End Using
+        Assert.True(CBool(Wert("SELECT DelFlag FROM tblAnwenderDetails WHERE LogInName = 'meier'")))
+        Assert.Equal("Hans", Wert("SELECT Vorname FROM tblAnwenderDetails WHERE LogInName = 'schulz'"))
+        ' The password as the login compares it, and a new password is asked for at the first login
+        Assert.Equal(modDBZugriffe.fctDBMakePWWithMD5("pw2"), Wert("SELECT Passwort FROM tblAnwenderDetails WHERE LogInName = 'schulz'"))
+        Assert.True(CBool(Wert("SELECT NewPWAfterReset FROM tblAnwenderDetails WHERE LogInName = 'schulz'")))
+        Assert.Equal("SD_ART:1:1:0", Wert("SELECT GROUP_CONCAT(CONCAT_WS(':', z.ZRKennung, z.ZRRead, z.ZRWrite, z.ZRNew)) FROM tblAnwenderZugriffsrechte z " &
+                                          "JOIN tblAnwenderDetails a ON a.AnwenderdetailsIdent = z.AnwenderdetailsIdent WHERE a.LogInName = 'schulz'"))
+    End Sub
+    ''' <summary>The reference rows the settings' choice lists fall back on (two VAT rates, a unit, a place ...).</summary>
+    Private Shared Sub Referenzen()
+        Ausfuehren("INSERT INTO tblUmsatzsteuer (UmsatzsteuerNummer, UmsatzsteuerSatz, SatzArt) VALUES (1, 19, 'V'), (2, 7, 'E')")
+        Ausfuehren("INSERT INTO tblWarenGruppen (WarenGruppe) VALUES ('Holz')")
+        Ausfuehren("INSERT INTO tblMe (MeIdent, MeBezeichnungKurz, MeBezeichnung, MeGruppe) VALUES (1, 'kg', 'Kilogramm', 'Gewicht')")
+        Ausfuehren("INSERT INTO tblAdressGruppen (AdressgruppenBezeichnung) VALUES ('Handel')")
+        Ausfuehren("INSERT INTO tblOrte (LandIdent, Postleitzahl, Ort, Postfach) VALUES (1, '10115', 'Berlin', 0), (1, '10001', 'Berlin', 1)")
+        Ausfuehren("INSERT INTO tblAnwenderDetails (LogInName, Nachname) VALUES ('alt', 'Alt')")
+    End Sub
+
+    ''' <summary>Opens Einstellungen ▸ mi and runs tun once the form shows the tab of that name.</summary>
+    Private Shared Sub Einstellungen(b As Bediener, mi As ToolStripMenuItem, tun As Action(Of frmEinstellungen))
+        Sobald(Of frmEinstellungen)(b, Function(f) f.tcDatenAlle.SelectedTab.Text = mi.Text, tun)
+        mi.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub Einstellungen_werden_gesichert_und_beim_naechsten_Start_gelesen()
+        NeueDatenbank()
+        Referenzen()
+        Using b As New Bediener
+            b.Wenn(Of frmDataCenter)(
+                Sub(dc)
+                    Einstellungen(b, dc.mstDataCenter_miAllgemeines,
+                        Sub(f)
+                            f.chbAktivRechnungen.Checked = True
+                            f.txbFormatRechnungen.Text = "RE-0000"
+                            f.txbStartwertRechnungen.Text = "100"
+                            f.chbCrossDeleteMonitoring.Checked = True
+                            f.btnUebernehmen.PerformClick()
+                        End Sub)
+                    ' The header and footer texts through the editor (a double click on the box)
+                    Einstellungen(b, dc.mstDataCenter_miDrucken,
+                        Sub(f)
+                            Sobald(Of frmRTBSng)(b, Function(r) r.rtbGD.Focused, Sub(r)
+                                                                                      r.rtbGD.Text = "Bankverbindung: Sparkasse"
+                                                                                      r.btnOK.PerformClick()
+                                                                                  End Sub)
+                            GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.ALL_rtbInformationsblock, {EventArgs.Empty})
+                            f.btnUebernehmen.PerformClick()
+                        End Sub)
+                    dc.Close()
+                End Sub)
+            Starten(b)
+        End Using
+        Assert.Equal("RE-0000", Wert("SELECT Wert FROM tblSettings WHERE Name = 'StrgNumKreisRechnungenFormat' AND Bereich = 'S'"))
+
+        Using b As New Bediener
+            b.Wenn(Of frmDataCenter)(
+                Sub(dc)
+                    Einstellungen(b, dc.mstDataCenter_miAllgemeines,
+                        Sub(f)
+                            Assert.True(f.chbAktivRechnungen.Checked)
+                            Assert.Equal("100", f.txbStartwertRechnungen.Text)
+                            Assert.Equal("RE-0000", f.txbFormatRechnungen.Text)
+                            Assert.Contains("Bankverbindung: Sparkasse", f.ALL_rtbInformationsblock.Text)
+                            f.btnAbbrechen.PerformClick()
+                        End Sub)
+                    ' The delete confirmation now asks first (SysCrossDeleteMonitoring); No keeps the user
+                    b.Wenn(Of frmAnwender)(Sub(f)
+                                               Zeile(f.dgvDatenAnzeige, "LogInName", "alt")
+                                               b.Antworte(DialogResult.No)
+                                               f.btnDelete.PerformClick()
+                                               f.btnOK.PerformClick()
+                                           End Sub)
+                    dc.mstDataCenter_miAV.PerformClick()
+                    dc.Close()
+                End Sub)
+            Starten(b)
+            Assert.Contains(b.Meldungen, Function(m) m.StartsWith("Löschung führt zu Funktionsreduzierung!"))
+        End Using
+        Assert.False(CBool(Wert("SELECT DelFlag FROM tblAnwenderDetails WHERE LogInName = 'alt'")))
+    End Sub
+
+    <Fact>
+    Public Sub Lizenz_Aktivierung_lehnt_jeden_Schluessel_ab()
+        NeueDatenbank()
+        Using b As New Bediener
+            b.Wenn(Of frmDataCenter)(Sub(dc)
+                                         b.Wenn(Of frmLizenzAktivierung)(Sub(f)
+                                                                             f.btnAktiveLizenzen.PerformClick()
+                                                                             f.txbOne.Text = "ABCD"
+                                                                             f.txbTwo.Text = "EFGH"
+                                                                             f.txbThree.Text = "JK12"
+                                                                             Assert.Equal("", f.txbOne.Text & f.txbTwo.Text & f.txbThree.Text)
+                                                                             f.btnOK.PerformClick()
+                                                                         End Sub)
+                                         dc.mstDataCenter_miLizenzAktivierung.PerformClick()
+                                         dc.Close()
+                                     End Sub)
+            Starten(b)
+            Assert.Collection(b.Meldungen.Take(2), Sub(m) Assert.StartsWith("Es handelt sich um eine Demoversion", m),
+                              Sub(m) Assert.StartsWith("Der 12-stellige Code ist weder gültig", m))
+        End Using
+        Assert.Equal("", Wert("SELECT KeyInformation FROM tblAnwenderLizenzen"))
+    End Sub
+
+    <Fact>
+    Public Sub Sicherung_und_Wiederherstellung_bringen_die_Daten_zurueck()
+        NeueDatenbank()
+        Dim datei = IO.Path.Combine(IO.Path.GetTempPath(), "ElroNix_Test.bak")
+        IO.File.Delete(datei)
+        Using b As New Bediener
+            b.Wenn(Of frmDataCenter)(
+                Sub(dc)
+                    b.Wenn(Of frmBackupRestore)(Sub(f)
+                                                    f.txbDateiname.Text = "/gibt/es/nicht/x.bak"
+                                                    f.btnOK.PerformClick()
+                                                    f.txbDateiname.Text = datei
+                                                    f.btnOK.PerformClick()
+                                                End Sub)
+                    dc.mstDataCenter_miBackup.PerformClick()
+                    Ausfuehren("INSERT INTO tblTitel (Titel) VALUES ('Dr.')")
+                    b.Wenn(Of frmBackupRestore)(Sub(f)
+                                                    Assert.Equal(datei, f.txbDateiname.Text)
+                                                    f.btnOK.PerformClick()
+                                                End Sub)
+                    dc.mstDataCenter_miRestore.PerformClick()
+                    dc.Close()
+                End Sub)
+            Starten(b)
+            Assert.Collection(b.Meldungen.Take(3), Sub(m) Assert.StartsWith("Das vorgegebene Verzeichnis ist nicht vorhanden!", m),
+                              Sub(m) Assert.StartsWith("Datenbank ElroNix wurde gesichert!", m),
+                              Sub(m) Assert.StartsWith("Die Daten für die DB ElroNix", m))
+        End Using
+        Assert.True(IO.File.Exists(datei))
+        Assert.Equal(0, CInt(Wert("SELECT COUNT(*) FROM tblTitel WHERE Titel = 'Dr.'")))
+    End Sub
+
+    <Fact>
+    Public Sub Systeminformation_Werkzeuge_und_Handbuch()
+        NeueDatenbank()
+        Using b As New Bediener
+            b.Wenn(Of frmDataCenter)(
+                Sub(dc)
+                    Sobald(Of frmSystemInfo)(b, Function(f) f.dgvElroNix.Rows.Count > 1,
+                        Sub(f)
+                            Assert.Equal("2.0.2.0", f.dgvElroNix.Rows(0).Cells(1).Value)
+                            Assert.Equal(Environment.UserName, f.dgvOS.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "Benutzer-Name").Cells(1).Value)
+                            f.btnOK.PerformClick()
+                        End Sub)
+                    dc.mstDataCenter_miSysteminfo.PerformClick()
+                    ' The Windows programs and a PDF reader are not there: each says so
+                    dc.mstDC_Werkzeuge_miTaschenrechner.PerformClick()
+                    dc.mstDC_Werkzeuge_miNotePad.PerformClick()
+                    dc.mstDC_Werkzeuge_miWordPad.PerformClick()
+                    dc.mstDataCenter_miHandbuch.PerformClick()
+                    dc.Close()
+                End Sub)
+            Starten(b)
+            Assert.Equal({"Taschenrechner kann", "NotePad kann", "WordPad kann", "Das Handbuch"}, b.Meldungen.Take(4).Select(Function(m) m.Substring(0, m.IndexOf(" ", m.IndexOf(" ") + 1))))
+        End Using
+    End Sub
+End Class
