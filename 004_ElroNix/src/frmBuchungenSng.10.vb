@@ -211,6 +211,8 @@ Partial Public Class frmBuchungenSng
 
             ' Kontrollen, ob schon alle Eingaben im Header gemacht wurden
             If fctValidierung() Then Exit Sub
+            ' Mono: the dialog's views of the header table would index a row still in edit twice.
+            bsBuchungenSng.EndEdit()
 
             Dim frmSelPosDetails As New frmBuchungsDetailsSng
             ' A new item has no row in the grid yet, so its ident is 0 instead of being read from

@@ -104,6 +104,12 @@ Partial Public Class frmBuchungenSng
         strClose = "CANCEL"
         Me.Close()
     End Sub
+
+    ' Mono validates every control of a closing form, so each binding wrote its control back, shown
+    ' or not (a new document lost its date and price basis); .NET validates the active control only.
+    Public Overrides Function ValidateChildren() As Boolean
+        Return Validate()
+    End Function
 #End Region
 
 #Region "Event Handlers"
@@ -133,9 +139,9 @@ Partial Public Class frmBuchungenSng
                         Return True
                     End If
 
-                    'Überprüfen, ob der Eintrag eindeutig ist
+                    'Überprüfen, ob der Eintrag eindeutig ist (the first line item already saved this document with its number)
                     If strBuchungsnummerOld <> _01txbBuchungsNummer.Text Then
-                        If fctSearchBuchungsNummer(_01txbBuchungsNummer.Text) > 0 Then
+                        If Not {0, intBuchungsIdent}.Contains(fctSearchBuchungsNummer(_01txbBuchungsNummer.Text)) Then
                             MessageBox.Show("Die Buchungsnummer ist nicht eindeutig!" & vbNewLine & vbNewLine &
                                 "Bitte den Eintrag überprüfen!", "Kontrolle Buchungsnummer", MessageBoxButtons.OK, MessageBoxIcon.Information)
                             _01txbBuchungsNummer.Focus()
@@ -406,6 +412,8 @@ Partial Public Class frmBuchungenSng
                         .Item("BuchungsNummer") = bsBuchungenSng.Current("BuchungsNummer")
                         .Item("MatchCode") = bsBuchungenSng.Current("MatchCode")
                         .Item("BuchungsDatum") = bsBuchungenSng.Current("BuchungsDatum")
+                        ' Printing from the overview reads the kind of the row
+                        .Item("BuchungsartIdent") = bsBuchungenSng.Current("BuchungsArtIdent")
                         .Item("BuchungsStatus") = fctLookupBuchungsStatus(bsBuchungenSng.Current("BuchungsStatusIdent"))
                         ' The group is "Alternativ" when element 1 of arrAdressenWerte is greater
                         ' than 0, otherwise "Stamm".
