@@ -5,6 +5,7 @@ Public Enum eSysBuchart
     Rechnung = 2
     Lieferschein = 3
     Gutschrift = 4
+    Bestellung = 6
     Barverkauf = 7
     Angebot = 8
     Auftragsbestaetigung = 10

@@ -95,9 +95,9 @@ Partial Public Class frmBuchungenSng
             If chbUmsatzsteuerBefreit.Checked Then
                 ' Exempt means both bases are forced to value 1 and locked. Unchecking only
                 ' unlocks them and keeps value 1 until the user changes it.
-                cbBuchungsBasis.SelectedValue = 1
+                cbBuchungsBasis.SelectedValue = CByte(1)
                 cbBuchungsBasis.Enabled = False
-                cbSkontoBasis.SelectedValue = 1
+                cbSkontoBasis.SelectedValue = CByte(1)
                 cbSkontoBasis.Enabled = False
             Else
                 cbBuchungsBasis.Enabled = True

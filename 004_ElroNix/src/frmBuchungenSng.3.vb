@@ -41,6 +41,7 @@ Partial Public Class frmBuchungenSng
                     ' only one of them lets the two disagree. Booking types other than 2, 3, 4, 6,
                     ' 8 and 10 keep whatever the loaded row holds for status, Skonto and
                     ' Buchungsbasis.
+                    ' The lists hold Byte idents, and Mono finds a SelectedValue only of that type (CByte).
                     Select Case byteBuchungsArt
                         Case Is = 2
                             'Aufträge
@@ -55,42 +56,42 @@ Partial Public Class frmBuchungenSng
                         Case Is = 3
                             'Vormerkungen
                             bsBuchungenSng.Current("BuchungsstatusIdent") = 255
-                            cbBuchungsStatus.SelectedValue = 255
+                            cbBuchungsStatus.SelectedValue = CByte(255)
                             bsBuchungenSng.Current("SkontobasisIdent") = 255
-                            cbSkontoBasis.SelectedValue = 255
+                            cbSkontoBasis.SelectedValue = CByte(255)
                             bsBuchungenSng.Current("SkontoIdent") = 255
-                            cbSkonto.SelectedValue = 255
+                            cbSkonto.SelectedValue = CByte(255)
                             ' cbSkonto is only ever disabled in this method, never enabled, so for
                             ' the other types it keeps the state it had before.
                             cbSkonto.Enabled = False
                             bsBuchungenSng.Current("BuchungsbasisIdent") = 255
-                            cbBuchungsBasis.SelectedValue = 255
+                            cbBuchungsBasis.SelectedValue = CByte(255)
                         Case Is = 4
                             'Anfragen
                             bsBuchungenSng.Current("BuchungsstatusIdent") = 255
-                            cbBuchungsStatus.SelectedValue = 255
+                            cbBuchungsStatus.SelectedValue = CByte(255)
                             bsBuchungenSng.Current("SkontobasisIdent") = 255
-                            cbSkontoBasis.SelectedValue = 255
+                            cbSkontoBasis.SelectedValue = CByte(255)
                             bsBuchungenSng.Current("SkontoIdent") = 255
-                            cbSkonto.SelectedValue = 255
+                            cbSkonto.SelectedValue = CByte(255)
                             cbSkonto.Enabled = False
                             bsBuchungenSng.Current("BuchungsbasisIdent") = fctReadByte("DefAdresseBuchungsbasisIdent", "A", Nothing)
                             cbBuchungsBasis.SelectedValue = fctReadByte("DefAdresseBuchungsbasisIdent", "A", Nothing)
                         Case Is = 6
                             'Lieferscheine
                             bsBuchungenSng.Current("BuchungsstatusIdent") = 255
-                            cbBuchungsStatus.SelectedValue = 255
+                            cbBuchungsStatus.SelectedValue = CByte(255)
                             bsBuchungenSng.Current("SkontobasisIdent") = 255
-                            cbSkontoBasis.SelectedValue = 255
+                            cbSkontoBasis.SelectedValue = CByte(255)
                             bsBuchungenSng.Current("SkontoIdent") = 255
-                            cbSkonto.SelectedValue = 255
+                            cbSkonto.SelectedValue = CByte(255)
                             cbSkonto.Enabled = False
                             bsBuchungenSng.Current("BuchungsbasisIdent") = 255
-                            cbBuchungsBasis.SelectedValue = 255
+                            cbBuchungsBasis.SelectedValue = CByte(255)
                         Case Is = 8
                             'Rechnungen
                             bsBuchungenSng.Current("BuchungsstatusIdent") = 255
-                            cbBuchungsStatus.SelectedValue = 255
+                            cbBuchungsStatus.SelectedValue = CByte(255)
                             bsBuchungenSng.Current("SkontobasisIdent") = fctReadByte("DefSkontobasisIdent", "A", Nothing)
                             cbSkontoBasis.SelectedValue = fctReadByte("DefSkontobasisIdent", "A", Nothing)
                             bsBuchungenSng.Current("SkontoIdent") = fctReadByte("DefAdresseSkontoIdent", "A", Nothing)
@@ -100,7 +101,7 @@ Partial Public Class frmBuchungenSng
                         Case Is = 10
                             'Gutschriften
                             bsBuchungenSng.Current("BuchungsstatusIdent") = 255
-                            cbBuchungsStatus.SelectedValue = 255
+                            cbBuchungsStatus.SelectedValue = CByte(255)
                             bsBuchungenSng.Current("SkontobasisIdent") = fctReadByte("DefSkontobasisIdent", "A", Nothing)
                             cbSkontoBasis.SelectedValue = fctReadByte("DefSkontobasisIdent", "A", Nothing)
                             bsBuchungenSng.Current("SkontoIdent") = fctReadByte("DefAdresseSkontoIdent", "A", Nothing)

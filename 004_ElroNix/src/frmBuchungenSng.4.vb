@@ -253,11 +253,11 @@ ZuLaden__SkontoBasis:
                 ' Positionen da eine Tabelle werden diese gehandelt
                 strArr = Nothing
                 ' Types 3 and 6 keep a separate column layout. The key must match the one chosen
-                ' when writing.
+                ' when writing; the other kind's layout may not be stored yet.
                 If byteBuchungsArt = 6 Or byteBuchungsArt = 3 Then
-                    strArr = fctReadString("frmBuchungenSng_dgvPositionenOP_SI", "A"c, Nothing).Split(";"c)
+                    strArr = fctReadString("frmBuchungenSng_dgvPositionenOP_SI", "A"c, Nothing).Split({";"c}, StringSplitOptions.RemoveEmptyEntries)
                 Else
-                    strArr = fctReadString("frmBuchungenSng_dgvPositionen_SI", "A"c, Nothing).Split(";"c)
+                    strArr = fctReadString("frmBuchungenSng_dgvPositionen_SI", "A"c, Nothing).Split({";"c}, StringSplitOptions.RemoveEmptyEntries)
                 End If
                 ' Any column name the grid does not have, or an entry with fewer than three parts,
                 ' throws and reaches the Catch. That also resets the stored size, so all saved

@@ -188,7 +188,7 @@ Partial Public Class frmBuchungenSng
                                             "Fehler in Skonto-Daten?",
                                             MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
 
-                            cbSkonto.SelectedValue = 0
+                            cbSkonto.SelectedValue = CByte(0)
                             bsBuchungenSng.Current.Item("SkontoIdent") = 0
                             _lblSkontoText.Text = "Kein Skonto eingetragen!"
                         Else

@@ -252,7 +252,8 @@ Partial Public Class frmBuchungsDetailsSng
             txbLID3.Text = strLID3
             txbLID4.Text = strLID4
             txbLID5.Text = strLID5
-            cbLagerMe.SelectedValue = intLagerMeIdent
+            ' Mono finds a list value only of the list's own type (Int16)
+            cbLagerMe.SelectedValue = CShort(intLagerMeIdent)
             nbAktuellerBestand.Text = dblBestand.ToString("N" & ADSMenge)
             txbAdressenKK.Text = strAdressenKK
 

@@ -52,7 +52,8 @@ Partial Public Class frmDataCenter
             If Not Me.dgvDaten Is Nothing Then
                 ' CurrentRow and CurrentCell are read below, so the position is only remembered
                 ' when the binding source holds at least one record.
-                If Me.bsDaten.Count > 0 Then
+                ' Mono sets no current row when a form adds the first row of an overview.
+                If Me.bsDaten.Count > 0 AndAlso Me.dgvDaten.CurrentRow IsNot Nothing Then
                     ' Option Compare Text already makes these string cases case-insensitive;
                     ' ToUpper keeps them matching the upper-case labels. A Nothing strDatenGruppe
                     ' throws here and ends in the error dialog, so the grid is not removed either.

@@ -25,17 +25,18 @@ Module modDrucken
 		Dim objFakturaDruckObjekt As CFakturaDruckObjekt = objDruckManager.NewFakturaDruckObjekt
 		Dim strKlasse As String
 		Try
-			' A booking type not listed here leaves strKlasse empty, so the keys read below come
+			' The codes of frmEinstellungen's document groups (RG, LS, GS, BG, AG, AGB, MNG). A
+			' booking type not listed here leaves strKlasse empty, so the keys read below come
 			' out as "DefDruck__..." with no class code.
 			Select Case intBuchartIdent
-				Case eSysBuchart.Angebot                : strKlasse = "AT"
+				Case eSysBuchart.Angebot                : strKlasse = "AG"
 				Case eSysBuchart.Rechnung               : strKlasse = "RG"
 				Case eSysBuchart.Lieferschein           : strKlasse = "LS"
 				Case eSysBuchart.Gutschrift             : strKlasse = "GS"
 				Case eSysBuchart.VerbrauchsgutschriftNN : strKlasse = "VBG"
-				Case eSysBuchart.Barverkauf             : strKlasse = "BG"
+				Case eSysBuchart.Barverkauf, eSysBuchart.Bestellung : strKlasse = "BG"
 				Case eSysBuchart.Divers                 : strKlasse = "DV"
-				Case eSysBuchart.Auftragsbestaetigung   : strKlasse = "AG"
+				Case eSysBuchart.Auftragsbestaetigung   : strKlasse = "AGB"
 				Case eSysBuchart.AnlieferavisoNN        : strKlasse = "AGB"
 				Case eSysBuchart.Mahnung                : strKlasse = "MNG"
 			End Select

@@ -38,6 +38,8 @@ Public Class Bediener
     End Function
 
     Private Sub Uhr_Tick(sender As Object, e As EventArgs) Handles Uhr.Tick
+        ' While a message box is open the user acts on no form: steps wait until it has gone.
+        Dim meldung = Application.OpenForms.Cast(Of Form).Any(Function(x) x.Visible AndAlso x.GetType().Name = "MessageBoxForm")
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If Not f.Visible Then Continue For
             If f.GetType().Name = "MessageBoxForm" Then
@@ -49,7 +51,7 @@ Public Class Bediener
                 Continue For
             End If
             Dim i = Schritte.FindIndex(Function(s) s.Key Is f.GetType())
-            If i < 0 OrElse f.DialogResult <> DialogResult.None Then Continue For
+            If i < 0 OrElse meldung OrElse f.DialogResult <> DialogResult.None Then Continue For
             Dim schritt = Schritte(i).Value
             Schritte.RemoveAt(i)
             ' Posted, not run here: Mono doesn't tick a timer again while its Tick runs, and a step may
