@@ -405,7 +405,7 @@ SET SESSION sql_mode = @sqlc_mode;
 
 -- The defaults a first document reads (frmBuchungenSng.subDoAction, frmBuchungsDetailsSng), as frmEinstellungen stores them:
 -- status open, no Skonto on a gross Skonto base, net documents, discount in percent; prices and sums to 2 places, quantities
--- to 3. Without them a new document gets price basis 0, which no list holds, and prices rounded to whole euros.
+-- to 3, rates to 2. Without them a new document gets price basis 0, which no list holds, and prices rounded to whole euros.
 CALL usp_IdentityNewSettings('DefBuchungsstatusIdent', 1, 'Byte', 'A', '1', 1);
 CALL usp_IdentityNewSettings('DefAdresseSkontoIdent', 1, 'Byte', 'A', '0', 1);
 CALL usp_IdentityNewSettings('DefSkontobasisIdent', 1, 'Byte', 'A', '2', 1);
@@ -417,3 +417,4 @@ CALL usp_IdentityNewSettings('DefAnzDezSumPreisNetto', 1, 'Byte', 'S', '2', 1);
 CALL usp_IdentityNewSettings('DefAnzDezSumPreisBrutto', 1, 'Byte', 'S', '2', 1);
 CALL usp_IdentityNewSettings('DefAnzDezBestandMenge', 1, 'Byte', 'S', '3', 1);
 CALL usp_IdentityNewSettings('DefAnzDezMwst', 1, 'Byte', 'S', '2', 1);
+CALL usp_IdentityNewSettings('DefAnzDezSkontoSatz', 1, 'Byte', 'S', '2', 1);

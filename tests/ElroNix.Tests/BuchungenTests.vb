@@ -77,8 +77,9 @@ Public Class BuchungenTests
         dc.cmstDaten_miNeu.PerformClick()
     End Sub
 
-    ''' <summary>Runs a menu item of the overview on its row with that number.</summary>
-    Private Shared Sub Auf(dc As frmDataCenter, nummer As String, menu As ToolStripMenuItem)
+    ''' <summary>Runs a menu item of a document overview on its row with that number.</summary>
+    Private Shared Sub Auf(dc As frmDataCenter, gruppe As String, nummer As String, menu As ToolStripMenuItem)
+        Klick(dc, If(gruppe = "Bestellungen", "Einkauf", "Verkauf"), gruppe)
         Dim g = Gitter(dc)
         g.CurrentCell = g.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("BuchungsNummer").Value) = nummer).Cells("BuchungsNummer")
         menu.PerformClick()
@@ -121,8 +122,8 @@ Public Class BuchungenTests
                             Assert.Equal("32,65", f._04nbGesamtUmsatz.Text)
                             f.btnOK.PerformClick()
                         End Sub)
-                    Auf(dc, "RE-C1", dc.cmstDaten_miBearbeiten)
-                    text = Ausdruck("RechnungRE-C1.pdf", Sub() Auf(dc, "RE-C1", dc.cmstDaten_miDrucken))
+                    Auf(dc, "Rechnungen", "RE-C1", dc.cmstDaten_miBearbeiten)
+                    text = Ausdruck("RechnungRE-C1.pdf", Sub() Auf(dc, "Rechnungen", "RE-C1", dc.cmstDaten_miDrucken))
                     dc.Close()
                 End Sub)
             Starten(b)
@@ -140,5 +141,192 @@ Public Class BuchungenTests
         Next
         Dim grafik = text.Split({vbLf}, StringSplitOptions.None).Single(Function(z) z.StartsWith("Variable KopfgrafikErsteSeite = ")).Substring(32)
         Assert.True(IO.File.Exists(grafik), grafik)
+    End Sub
+
+    <Fact>
+    Public Sub Angebot_mit_Skonto_Abschnitt_und_Variante_wird_zur_Rechnung_und_steht_in_den_Listen()
+        Grunddaten("AG")
+        Einstellung("DefPosMitHG", "True")
+        Einstellung("StrgLagerQualID1Name", "Güte")
+        Ausfuehren("INSERT INTO tblArtikelVarianten (ArtikelIdent, LieferantenIdent, QualID1, Favorit) VALUES (1, 1, 'B', 0)")
+        Ausfuehren("INSERT INTO tblLager (ArtikelIdent, ArtikelvariantenIdent, QualID2, LagerMeIdent, LagerBestand) SELECT 1, 3, '', LagerMeIdent, 50 FROM tblLager")
+        Ausfuehren("INSERT INTO tblSkontos (SkontoIdent, SkontoBezeichnung, SkontoSatz1, SkontoZeitraum1, ZahlungsZiel, MaskenText, AngebotsText, SRF, Sperre) VALUES " &
+                   "(2, '2 % Skonto', 2, 10, 30, @p0, @p0, 2, 0)", "Bis <SDatum1> <SSatz1> % Skonto = <SBetrag1> EUR, netto bis <ZZDatum>")
+        Dim frist = Today.AddDays(10).ToString("dd.MM.yyyy")
+        Dim text As String = Nothing
+        Using b As New Bediener
+            b.Wenn(Of frmDataCenter)(
+                Sub(dc)
+                    Dim skonto As String = Nothing
+                    ' The line goes into a new section "A Montage" and takes the variant B of the screw from the pick list
+                    Neu(b, dc, "Angebote", "AG-C7", {}, Sub(f)
+                                                          Waehle(f.cbSkonto, CByte(2))
+                                                          Position(b, f, f.cmstPositionen_miNeu, 1, "2",
+                                                                   Sub(d)
+                                                                       b.Wenn(Of frmBuchungsDetailsHGSng)(Sub(h)
+                                                                                                             Eingabe(h.txbHGKennung, "A")
+                                                                                                             Eingabe(h.txbHGText, "Montage")
+                                                                                                             h.btnOK.PerformClick()
+                                                                                                         End Sub)
+                                                                       d.cmstHauptgruppe_miNeu.PerformClick()
+                                                                       b.Wenn(Of frmBuchungsDetails_AVLagerSMMulti)(
+                                                                           Sub(v)
+                                                                               Dim g = Gitter(v)
+                                                                               g.CurrentCell = g.Rows(1).Cells(g.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.Visible).Index)
+                                                                               v.subUebertragen()
+                                                                           End Sub)
+                                                                   End Sub)
+                                                          skonto = f._lblSkontoText.Text
+                                                      End Sub)
+                    Assert.Matches("^Bis " & frist & " [0-9:]+ 2,00 % Skonto = 5,83 EUR, netto bis " & Today.AddDays(30).ToString("dd.MM.yyyy"), skonto)
+                    text = Ausdruck("AngebotAG-C7.pdf", Sub() Auf(dc, "Angebote", "AG-C7", dc.cmstDaten_miVorschau))
+                    ' Kopieren: the quote becomes an invoice
+                    b.Wenn(Of frmBuchungenDuplizieren)(Sub(k)
+                                                          k.rbRechnung.Checked = True
+                                                          k.txbNeueNummer.Text = "RE-C2"
+                                                          k.btnOK.PerformClick()
+                                                      End Sub)
+                    Auf(dc, "Angebote", "AG-C7", dc.cmstDaten_miKopieren)
+                    ' The lists of all documents of the screw, all articles of the customer, all customers of the screw
+                    Dim listen As New List(Of String)
+                    Dim liste = Function(spalte As String) New Action(Of Form)(
+                        Sub(l)
+                            listen.Add(String.Join(",", Gitter(l).Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(spalte).Value))))
+                            l.Close()
+                        End Sub)
+                    b.Wenn(Of frmBuchungenSMMulti)(Sub(l) liste("BuchungsNummer")(l))
+                    b.Wenn(Of frmBuchungenSMAdressenMulti)(Sub(l) liste("BuchungsNummer")(l))
+                    b.Wenn(Of frmBuchungenSMArtikelMulti)(Sub(l) liste("ArtikelNummer")(l))
+                    Klick(dc, "Stammdaten", "Artikel")
+                    Gitter(dc).CurrentCell = Gitter(dc).Rows(0).Cells("Artikelnummer")
+                    dc.cmstDaten_miArtikelAlleBuchungen.PerformClick()
+                    dc.cmstDaten_miArtikelAlleAdressen.PerformClick()
+                    Klick(dc, "Stammdaten", "Adressen")
+                    Gitter(dc).CurrentCell = Gitter(dc).Rows(0).Cells("Adresse")
+                    dc.cmstDaten_miAdressenAlleArtikel.PerformClick()
+                    Assert.Equal({"AG-C7,RE-C2", "AG-C7,RE-C2", "A-100,A-100"}, listen)
+                    dc.Close()
+                End Sub)
+            Starten(b)
+            Assert.DoesNotContain(b.Meldungen, Function(m) m <> "Die Anwendung schließen?")
+        End Using
+        For Each teil In {"Variable Nummer = AG-C7", "Variable Adresse = Meier GmbH", "Variable SummeGesamtBetrag = 5,95",
+                          "Variable Skontotext = Bis " & frist & " 2,00 % Skonto = 5,83 EUR", "Bezeichnung=Güte: B", "Bezeichnung=Montage; Einzelpreis=0; FreiraumHoehe=0; Gesamtpreis=5,0000"}
+            Assert.Contains(teil, text)
+        Next
+        ' The copy: its line in the same section and variant; the invoice took its quantity from variant B's stock
+        Assert.Equal("AG-C7 A Montage B 2.000 5.0000 # RE-C2 A Montage B 2.000 5.0000", Zeilen("SELECT d.BuchDetailIdent AS o, CONCAT_WS(' ', b.BuchungsNummer, h.HGKennung, h.HGText, " &
+                     "d.QualID1, d.Menge, d.PreisGesamt) AS x FROM tblBuchungsDetails d JOIN tblBuchungen b ON b.BuchungsIdent = d.BuchungsIdent " &
+                     "JOIN tblBuchungsDetailsHG h ON h.BuchDetailHGIdent = d.BuchungsDetailHGIdent"))
+        Assert.Equal("100.000 # 48.000", Zeilen("SELECT LagerIdent AS o, LagerBestand AS x FROM tblLager"))
+    End Sub
+
+    <Fact>
+    Public Sub Bestellung_Lieferschein_und_Gutschrift()
+        Grunddaten("BG")
+        Dim text As String = Nothing
+        Using b As New Bediener
+            b.Wenn(Of frmDataCenter)(
+                Sub(dc)
+                    Neu(b, dc, "Bestellungen", "BE-C1", {{1, "10"}})
+                    Neu(b, dc, "Lieferscheine", "LS-C1", {{1, "2"}})
+                    Neu(b, dc, "Gutschriften", "GS-C1", {{1, "-1"}})
+                    text = Ausdruck("BestellungBE-C1.pdf", Sub() Auf(dc, "Bestellungen", "BE-C1", dc.cmstDaten_miDrucken))
+                    dc.Close()
+                End Sub)
+            Starten(b)
+            Assert.DoesNotContain(b.Meldungen, Function(m) m <> "Die Anwendung schließen?")
+        End Using
+        ' Orders and delivery notes count quantities only; only the credit note moves stock, back into it
+        Assert.Equal("BE-C1 6 10.000 0.0000 0.0000 # LS-C1 3 2.000 0.0000 0.0000 # GS-C1 4 -1.000 -2.5000 -2.9800",
+                     Zeilen("SELECT b.BuchungsIdent AS o, CONCAT_WS(' ', BuchungsNummer, BuchungsArtIdent, Menge, PreisGesamt, GesamtUmsatz) AS x " &
+                            "FROM tblBuchungen b JOIN tblBuchungsDetails d ON d.BuchungsIdent = b.BuchungsIdent"))
+        Assert.Equal(101D, CDec(Wert("SELECT LagerBestand FROM tblLager")))
+        ' The order goes to the supplier, printed with the settings of its class (BG)
+        For Each teil In {"Variable Nummer = BE-C1", "Variable Adresse = Schulz KG", "Variable Titel = Bestellung", "Menge=10,000"}
+            Assert.Contains(teil, text)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub Rechnung_wird_in_zwei_Schritten_geloescht_ein_Angebot_in_einem()
+        Grunddaten()
+        Using b As New Bediener
+            b.Wenn(Of frmDataCenter)(
+                Sub(dc)
+                    Neu(b, dc, "Rechnungen", "RE-C3", {{1, "4"}, {2, "1"}})
+                    Neu(b, dc, "Angebote", "AG-C3", {{2, "1"}})
+                    ' First the lines (the form refuses to delete an invoice with lines), then the invoice
+                    b.Wenn(Of frmBuchungenSng)(Sub(f)
+                                                   For Each z In {1, 0}
+                                                       f.dgvPositionen.CurrentCell = f.dgvPositionen.Rows(z).Cells("BD_Artikelbezeichnung1")
+                                                       Position(b, f, f.cmstPositionen_miLoeschen)
+                                                   Next
+                                                   f.btnOK.PerformClick()
+                                               End Sub)
+                    Auf(dc, "Rechnungen", "RE-C3", dc.cmstDaten_miLoeschen)
+                    Assert.StartsWith("Aus Sicherheitsgründen kann keine komplette", b.Meldungen.Last())
+                    Assert.Equal(1, Gitter(dc).Rows.Count)
+                    b.Wenn(Of frmBuchungenSng)(Sub(f) f.btnOK.PerformClick())
+                    Auf(dc, "Rechnungen", "RE-C3", dc.cmstDaten_miLoeschen)
+                    Assert.Equal(0, Gitter(dc).Rows.Count)
+                    b.Wenn(Of frmBuchungenSng)(Sub(f) f.btnOK.PerformClick())
+                    Auf(dc, "Angebote", "AG-C3", dc.cmstDaten_miLoeschen)
+                    Assert.Equal(0, Gitter(dc).Rows.Count)
+                    dc.Close()
+                End Sub)
+            Starten(b)
+        End Using
+        Assert.Equal("RE-C3 1 0.0000 2 # AG-C3 1 10.7000 0", Zeilen("SELECT BuchungsIdent AS o, CONCAT_WS(' ', BuchungsNummer, DelFlag, GesamtUmsatz, " &
+                     "(SELECT SUM(DelFlag) FROM tblBuchungsDetails d WHERE d.BuchungsIdent = b.BuchungsIdent)) AS x FROM tblBuchungen b WHERE BuchungsNummer <> ''"))
+        Assert.Equal(100D, CDec(Wert("SELECT LagerBestand FROM tblLager")))
+    End Sub
+
+    <Fact>
+    Public Sub Nummernkreis_und_was_ein_Dokument_braucht()
+        Grunddaten()
+        For Each st In {"AutoGenerate|True", "Format|RE-!N!N!N", "Startwert|100", "FormatLang|3"}
+            Einstellung("StrgNumKreisRechnungen" & st.Split("|"c)(0), st.Split("|"c)(1))
+        Next
+        Using b As New Bediener
+            b.Wenn(Of frmDataCenter)(
+                Sub(dc)
+                    ' Without an invoice in the format the first number is given by hand, the next ones are drawn
+                    Neu(b, dc, "Rechnungen", "RE-101", {{2, "1"}})
+                    Assert.StartsWith("Die letzte Rechnung stimmt nicht mit dem hinterlegten Format überein!", b.Meldungen.First())
+                    Neu(b, dc, "Rechnungen", Nothing, {{2, "1"}})
+                    Dim meldungen = Function(f As frmBuchungenSng)
+                                        b.Meldungen.Clear()
+                                        f.btnOK.PerformClick()
+                                        Return String.Join("|", b.Meldungen.Select(Function(m) m.Split({vbCr, vbLf}, StringSplitOptions.None)(0)))
+                                    End Function
+                    b.Wenn(Of frmBuchungenSng)(
+                        Sub(f)
+                            Assert.Equal("RE-103", f._01txbBuchungsNummer.Text)
+                            Assert.Equal("Es muss eine Adresse eingetragen sein!", meldungen(f))
+                            Eingabe(f._01txbBuchungsNummer, "")
+                            Assert.Equal("Buchungsnummer darf nicht leer sein!", meldungen(f))
+                            Eingabe(f._01txbBuchungsNummer, "RE-101")
+                            Assert.Equal("Die Buchungsnummer ist nicht eindeutig!", meldungen(f))
+                            Eingabe(f._01txbBuchungsNummer, "RE-103")
+                            b.Wenn(Of frmAdressenSMMulti)(Sub(a) a.subUebertragen())
+                            f.cmstAdresse_miUebersicht.PerformClick()
+                            ' A line needs an article
+                            b.Wenn(Of frmBuchungsDetailsSng)(Sub(d)
+                                                                 b.Meldungen.Clear()
+                                                                 d.btnOK.PerformClick()
+                                                                 Assert.StartsWith("Die Artikelnummer darf nicht leer sein!", b.Meldungen.Single())
+                                                                 d.btnAbbrechen.PerformClick()
+                                                             End Sub)
+                            f.cmstPositionen_miNeu.PerformClick()
+                            Assert.Equal(0, f.dgvPositionen.Rows.Count)
+                            Assert.Equal("", meldungen(f))
+                        End Sub)
+                    dc.cmstDaten_miNeu.PerformClick()
+                    dc.Close()
+                End Sub)
+            Starten(b)
+        End Using
+        Assert.Equal("RE-101 # RE-102 # RE-103", Zeilen("SELECT BuchungsIdent AS o, BuchungsNummer AS x FROM tblBuchungen WHERE IFNULL(DelFlag, 0) = 0"))
     End Sub
 End Class
