@@ -82,7 +82,7 @@ Friend Class TdsSession
     End Sub
 
     ''' <summary>LOGIN7: opens the catalog the login names on MariaDB. The login is accepted as it
-    ''' is given; the password is neither read nor decoded.</summary>
+    ''' is given (its name kept in @SUSER_SNAME); the password is neither read nor decoded.</summary>
     Private Function Login(b As Byte()) As Boolean
         w.PacketSize = Math.Max(512, Math.Min(32767, BitConverter.ToInt32(b, 8)))
         Dim catalog = Encoding.Unicode.GetString(b, BitConverter.ToUInt16(b, 68), 2 * BitConverter.ToUInt16(b, 70))
@@ -91,6 +91,11 @@ Friend Class TdsSession
             db = New MySqlConnection(MariaDb(catalog))
             db.Open()
             Exec("SET SESSION sql_mode = CONCAT(@@sql_mode, ',PIPES_AS_CONCAT,NO_BACKSLASH_ESCAPES')")
+            ' The login's name, as SUSER_SNAME() gives it (the procedures write it to DatenAnlageVon)
+            Using c As New MySqlCommand("SET @SUSER_SNAME = @n", db)
+                c.Parameters.AddWithValue("@n", Encoding.Unicode.GetString(b, BitConverter.ToUInt16(b, 40), 2 * BitConverter.ToUInt16(b, 42)))
+                c.ExecuteNonQuery()
+            End Using
         Catch ex As Exception
             w.Message(&HAA, 4060, 11, "Cannot open database """ & catalog & """ requested by the login. The login failed. " & ex.Message)
             w.Done(DONE, 2, 0, 0)
