@@ -105,7 +105,7 @@ Partial Public Class frmDataCenter
     ''' Compare Text, these name comparisons ignore case. A name that matches no branch ends in the
     ''' "Falsche Auswahl" message.
     ''' </summary>
-    Private Sub cmstDataCenterWV_Click(sender As Object, e As EventArgs) Handles cmstDCWV_miOverview.Click, cmstDCWV_miDirektanzeige.Click, cmstDCWV_miCopyWVNr.Click, cmstDCWV_miCopyWahlfeld.Click, cmstDCWV_miNotizOverArt.Click, cmstDCWV_miNotizOverLief.Click, cmstDCWV_miDirektanzeigeNotiz.Click, cmstDCWV_miOVNotizenGlobal.Click, cmstDCWV_miDirektanzeigeNotizGlobal.Click
+    Private Sub cmstDataCenterWV_Click(sender As Object, e As EventArgs) Handles cmstDCWV_miOverview.Click, cmstDCWV_miDirektanzeige.Click, cmstDCWV_miCopyWVNr.Click, cmstDCWV_miCopyWahlfeld.Click, cmstDCWV_miNotizOverArt.Click, cmstDCWV_miNotizOverAdr.Click, cmstDCWV_miNotizOverLief.Click, cmstDCWV_miDirektanzeigeNotiz.Click, cmstDCWV_miOVNotizenGlobal.Click, cmstDCWV_miDirektanzeigeNotizGlobal.Click
         Try
             Dim strSender As String = sender.name.ToString
             If strSender = "cmstDCWV_miOverview" Then
@@ -261,7 +261,7 @@ Partial Public Class frmDataCenter
                                     "Evtl. wurde die Notiz von einem anderen Anwender gelöscht",
                                     "Anzeige verweigert")
                 End If
-            ElseIf strSender = "cmstDCWV_miCopyVWNr" Then
+            ElseIf strSender = "cmstDCWV_miCopyWVNr" Then
                 ' Clipboard.SetText throws on an empty string, so blank or whitespace-only values
                 ' are reported instead. A DBNull cell gives an empty string and takes this path. A
                 ' cell holding Nothing throws on ToString and goes to the Catch.
