@@ -203,7 +203,8 @@ Public Class frmWiedervorlagenSng
             End If
 
             'Prüfung ob Anwender den Datensatz bearbeiten darf
-            If Not (bsWVSng.Current("DatenAnlageVon") = strAnwender Or projAnwenderIdent = 1) Then
+            ' A new follow-up has no creator yet: it is the user's own.
+            If Not (strAktion = "NEW" OrElse bsWVSng.Current("DatenAnlageVon") = strAnwender Or projAnwenderIdent = 1) Then
                 Call subControlStyle(Me, False, True)
                 cmstWVNotizen_miNotizTrennen.Enabled = False
 
@@ -311,6 +312,9 @@ Public Class frmWiedervorlagenSng
                     bsWVSng.Current("StdAnzeigeVorlauf") = 0
                     nupFortschritt.Text = 0
                     bsWVSng.Current("Fortschritt") = 0
+                    ' Mono shows values set on the row only after this (and finds no Integer among Byte list
+                    ' values), so the combos and date boxes would write them back empty on closing.
+                    bsWVSng.ResetBindings(False)
                     Exit Sub
                 Case "DEL"
                     ' Setting DelFlag and calling EndEdit makes the row count as changed. This
