@@ -129,7 +129,7 @@ Public Class frmRTBSuchen
         Me.Close()
     End Sub
 
-    Private Sub txbSuchtext_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txbSuchtext_TextChanged(sender As Object, e As EventArgs) Handles txbSuchtext.TextChanged
         btnWeitersuchen.Enabled = False
     End Sub
 End Class
