@@ -260,7 +260,9 @@ END$$
 
 DELIMITER ;
 
--- What a follow-up refers to (the callers pass 1 article note, 2 customer note, 3 supplier note, 4 global note) and its
--- priorities (frmWiedervorlagenSng: the second entry, 2, is the default "normal")
-INSERT INTO tblWVBasen (WVBasisIdent, WVBasis) VALUES (1, 'Artikelnotiz'), (2, 'Adressennotiz'), (3, 'Lieferantennotiz'), (4, 'Globale Notiz');
-INSERT INTO tblWVPrio (WVPrioIdent, WVPrio) VALUES (1, 'Niedrig'), (2, 'Normal'), (3, 'Hoch');
+-- What a follow-up refers to (the callers pass 1 article note, 2 customer note, 3 supplier note, 4 global note; 0 none, which
+-- its card's list must hold to keep it) and its priorities (frmWiedervorlagenSng: the second entry, 2, is the default "normal")
+SET SESSION sql_mode = CONCAT_WS(',', NULLIF(@@sql_mode, ''), 'NO_AUTO_VALUE_ON_ZERO');
+INSERT IGNORE INTO tblWVBasen (WVBasisIdent, WVBasis) VALUES (0, '---'), (1, 'Artikelnotiz'), (2, 'Adressennotiz'), (3, 'Lieferantennotiz'),
+  (4, 'Globale Notiz');
+INSERT IGNORE INTO tblWVPrio (WVPrioIdent, WVPrio) VALUES (1, 'Niedrig'), (2, 'Normal'), (3, 'Hoch');
