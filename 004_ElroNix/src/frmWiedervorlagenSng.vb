@@ -971,6 +971,7 @@ Public Class frmWiedervorlagenSng
                         bsWVSng.Current("VerweisbasisIdent") = 0
                         bsWVSng.Current("StammIdent") = 0
                         bsWVSng.Current("VerweisNummer") = ""
+                        bsWVSng.ResetBindings(False)    ' Mono: else the boxes write the old reference back on closing
                         panRefWV.Visible = False
                     End If
 
