@@ -57,6 +57,157 @@ Public Class NotizenTests
         Assert.Equal("sa", Wert("SELECT DISTINCT DatenAnlageVon FROM tblNotizen"))
     End Sub
 
+    ''' <summary>Opens and closes c's context menu as a right-click does under Mono (it names the control first), so
+    ''' that its Opening sets the items up.</summary>
+    Private Shared Sub Menue(c As Control)
+        GetType(ContextMenuStrip).GetMethod("SetSourceControl", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c.ContextMenuStrip, {c})
+        c.ContextMenuStrip.Show(c, New Drawing.Point(5, 5))
+        c.ContextMenuStrip.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Notizen_Uebersicht_zeigt_aendert_und_kopiert()
+        NeueDatenbank()
+        KundeMitNotizUndWiedervorlage()
+        Ausfuehren("INSERT INTO tblArtikel (Artikelnummer, Artikelbezeichnung1) VALUES ('A1', 'Schraube')")
+        Ausfuehren("INSERT INTO tblLieferanten (LieferantenNummer, Adresse) VALUES ('L1', 'Lief')")
+        Ausfuehren("INSERT INTO tblNotizen (AdressenIdent, ArtikelIdent, LieferantenIdent, Kurznotiz) VALUES (0, 1, 1, 'Artikel beim Lieferanten')")
+        Dim gezeigt As New List(Of String)
+        Dim m = Hauptfenster(
+            Sub(dc, b)
+                Klick(dc, "Referenzen", "Notizen")
+                Dim g = Gitter(dc)
+                b.Wenn(Of frmNotizenSng)(Sub(n)
+                                             Assert.False(n.cbAdressennummer.Enabled)
+                                             n.txbKurzNotiz.Text = "Kundennotiz geändert"
+                                             n.btnOK.PerformClick()
+                                         End Sub)
+                dc.subAufruf("EDIT")
+                Assert.Equal("Kundennotiz geändert", g.Rows(0).Cells("KurzNotiz").Value)
+                dc.cmstDataCenterNotizen_miZA_AdressenNr.PerformClick()
+                Assert.Equal("K100", Clipboard.GetText())
+                ' The global note offers only the global items
+                g.CurrentCell = g.Rows(1).Cells("KurzNotiz")
+                Menue(g)
+                Assert.False(dc.cmstDataCenterNotizen_miAdressen.Enabled)
+                Assert.True(dc.cmstDataCenterNotizen_miDirektNotizGlobal.Enabled)
+                b.Wenn(Of frmNotizenGlobalSng)(Sub(n)
+                                                  gezeigt.Add(n.txbKurzNotiz.Text)
+                                                  n.btnAbbrechen.PerformClick()
+                                              End Sub)
+                dc.subAufruf("EDIT")
+                b.Wenn(Of frmNotizenSMMulti)(Sub(n)
+                                                 gezeigt.Add(n.dgvNotizen.CurrentRow.Cells("KurzNotiz").Value.ToString)
+                                                 n.Close()
+                                             End Sub)
+                dc.cmstDataCenterNotizen_miOVNotizenGlobal.PerformClick()
+                g.CurrentCell = g.Rows(2).Cells("KurzNotiz")
+                Menue(g)
+                b.Wenn(Of frmNotizenSng)(Sub(n)
+                                             gezeigt.Add(n.cbArtikelnummer.Text & " " & n.cbLieferantennummer.Text)
+                                             n.btnAbbrechen.PerformClick()
+                                         End Sub)
+                dc.cmstDataCenterNotizen_miDirektNotiz.PerformClick()
+                dc.cmstDataCenterNotizen_miZA_LieferantenNr.PerformClick()
+                Assert.Equal("L1", Clipboard.GetText())
+                g.CurrentCell = g.Rows(2).Cells("Adressennummer")
+                dc.cmstDataCenterNotizen_miZA_WahlFeld.PerformClick()
+            End Sub)
+        Assert.Equal({"Global", "Global", "Schraube  / A1 Lief  / L1"}, gezeigt)
+        Assert.Contains("Feld ist leer", m)
+        Assert.Equal("Kundennotiz geändert|0|1|0|0; Global|0|0|0|0; Artikel beim Lieferanten|0|0|1|1", Notizen())
+    End Sub
+
+    ''' <summary>Answers the next file dialog (Mono's own form) with pfad.</summary>
+    Private Shared Sub Datei(pfad As String)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               Dim f = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().Name = "DialogForm")
+                               If f Is Nothing Then Return
+                               t.Dispose()
+                               f.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = pfad
+                               DirectCast(f.AcceptButton, Button).PerformClick()
+                           End Sub
+        t.Start()
+    End Sub
+
+    <Fact>
+    Public Sub Editor_sucht_ersetzt_sichert_oeffnet_und_gibt_den_Text_zurueck()
+        NeueDatenbank()
+        Dim rtf = IO.Path.Combine(IO.Path.GetTempPath(), "ElroNixNotiz.rtf"), txt = IO.Path.ChangeExtension(rtf, "txt")
+        IO.File.Delete(rtf)
+        IO.File.WriteAllText(txt, "Aus der Datei")
+        Dim m = Hauptfenster(
+            Sub(dc, b)
+                b.Wenn(Of frmNotizenSMMulti)(
+                    Sub(uv)
+                        b.Wenn(Of frmNotizenGlobalSng)(
+                            Sub(g)
+                                g.txbKurzNotiz.Text = "Mit Editor"
+                                g.rtbNotiz.Text = "Alt"
+                                b.Wenn(Of frmRTBSng)(
+                                    Sub(ed)
+                                        Assert.Equal("Alt", ed.rtbGD.Text.TrimEnd())
+                                        ed.rtbGD.Text = "Hallo Welt, hallo Mond"
+                                        b.Wenn(Of frmRTBSuchen)(Sub(s)
+                                                                   s.txbSuchtext.Text = "HALLO"
+                                                                   s.btnSuchen.PerformClick()
+                                                                   s.btnWeitersuchen.PerformClick()
+                                                                   Assert.Equal(12, ed.rtbGD.SelectionStart)
+                                                                   s.txbSuchtext.Text = "Sonne"
+                                                                   Assert.False(s.btnWeitersuchen.Enabled)
+                                                                   s.btnSuchen.PerformClick()
+                                                                   s.Close()
+                                                               End Sub)
+                                        ed.tsBearbeiten_miFinden.PerformClick()
+                                        b.Warte(Function() Not Application.OpenForms.OfType(Of frmRTBSuchen).Any())
+                                        b.Wenn(Of frmRTBSuchenErsetzen)(Sub(s)
+                                                                           s.txbSuchtext.Text = "hallo"
+                                                                           s.txbErsetzenText.Text = "Servus"
+                                                                           s.btnAlleErsetzen.PerformClick()
+                                                                           s.Close()
+                                                                       End Sub)
+                                        ed.tsBearbeiten_miSuchenErsetzen.PerformClick()
+                                        b.Warte(Function() Not Application.OpenForms.OfType(Of frmRTBSuchenErsetzen).Any())
+                                        b.Wenn(Of frmRTBTabs)(Sub(t)
+                                                                 t.nupTabStopp.Text = "20"
+                                                                 t.btnTabBelegen.PerformClick()
+                                                                 t.btnTabBelegen.PerformClick()
+                                                                 Assert.Equal(1, t.lbTabstopps.Items.Count)
+                                                                 t.btnOK.PerformClick()
+                                                             End Sub)
+                                        ed.tsAbsatz_miTabs.PerformClick()
+                                        ed.btnOK.PerformClick()
+                                    End Sub)
+                                GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g.rtbNotiz, {EventArgs.Empty})
+                                Assert.Equal("Servus Welt, Servus Mond", g.rtbNotiz.Text.TrimEnd())
+                                ' The context menu's editor: saved to a file, another file opened, cancelled
+                                b.Wenn(Of frmRTBSng)(Sub(ed)
+                                                        Datei(rtf)
+                                                        ed.msDatei_miSichernAls.PerformClick()
+                                                        Datei(txt)
+                                                        ed.msDatei_miOeffnen.PerformClick()
+                                                        Assert.Equal("Aus der Datei", ed.rtbGD.Text)
+                                                        b.Antworte(DialogResult.No)
+                                                        ed.btnAbbrechen.PerformClick()
+                                                    End Sub)
+                                Dim cms = g.rtbNotiz.ContextMenuStrip
+                                Menue(g.rtbNotiz)
+                                GetType(ToolStrip).GetMethod("OnItemClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(cms, {New ToolStripItemClickedEventArgs(cms.Items(17))})
+                                Assert.Equal("Servus Welt, Servus Mond", g.rtbNotiz.Text.TrimEnd())
+                                g.btnOK.PerformClick()
+                            End Sub)
+                        uv.cmstNotizen_miNeu.PerformClick()
+                        uv.Close()
+                    End Sub)
+                dc.mstDC_Zusatzinfo_miNotizenGlobal.PerformClick()
+            End Sub)
+        Assert.Equal({"Suchtext: 'Sonne' wurde nicht gefunden!", "Der Wert von 20 Millimeter" & vbNewLine & "ist schon vorhanden!"},
+                     m.Where(Function(t) t.StartsWith("Suchtext") OrElse t.StartsWith("Der Wert")))
+        Assert.Contains("Servus Welt, Servus Mond", IO.File.ReadAllText(rtf))
+        Assert.Contains("Servus Welt, Servus Mond", CStr(Wert("SELECT Notiz FROM tblNotizen")))
+    End Sub
+
     Private Shared Function Wiedervorlagen() As String
         Return CStr(Wert("SELECT GROUP_CONCAT(CONCAT_WS('|', Kurzbeschreibung, DelFlag, VerweisIdent, VerweisbasisIdent, DATE(StdAnzeigeDatum), PrioIdent, " &
                          "VerantwortlicherIdent, Status, DatenAnlageVon) ORDER BY WiedervorlageIdent SEPARATOR '; ') FROM tblWiedervorlagen"))
@@ -129,6 +280,7 @@ Public Class NotizenTests
                                              End Sub)
                 dc.mstDC_Zusatzinfo_miNotizenGlobal.PerformClick()
                 Klick(dc, "Referenzen", "Wiedervorlagen")
+                Menue(Gitter(dc))
                 dc.cmstDCWV_miCopyWVNr.PerformClick()
                 Assert.Equal("K100", Clipboard.GetText())
                 b.Wenn(Of frmAdressenSng)(Sub(a)
@@ -143,6 +295,7 @@ Public Class NotizenTests
                 dc.cmstDCWV_miDirektanzeigeNotiz.PerformClick()
                 ' The follow-up of the global note: its note, then it is parted from the note
                 Gitter(dc).CurrentCell = Gitter(dc).Rows(1).Cells("Kurzbeschreibung")
+                Menue(Gitter(dc))
                 b.Wenn(Of frmWiedervorlagenSng)(Sub(w)
                                                    b.Wenn(Of frmNotizenGlobalSng)(Sub(g)
                                                                                      notiz &= "+" & g.txbKurzNotiz.Text
