@@ -417,7 +417,8 @@ RETURN (SELECT IF(IFNULL(b.DelFlag, 0) = 1, 0, IFNULL((SELECT SUM(IFNULL(j.Soll,
 -- its payment term (ZahlungsZiel) and never had a process, unless the customer's Mahnsperre holds today; proposals of
 -- invoices no longer open go. MahnStatus: Vorschlag / Aktiv / Abbruch / Bezahlt (nothing open); DoNextLevel (active
 -- processes): Mahnstufe erhöhen (TageNeueStufe passed) / Mahnzeit läuft / Erledigt; Cnt_JB: journal entries;
--- OP: open amount (udf_OffenerBetrag); RechBetrag: invoice amount
+-- OP: open amount (udf_OffenerBetrag); RechBetrag: invoice amount. MPAktiv and MPAbbruch as numbers: the context menu compares
+-- CInt of them with 1 (CInt of a bit is -1)
 CREATE PROCEDURE usp_SelectMahnungenDC()
 BEGIN
   DELETE FROM tblMahnungen WHERE IFNULL(MPAktiv, 0) = 0 AND IFNULL(MPAbbruch, 0) = 0 AND IFNULL(DelFlag, 0) = 0
@@ -432,7 +433,8 @@ BEGIN
     a.AdressenNummer AS Adressennummer, a.Adresse,
     CASE WHEN m.MPAbbruch = 1 THEN 'Abbruch' WHEN udf_OffenerBetrag(m.BuchungsIdent) <= 0 THEN 'Bezahlt' WHEN m.MPAktiv = 1 THEN 'Aktiv'
      ELSE 'Vorschlag' END AS MahnStatus,
-    m.MahntextIdent, m.Mahnstufe, m.MahnstufenDatum, m.MPAktiv, m.MPAbbruch, m.Mahntitel, m.Journalausgabe, m.Mahnkosten, m.TageNeueStufe,
+    m.MahntextIdent, m.Mahnstufe, m.MahnstufenDatum, CAST(m.MPAktiv AS SIGNED) AS MPAktiv, CAST(m.MPAbbruch AS SIGNED) AS MPAbbruch,
+    m.Mahntitel, m.Journalausgabe, m.Mahnkosten, m.TageNeueStufe,
     CASE WHEN m.MPAktiv = 1 AND IFNULL(m.MPAbbruch, 0) = 0 THEN
      CASE WHEN udf_OffenerBetrag(m.BuchungsIdent) <= 0 THEN 'Erledigt'
       WHEN m.MahnstufenDatum + INTERVAL IFNULL(m.TageNeueStufe, 0) DAY <= NOW() THEN 'Mahnstufe erhöhen' ELSE 'Mahnzeit läuft' END END AS DoNextLevel,

@@ -6,10 +6,11 @@ SET NAMES utf8mb4;
 DELIMITER $$
 
 -- Journal -----------------------------------------------------------------------------------------------------------
--- The entries of one invoice (frmOffenePostenSng and frmMahnungenSng sum Soll and Haben of these rows)
+-- The entries of one invoice (frmOffenePostenSng and frmMahnungenSng sum Soll and Haben of these rows), in the columns of their
+-- journal grids (a further column would be added to the grid, and the stored column layout would no longer fit it)
 CREATE OR REPLACE PROCEDURE usp_SelectJournalMulti(p_BuchungsIdent INT)
-SELECT JournalIdent, AdressenIdent, BuchungsIdent, LfdNr, DelFlag, AutoBuchung, BuchungsDatum, BuchungsText, Soll, Haben, MahnBuchung,
-  NichtDrucken FROM tblJournal WHERE BuchungsIdent = p_BuchungsIdent AND IFNULL(DelFlag, 0) = 0 ORDER BY LfdNr, JournalIdent$$
+SELECT JournalIdent, AdressenIdent, BuchungsIdent, LfdNr, DelFlag, BuchungsDatum, BuchungsText, Soll, Haben
+ FROM tblJournal WHERE BuchungsIdent = p_BuchungsIdent AND IFNULL(DelFlag, 0) = 0 ORDER BY LfdNr, JournalIdent$$
 
 -- The invoice of an open item; frmOffenePostenSng writes its status back through SqlCommandBuilder
 CREATE OR REPLACE PROCEDURE usp_SelectJournalMulti_OPSng(p_BuchungsIdent INT)
@@ -259,6 +260,10 @@ BEGIN
 END$$
 
 DELIMITER ;
+
+-- Invoice states that open items and dunning read by name: frmOffenePostenSng offers them, and a dunning process of a paid
+-- ("Bezahlt") or closed ("Geschlossen") invoice may be deleted
+INSERT IGNORE INTO tblBuchungsStatus (BuchungsstatusIdent, BuchungsStatus, SRF) VALUES (2, 'Teils bezahlt', 2), (4, 'Bezahlt', 4);
 
 -- What a follow-up refers to (the callers pass 1 article note, 2 customer note, 3 supplier note, 4 global note) and its
 -- priorities (frmWiedervorlagenSng: the second entry, 2, is the default "normal")

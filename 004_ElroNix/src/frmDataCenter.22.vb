@@ -964,6 +964,7 @@ Partial Public Class frmDataCenter
                     '
 
                     MahnungenSng.MahnungIdent = bsDaten.Current("MahnungIdent")
+                    MahnungenSng.BuchungsIdent = bsDaten.Current("BuchungsIdent")
                     MahnungenSng.Aktion = "EDIT"
                     MahnungenSng.ShowDialog()
 
@@ -1161,6 +1162,10 @@ Partial Public Class frmDataCenter
                                                                   Date.Now, strMahntitel, dblMahnkosten, 0.0, True, False,
                                                               "Eingestellt über Mahnung")
 
+                                End If
+
+                                If bolDrucken Then
+                                    subDruckenMNG(bsDaten.Current("MahnungIdent"))
                                 End If
 
                         End Select

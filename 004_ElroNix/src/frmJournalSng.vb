@@ -162,6 +162,9 @@ Public Class frmJournalSng
 
             ' LfdNr is always assigned by code and cannot be edited.
             nbLfdNr.Enabled = False
+            ' Mono validates every child when the form closes, disabled ones too: "1,00" does not parse back into
+            ' the number, and the form would not close
+            nbLfdNr.CausesValidation = False
 
             Select Case Me.strAktion
                 Case "EDIT"
