@@ -411,6 +411,7 @@ Partial Public Class frmDataCenter
 
 
             dgvDaten.DataSource = bsDaten
+            subSpaltentypen(dgvDaten)
             dgvDaten.Focus()
 
             'Eigenschaften einzelner Spalten nach Databindung setzten

@@ -214,6 +214,7 @@ Partial Public Class frmDataCenter
             End With
             '
             dgvDaten.DataSource = bsDaten
+            subSpaltentypen(dgvDaten)
             dgvDaten.Focus()
             '
             If fctReadString("frmDataCenter_Artikel_DGV_SI", "A"c, Nothing).Length > 0 Then
@@ -437,6 +438,7 @@ boxNext:
             End With
             '
             dgvDaten.DataSource = bsDaten
+            subSpaltentypen(dgvDaten)
             dgvDaten.Focus()
             '
             Call subOverview_SetSpaltenEigenschaften("FENBETO")

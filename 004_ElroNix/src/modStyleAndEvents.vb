@@ -661,4 +661,16 @@ Module modStyleAndEvents
     End Sub
 
 
+    ''' <summary>
+    ''' Gives the bound columns of a grid the type of their data field, as the .NET Framework does when
+    ''' it binds; Mono leaves ValueType empty for columns it did not generate, and the filters read it.
+    ''' </summary>
+    Public Sub subSpaltentypen(ByVal dgv As DataGridView)
+        Dim props = CType(dgv.DataSource, System.ComponentModel.ITypedList).GetItemProperties(Nothing)
+        For Each col As DataGridViewColumn In dgv.Columns
+            Dim p = props.Find(col.DataPropertyName, True)
+            If col.ValueType Is Nothing AndAlso p IsNot Nothing Then col.ValueType = p.PropertyType
+        Next
+    End Sub
+
 End Module

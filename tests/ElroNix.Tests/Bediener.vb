@@ -49,7 +49,7 @@ Public Class Bediener
                 Continue For
             End If
             Dim i = Schritte.FindIndex(Function(s) s.Key Is f.GetType())
-            If i < 0 OrElse f.DialogResult <> DialogResult.None Then Continue For
+            If i < 0 OrElse f.DialogResult <> DialogResult.None OrElse Not f.Enabled Then Continue For
             Dim schritt = Schritte(i).Value
             Schritte.RemoveAt(i)
             ' Posted, not run here: Mono doesn't tick a timer again while its Tick runs, and a step may

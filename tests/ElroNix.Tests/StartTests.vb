@@ -98,4 +98,60 @@ Public Class StartTests
                           Sub(t) Assert.StartsWith("Der eingegebene Lizenz-Schlüssel ist ungültig", t))
         Assert.Equal(0, CInt(Wert("SELECT COUNT(*) FROM tblAnwenderLizenzen")))
     End Sub
+
+    Private Shared Function Zeilen(g As DataGridView) As Integer
+        Return g.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow)
+    End Function
+
+    ''' <summary>Raises a grid event as the mouse or keyboard does.</summary>
+    Private Shared Sub Ereignis(g As DataGridView, methode As String, e As EventArgs)
+        GetType(DataGridView).GetMethod(methode, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance,
+                                        Nothing, {e.GetType()}, Nothing).Invoke(g, {e})
+    End Sub
+
+    <Fact>
+    Public Sub Uebersicht_filtert_und_oeffnet_die_Einzelansicht()
+        NeueDatenbank()
+        For Each n In {"Meier", "Müller", "Schulz"}
+            Ausfuehren("INSERT INTO tblAdressen (AdressenNummer, Adresse, DelFlag) VALUES (@p0, @p1, 0)", "K-" & n, n)
+        Next
+        Dim aufrufe As New List(Of String)
+        Using b As New Bediener
+            b.Wenn(Of frmDataCenter)(
+                Sub(dc)
+                    Klick(dc, "Stammdaten", "Adressen")
+                    Dim g = Gitter(dc)
+                    Assert.Equal(3, Zeilen(g))
+                    g.CurrentCell = g("Adresse", 0)
+                    dc.tcFilter.SelectedTab = dc.tcFilter.TabPages.Cast(Of TabPage).First(Function(t) t.Text = "M")
+                    Assert.True(2 = Zeilen(g), g.CurrentCell.OwningColumn.Name & "|" & dc.tcFilter.SelectedTab.Text & "|" & String.Join(",", b.Meldungen))
+                    dc.tcFilter.SelectedIndex = 0
+                    Assert.Equal(3, Zeilen(g))
+
+                    dc.btnSuchen.PerformClick()
+                    Assert.Equal("Der Suchbegriff ist leer", b.Meldungen.Last())
+                    dc.txbSuchbegriff.Text = "Schulz"
+                    dc.btnSuchen.PerformClick()
+                    Assert.Equal(1, Zeilen(g))
+                    dc.btnReset.PerformClick()
+                    Assert.Equal(3, Zeilen(g))
+
+                    dc.mstDataCenter_miQuickfilter.PerformClick()
+                    Assert.False(dc.tcFilter.Visible)
+
+                    For Each a In {"NEW", "EDIT"}
+                        b.Wenn(Of frmAdressenSng)(Sub(f)
+                                                      aufrufe.Add(f.Aktion & f.AdressenIdent)
+                                                      f.btnCancel.PerformClick()
+                                                  End Sub)
+                    Next
+                    Ereignis(g, "OnKeyDown", New KeyEventArgs(Keys.Insert))
+                    g.CurrentCell = g("Adresse", 2)
+                    Ereignis(g, "OnCellDoubleClick", New DataGridViewCellEventArgs(1, 2))
+                    dc.Close()
+                End Sub)
+            Starten(b)
+        End Using
+        Assert.Equal({"NEW0", "EDIT" & CInt(Wert("SELECT AdressenIdent FROM tblAdressen WHERE Adresse = 'Schulz'"))}, aufrufe)
+    End Sub
 End Class
