@@ -150,6 +150,7 @@ Public Class FinanzenTests
                     dc.Close()
                 End Sub)
             Starten(b)
+            Assert.Equal({"Die Anwendung schließen?"}, ErsteZeilen(b))
         End Using
         ' The first letter: customer, level, texts, the invoice's journal and what is open
         Dim brief1 = Brief(1)
