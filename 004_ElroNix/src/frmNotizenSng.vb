@@ -270,6 +270,9 @@ Public Class frmNotizenSng
                             ' number "100", the text is "X  / 100", because Trim removes only the
                             ' outer blanks.
                             cbAdressennummer.DataBindings.Clear()
+                            ' Under Mono a cleared binding still takes the (empty) value when the control is
+                            ' validated, so this one is left out of validation.
+                            cbAdressennummer.CausesValidation = False
                             cbAdressennummer.DropDownStyle = ComboBoxStyle.Simple
                             cbAdressennummer.Text = String.Concat(NotizenSng_Adresse, " ", NotizenSng_Adresse2, " / ", NotizenSng_Adressennummer).Trim
                             cbAdressennummer.Enabled = True
@@ -281,6 +284,7 @@ Public Class frmNotizenSng
                             bsNotizenSng.Current("ArtikelIdent") = intAllgemeinIdent
 
                             cbArtikelnummer.DataBindings.Clear()
+                            cbArtikelnummer.CausesValidation = False
                             cbArtikelnummer.DropDownStyle = ComboBoxStyle.Simple
                             cbArtikelnummer.Text = String.Concat(NotizenSng_ArtikelBezeichnung1, " ", NotizenSng_ArtikelBezeichnung2, " / ", NotizenSng_Artikelnummer).Trim
                             cbArtikelnummer.Enabled = True
@@ -292,6 +296,7 @@ Public Class frmNotizenSng
                             bsNotizenSng.Current("LieferantenIdent") = intAllgemeinIdent
 
                             cbLieferantennummer.DataBindings.Clear()
+                            cbLieferantennummer.CausesValidation = False
                             cbLieferantennummer.DropDownStyle = ComboBoxStyle.Simple
                             ' A supplier is shown using the same Adresse, Adresse2 and
                             ' Adressennummer properties as an address.
