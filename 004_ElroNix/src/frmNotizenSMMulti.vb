@@ -28,6 +28,8 @@ Public Class frmNotizenSMMulti
             .SelectionMode = Windows.Forms.DataGridViewSelectionMode.FullRowSelect
             .AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.DisplayedCellsExceptHeaders
         End With
+        ' Mono: the columns take their field's type only so; the search filter reads it
+        Call modStyleAndEvents.subSpaltentypen(Me.dgvNotizen)
 
 
         ' Wrapping, together with row auto-sizing, shows long short notes on several lines.

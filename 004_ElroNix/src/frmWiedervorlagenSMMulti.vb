@@ -46,6 +46,8 @@ Public Class frmWiedervorlagenSMMulti
             .SelectionMode = DataGridViewSelectionMode.FullRowSelect
             .AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.DisplayedCellsExceptHeaders
         End With
+        ' Mono: the columns take their field's type only so; the search filter reads it
+        Call modStyleAndEvents.subSpaltentypen(Me.dgvWV)
 
         Call subLesenSettings()
         AddHandler dgvWV.CellPainting, AddressOf dgvWV_CellPainting
