@@ -48,6 +48,8 @@ Public Class NotizenTests
                         b.Wenn(Of frmNotizenGlobalSng)(Sub(g) g.btnOK.PerformClick())
                         uv.cmstNotizen_miLoeschen.PerformClick()
                         Assert.Equal({"Erste geändert", "Zweite"}, uv.dgvNotizen.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("KurzNotiz").Value))
+                        uv.txbSuchbegriff.Text = "geä"
+                        Assert.Equal(1, uv.dgvNotizen.Rows.Count)
                         uv.Close()
                     End Sub)
                 dc.mstDC_Zusatzinfo_miNotizenGlobal.PerformClick()
@@ -235,6 +237,7 @@ Public Class NotizenTests
                                                            Assert.Equal(Today.AddDays(1).ToString("dd.MM.yyyy"), w.dtxbStdAnzeigeDatum.Text)
                                                            w.txbKurzbeschreibung.Text = "Erste geändert"
                                                            w.cbPrioritaet.SelectedIndex = 2
+                                                           w.chbErledigt.Checked = True
                                                            w.btnOK.PerformClick()
                                                        End Sub)
                         uv.cmstWV_miBearbeiten.PerformClick()
@@ -244,6 +247,8 @@ Public Class NotizenTests
                         b.Wenn(Of frmWiedervorlagenSng)(Sub(w) w.btnOK.PerformClick())
                         uv.cmstWV_miLoeschen.PerformClick()
                         Assert.Equal(2, uv.dgvWV.Rows.Count)
+                        uv.txbSuchbegriff.Text = "geä"
+                        Assert.Equal(1, uv.dgvWV.Rows.Count)
                         uv.Close()
                     End Sub)
                 dc.mstDC_Zusatzinfo_miWiedervorlagen.PerformClick()
@@ -253,6 +258,7 @@ Public Class NotizenTests
         Assert.Contains(m, Function(t) t.StartsWith("Die Kurzbeschreibung darf nicht leer sein!"))
         Assert.Equal($"Erste geändert|0|0|0|{morgen}|3|1|Nicht angefangen|sa; Zweite|1|0|0|{morgen}|1|1|Nicht angefangen|sa; " &
                      $"Zweite|0|0|0|{morgen}|1|1|Nicht angefangen|sa", Wiedervorlagen())
+        Assert.Equal("1,0,0", Wert("SELECT GROUP_CONCAT(Erledigt ORDER BY WiedervorlageIdent) FROM tblWiedervorlagen"))
     End Sub
 
     ''' <summary>A customer K100 with a note and its follow-up, and a global note.</summary>
