@@ -120,6 +120,12 @@ Public Class NotizenTests
         Assert.Equal("Kundennotiz geändert|0|1|0|0; Global|0|0|0|0; Artikel beim Lieferanten|0|0|1|1", Notizen())
     End Sub
 
+    ''' <summary>Clicks item i of c's context menu (ToolStrip.OnItemClicked, as a mouse click does).</summary>
+    Private Shared Sub Waehle(c As Control, i As Integer)
+        Menue(c)
+        GetType(ToolStrip).GetMethod("OnItemClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c.ContextMenuStrip, {New ToolStripItemClickedEventArgs(c.ContextMenuStrip.Items(i))})
+    End Sub
+
     ''' <summary>Answers the next file dialog (Mono's own form) with pfad.</summary>
     Private Shared Sub Datei(pfad As String)
         Dim t As New Timer With {.Interval = 100}
@@ -193,9 +199,10 @@ Public Class NotizenTests
                                                         b.Antworte(DialogResult.No)
                                                         ed.btnAbbrechen.PerformClick()
                                                     End Sub)
-                                Dim cms = g.rtbNotiz.ContextMenuStrip
-                                Menue(g.rtbNotiz)
-                                GetType(ToolStrip).GetMethod("OnItemClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(cms, {New ToolStripItemClickedEventArgs(cms.Items(17))})
+                                g.rtbNotiz.Select(0, 6)
+                                Waehle(g.rtbNotiz, 3)
+                                Assert.Equal("Servus", Clipboard.GetText())
+                                Waehle(g.rtbNotiz, 17)
                                 Assert.Equal("Servus Welt, Servus Mond", g.rtbNotiz.Text.TrimEnd())
                                 g.btnOK.PerformClick()
                             End Sub)
