@@ -125,7 +125,7 @@ SELECT BerufsbezeichnungsIdent, Berufsbezeichnung, SRF FROM tblBerufsbezeichnung
 CREATE PROCEDURE usp_SelectLaenderOption()
 SELECT LandIdent, Land, LandKurzbezeichnung, SRF FROM tblLaender WHERE IFNULL(DelFlag, 0) = 0 AND IFNULL(Sperre, 0) = 0 ORDER BY SRF, Land$$
 
--- Places: Orte and Postleitzahlen hold the street places, PFPostleitzahlen the post-box places (Postfach = 1)
+-- Places: Orte and Postleitzahlen hold the street places, PFPostleitzahlen the post-box places (Postfach = 1), both after the "none" place 0
 CREATE PROCEDURE usp_SelectOrteOption()
 SELECT o.OrtIdent, o.Postleitzahl, o.Ort, CONCAT(o.Ort, ' (', o.Postleitzahl, ')') AS LongOrt, o.SRF_Ort AS SRF_1,
   o.LandIdent, l.Land, l.LandKurzbezeichnung
@@ -138,7 +138,7 @@ SELECT OrtIdent, Postleitzahl, Ort, CONCAT(Postleitzahl, ' ', Ort) AS LongPlz, S
 
 CREATE PROCEDURE usp_SelectOrte_PFPlzOption()
 SELECT OrtIdent, Postleitzahl, Ort, CONCAT(Postleitzahl, ' ', Ort) AS LongPlz, SRF_Postleitzahl AS SRF FROM tblOrte
- WHERE IFNULL(DelFlag, 0) = 0 AND IFNULL(Sperre, 0) = 0 AND Postfach = 1 ORDER BY SRF_Postleitzahl, Postleitzahl$$
+ WHERE IFNULL(DelFlag, 0) = 0 AND IFNULL(Sperre, 0) = 0 AND (Postfach = 1 OR OrtIdent = 0) ORDER BY SRF_Postleitzahl, Postleitzahl$$
 
 CREATE PROCEDURE usp_SelectBankenOption()
 SELECT Bankleitzahl, Bankkurzname FROM tblBanken ORDER BY Bankleitzahl$$

@@ -496,8 +496,8 @@ Partial Public Class frmAdressenSng
                     End If
                 Else
                     ' A salutation of 0 clears both combos, including values chosen by hand.
-                    cbBriefanrede.SelectedValue = 0
-                    cbBriefgruss.SelectedValue = 0
+                    cbBriefanrede.SelectedValue = CByte(0)
+                    cbBriefgruss.SelectedValue = CByte(0)
                 End If
             End If
         Catch ex As Exception

@@ -274,7 +274,7 @@ Partial Public Class frmAdressenSng
                 .DefaultCellStyle.NullValue = fctReadString("DefPreiseOhneMengeText", "S"c, Nothing)
             End With
 
-            With .Columns("KP_ME")
+            With .Columns("KP_Me")
                 .DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
                 .HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleLeft
             End With

@@ -22,16 +22,17 @@ Partial Public Class frmAdressenSng
                     Exit Sub
                 Case "NEW"
                     bsAdressen.Current("DelFlag") = False
-                    cbAdressStatus.SelectedValue = fctReadInt32("DefAdresseAdressstatusIdent", "A")
+                    ' Mono findet einen Listenwert nur mit dem Typ der Liste (Byte für tinyint, Short für smallint)
+                    cbAdressStatus.SelectedValue = CByte(fctReadInt32("DefAdresseAdressstatusIdent", "A"))
                     ' Each default is written both to the combo and straight into the current row.
                     ' The row therefore holds the value even if the combo's selection is not
                     ' pushed into the binding.
                     bsAdressen.Current("AdressstatusIdent") = fctReadInt32("DefAdresseAdressstatusIdent", "A")
-                    cbAdressGruppe.SelectedValue = fctReadInt32("DefAdresseAdressgruppenIdent", "A")
+                    cbAdressGruppe.SelectedValue = CByte(fctReadInt32("DefAdresseAdressgruppenIdent", "A"))
                     bsAdressen.Current("AdressgruppenIdent") = fctReadInt32("DefAdresseAdressgruppenIdent", "A")
-                    cbAnrede.SelectedValue = fctReadInt32("DefAdresseAnredeIdent", "A")
+                    cbAnrede.SelectedValue = CByte(fctReadInt32("DefAdresseAnredeIdent", "A"))
                     bsAdressen.Current("AnredeIdent") = fctReadInt32("DefAdresseAnredeIdent", "A")
-                    cbTitel.SelectedValue = fctReadInt32("DefAdresseTitelIdent", "A")
+                    cbTitel.SelectedValue = CByte(fctReadInt32("DefAdresseTitelIdent", "A"))
                     bsAdressen.Current("TitelIdent") = fctReadInt32("DefAdresseTitelIdent", "A")
 
                     cbPostleitzahl.SelectedValue = fctReadInt32("DefAdresseOrtIdent", "A")
@@ -40,14 +41,14 @@ Partial Public Class frmAdressenSng
                     _05cbLand.SelectedValue = fctReadInt32("DefAdresseOrtIdent", "A")
                     cbPFPostleitzahl.SelectedValue = fctReadInt32("DefAdressePFOrtIdent", "A")
 
-                    cbBriefanrede.SelectedValue = fctReadInt32("DefAdresseBriefanredeIdent", "A")
+                    cbBriefanrede.SelectedValue = CByte(fctReadInt32("DefAdresseBriefanredeIdent", "A"))
                     bsAdressen.Current("BriefanredeIdent") = fctReadInt32("DefAdresseBriefanredeIdent", "A")
-                    cbBriefgruss.SelectedValue = fctReadInt32("DefAdresseBriefgrussIdent", "A")
+                    cbBriefgruss.SelectedValue = CByte(fctReadInt32("DefAdresseBriefgrussIdent", "A"))
                     bsAdressen.Current("BriefgrussIdent") = fctReadInt32("DefAdresseBriefgrussIdent", "A")
 
                     cbSkonto.SelectedValue = fctReadByte("DefAdresseSkontoIdent", "A")
                     bsAdressen.Current("SkontoIdent") = fctReadByte("DefAdresseSkontoIdent", "A")
-                    cbSkontoBasis.SelectedValue = fctReadInt32("DefAdresseSkontobasisIdent", "A")
+                    cbSkontoBasis.SelectedValue = CByte(fctReadInt32("DefAdresseSkontobasisIdent", "A"))
                     bsAdressen.Current("SkontobasisIdent") = fctReadInt32("DefAdresseSkontobasisIdent", "A")
                     cbBuchungsBasis.SelectedValue = fctReadByte("DefAdresseBuchungsbasisIdent", "A")
                     bsAdressen.Current("BuchungsbasisIdent") = fctReadByte("DefAdresseBuchungsbasisIdent", "A")

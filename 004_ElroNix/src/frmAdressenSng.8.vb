@@ -242,9 +242,10 @@ Partial Public Class frmAdressenSng
 
                 ' The filter must be removed before SelectedValue is set to 255. The "< 255"
                 ' filter from the Privat branch hides that entry, and a combo box cannot select a
-                ' value missing from its list.
+                ' value missing from its list. Mono finds it only as the list's type (tinyint: Byte,
+                ' smallint: Short).
                 dvTitel.RowFilter = Nothing
-                cbTitel.SelectedValue = 255
+                cbTitel.SelectedValue = CByte(255)
                 cbTitel.Enabled = False
                 cbAnrede.SelectedIndex = 1
                 btnTitel.Enabled = False
@@ -252,7 +253,7 @@ Partial Public Class frmAdressenSng
                 ' The same order applies here: the filter is cleared first so that value 255 is in
                 ' the list for cbBB.
                 dvBB.RowFilter = Nothing
-                cbBB.SelectedValue = 255
+                cbBB.SelectedValue = CShort(255)
                 cbBB.Enabled = False
                 btnBB.Enabled = False
 
@@ -332,10 +333,8 @@ Partial Public Class frmAdressenSng
 
             strAdressstatus = ""
             dvuAdressstatus = New DataView(dsCrossRefAdressen.Tables("Adressstatus"))
-            ' The filter uses the combo box's SelectedIndex, not its SelectedValue. This holds
-            ' only while each status sits at the list position equal to its AdressstatusIdent.
             ' With no matching row, Status stays ""; with several, the last one wins.
-            dvuAdressstatus.RowFilter = "AdressstatusIdent = " & cbAdressStatus.SelectedIndex
+            dvuAdressstatus.RowFilter = "AdressstatusIdent = " & CInt(cbAdressStatus.SelectedValue)
             For Each drwuAdressstatus In dvuAdressstatus
                 strAdressstatus = drwuAdressstatus("Adressstatus")
             Next

@@ -101,7 +101,7 @@ Partial Public Class frmAdressenSng
             If strClose = "CANCEL" Then
                 ' EndEdit must run before the change check. Otherwise a value still being edited
                 ' in a bound control is not yet in the dataset and would be missed.
-                bsAdressen.EndEdit()
+                subEndEdit(bsAdressen)
                 If fctHatGeaendert(dsAdressenSng, "Adressen", strAktion, "") Then
                     ' On Cancel, Yes discards the changes. Any other answer validates and saves,
                     ' as OK does.
@@ -121,7 +121,7 @@ Partial Public Class frmAdressenSng
                     End If
                 End If
             Else
-                bsAdressen.EndEdit()
+                subEndEdit(bsAdressen)
                 If fctHatGeaendert(dsAdressenSng, "Adressen", strAktion, "") Then
                     ' On OK, Yes validates and saves. Any other answer discards the changes.
                     If fctOKMonitoring(strAktion, True, False) = vbYes Then

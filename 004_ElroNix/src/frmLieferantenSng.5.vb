@@ -282,9 +282,8 @@ Partial Public Class frmLieferantenSng
 
             ' Ermittlung Adressstatus Text
             Dim dvAdressstatus As New DataView(dsCrossRefAdressen.Tables("Adressstatus"))
-            ' The combo position is compared against AdressstatusIdent, so the combo order must
-            ' match the idents. With no match the status stays empty.
-            dvAdressstatus.RowFilter = "AdressstatusIdent = " & cbAdressStatus.SelectedIndex
+            ' With no match the status stays empty.
+            dvAdressstatus.RowFilter = "AdressstatusIdent = " & CInt(cbAdressStatus.SelectedValue)
             For Each rowView As DataRowView In dvAdressstatus
                 strStatus = rowView("Adressstatus")
             Next

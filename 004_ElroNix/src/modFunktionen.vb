@@ -1989,6 +1989,19 @@ Module modFunktionen
 
     End Function
 
+    ''' <summary>
+    ''' BindingSource.EndEdit wie unter .NET, das dabei die in den Steuerelementen geänderten Werte in den Datensatz holt;
+    ''' Mono's CurrencyManager tut das nicht.
+    ''' </summary>
+    Public Sub subEndEdit(ByVal bs As BindingSource)
+        For Each b As Binding In bs.CurrencyManager.Bindings
+            Dim wert As Object = CallByName(b.Control, b.PropertyName, CallType.Get)
+            If bs.Current IsNot Nothing AndAlso wert IsNot Nothing _
+                AndAlso Not String.Equals(Convert.ToString(wert), Convert.ToString(bs.Current(b.BindingMemberInfo.BindingField))) Then b.WriteValue()
+        Next
+        bs.EndEdit()
+    End Sub
+
     Public Function fctArtikelVarianteAktiv(ByVal ds As DataSet, ByVal AVIdent As Integer) As Boolean
         'Prüft, ob die Artikelvariante vorhanden und nicht gesperrt ist
 
