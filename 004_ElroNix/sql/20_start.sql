@@ -212,13 +212,16 @@ CREATE PROCEDURE usp_SelectSkontoAbrundenOption()
 SELECT AbrundenIdent, AbrundenText FROM tblSkontoAbrunden ORDER BY AbrundenIdent$$
 
 -- Choice lists of modDB.subCrossRefZusatz -----------------------------------------------------------------------------
+-- Articles and customers after the "none" choice (ident 0) that the customer price forms start with
 CREATE PROCEDURE usp_SelectNotizenOptionArtikel()
-SELECT ArtikelIdent, NULLIF(CONCAT_WS(' / ', CONCAT_WS(' ', Artikelbezeichnung1, Artikelbezeichnung2), Artikelnummer), '') AS Artikel
-  FROM tblArtikel WHERE IFNULL(DelFlag, 0) = 0 ORDER BY Artikelbezeichnung1, Artikelbezeichnung2$$
+SELECT ArtikelIdent, Artikel FROM (SELECT 0 AS ArtikelIdent, '---' AS Artikel, '' AS s1, '' AS s2 UNION ALL
+  SELECT ArtikelIdent, NULLIF(CONCAT_WS(' / ', CONCAT_WS(' ', Artikelbezeichnung1, Artikelbezeichnung2), Artikelnummer), ''),
+   Artikelbezeichnung1, Artikelbezeichnung2 FROM tblArtikel WHERE IFNULL(DelFlag, 0) = 0) x ORDER BY ArtikelIdent > 0, s1, s2$$
 
 CREATE PROCEDURE usp_SelectNotizenOptionAdressen()
-SELECT AdressenIdent, NULLIF(CONCAT_WS(' / ', CONCAT_WS(' ', Adresse, Adresse2), AdressenNummer), '') AS Adresse
-  FROM tblAdressen WHERE IFNULL(DelFlag, 0) = 0 ORDER BY Adresse, Adresse2$$
+SELECT AdressenIdent, Adresse FROM (SELECT 0 AS AdressenIdent, '---' AS Adresse, '' AS s1, '' AS s2 UNION ALL
+  SELECT AdressenIdent, NULLIF(CONCAT_WS(' / ', CONCAT_WS(' ', Adresse, Adresse2), AdressenNummer), ''), Adresse, Adresse2
+   FROM tblAdressen WHERE IFNULL(DelFlag, 0) = 0) x ORDER BY AdressenIdent > 0, s1, s2$$
 
 CREATE PROCEDURE usp_SelectNotizenOptionLieferanten()
 SELECT LieferantenIdent, NULLIF(CONCAT_WS(' / ', CONCAT_WS(' ', Adresse, Adresse2), LieferantenNummer), '') AS Lieferant

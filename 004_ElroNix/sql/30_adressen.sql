@@ -243,5 +243,7 @@ INSERT IGNORE INTO tblBerufsbezeichnungen (BerufsbezeichnungsIdent, Berufsbezeic
 INSERT IGNORE INTO tblBriefanreden (BriefanredeIdent, BriefanredeKurzbezeichnung, Briefanrede, SRF) VALUES (0, '', '---', 0);
 INSERT IGNORE INTO tblBriefgruesse (BriefgrussIdent, BriefgrussKurzbezeichnung, Briefgruss, SRF) VALUES (0, '', '---', 0);
 INSERT IGNORE INTO tblAdressGruppen (AdressgruppenIdent, AdressgruppenKurzbezeichnung, AdressgruppenBezeichnung, SRF) VALUES (0, '', '---', 0);
+INSERT IGNORE INTO tblAdressArten (AdressartIdent, AdressartKurzbezeichnung, Adressart, AdressenSperre, LieferantenSperre, SRF)
+VALUES (0, '', '---', 0, 0, 0);
 INSERT IGNORE INTO tblOrte (OrtIdent, LandIdent, Postleitzahl, Ort, SRF_Postleitzahl, SRF_Ort, Postfach) VALUES (0, 0, '', '', 0, 0, 0);
 SET SESSION sql_mode = @sqla_mode;

@@ -261,10 +261,11 @@ SELECT v.ArtikelvariantenIdent, v.ArtikelIdent, v.LieferantenIdent, l.AdressenKu
  WHERE v.ArtikelIdent = p_ArtikelIdent AND IFNULL(v.DelFlag, 0) = 0 AND IFNULL(v.DelFlagArtikelIdent, 0) = IFNULL(p_DelFlag, 0)
  ORDER BY l.AdressenKurzkennung, v.QualID1$$
 
--- The variants as a choice list of the customer price (frmKundenpreiseAdresseSng)
+-- The variants as a choice list of the customer price (frmKundenpreiseAdresseSng), after "no variant" (0), its first choice
 CREATE OR REPLACE PROCEDURE usp_SelectArtikelVariantenMulti_Adresse(p_ArtikelIdent INT)
-SELECT ArtikelvariantenIdent, ArtikelIdent, LieferantenIdent, QualID1, Sperre FROM tblArtikelVarianten
- WHERE ArtikelIdent = p_ArtikelIdent AND IFNULL(DelFlag, 0) = 0 AND IFNULL(DelFlagArtikelIdent, 0) = 0 ORDER BY QualID1$$
+SELECT * FROM (SELECT 0 AS ArtikelvariantenIdent, p_ArtikelIdent AS ArtikelIdent, 0 AS LieferantenIdent, NULL AS QualID1, 0 AS Sperre
+ UNION ALL SELECT ArtikelvariantenIdent, ArtikelIdent, LieferantenIdent, QualID1, Sperre FROM tblArtikelVarianten
+ WHERE ArtikelIdent = p_ArtikelIdent AND IFNULL(DelFlag, 0) = 0 AND IFNULL(DelFlagArtikelIdent, 0) = 0) x ORDER BY ArtikelvariantenIdent > 0, QualID1$$
 
 -- Stock positions of an article with their exceptions (count and value)
 CREATE OR REPLACE PROCEDURE usp_SelectLagerMulti(p_ArtikelIdent INT)

@@ -413,10 +413,10 @@ Public Class frmAdressenDuplizieren
                         newDataRowViewNewRecord.Item("AnsprechpartnerIdent") = cmdAnsprechpartner.Parameters("@identity").Value
                         newDataRowViewNewRecord.Item("AdressenIdent") = NewAdressenIdent
                         ' In the cache the contact belongs to the address group: LieferantenIdent
-                        ' 0 and Gruppe "Adressen".
+                        ' 0 and Gruppe "Kunde".
                         newDataRowViewNewRecord.Item("LieferantenIdent") = 0
                         newDataRowViewNewRecord.Item("Nummer") = fctSearchAdressenIdent(NewAdressenIdent)
-                        newDataRowViewNewRecord.Item("Gruppe") = "Adressen"
+                        newDataRowViewNewRecord.Item("Gruppe") = "Kunde"
 
                         newDataRowViewNewRecord.Item("Nachname") = drAnsprechpartner("Nachname")
                         newDataRowViewNewRecord.Item("Vorname") = drAnsprechpartner("Vorname")
@@ -536,7 +536,7 @@ Public Class frmAdressenDuplizieren
                         newDataRowViewNewRecord.Item("AdressenIdent") = NewAdressenIdent
                         newDataRowViewNewRecord.Item("LieferantenIdent") = 0
                         newDataRowViewNewRecord.Item("Nummer") = fctSearchAdressenIdent(NewAdressenIdent)
-                        newDataRowViewNewRecord.Item("Gruppe") = "Adressen"
+                        newDataRowViewNewRecord.Item("Gruppe") = "Kunde"
 
                         newDataRowViewNewRecord.Item("LfdNummer") = drAlternativAdressen("LfdNummer")
                         newDataRowViewNewRecord.Item("Adresse") = drAlternativAdressen("Adresse")

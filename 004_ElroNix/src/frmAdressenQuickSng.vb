@@ -1091,7 +1091,8 @@ __NeueBeziehung: '============================== Typ ===========================
     ''' Rebuilds the salutation and closing texts whenever the name, title, occupation or place text
     ''' changes. Only the closing gets the place.
     ''' </summary>
-    Private Sub BriefanredeAnpassung(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txbName.TextChanged, txbName2.TextChanged, cbTitel.TextChanged, cbBB.TextChanged, cbOrt.TextChanged
+    ' Drop-down lists: Mono raises no TextChanged when the choice changes, so SelectedIndexChanged
+    Private Sub BriefanredeAnpassung(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txbName.TextChanged, txbName2.TextChanged, cbTitel.SelectedIndexChanged, cbBB.SelectedIndexChanged, cbOrt.SelectedIndexChanged
         subBriefanredenChange(True, "Adresse", txbName.Text.ToString, txbName2.Text.ToString, If((cbTitel.SelectedValue = 0) Or (cbTitel.SelectedValue = 255), "", cbTitel.Text.ToString), _
                               If((cbBB.SelectedValue = 0) Or (cbBB.SelectedValue = 255), "", cbBB.Text.ToString), "")
         subBriefgruesseChange(True, "Adresse", txbName.Text.ToString, txbName2.Text.ToString, If((cbTitel.SelectedValue = 0) Or (cbTitel.SelectedValue = 255), "", cbTitel.Text.ToString), _
@@ -1189,7 +1190,8 @@ __NeueBeziehung: '============================== Typ ===========================
         End If
     End Sub
 
-    Private Sub cbAnrede_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbAnrede.TextChanged
+    ' Drop-down lists: Mono raises no TextChanged when the choice changes, so SelectedIndexChanged
+    Private Sub cbAnrede_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbAnrede.SelectedIndexChanged
         Try
             If bolStart = True Then
                 ' Salutation 0 clears both letter texts. Any other salutation fills only the

@@ -468,7 +468,8 @@ Partial Public Class frmAdressenSng
 
     ''' <summary>Anredecode von DB übernehmen</summary>
     ''' <remarks>PD_Allgemein.Anredecode; 05.08.2008 </remarks>
-    Private Sub cbAnrede_TextChanged(sender As Object, e As System.EventArgs) Handles cbAnrede.TextChanged
+    ' Drop-down lists: Mono raises no TextChanged when the choice changes, so SelectedIndexChanged
+    Private Sub cbAnrede_TextChanged(sender As Object, e As System.EventArgs) Handles cbAnrede.SelectedIndexChanged
         Try
 
             ' Until bolStart is True the handler does nothing, so changes made while the form is

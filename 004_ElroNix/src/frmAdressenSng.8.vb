@@ -128,6 +128,8 @@ Partial Public Class frmAdressenSng
         End Try
     End Sub      ' subLesenSettings
 
+    ' Drop-down lists: Mono raises no TextChanged when the choice changes, so SelectedIndexChanged
+    ' Drop-down lists: Mono raises no TextChanged when the choice changes, so SelectedIndexChanged
     Public Sub subGrossschrift()
         ' The parts are Name, then " Titel,", then " Name2", ", Strasse", ", PLZ" and " Ort", and
         ' empty parts are left out. An example is "Nord GmbH" with Strasse "Hafenweg 3", PLZ
@@ -147,10 +149,12 @@ Partial Public Class frmAdressenSng
                                     " " & cbOrt.Text, "")
     End Sub
 
-    Private Sub Grossschrift_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbBB.TextChanged, _
-                                                                                                                cbOrt.TextChanged, _
-                                                                                                                cbPostleitzahl.TextChanged, _
-                                                                                                                cbTitel.TextChanged, _
+    ' Drop-down lists: Mono raises no TextChanged when the choice changes, so SelectedIndexChanged
+    ' Drop-down lists: Mono raises no TextChanged when the choice changes, so SelectedIndexChanged
+    Private Sub Grossschrift_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbBB.SelectedIndexChanged, _
+                                                                                                                cbOrt.SelectedIndexChanged, _
+                                                                                                                cbPostleitzahl.SelectedIndexChanged, _
+                                                                                                                cbTitel.SelectedIndexChanged, _
                                                                                                                 txbName.TextChanged, _
                                                                                                                 txbName2.TextChanged
         ' The summary is rebuilt only once both combo boxes are bound to their lookup lists with

@@ -590,8 +590,8 @@ Partial Public Class frmAdressenSng
 
         ' Same layout as for alternative addresses. For NEW the last field is empty.
         frmAnsprechpartner.Tag = strAktion & ";" & intAllgemeinIdent & ";" & intAnsprechpartnerIdent
-        ' The contact person group is passed on unchanged from this form.
-        frmAnsprechpartner.APPGruppe = APPGruppe
+        ' Contacts of this form always belong to the customer, also when no caller set APPGruppe.
+        frmAnsprechpartner.APPGruppe = "Adressen"
         frmAnsprechpartner.DirektAnzeige = False
         frmAnsprechpartner.ShowDialog(Me)
     End Sub

@@ -99,7 +99,8 @@ Partial Public Class frmAlternativAdressenQuickSng
         End Try
     End Sub
 
-    Private Sub BriefanredeAnpassung(sender As Object, e As System.EventArgs) Handles txbName.TextChanged, txbName2.TextChanged, cbTitel.TextChanged, cbBB.TextChanged, cbOrt.TextChanged
+    ' Drop-down lists: Mono raises no TextChanged when the choice changes, so SelectedIndexChanged
+    Private Sub BriefanredeAnpassung(sender As Object, e As System.EventArgs) Handles txbName.TextChanged, txbName2.TextChanged, cbTitel.SelectedIndexChanged, cbBB.SelectedIndexChanged, cbOrt.SelectedIndexChanged
 
         Try
             ' A title or job title of 0 or 255 adds nothing to the salutation. 255 is the value
@@ -291,7 +292,8 @@ Partial Public Class frmAlternativAdressenQuickSng
 
     End Sub
 
-    Private Sub cbAnrede_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cbAnrede.TextChanged
+    ' Drop-down lists: Mono raises no TextChanged when the choice changes, so SelectedIndexChanged
+    Private Sub cbAnrede_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cbAnrede.SelectedIndexChanged
         Try
             If Start = 1 Then
                 ' Salutation 0 clears the letter salutation and the greeting. Any other value

@@ -151,27 +151,28 @@ Partial Public Class frmAlternativAdressenSng
                     bsAlternativAdressenSng.Current("PFPrivileg") = 0
                     'Defaultwert für den AdressType zuweisen
                     bsAlternativAdressenSng.Current("AdressTyp") = 1
+                    ' Mono findet einen Listenwert nur mit dem Typ der Liste (tinyint: Byte, smallint: Short)
                     'Defaultwert für die AdressArt zuweisen
                     bsAlternativAdressenSng.Current("AdressartIdent") = 0
-                    Me.cbAdressArt.SelectedValue = 0
+                    Me.cbAdressArt.SelectedValue = CByte(0)
                     'Standardwerte zuweisen für die BB,Anrede und Titel
                     bsAlternativAdressenSng.Current("BerufsbezeichnungsIdent") = 0
-                    Me.cbBB.SelectedValue = 0
+                    Me.cbBB.SelectedValue = CShort(0)
                     bsAlternativAdressenSng.Current("TitelIdent") = 0
-                    Me.cbTitel.SelectedValue = 0
+                    Me.cbTitel.SelectedValue = CByte(0)
                     bsAlternativAdressenSng.Current("AnredeIdent") = fctReadInt32("DefAdresseAnredeIdent", "A", Nothing)
-                    Me.cbAnrede.SelectedValue = fctReadInt32("DefAdresseAnredeIdent", "A", Nothing)
+                    Me.cbAnrede.SelectedValue = CByte(fctReadInt32("DefAdresseAnredeIdent", "A", Nothing))
                     bsAlternativAdressenSng.Current("TitelIdent") = fctReadInt32("DefAdresseTitelIdent", "A", Nothing)
-                    Me.cbTitel.SelectedValue = fctReadInt32("DefAdresseTitelIdent", "A", Nothing)
+                    Me.cbTitel.SelectedValue = CByte(fctReadInt32("DefAdresseTitelIdent", "A", Nothing))
                     Me.cbPostleitzahl.SelectedValue = fctReadInt32("DefAdresseOrtIdent", "A", Nothing)
                     bsAlternativAdressenSng.Current("OrtIdent") = fctReadInt32("DefAdresseOrtIdent", "A", Nothing)
                     Me.cbOrt.SelectedValue = fctReadInt32("DefAdresseOrtIdent", "A", Nothing)
                     Me._05cbLand.SelectedValue = fctReadInt32("DefAdresseOrtIdent", "A", Nothing)
                     Me.cbPFPostleitzahl.SelectedValue = fctReadInt32("DefAdressePFOrtIdent", "A", Nothing)
                     bsAlternativAdressenSng.Current("BriefanredeIdent") = fctReadInt32("DefAdresseBriefanredeIdent", "A", Nothing)
-                    Me.cbBriefanrede.SelectedValue = fctReadInt32("DefAdresseBriefanredeIdent", "A", Nothing)
+                    Me.cbBriefanrede.SelectedValue = CByte(fctReadInt32("DefAdresseBriefanredeIdent", "A", Nothing))
                     bsAlternativAdressenSng.Current("BriefgrussIdent") = fctReadInt32("DefAdresseBriefgrussIdent", "A", Nothing)
-                    Me.cbBriefgruss.SelectedValue = fctReadInt32("DefAdresseBriefgrussIdent", "A", Nothing)
+                    Me.cbBriefgruss.SelectedValue = CByte(fctReadInt32("DefAdresseBriefgrussIdent", "A", Nothing))
                 Case "DEL"
                     If AAGruppe = "Adressen" Then
                         ' Delete only sets the flag for the active group, so the row itself stays.

@@ -292,6 +292,7 @@ Partial Public Class frmAlternativAdressenSng
 
     End Sub
 
+    ' Drop-down lists: Mono raises no TextChanged when the choice changes, so SelectedIndexChanged
     Private Sub cbPFPostleitzahl_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles cbPFPostleitzahl.LostFocus
 
         cbPFPostleitzahl.DisplayMember = "Postleitzahl"
@@ -304,12 +305,15 @@ Partial Public Class frmAlternativAdressenSng
     ''' </summary>
     ''' <param name="sender">Wert wird aktuell nicht gesendet</param>
     ''' <param name="e">Wert wird aktuell nicht gesendet</param>
-    Private Sub BriefanredeAnpassung(ByVal sender As Object, ByVal e As EventArgs) Handles cbTitel.TextChanged,
+    ' Drop-down lists: Mono raises no TextChanged when the choice changes, so SelectedIndexChanged
+    ' Drop-down lists: Mono raises no TextChanged when the choice changes, so SelectedIndexChanged
+    ' Drop-down lists: Mono raises no TextChanged when the choice changes, so SelectedIndexChanged
+    Private Sub BriefanredeAnpassung(ByVal sender As Object, ByVal e As EventArgs) Handles cbTitel.SelectedIndexChanged,
                                                                                            txbName2.TextChanged,
                                                                                            txbName.TextChanged,
-                                                                                           cbPostleitzahl.TextChanged,
-                                                                                           cbOrt.TextChanged,
-                                                                                           cbBB.TextChanged
+                                                                                           cbPostleitzahl.SelectedIndexChanged,
+                                                                                           cbOrt.SelectedIndexChanged,
+                                                                                           cbBB.SelectedIndexChanged
 
 
         ' Titel and Berufsbezeichnung values 0 and 255 add no text; 255 is the value set in
@@ -404,7 +408,7 @@ Partial Public Class frmAlternativAdressenSng
                     ' The filter must be removed before selecting 255, because while "TitelIdent <
                     ' 255" is active the entry 255 is not in the list and cannot be selected.
                     dvTitel.RowFilter = Nothing
-                    cbTitel.SelectedValue = 255
+                    cbTitel.SelectedValue = CByte(255)
                     cbTitel.Enabled = False
                     ' Companies always get the salutation at index 1; the private salutation was
                     ' saved above before this overwrite.
@@ -413,7 +417,7 @@ Partial Public Class frmAlternativAdressenSng
                     ' As with the titles, the filter is removed first so the value 255 exists in
                     ' the list when it is set.
                     dvBB.RowFilter = Nothing
-                    cbBB.SelectedValue = 255
+                    cbBB.SelectedValue = CShort(255)
                     cbBB.Enabled = False
                     btnBB.Enabled = False
 
@@ -804,7 +808,8 @@ Partial Public Class frmAlternativAdressenSng
 
     End Sub
 
-    Private Sub cbAnrede_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cbAnrede.TextChanged
+    ' Drop-down lists: Mono raises no TextChanged when the choice changes, so SelectedIndexChanged
+    Private Sub cbAnrede_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cbAnrede.SelectedIndexChanged
 
         ' #### Briefanrede und -gruss überschreiben, wenn noch nicht verwendet
 
@@ -843,8 +848,8 @@ Partial Public Class frmAlternativAdressenSng
 
                 Else
 
-                    Me.cbBriefanrede.SelectedValue = 0
-                    Me.cbBriefgruss.SelectedValue = 0
+                    Me.cbBriefanrede.SelectedValue = CByte(0)
+                    Me.cbBriefgruss.SelectedValue = CByte(0)
 
                 End If
 

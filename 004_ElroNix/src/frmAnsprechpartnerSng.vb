@@ -148,15 +148,16 @@ Public Class frmAnsprechpartnerSng
 
                     ' Ident 0 is the starting value for the salutation, title, job title and
                     ' letter fields. For the salutation, cbAnrede_TextChanged resets the letter
-                    ' salutation and closing to 0.
-                    cbAnrede.SelectedValue = 0
-                    cbTitel.SelectedValue = 0
-                    cbBB.SelectedValue = 0
+                    ' salutation and closing to 0. Mono finds a list value only as the list's type
+                    ' (tinyint: Byte, smallint: Short).
+                    cbAnrede.SelectedValue = CByte(0)
+                    cbTitel.SelectedValue = CByte(0)
+                    cbBB.SelectedValue = CShort(0)
 
                     bsAnsprechpartnerSng.Current("BriefanredeIdent") = 0
-                    cbBriefanrede.SelectedValue = 0
+                    cbBriefanrede.SelectedValue = CByte(0)
                     bsAnsprechpartnerSng.Current("BriefgrussIdent") = 0
-                    cbBriefgruss.SelectedValue = 0
+                    cbBriefgruss.SelectedValue = CByte(0)
                 ' COPY keeps the loaded row unchanged. It is saved as a new record with a new
                 ' ident in fctIncludeRecord.
                 Case "COPY"
@@ -581,12 +582,12 @@ gb_ende:
                             .Item("AdressenIdent") = intAdressenIdent
                             .Item("LieferantenIdent") = 0
                             .Item("Nummer") = fctSearchAdressenIdent(intAdressenIdent)
-                            .Item("Gruppe") = "Adressen"
+                            .Item("Gruppe") = "Kunde"
                         Else
                             .Item("AdressenIdent") = 0
                             .Item("LieferantenIdent") = intAdressenIdent
                             .Item("Nummer") = fctSearchLieferantenIdent(intAdressenIdent)
-                            .Item("Gruppe") = "Lieferanten"
+                            .Item("Gruppe") = "Lieferant"
                         End If
                         If cbTitel.Text.Length > 0 Then
                             .Item("Titel") = cbTitel.Text
@@ -855,7 +856,8 @@ gb_ende:
     End Sub
 
 
-    Private Sub BriefanredeAnpassung(sender As Object, e As EventArgs) Handles txbVorname.TextChanged, txbNachname.TextChanged, cbTitel.TextChanged, cbBB.TextChanged
+    ' Drop-down lists: Mono raises no TextChanged when the choice changes, so SelectedIndexChanged
+    Private Sub BriefanredeAnpassung(sender As Object, e As EventArgs) Handles txbVorname.TextChanged, txbNachname.TextChanged, cbTitel.SelectedIndexChanged, cbBB.SelectedIndexChanged
         ' Rebuilds the letter salutation and closing lists after every change to the name, title
         ' or job title, but only after loading is complete.
         If intStart = 1 Then
@@ -974,7 +976,8 @@ gb_ende:
         End Try
     End Sub
 
-    Private Sub cbAnrede_TextChanged(sender As Object, e As EventArgs) Handles cbAnrede.TextChanged
+    ' Drop-down lists: Mono raises no TextChanged when the choice changes, so SelectedIndexChanged
+    Private Sub cbAnrede_TextChanged(sender As Object, e As EventArgs) Handles cbAnrede.SelectedIndexChanged
         Try
             If intStart = 1 Then
                 ' A salutation fills in its default letter salutation and closing only where they
@@ -992,8 +995,8 @@ gb_ende:
                         End If
                     End If
                 Else
-                    cbBriefanrede.SelectedValue = 0
-                    cbBriefgruss.SelectedValue = 0
+                    cbBriefanrede.SelectedValue = CByte(0)
+                    cbBriefgruss.SelectedValue = CByte(0)
                 End If
             End If
         Catch ex As Exception

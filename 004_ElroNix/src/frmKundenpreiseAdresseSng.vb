@@ -402,7 +402,10 @@ Partial Public Class frmKundenpreiseAdresseSng
                         ' The fixed side is unbound and shows free text built from the passed
                         ' properties. Trim only strips the ends, so Adresse "Alpha", an empty
                         ' Adresse2 and number "100" give "Alpha  / 100" with two inner spaces.
+                        ' Under Mono a cleared binding still takes the (empty) value when the
+                        ' control is validated, so this one is left out of validation.
                         cbAdressennummer.DataBindings.Clear()
+                        cbAdressennummer.CausesValidation = False
                         cbAdressennummer.DropDownStyle = ComboBoxStyle.Simple
                         cbAdressennummer.Text = (KundenpreiseSng_Adresse & " " & _
                                                     KundenpreiseSng_Adresse2 & " / " & _
@@ -583,13 +586,15 @@ Partial Public Class frmKundenpreiseAdresseSng
 
         ' This is called again on every article change, so each control's bindings are cleared
         ' before adding. A second binding on the same property throws. It needs dsKundenpreiseSng
-        ' and the QualID1 table from subDBZugriff, and it creates a new bsKundenPreiseSng each
-        ' time.
+        ' and the QualID1 table from subDBZugriff.
         Try
 
-            bsKundenPreiseSng = New BindingSource
-            bsKundenPreiseSng.DataSource = dsKundenpreiseSng
-            bsKundenPreiseSng.DataMember = "Kundenpreise"
+            ' Made once: a rebind after the article changed keeps the row that NEW added.
+            If bsKundenPreiseSng Is Nothing Then
+                bsKundenPreiseSng = New BindingSource
+                bsKundenPreiseSng.DataSource = dsKundenpreiseSng
+                bsKundenPreiseSng.DataMember = "Kundenpreise"
+            End If
 
             cbAdressennummer.DataBindings.Clear()
             With cbAdressennummer
@@ -1166,7 +1171,7 @@ Partial Public Class frmKundenpreiseAdresseSng
                 With .Parameters
                     .Add("@AdressenIdent", SqlDbType.Int).Value = bsKundenPreiseSng.Current("AdressenIdent")
                     .Add("@ArtikelIdent", SqlDbType.Int).Value = bsKundenPreiseSng.Current("ArtikelIdent")
-                    .Add("@QualID1", SqlDbType.VarChar, 10).Value = bsKundenPreiseSng.Current("QualID1")
+                    .Add("@ArtikelvariantenIdent", SqlDbType.Int).Value = bsKundenPreiseSng.Current("ArtikelvariantenIdent")
                     .Add("@QualID2", SqlDbType.VarChar, 10).Value = bsKundenPreiseSng.Current("QualID2")
                     ' A tier that is empty or not positive is sent as 0, so -3 becomes 0. The list
                     ' shows 0 as the open tier.
@@ -1342,20 +1347,24 @@ Partial Public Class frmKundenpreiseAdresseSng
     ''' Bei Artikelwechsel Mengeneinheit und Varianten neu laden
     ''' </summary>
     ''' <remarks></remarks>
-    Private Sub cbArtikelnummer_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbArtikelnummer.TextChanged
+    ' Drop-down lists: Mono raises no TextChanged when the choice changes, so SelectedIndexChanged
+    Private Sub cbArtikelnummer_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbArtikelnummer.SelectedIndexChanged
         ' Ignored until Load sets intStart to 1.
         If intStart = 1 Then
-            ' With no article, the unit is cleared as well.
+            ' With no article, the unit is cleared as well. Mono finds a unit only as the
+            ' list's type (smallint: Short).
             If cbArtikelnummer.SelectedValue = 0 Then
-                cbMe.SelectedValue = 0
+                cbMe.SelectedValue = CShort(0)
             Else
                 Dim intMeIdent As Integer
                 Dim objMeAlle As Object = fctDBMeAlle(CInt(cbArtikelnummer.SelectedValue))
                 ' The unit returned for the article with "VK" is set in both the combo and the
                 ' row.
                 intMeIdent = fctDBMeDirekt(CInt(cbArtikelnummer.SelectedValue), "VK")
-                cbMe.SelectedValue = intMeIdent
+                cbMe.SelectedValue = CShort(intMeIdent)
                 bsKundenPreiseSng.Current("MeIdent") = intMeIdent
+                ' The row takes the article too, else the rebind below puts the old one back.
+                bsKundenPreiseSng.Current("ArtikelIdent") = cbArtikelnummer.SelectedValue
 
                 ' Variants depend on the article, so they are reloaded and all bindings rebuilt.
                 subDBZugriffQualID(CInt(cbArtikelnummer.SelectedValue))

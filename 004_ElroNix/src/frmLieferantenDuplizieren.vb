@@ -304,7 +304,7 @@ Public Class frmLieferantenDuplizieren
                         drNewRowAP("AdressenIdent") = 0
                         drNewRowAP("LieferantenIdent") = NewLieferantenIdent
                         drNewRowAP("Nummer") = fctSearchLieferantenIdent(NewLieferantenIdent)
-                        drNewRowAP("Gruppe") = "Lieferanten"
+                        drNewRowAP("Gruppe") = "Lieferant"
 
                         drNewRowAP("Nachname") = drAnsprechpartner("Nachname")
                         drNewRowAP("Vorname") = drAnsprechpartner("Vorname")

@@ -1031,8 +1031,9 @@ Public Class frmLieferantenQuickSng
 		cbPFPostleitzahl.DropDownWidth = cbPostleitzahl.Size.Width
 	End Sub
 
+	' Drop-down lists: Mono raises no TextChanged when the choice changes, so SelectedIndexChanged
 	Private Sub BriefanredeAnpassung(sender As Object, e As EventArgs) Handles txbName.TextChanged, txbName2.TextChanged, _
-	 cbTitel.TextChanged
+	 cbTitel.SelectedIndexChanged
 		Call modFunktionen.subBriefanredenChange(True, "Adresse", txbName.Text.ToString, txbName2.Text.ToString, _
 		 cbTitel.Text.ToString, cbBB.Text.ToString, "")
 	End Sub

@@ -167,8 +167,9 @@ Partial Public Class frmLieferantenSng
            IIf(cbOrt.Text.Length > 0 And Not (cbOrt.SelectedValue = 0), " " & cbOrt.Text, "")
     End Sub
 
+    ' Drop-down lists: Mono raises no TextChanged when the choice changes, so SelectedIndexChanged
     Private Sub Grossschrift_TextChanged(sender As System.Object, e As System.EventArgs) Handles txbName.TextChanged, txbName2.TextChanged, txbStrasse.TextChanged,
-        cbTitel.TextChanged, cbBB.TextChanged, cbOrt.TextChanged, cbPostleitzahl.TextChanged
+        cbTitel.SelectedIndexChanged, cbBB.SelectedIndexChanged, cbOrt.SelectedIndexChanged, cbPostleitzahl.SelectedIndexChanged
         ' The summary is built only once both combos display their Ort and Postleitzahl columns.
         ' Salutation and closing below are updated on every change regardless.
         If cbOrt.DisplayMember = "Ort" And cbPostleitzahl.DisplayMember = "Postleitzahl" Then

@@ -324,7 +324,8 @@ Partial Public Class frmLieferantenSng
         End If
     End Sub
 
-    Private Sub cbPFPostleitzahl_TextChanged(sender As Object, e As EventArgs) Handles cbPFPostleitzahl.TextChanged
+    ' Drop-down lists: Mono raises no TextChanged when the choice changes, so SelectedIndexChanged
+    Private Sub cbPFPostleitzahl_TextChanged(sender As Object, e As EventArgs) Handles cbPFPostleitzahl.SelectedIndexChanged
         ' Reacts only once bolStart is set. A SelectedValue of 0 means no postbox postal code, so
         ' the postbox number is cleared and both postbox fields are locked. A postbox is never
         ' kept without its postal code.

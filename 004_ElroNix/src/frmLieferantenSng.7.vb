@@ -219,7 +219,8 @@ Partial Public Class frmLieferantenSng
     ''' Changes are ignored while bolStart is False, so filling the combo boxes does not trigger
     ''' default assignments.
     ''' </summary>
-    Private Sub cbAnrede_TextChanged(sender As Object, e As EventArgs) Handles cbAnrede.TextChanged
+    ' Drop-down lists: Mono raises no TextChanged when the choice changes, so SelectedIndexChanged
+    Private Sub cbAnrede_TextChanged(sender As Object, e As EventArgs) Handles cbAnrede.SelectedIndexChanged
         Try
             If bolStart Then
                 ' A value of 0 means no form of address is chosen. In that case both letter
