@@ -232,16 +232,17 @@ DELIMITER ;
 INSERT INTO tblAdressstatus (AdressstatusIdent, Adressstatus, Status, SRF) VALUES
   (1, 'Aktiv', 'A', 1), (2, 'Temporär gesperrt', 'TG', 2), (3, 'Gesperrt', 'G', 3);
 
--- The "none" rows (ident 0) of the choice lists the cards bind (each card selects the first entry of every list); 255 is
+-- The "none" rows (ident 0) of the choice lists the cards bind (each card selects the first entry of every list; texts that
+-- documents print stay empty, Adressart 0 is refused by frmAlternativAdressenSng); 255 is
 -- the title and job entry of a company (Firma), and the second salutation (index 1) is the one of a company
 -- (frmAdressenSng/frmLieferantenSng.subTypSteuerung). Shared lists go in with INSERT IGNORE.
 SET @sqla_mode = @@sql_mode, SESSION sql_mode = CONCAT(@@sql_mode, ',NO_AUTO_VALUE_ON_ZERO');
 INSERT IGNORE INTO tblAnreden (AnredeIdent, AnredeKurzbezeichnung, Anrede, SRF, Privatanrede, StdBriefanredeIdent, StdBriefgrussIdent)
-VALUES (0, '', '---', 0, 0, 0, 0), (1, 'FA', 'Firma', 1, 0, 0, 0);
-INSERT IGNORE INTO tblTitel (TitelIdent, Titel, SRF) VALUES (0, '---', 0), (255, '---', 255);
-INSERT IGNORE INTO tblBerufsbezeichnungen (BerufsbezeichnungsIdent, Berufsbezeichnung, SRF) VALUES (0, '---', 0), (255, '---', 255);
-INSERT IGNORE INTO tblBriefanreden (BriefanredeIdent, BriefanredeKurzbezeichnung, Briefanrede, SRF) VALUES (0, '', '---', 0);
-INSERT IGNORE INTO tblBriefgruesse (BriefgrussIdent, BriefgrussKurzbezeichnung, Briefgruss, SRF) VALUES (0, '', '---', 0);
+VALUES (0, '', '', 0, 0, 0, 0), (1, 'FA', 'Firma', 1, 0, 0, 0);
+INSERT IGNORE INTO tblTitel (TitelIdent, Titel, SRF) VALUES (0, '', 0), (255, '', 255);
+INSERT IGNORE INTO tblBerufsbezeichnungen (BerufsbezeichnungsIdent, Berufsbezeichnung, SRF) VALUES (0, '', 0), (255, '', 255);
+INSERT IGNORE INTO tblBriefanreden (BriefanredeIdent, BriefanredeKurzbezeichnung, Briefanrede, SRF) VALUES (0, '', '', 0);
+INSERT IGNORE INTO tblBriefgruesse (BriefgrussIdent, BriefgrussKurzbezeichnung, Briefgruss, SRF) VALUES (0, '', '', 0);
 INSERT IGNORE INTO tblAdressGruppen (AdressgruppenIdent, AdressgruppenKurzbezeichnung, AdressgruppenBezeichnung, SRF) VALUES (0, '', '---', 0);
 INSERT IGNORE INTO tblAdressArten (AdressartIdent, AdressartKurzbezeichnung, Adressart, AdressenSperre, LieferantenSperre, SRF)
 VALUES (0, '', '---', 0, 0, 0);

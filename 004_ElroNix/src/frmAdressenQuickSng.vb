@@ -199,10 +199,11 @@ Public Class frmAdressenQuickSng
                     ' The row and the combo box are both set, so the row holds the default without
                     ' waiting for the combo box binding to write it back.
                     bsAdressenQuickSng.Current("AnredeIdent") = fctReadInt32("DefAdresseAnredeIdent", "A"c, Nothing)
-                    cbAnrede.SelectedValue = fctReadInt32("DefAdresseAnredeIdent", "A"c, Nothing)
+                    ' Mono findet einen Listenwert nur mit dem Typ der Liste (tinyint: Byte, smallint: Short)
+                    cbAnrede.SelectedValue = CByte(fctReadInt32("DefAdresseAnredeIdent", "A"c, Nothing))
 
                     bsAdressenQuickSng.Current("TitelIdent") = fctReadInt32("DefAdresseTitelIdent", "A"c, Nothing)
-                    cbTitel.SelectedValue = fctReadInt32("DefAdresseTitelIdent", "A"c, Nothing)
+                    cbTitel.SelectedValue = CByte(fctReadInt32("DefAdresseTitelIdent", "A"c, Nothing))
 
                     ' Postleitzahl, Ort and Land all use OrtIdent as their value, so one stored
                     ' place id selects all three.
@@ -213,17 +214,17 @@ Public Class frmAdressenQuickSng
                     cbPFPostleitzahl.SelectedValue = fctReadInt32("DefAdressePFOrtIdent", "A"c, Nothing)
 
                     bsAdressenQuickSng.Current("BriefanredeIdent") = fctReadInt32("DefAdresseBriefanredeIdent", "A"c, Nothing)
-                    cbBriefanrede.SelectedValue = fctReadInt32("DefAdresseBriefanredeIdent", "A"c, Nothing)
+                    cbBriefanrede.SelectedValue = CByte(fctReadInt32("DefAdresseBriefanredeIdent", "A"c, Nothing))
                     bsAdressenQuickSng.Current("BriefgrussIdent") = fctReadInt32("DefAdresseBriefgrussIdent", "A"c, Nothing)
-                    cbBriefgruss.SelectedValue = fctReadInt32("DefAdresseBriefgrussIdent", "A"c, Nothing)
+                    cbBriefgruss.SelectedValue = CByte(fctReadInt32("DefAdresseBriefgrussIdent", "A"c, Nothing))
 
                     ' New addresses start with occupation and title 0. These assignments come
                     ' after the stored title default, so they decide the value.
                     bsAdressenQuickSng.Current("BerufsbezeichnungsIdent") = 0
-                    cbBB.SelectedValue = 0
+                    cbBB.SelectedValue = CShort(0)
 
                     bsAdressenQuickSng.Current("TitelIdent") = 0
-                    cbTitel.SelectedValue = 0
+                    cbTitel.SelectedValue = CByte(0)
 
                 Case "DEL"
                     bsAdressenQuickSng.Current("DelFlag") = True
@@ -369,7 +370,7 @@ __BB:       '============================= Berufsbezeichnung ===================
                 .DataBindings.Add("SelectedValue", bsAdressenQuickSng, "BerufsbezeichnungsIdent")
             End With
             If cbBB.SelectedIndex = -1 Then
-                cbBB.SelectedValue = 0
+                cbBB.SelectedValue = CShort(0)
             End If
             If strWert = "BB" Then GoTo __NeueBeziehung
 __Titel:    '============================= Titel ============================================
@@ -396,7 +397,7 @@ __Titel:    '============================= Titel ===============================
                 .DataBindings.Add("SelectedValue", bsAdressenQuickSng, "TitelIdent")
             End With
             If cbTitel.SelectedIndex = -1 Then
-                cbTitel.SelectedValue = 0
+                cbTitel.SelectedValue = CByte(0)
             End If
             If strWert = "TITEL" Then GoTo __NeueBeziehung
 
@@ -1143,10 +1144,10 @@ __NeueBeziehung: '============================== Typ ===========================
                 ' The filter has to be removed before selecting 255, because the private-address
                 ' filter hides entry 255 and it cannot be selected while filtered out.
                 dvTitel.RowFilter = Nothing
-                cbTitel.SelectedValue = 255
+                cbTitel.SelectedValue = CByte(255)
                 cbTitel.Enabled = False
                 dvBB.RowFilter = Nothing
-                cbBB.SelectedValue = 255
+                cbBB.SelectedValue = CShort(255)
                 cbBB.Enabled = False
                 strLastClickedField = "Firma"
             End If
@@ -1211,8 +1212,8 @@ __NeueBeziehung: '============================== Typ ===========================
                         End If
                     End If
                 Else
-                    cbBriefanrede.SelectedValue = 0
-                    cbBriefgruss.SelectedValue = 0
+                    cbBriefanrede.SelectedValue = CByte(0)
+                    cbBriefgruss.SelectedValue = CByte(0)
                 End If
             End If
         Catch ex As Exception

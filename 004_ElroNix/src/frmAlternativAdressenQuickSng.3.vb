@@ -175,13 +175,14 @@ Partial Public Class frmAlternativAdressenQuickSng
                     ' The row and the combo each get the same setting value, so the row is filled
                     ' even if the combo binding does not push it back.
                     bsAlternativAdressenSng.Current("AnredeIdent") = fctReadInt32("DefAdresseAnredeIdent", "A"c, Nothing)
-                    cbAnrede.SelectedValue = fctReadInt32("DefAdresseAnredeIdent", "A"c, Nothing)
+                    ' Mono findet einen Listenwert nur mit dem Typ der Liste (tinyint: Byte, smallint: Short)
+                    cbAnrede.SelectedValue = CByte(fctReadInt32("DefAdresseAnredeIdent", "A"c, Nothing))
 
                     bsAlternativAdressenSng.Current("TitelIdent") = fctReadInt32("DefAdresseTitelIdent", "A"c, Nothing)
-                    cbTitel.SelectedValue = fctReadInt32("DefAdresseTitelIdent", "A"c, Nothing)
+                    cbTitel.SelectedValue = CByte(fctReadInt32("DefAdresseTitelIdent", "A"c, Nothing))
 
                     bsAlternativAdressenSng.Current("BerufsbezeichnungsIdent") = 0
-                    cbBB.SelectedValue = 0
+                    cbBB.SelectedValue = CShort(0)
 
                     ' Postcode and town are both set from DefAdresseOrtIdent, the same value that
                     ' goes into OrtIdent.
@@ -196,12 +197,12 @@ Partial Public Class frmAlternativAdressenQuickSng
                     cbPFPostleitzahl.SelectedValue = fctReadInt32("DefAdressePFOrtIdent", "A"c, Nothing)
 
                     bsAlternativAdressenSng.Current("BriefanredeIdent") = fctReadInt32("DefAdresseBriefanredeIdent", "A"c, Nothing)
-                    cbBriefanrede.SelectedValue = fctReadInt32("DefAdresseBriefanredeIdent", "A"c, Nothing)
+                    cbBriefanrede.SelectedValue = CByte(fctReadInt32("DefAdresseBriefanredeIdent", "A"c, Nothing))
 
                     bsAlternativAdressenSng.Current("BriefgrussIdent") = fctReadInt32("DefAdresseBriefgrussIdent", "A"c, Nothing)
-                    cbBriefgruss.SelectedValue = fctReadInt32("DefAdresseBriefgrussIdent", "A"c, Nothing)
+                    cbBriefgruss.SelectedValue = CByte(fctReadInt32("DefAdresseBriefgrussIdent", "A"c, Nothing))
 
-                    cbAdressArt.SelectedValue = 0     'Alternativ Privatadresse
+                    cbAdressArt.SelectedValue = CByte(0)     'Alternativ Privatadresse
                     ' An ident of 0 or less selects 0 in the master address combo.
                     If intAdressenIdent > 0 Then
                         cbStammadresse.SelectedValue = intAdressenIdent

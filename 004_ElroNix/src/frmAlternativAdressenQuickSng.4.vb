@@ -129,7 +129,7 @@ Partial Public Class frmAlternativAdressenQuickSng
             ' No selection, or the first entry, is normalised to value 0 so the validation can
             ' detect it.
             If Me.cbAdressArt.SelectedIndex <= 0 Then
-                Me.cbAdressArt.SelectedValue = 0
+                Me.cbAdressArt.SelectedValue = CByte(0)
             End If
             If strField = "ADRESSART" Then GoTo line9
 

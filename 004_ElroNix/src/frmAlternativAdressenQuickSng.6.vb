@@ -162,11 +162,11 @@ Partial Public Class frmAlternativAdressenQuickSng
                 ' Remove the filter first, because ident 255 can only be selected once it is
                 ' visible in the list.
                 dvTitel.RowFilter = Nothing
-                cbTitel.SelectedValue = 255
+                cbTitel.SelectedValue = CByte(255)
                 cbTitel.Enabled = False
 
                 dvBB.RowFilter = Nothing
-                cbBB.SelectedValue = 255
+                cbBB.SelectedValue = CShort(255)
                 cbBB.Enabled = False
 
                 cbAnrede.SelectedIndex = 1
@@ -313,8 +313,8 @@ Partial Public Class frmAlternativAdressenQuickSng
                         End If
                     End If
                 Else
-                    cbBriefanrede.SelectedValue = 0
-                    cbBriefgruss.SelectedValue = 0
+                    cbBriefanrede.SelectedValue = CByte(0)
+                    cbBriefgruss.SelectedValue = CByte(0)
                 End If
             End If
         Catch ex As System.Exception

@@ -161,9 +161,10 @@ Public Class frmLieferantenQuickSng
 
 				bsLieferantenQuickSng.Current("BerufsbezeichnungsIdent") = 0
 				bsLieferantenQuickSng.Current("AnredeIdent") = fctReadInt32("DefAdresseAnredeIdent", "A"c, Nothing)
-				cbAnrede.SelectedValue = fctReadInt32("DefAdresseAnredeIdent", "A"c, Nothing)
+				' Mono findet einen Listenwert nur mit dem Typ der Liste (tinyint: Byte, smallint: Short)
+				cbAnrede.SelectedValue = CByte(fctReadInt32("DefAdresseAnredeIdent", "A"c, Nothing))
 				bsLieferantenQuickSng.Current("TitelIdent") = fctReadInt32("DefAdresseTitelIdent", "A"c, Nothing)
-				cbTitel.SelectedValue = fctReadInt32("DefAdresseTitelIdent", "A"c, Nothing)
+				cbTitel.SelectedValue = CByte(fctReadInt32("DefAdresseTitelIdent", "A"c, Nothing))
 
 				cbPostleitzahl.SelectedValue = fctReadInt32("DefAdresseOrtIdent", "A"c, Nothing)
 
@@ -174,9 +175,9 @@ Public Class frmLieferantenQuickSng
 				_05cbLand.SelectedValue = fctReadInt32("DefAdresseOrtIdent", "A"c, Nothing)
 				cbPFPostleitzahl.SelectedValue = fctReadInt32("DefAdressePFOrtIdent", "A"c, Nothing)
 				bsLieferantenQuickSng.Current("BriefanredeIdent") = fctReadInt32("DefAdresseBriefanredeIdent", "A"c, Nothing)
-				cbBriefanrede.SelectedValue = fctReadInt32("DefAdresseBriefanredeIdent", "A"c, Nothing)
+				cbBriefanrede.SelectedValue = CByte(fctReadInt32("DefAdresseBriefanredeIdent", "A"c, Nothing))
 				bsLieferantenQuickSng.Current("BriefgrussIdent") = fctReadInt32("DefAdresseBriefgrussIdent", "A"c, Nothing)
-				cbBriefgruss.SelectedValue = fctReadInt32("DefAdresseBriefgrussIdent", "A"c, Nothing)
+				cbBriefgruss.SelectedValue = CByte(fctReadInt32("DefAdresseBriefgrussIdent", "A"c, Nothing))
 
 			Case "DEL"
 				' Deletion only sets DelFlag. EndEdit commits it to the row, so the later change
@@ -494,7 +495,7 @@ Public Class frmLieferantenQuickSng
 
 			'Kontrolle der Adressennummer bei Neuanlage oder Änderung der Nummer bei Bearbeitung
 			If strAdressennummerOld <> _01txbAdressennummer.Text Then
-				If fctSearchAdressenNummer(_01txbAdressennummer.Text) > 0 Then
+				If fctSearchLieferantenNummer(_01txbAdressennummer.Text) > 0 Then
 					MessageBox.Show("Die Adressennummer ist nicht eindeutig!" + vbCrLf + vbCrLf + "Bitte den Eintrag überprüfen1!", "Kontrolle Adressennummer", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
 					_01txbAdressennummer.Focus()
 					Return True

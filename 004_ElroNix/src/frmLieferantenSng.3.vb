@@ -209,19 +209,20 @@ Partial Public Class frmLieferantenSng
 
                     ' Adressstatus 
                     '  Wert ist FK des DS aus AdressStatus
-                    cbAdressStatus.SelectedValue = fctReadInt32("DefAdresseAdressstatusIdent", "A"c, Nothing)
+                    ' Mono findet einen Listenwert nur mit dem Typ der Liste (tinyint: Byte, smallint: Short)
+                    cbAdressStatus.SelectedValue = CByte(fctReadInt32("DefAdresseAdressstatusIdent", "A"c, Nothing))
                     ' Eingabefeld für Adressstatus
                     bsAdressen.Current("AdressstatusIdent") = fctReadInt32("DefAdresseAdressstatusIdent", "A"c, Nothing)
                     ' Adressgruppe
-                    cbAdressGruppe.SelectedValue = fctReadInt32("DefAdresseAdressgruppenIdent", "A"c, Nothing)
+                    cbAdressGruppe.SelectedValue = CByte(fctReadInt32("DefAdresseAdressgruppenIdent", "A"c, Nothing))
                     ' Each default is written both to the combo box and to the current row. The
                     ' setting is read again for each target.
                     bsAdressen.Current("AdressgruppenIdent") = fctReadInt32("DefAdresseAdressgruppenIdent", "A"c, Nothing)
                     ' Anrede
-                    cbAnrede.SelectedValue = fctReadInt32("DefAdresseAnredeIdent", "A"c, Nothing)
+                    cbAnrede.SelectedValue = CByte(fctReadInt32("DefAdresseAnredeIdent", "A"c, Nothing))
                     bsAdressen.Current("AnredeIdent") = fctReadInt32("DefAdresseAnredeIdent", "A"c, Nothing)
                     ' Titel
-                    cbTitel.SelectedValue = fctReadInt32("DefAdresseTitelIdent", "A"c, Nothing)
+                    cbTitel.SelectedValue = CByte(fctReadInt32("DefAdresseTitelIdent", "A"c, Nothing))
                     bsAdressen.Current("TitelIdent") = fctReadInt32("DefAdresseTitelIdent", "A"c, Nothing)
                     ' Ort
                     ' ** PLZ als FK die erste im cb **
@@ -237,10 +238,10 @@ Partial Public Class frmLieferantenSng
 
                     ' Briefanrede
 
-                    cbBriefanrede.SelectedValue = fctReadInt32("DefAdresseBriefanredeIdent", "A"c, Nothing)
+                    cbBriefanrede.SelectedValue = CByte(fctReadInt32("DefAdresseBriefanredeIdent", "A"c, Nothing))
                     bsAdressen.Current("BriefanredeIdent") = fctReadInt32("DefAdresseBriefanredeIdent", "A"c, Nothing)
                     ' Briefgruß
-                    cbBriefgruss.SelectedValue = fctReadInt32("DefAdresseBriefgrussIdent", "A"c, Nothing)
+                    cbBriefgruss.SelectedValue = CByte(fctReadInt32("DefAdresseBriefgrussIdent", "A"c, Nothing))
                     bsAdressen.Current("BriefgrussIdent") = fctReadInt32("DefAdresseBriefgrussIdent", "A"c, Nothing)
 
                 Case ConstAction.conDEL

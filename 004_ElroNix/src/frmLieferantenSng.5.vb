@@ -228,14 +228,14 @@ Partial Public Class frmLieferantenSng
                     intAnredeOld = cbAnrede.SelectedIndex
                     intBBOld = cbBB.SelectedIndex
                 End If
-                ' Filter deaktivieren 
+                ' Filter deaktivieren; Mono findet den Wert nur mit dem Typ der Liste (tinyint: Byte, smallint: Short)
                 dvTitel.RowFilter = Nothing
-                cbTitel.SelectedValue = 255
+                cbTitel.SelectedValue = CByte(255)
                 cbTitel.Enabled = False
                 btnTitel.Enabled = False
                 cbAnrede.SelectedIndex = 1
                 dvBB.RowFilter = Nothing
-                cbBB.SelectedValue = 255
+                cbBB.SelectedValue = CShort(255)
                 cbBB.Enabled = False
                 btnBB.Enabled = False
 
@@ -371,7 +371,7 @@ Partial Public Class frmLieferantenSng
                 System.Windows.Forms.MessageBox.Show("Die Adressennummer hat keinen Inhalt!" & vbNewLine & vbNewLine & "Bitte den Eintrag kontrollieren!", "Kontrolle Adressennummer", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 _01txbAdressennummer.Focus()
                 Return True
-            ElseIf (strAdressennummerOld <> _01txbAdressennummer.Text Or strAktion = "NEW") AndAlso fctSearchAdressenNummer(_01txbAdressennummer.Text) > 0 Then
+            ElseIf (strAdressennummerOld <> _01txbAdressennummer.Text Or strAktion = "NEW") AndAlso fctSearchLieferantenNummer(_01txbAdressennummer.Text) > 0 Then
                 ' Adressennummer schon im Bestand vorhanden
                 System.Windows.Forms.MessageBox.Show("Die Adressennummer ist nicht eindeutig!" & vbNewLine & vbNewLine & "Bitte den Eintrag überprüfen!", "Kontrolle Adressennummer", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 _01txbAdressennummer.Focus()

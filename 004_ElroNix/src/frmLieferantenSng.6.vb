@@ -112,7 +112,7 @@ Partial Public Class frmLieferantenSng
 
                 ' EndEdit pushes the value still pending in the bound controls into the dataset.
                 ' Without it, fctHatGeaendert would miss the field being edited.
-                bsAdressen.EndEdit()
+                subEndEdit(bsAdressen)
                 If fctHatGeaendert(dsAdressenSng, "Adressen", strAktion, "") Then
                     ' Yes here discards the changes, and No saves them as if OK had been pressed.
                     If fctCancelMonitoring(strAktion, True, False) = DialogResult.Yes Then
@@ -135,7 +135,7 @@ Partial Public Class frmLieferantenSng
                 End If
 
             Else
-                bsAdressen.EndEdit()
+                subEndEdit(bsAdressen)
                 If fctHatGeaendert(dsAdressenSng, "Adressen", strAktion, "") Then
                     ' On OK the question is reversed: Yes saves, and any other answer discards.
                     If fctOKMonitoring(strAktion, True, False) = DialogResult.Yes Then
@@ -533,7 +533,7 @@ Partial Public Class frmLieferantenSng
 
         Else
             strweitergabeAlternativAdressenIdent = dgvAlternativAdressen.CurrentRow.Cells("AA_AlternativAdressenIdent").Value.ToString()
-            strweitergabeAdressenIdent = dgvAlternativAdressen.CurrentRow.Cells("AA_AdressenIdent").Value.ToString()
+            strweitergabeAdressenIdent = dgvAlternativAdressen.CurrentRow.Cells("AA_LieferantenIdent").Value.ToString()
         End If
 
 
@@ -637,7 +637,7 @@ Partial Public Class frmLieferantenSng
             strweitergabeAdressenIdent = intAdressenIdent
         Else
             strweitergabeAnsprechpartnerIdent = dgvAnsprechpartner.CurrentRow.Cells("APP_AnsprechpartnerIdent").Value.ToString()
-            strweitergabeAdressenIdent = dgvAnsprechpartner.CurrentRow.Cells("APP_AdressenIdent").Value.ToString()
+            strweitergabeAdressenIdent = dgvAnsprechpartner.CurrentRow.Cells("APP_LieferantenIdent").Value.ToString()
         End If
 
         With frmAP

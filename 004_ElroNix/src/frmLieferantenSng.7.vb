@@ -242,8 +242,8 @@ Partial Public Class frmLieferantenSng
                         End If
                     End If
                 Else
-                    cbBriefanrede.SelectedValue = 0
-                    cbBriefgruss.SelectedValue = 0
+                    cbBriefanrede.SelectedValue = CByte(0)
+                    cbBriefgruss.SelectedValue = CByte(0)
                 End If
 
             End If

@@ -17,15 +17,18 @@ Module modSuchenFiltern
             Dim SuchTextFilter As String = Replace(SuchText, "'", "''")
             ' Uses DataPropertyName, not the column name, because the filter applies to the bound
             ' data source fields.
+            Dim quelle = TryCast(DGV.DataSource, System.ComponentModel.ITypedList)
             For Each spalten As DataGridViewColumn In DGV.Columns
+                ' Mono gives data-bound columns no ValueType; the type of the bound field stands in.
+                Dim typ As Type = If(spalten.ValueType, quelle?.GetItemProperties(Nothing).Find(spalten.DataPropertyName, True)?.PropertyType)
 
                 'Versteckte Spalten nicht berücksichtigen
-                If spalten.ValueType Is Nothing Then
+                If typ Is Nothing Then
                 ElseIf spalten.Visible = False Then
                 Else
                     ' ValueType.ToString gives the full type name; nullable and other types fall
                     ' to Case Else and are never searched.
-                    Select Case spalten.ValueType.ToString
+                    Select Case typ.ToString
                         Case "System.Int32"
                             Dim szahl As Integer = 0
                             ' Numeric and date columns are only added when the whole search text
