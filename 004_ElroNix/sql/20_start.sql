@@ -125,7 +125,7 @@ SELECT BerufsbezeichnungsIdent, Berufsbezeichnung, SRF FROM tblBerufsbezeichnung
 CREATE PROCEDURE usp_SelectLaenderOption()
 SELECT LandIdent, Land, LandKurzbezeichnung, SRF FROM tblLaender WHERE IFNULL(DelFlag, 0) = 0 AND IFNULL(Sperre, 0) = 0 ORDER BY SRF, Land$$
 
--- Places: Orte and Postleitzahlen hold the street places, PFPostleitzahlen the post-box places (Postfach = 1)
+-- Places: Orte and Postleitzahlen hold the street places, PFPostleitzahlen the post-box places (Postfach = 1), both after the "none" place 0
 CREATE PROCEDURE usp_SelectOrteOption()
 SELECT o.OrtIdent, o.Postleitzahl, o.Ort, CONCAT(o.Ort, ' (', o.Postleitzahl, ')') AS LongOrt, o.SRF_Ort AS SRF_1,
   o.LandIdent, l.Land, l.LandKurzbezeichnung
@@ -138,7 +138,7 @@ SELECT OrtIdent, Postleitzahl, Ort, CONCAT(Postleitzahl, ' ', Ort) AS LongPlz, S
 
 CREATE PROCEDURE usp_SelectOrte_PFPlzOption()
 SELECT OrtIdent, Postleitzahl, Ort, CONCAT(Postleitzahl, ' ', Ort) AS LongPlz, SRF_Postleitzahl AS SRF FROM tblOrte
- WHERE IFNULL(DelFlag, 0) = 0 AND IFNULL(Sperre, 0) = 0 AND Postfach = 1 ORDER BY SRF_Postleitzahl, Postleitzahl$$
+ WHERE IFNULL(DelFlag, 0) = 0 AND IFNULL(Sperre, 0) = 0 AND (Postfach = 1 OR OrtIdent = 0) ORDER BY SRF_Postleitzahl, Postleitzahl$$
 
 CREATE PROCEDURE usp_SelectBankenOption()
 SELECT Bankleitzahl, Bankkurzname FROM tblBanken ORDER BY Bankleitzahl$$
@@ -212,13 +212,16 @@ CREATE PROCEDURE usp_SelectSkontoAbrundenOption()
 SELECT AbrundenIdent, AbrundenText FROM tblSkontoAbrunden ORDER BY AbrundenIdent$$
 
 -- Choice lists of modDB.subCrossRefZusatz -----------------------------------------------------------------------------
+-- Articles and customers after the "none" choice (ident 0) that the customer price forms start with
 CREATE PROCEDURE usp_SelectNotizenOptionArtikel()
-SELECT ArtikelIdent, NULLIF(CONCAT_WS(' / ', CONCAT_WS(' ', Artikelbezeichnung1, Artikelbezeichnung2), Artikelnummer), '') AS Artikel
-  FROM tblArtikel WHERE IFNULL(DelFlag, 0) = 0 ORDER BY Artikelbezeichnung1, Artikelbezeichnung2$$
+SELECT ArtikelIdent, Artikel FROM (SELECT 0 AS ArtikelIdent, '---' AS Artikel, '' AS s1, '' AS s2 UNION ALL
+  SELECT ArtikelIdent, NULLIF(CONCAT_WS(' / ', CONCAT_WS(' ', Artikelbezeichnung1, Artikelbezeichnung2), Artikelnummer), ''),
+   Artikelbezeichnung1, Artikelbezeichnung2 FROM tblArtikel WHERE IFNULL(DelFlag, 0) = 0) x ORDER BY ArtikelIdent > 0, s1, s2$$
 
 CREATE PROCEDURE usp_SelectNotizenOptionAdressen()
-SELECT AdressenIdent, NULLIF(CONCAT_WS(' / ', CONCAT_WS(' ', Adresse, Adresse2), AdressenNummer), '') AS Adresse
-  FROM tblAdressen WHERE IFNULL(DelFlag, 0) = 0 ORDER BY Adresse, Adresse2$$
+SELECT AdressenIdent, Adresse FROM (SELECT 0 AS AdressenIdent, '---' AS Adresse, '' AS s1, '' AS s2 UNION ALL
+  SELECT AdressenIdent, NULLIF(CONCAT_WS(' / ', CONCAT_WS(' ', Adresse, Adresse2), AdressenNummer), ''), Adresse, Adresse2
+   FROM tblAdressen WHERE IFNULL(DelFlag, 0) = 0) x ORDER BY AdressenIdent > 0, s1, s2$$
 
 CREATE PROCEDURE usp_SelectNotizenOptionLieferanten()
 SELECT LieferantenIdent, NULLIF(CONCAT_WS(' / ', CONCAT_WS(' ', Adresse, Adresse2), LieferantenNummer), '') AS Lieferant
