@@ -172,10 +172,13 @@ SELECT WarenGruppenIdent, WarenGruppe, WarengrpRabatt, WarengrpRabattVon, Wareng
 CREATE PROCEDURE usp_SelectMeOptionGruppe(p_Gruppe VARCHAR(15))
 SELECT MeIdent, MeBezeichnungKurz, MeBezeichnung, MeGruppe, SRFGruppe, MeBezeichnungKurz AS ME,
   CAST(BasisfaktorWert * POWER(10, IFNULL(BasisfaktorPotenz, 0)) AS DOUBLE) AS Faktor, BasisfaktorWert, BasisfaktorPotenz, BasisMeIdent, SRF
- FROM tblMe WHERE IFNULL(DelFlag, 0) = 0 AND IFNULL(Sperre, 0) = 0 AND (p_Gruppe IS NULL OR MeGruppe = p_Gruppe)
- ORDER BY SRFGruppe, SRF, MeBezeichnung$$
+ FROM tblMe WHERE IFNULL(DelFlag, 0) = 0 AND IFNULL(Sperre, 0) = 0 AND (p_Gruppe IS NULL OR MeGruppe = p_Gruppe OR MeIdent = 0)
+ ORDER BY MeIdent > 0, SRFGruppe, SRF, MeBezeichnung$$
 CREATE PROCEDURE usp_SelectMeAlleOption() CALL usp_SelectMeOptionGruppe(NULL)$$
-CREATE PROCEDURE usp_SelectMeAlleLBox() CALL usp_SelectMeOptionGruppe(NULL)$$
+-- The units that the card's tier list offers: not the empty choice (ident 0)
+CREATE PROCEDURE usp_SelectMeAlleLBox()
+SELECT MeIdent, MeBezeichnungKurz, MeBezeichnung, MeGruppe, SRFGruppe, SRF FROM tblMe
+ WHERE MeIdent > 0 AND IFNULL(DelFlag, 0) = 0 AND IFNULL(Sperre, 0) = 0 ORDER BY SRFGruppe, SRF, MeBezeichnung$$
 CREATE PROCEDURE usp_SelectMeEKOption() CALL usp_SelectMeOptionGruppe(NULL)$$
 CREATE PROCEDURE usp_SelectMeVKOption() CALL usp_SelectMeOptionGruppe(NULL)$$
 CREATE PROCEDURE usp_SelectMeLagerOption() CALL usp_SelectMeOptionGruppe(NULL)$$

@@ -3,6 +3,9 @@
 -- The ...Sng procedures that the forms write back through SqlCommandBuilder select one base table with its key.
 SET NAMES utf8mb4;
 
+-- The card reads the discount settings of every article it opens (frmArtikelSng.5, Shown)
+ALTER TABLE tblArtikel ALTER ArtikelrabattArt SET DEFAULT 0, ALTER ArtikelrabattBasis SET DEFAULT 0, ALTER ArtikelrabattVerfahren SET DEFAULT 0;
+
 -- Exceptions of a stock position (frmArtikelSng, tab Lager)
 CREATE TABLE tblLagerAusnahmen (
   LagerAusnahmeIdent INT NOT NULL AUTO_INCREMENT PRIMARY KEY, DelFlag TINYINT(1) DEFAULT 0, LagerIdent INT, Gruppe VARCHAR(20), BuchungsIdent INT,
@@ -292,25 +295,26 @@ SELECT k.KundenPreisIdent, k.AdressenIdent, a.AdressenNummer AS Adressennummer, 
  WHERE k.ArtikelIdent = p_ArtikelIdent AND IFNULL(k.DelFlagArtikelIdent, 0) = 0 AND IFNULL(k.DelFlagAdressenIdent, 0) = 0
  ORDER BY k.AdressenIdent, MengeBisString, QualID1, k.QualID2, k.Kundenpreis, k.GueltigVon, k.GueltigBis$$
 
--- Standard prices, special prices and discounts of an article (tabs of the card); Aktiv: valid today
+-- Standard prices, special prices and discounts of an article (tabs of the card); Aktiv: valid today; Me: the unit as the
+-- dialogs sort these lists after a save
 CREATE OR REPLACE PROCEDURE usp_SelectArtikelPreiseStdMulti(p_ArtikelIdent INT)
-SELECT p.ArtikelPreisStdIdent, p.ArtikelIdent, p.ArtikelvariantenIdent, v.QualID1, p.MEIdent, m.MeBezeichnungKurz AS ME, p.VKPreisNetto,
+SELECT p.ArtikelPreisStdIdent, p.ArtikelIdent, p.ArtikelvariantenIdent, v.QualID1, p.MEIdent, m.MeBezeichnungKurz AS Me, p.VKPreisNetto,
   p.GueltigVon, p.GueltigBis, p.Sperre, udf_Aktiv(p.GueltigVon, p.GueltigBis, p.Sperre) AS Aktiv
  FROM tblArtikelPreiseStd p LEFT JOIN tblArtikelVarianten v ON v.ArtikelvariantenIdent = p.ArtikelvariantenIdent LEFT JOIN tblMe m ON m.MeIdent = p.MEIdent
- WHERE p.ArtikelIdent = p_ArtikelIdent AND IFNULL(p.DelFlag, 0) = 0 ORDER BY ME, v.QualID1, p.GueltigVon, p.GueltigBis$$
+ WHERE p.ArtikelIdent = p_ArtikelIdent AND IFNULL(p.DelFlag, 0) = 0 ORDER BY Me, v.QualID1, p.GueltigVon, p.GueltigBis$$
 
 CREATE OR REPLACE PROCEDURE usp_SelectArtikelPreiseMulti(p_ArtikelIdent INT)
 SELECT p.ArtikelPreisIdent, p.ArtikelIdent, p.ArtikelvariantenIdent, v.QualID1, p.QualID2, p.MengeBis, udf_MengeBisString(p.MengeBis) AS MengeBisString,
-  p.MEIdent, m.MeBezeichnungKurz AS ME, p.ArtikelPreis, p.GueltigVon, p.GueltigBis, p.Sperre, udf_Aktiv(p.GueltigVon, p.GueltigBis, p.Sperre) AS Aktiv
+  p.MEIdent, m.MeBezeichnungKurz AS Me, p.ArtikelPreis, p.GueltigVon, p.GueltigBis, p.Sperre, udf_Aktiv(p.GueltigVon, p.GueltigBis, p.Sperre) AS Aktiv
  FROM tblArtikelPreise p LEFT JOIN tblArtikelVarianten v ON v.ArtikelvariantenIdent = p.ArtikelvariantenIdent LEFT JOIN tblMe m ON m.MeIdent = p.MEIdent
- WHERE p.ArtikelIdent = p_ArtikelIdent AND IFNULL(p.DelFlag, 0) = 0 ORDER BY v.QualID1, p.QualID2, ME, MengeBisString, p.GueltigVon, p.GueltigBis$$
+ WHERE p.ArtikelIdent = p_ArtikelIdent AND IFNULL(p.DelFlag, 0) = 0 ORDER BY v.QualID1, p.QualID2, Me, MengeBisString, p.GueltigVon, p.GueltigBis$$
 
 CREATE OR REPLACE PROCEDURE usp_SelectArtikelRabatteMulti(p_ArtikelIdent INT)
 SELECT r.ArtikelRabattIdent, r.ArtikelIdent, r.ArtikelvariantenIdent, v.QualID1, r.MengeBis, udf_MengeBisString(r.MengeBis) AS MengeBisString,
-  r.MEIdent AS MeIdent, m.MeBezeichnungKurz AS ME, r.ArtikelRabatt, r.GueltigVon, r.GueltigBis, r.Sperre,
+  r.MEIdent AS MeIdent, m.MeBezeichnungKurz AS Me, r.ArtikelRabatt, r.GueltigVon, r.GueltigBis, r.Sperre,
   udf_Aktiv(r.GueltigVon, r.GueltigBis, r.Sperre) AS Aktiv
  FROM tblArtikelRabatte r LEFT JOIN tblArtikelVarianten v ON v.ArtikelvariantenIdent = r.ArtikelvariantenIdent LEFT JOIN tblMe m ON m.MeIdent = r.MEIdent
- WHERE r.ArtikelIdent = p_ArtikelIdent AND IFNULL(r.DelFlag, 0) = 0 ORDER BY v.QualID1, ME, MengeBisString, r.GueltigVon, r.GueltigBis$$
+ WHERE r.ArtikelIdent = p_ArtikelIdent AND IFNULL(r.DelFlag, 0) = 0 ORDER BY v.QualID1, Me, MengeBisString, r.GueltigVon, r.GueltigBis$$
 
 -- Units of an article (tab Einheiten, written back through SqlCommandBuilder)
 CREATE OR REPLACE PROCEDURE usp_SelectMeStaffelMulti(p_ArtikelIdent INT)
@@ -552,3 +556,8 @@ INSERT INTO tblAusrichtungen (AusrichtungsIdent, Ausrichtung) VALUES (0, '---'),
 -- No feature bar: the first choice of every bar list (usp_SelectFENBETO...Option)
 INSERT INTO tblFENBETO (FENBETOIdent, DelFlag, FENBETONummer, Bezeichnung, HauptGruppenIdent, GlobalFENBETO, SRF, Sperre) VALUES
   (0, 0, '', '---', 0, 0, 0, 0);
+-- The empty choice of the card's product-group, unit and VAT lists, which select their first row (frmArtikelSng.10); units
+-- ident 0 count as none chosen (cbVKMe.SelectedValue = 0). MeGruppe '' keeps it in the unit lists that hide 'Sonstige'.
+INSERT IGNORE INTO tblWarenGruppen (WarenGruppenIdent, DelFlag, WarenGruppe, SRF, Sperre) VALUES (0, 0, '---', 0, 0);
+INSERT IGNORE INTO tblMe (MeIdent, DelFlag, MeBezeichnungKurz, MeBezeichnung, MeGruppe, SRF, Sperre) VALUES (0, 0, '---', '---', '', 0, 0);
+INSERT IGNORE INTO tblUmsatzsteuer (UmsatzsteuerIdent, DelFlag, UmsatzsteuerNummer, UmsatzsteuerSatz, SatzArt, SRF, Sperre) VALUES (0, 0, 0, 0, '---', 0, 0);

@@ -160,7 +160,6 @@ Public Class frmArtikelPreiseSng
                     bsSonderPreiseSng.Current("ArtikelPreis") = 0
                     bsSonderPreiseSng.Current("DelFlag") = False
                     bsSonderPreiseSng.Current("Sperre") = False
-                    cbMe.SelectedIndex = 0
 
                     ' Selects the first unlocked variant. If there is none, this throws and the
                     ' error message is shown.

@@ -270,7 +270,6 @@ Public Class frmArtikelRabatteSng
                     bsArtikelRabatteSng.Current("DelFlag") = False
                     bsArtikelRabatteSng.Current("Sperre") = False
 
-                    cbMe.SelectedIndex = 0
                     ' Selects the first unlocked variant. An empty variant list throws here and
                     ' ends in the Catch.
                     cbQualID1.SelectedIndex = 0
@@ -775,6 +774,7 @@ Public Class frmArtikelRabatteSng
                     .Item("MengeBisString") = IIf(IsDBNull(bsArtikelRabatteSng.Current("MengeBis")) OrElse bsArtikelRabatteSng.Current("MengeBis") <= 0, "für alle weiteren", String.Format("{0:0000000000.000}", bsArtikelRabatteSng.Current("MengeBis")))
 
                     .Item("ME") = bsUpdateMulti.Current("MeBezeichnungKurz")
+                    .Item("MeIdent") = bsArtikelRabatteSng.Current("MeIdent")
                     .Item("ArtikelRabatt") = bsArtikelRabatteSng.Current("ArtikelRabatt")
                     .Item("GueltigVon") = bsArtikelRabatteSng.Current("GueltigVon")
                     .Item("GueltigBis") = bsArtikelRabatteSng.Current("GueltigBis")
@@ -802,6 +802,7 @@ Public Class frmArtikelRabatteSng
                     .Item("MengeBis") = IIf(IsDBNull(bsArtikelRabatteSng.Current("MengeBis")) OrElse bsArtikelRabatteSng.Current("MengeBis") = 0, System.DBNull.Value, bsArtikelRabatteSng.Current("MengeBis"))
                     .Item("MengeBisString") = IIf(IsDBNull(bsArtikelRabatteSng.Current("MengeBis")) OrElse bsArtikelRabatteSng.Current("MengeBis") = 0, "für alle weiteren", String.Format("{0:0000000000.000}", bsArtikelRabatteSng.Current("MengeBis")))
                     .Item("ME") = bsUpdateMulti.Current("MeBezeichnungKurz")
+                    .Item("MeIdent") = bsArtikelRabatteSng.Current("MeIdent")
                     .Item("ArtikelRabatt") = bsArtikelRabatteSng.Current("ArtikelRabatt")
                     .Item("GueltigVon") = bsArtikelRabatteSng.Current("GueltigVon")
                     .Item("GueltigBis") = bsArtikelRabatteSng.Current("GueltigBis")

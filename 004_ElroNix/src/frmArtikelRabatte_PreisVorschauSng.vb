@@ -111,9 +111,10 @@ Public Class frmArtikelRabatte_PreisVorschauSng
         End If
         ' These assignments run while bolStart is False, so they only preset the combos and
         ' trigger no calculation.
-        cbRabattBasis.SelectedValue = Me.RabattBasis
-        cbRabattArt.SelectedValue = Me.RabattArt
-        cbRabattVerfahren.SelectedValue = Me.RabattVerfahren
+        ' Mono matches SelectedValue by type as well: the lists hold Byte idents
+        cbRabattBasis.SelectedValue = CByte(Me.RabattBasis)
+        cbRabattArt.SelectedValue = CByte(Me.RabattArt)
+        cbRabattVerfahren.SelectedValue = CByte(Me.RabattVerfahren)
         cbQualID1.Text = Me.QualID1
         cbMe.SelectedValue = Me.VKMe
         nbStandardpreisNetto.Text = Me.Standardpreis

@@ -404,7 +404,7 @@ Partial Public Class frmArtikelSng
                 .HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
                 .DefaultCellStyle.NullValue = fctReadString("DefPreiseOhneMengeText", "S"c, Nothing)
             End With
-            With .Columns("KP_ME")
+            With .Columns("KP_Me")
                 .DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
                 .HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleLeft
             End With

@@ -277,6 +277,8 @@ Public Class frmKundenpreiseArtikelSng
                             bsKundenPreiseSng.Current("AdressenIdent") = 0
                             bsKundenPreiseSng.Current("ArtikelIdent") = intAllgemeinIdent
                             cbArtikelnummer.DataBindings.Clear()
+                            ' Under Mono the cleared binding stays on the box and would write its empty choice back on validation
+                            cbArtikelnummer.CausesValidation = False
                             cbArtikelnummer.DropDownStyle = ComboBoxStyle.Simple
                             cbArtikelnummer.Text = (KundenpreiseSng_ArtikelBezeichnung1 & " " & KundenpreiseSng_ArtikelBezeichnung2 & " / " & KundenpreiseSng_Artikelnummer).Trim
                             cbArtikelnummer.Enabled = True
@@ -292,7 +294,6 @@ Public Class frmKundenpreiseArtikelSng
                     bsKundenPreiseSng.Current("DelFlagArtikelIdent") = False
                     bsKundenPreiseSng.Current("Sperre") = False
 
-                    cbMe.SelectedIndex = 0
                     cbQualID1.SelectedIndex = 0
 
                 Case "DEL"
