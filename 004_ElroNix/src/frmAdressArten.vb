@@ -358,6 +358,8 @@ Public Class frmAdressArten
                 bs.Current("AdressartIdent") = cmd.Parameters("@identity").Value
 
                 'Speichern
+                ' Mono drops a pending AddNew row on AcceptChanges, so the new row is ended first.
+                bs.EndEdit()
                 ds.AcceptChanges()
 
             Catch ex As Exception
@@ -392,7 +394,8 @@ Public Class frmAdressArten
             dgvDatenAnzeige.Enabled = False
 
 
-            bs.AddNew()
+            ' Mono leaves the position on the old row after AddNew.
+            bs.Position = bs.IndexOf(bs.AddNew())
 
             Me.Text = arrFormText(1)
 
@@ -848,8 +851,11 @@ Public Class frmAdressArten
     Private Sub frmAdressarten_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Try
 
-            'Change-Record Actions
-            If e.CloseReason = CloseReason.None Or (ClosingFehlgeleitet And Aussensteuerung) Then
+            ' Mono validates every child on Close (.NET the active one only), and a bound number box
+            ' left empty never validates, so the close is not refused for it.
+            e.Cancel = False
+            'Change-Record Actions (Mono raises the close of a button's DialogResult before its Click, as UserClosing with the DialogResult set)
+            If e.CloseReason = CloseReason.None Or DialogResult <> DialogResult.None Then
                 e.Cancel = True
                 ClosingFehlgeleitet = False     '27.8.2014
                 Exit Sub

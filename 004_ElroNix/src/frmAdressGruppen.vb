@@ -309,6 +309,8 @@ Public Class frmAdressGruppen
 
                 ' Marks the inserted row Unchanged so a later da.Update does not send it a second
                 ' time.
+                ' Mono drops a pending AddNew row on AcceptChanges, so the new row is ended first.
+                bs.EndEdit()
                 ds.AcceptChanges()
 
             Catch ex As Exception
@@ -328,7 +330,8 @@ Public Class frmAdressGruppen
             ' While bolStart is False, RowValidating raised by AddNew does not save.
             bolStart = False
             dgvDatenAnzeige.Enabled = False
-            bs.AddNew()
+            ' Mono leaves the position on the old row after AddNew.
+            bs.Position = bs.IndexOf(bs.AddNew())
             Me.Text = arrFormText(1)
             ' 0 stands for "no key yet" until usp_IdentityNewAdressGruppen returns one. The
             ' duplicate check excludes rows with this Ident, which is how the new row skips
@@ -667,10 +670,12 @@ Public Class frmAdressGruppen
     Private Sub frmOrte_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
 
-            ' Closes with CloseReason.None are cancelled, and so is the one close that follows a
-            ' click on Neu while Aussensteuerung is set. The flag is reset so the next close is
-            ' handled normally.
-            If e.CloseReason = CloseReason.None Or (ClosingFehlgeleitet And Aussensteuerung) Then
+            ' Mono validates every child on Close (.NET the active one only), and a bound number box
+            ' left empty never validates, so the close is not refused for it.
+            e.Cancel = False
+            ' Closes with CloseReason.None are cancelled, and so is the one a button's DialogResult
+            ' raises under Mono (before the Click, as UserClosing with the DialogResult set).
+            If e.CloseReason = CloseReason.None Or DialogResult <> DialogResult.None Then
                 e.Cancel = True
                 ClosingFehlgeleitet = False
                 Exit Sub

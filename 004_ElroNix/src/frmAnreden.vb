@@ -521,6 +521,8 @@ Public Class frmAnreden
                 cmd.ExecuteNonQuery()
                 bs.Current("AnredeIdent") = cmd.Parameters("@identity").Value
 
+                ' Mono drops a pending AddNew row on AcceptChanges, so the new row is ended first.
+                bs.EndEdit()
                 ds.AcceptChanges()
                 subSortieren()
             Catch ex As Exception
@@ -555,7 +557,8 @@ Public Class frmAnreden
             bolStart = False
 
             dgvDatenAnzeige.Enabled = False
-            bs.AddNew()
+            ' Mono leaves the position on the old row after AddNew.
+            bs.Position = bs.IndexOf(bs.AddNew())
 
             Me.Text = arrFormText(1)
 
@@ -1102,10 +1105,13 @@ Public Class frmAnreden
     ''' </summary>
     Private Sub frmOrte_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
-            ' A close with CloseReason.None is always refused. So is the first close after Neu
-            ' while Aussensteuerung is True; btnInsert carries DialogResult Cancel in the
-            ' designer, so clicking it can raise this close request.
-            If e.CloseReason = CloseReason.None Or (ClosingFehlgeleitet = True And Aussensteuerung = True) Then
+            ' Mono validates every child on Close (.NET the active one only), and a bound number box
+            ' left empty never validates, so the close is not refused for it.
+            e.Cancel = False
+            ' A close with CloseReason.None is always refused; btnInsert carries DialogResult Cancel
+            ' in the designer, so clicking it can raise this close request (Mono: before the Click,
+            ' as UserClosing with the DialogResult set).
+            If e.CloseReason = CloseReason.None Or DialogResult <> DialogResult.None Then
                 e.Cancel = True
                 ClosingFehlgeleitet = False
                 Exit Sub

@@ -277,6 +277,8 @@ Public Class frmBerufsbezeichnungen
                 End If
                 cmd.ExecuteNonQuery()
                 bs.Current("BerufsbezeichnungsIdent") = cmd.Parameters("@identity").Value
+                ' Mono drops a pending AddNew row on AcceptChanges, so the new row is ended first.
+                bs.EndEdit()
                 ds.AcceptChanges()
             Catch ex As Exception
                 fctShowMessageError({Me.Name, "subNewRecord", Err.Number, Err.Description, "Anlegen eines Datensatzes nicht möglich"}, "Neuer Ort", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
@@ -301,7 +303,8 @@ Public Class frmBerufsbezeichnungen
             ' AddNew does not run fctAktion.
             bolStart = False
             dgvDatenAnzeige.Enabled = False
-            bs.AddNew()
+            ' Mono leaves the position on the old row after AddNew.
+            bs.Position = bs.IndexOf(bs.AddNew())
 
             Me.Text = arrFormText(1)
             ' Ident 0 stands until subNewRecord writes the identity returned by the procedure.
@@ -657,12 +660,14 @@ Public Class frmBerufsbezeichnungen
     Private Sub frmOrte_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' 11.11.2013 for X-Ansteuerung durch User
         Try
-            ' Any close with CloseReason None is cancelled outright, as is the one close that
-            ' follows btnInsert while Aussensteuerung is set. btnInsert and btnAbbrechen carry
+            ' Mono validates every child on Close (.NET the active one only), and a bound number box
+            ' left empty never validates, so the close is not refused for it.
+            e.Cancel = False
+            ' Any close with CloseReason None is cancelled outright. btnInsert and btnAbbrechen carry
             ' DialogResult Cancel in the designer, so in a modal dialog their click also starts a
-            ' close. The real exits go through Me.Close() in btnOK/btnAbbrechen or through the
-            ' close box.
-            If e.CloseReason = Windows.Forms.CloseReason.None Or (ClosingFehlgeleitet And Aussensteuerung) Then
+            ' close (Mono: before the Click, as UserClosing with the DialogResult set). The real
+            ' exits go through Me.Close() in btnOK/btnAbbrechen or through the close box.
+            If e.CloseReason = Windows.Forms.CloseReason.None Or DialogResult <> DialogResult.None Then
                 e.Cancel = True
                 ClosingFehlgeleitet = False
                 Exit Sub

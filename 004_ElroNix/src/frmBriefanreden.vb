@@ -366,6 +366,8 @@ Public Class frmBriefanreden
                 bs.Current("BriefanredeIdent") = cmd.Parameters("@identity").Value     'identity
                 ' Marks the inserted row as unchanged, so a later da.Update does not send it a
                 ' second time.
+                ' Mono drops a pending AddNew row on AcceptChanges, so the new row is ended first.
+                bs.EndEdit()
                 ds.AcceptChanges()
             Catch ex As Exception
 
@@ -400,7 +402,8 @@ Public Class frmBriefanreden
             ' With the grid disabled, the user cannot move off the new row before it is saved or
             ' discarded.
             dgvDatenAnzeige.Enabled = False
-            bs.AddNew()
+            ' Mono leaves the position on the old row after AddNew.
+            bs.Position = bs.IndexOf(bs.AddNew())
             Me.Text = arrFormText(1)                                                                                   'Titel "braucht Daten"
             ' The placeholder ident 0 stays in place until subNewRecord writes the server key. The
             ' duplicate check relies on it.
@@ -795,8 +798,11 @@ Public Class frmBriefanreden
     Private Sub frmOrte_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Dim Fehler(4) As String
         Try
-            '''Bei Fehlleitung bzw. 2. Durchlauf nicht schließen
-            If e.CloseReason = CloseReason.None Or (ClosingFehlgeleitet = True And Aussensteuerung = True) Then
+            ' Mono validates every child on Close (.NET the active one only), and a bound number box
+            ' left empty never validates, so the close is not refused for it.
+            e.Cancel = False
+            '''Bei Fehlleitung nicht schließen (Mono raises the close of a button's DialogResult before its Click, as UserClosing with the DialogResult set)
+            If e.CloseReason = CloseReason.None Or DialogResult <> DialogResult.None Then
                 e.Cancel = True                                                                          'NICHT schließen!
                 ClosingFehlgeleitet = False                                                              'für nächsten Durchlauf vorbereiten
                 Exit Sub

@@ -342,6 +342,8 @@ Public Class frmBriefgruesse
             bs.Current("BriefgrussIdent") = cmd.Parameters("@identity").Value 'Zuordnung der echten ID
             ' This marks the inserted row Unchanged so a later da.Update does not insert it a
             ' second time. It also accepts every other pending change in ds.
+            ' Mono drops a pending AddNew row on AcceptChanges, so the new row is ended first.
+            bs.EndEdit()
             ds.AcceptChanges()
 
         Catch ex As Exception
@@ -366,7 +368,8 @@ Public Class frmBriefgruesse
             bolStart = False
             dgvDatenAnzeige.Enabled = False
 
-            bs.AddNew()
+            ' Mono leaves the position on the old row after AddNew.
+            bs.Position = bs.IndexOf(bs.AddNew())
             Me.Text = arrFormText(1)
             ' The ident 0 is only a placeholder until subNewRecord writes the real one.
             bs.Current("BriefgrussIdent") = 0
@@ -763,10 +766,13 @@ Public Class frmBriefgruesse
     ''' <remarks></remarks>
     Private Sub frmOrte_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Try
+            ' Mono validates every child on Close (.NET the active one only), and a bound number box
+            ' left empty never validates, so the close is not refused for it.
+            e.Cancel = False
             ' A close raised by a button's DialogResult arrives with CloseReason.None and is
-            ' cancelled here; btnInsert carries DialogResult Cancel. Under Aussensteuerung, the
-            ' first close after an insert is also swallowed once.
-            If e.CloseReason = CloseReason.None Or (ClosingFehlgeleitet And Aussensteuerung) Then
+            ' cancelled here; btnInsert carries DialogResult Cancel. Mono raises it before the
+            ' button's Click, as UserClosing with the DialogResult set.
+            If e.CloseReason = CloseReason.None Or DialogResult <> DialogResult.None Then
                 e.Cancel = True
                 ClosingFehlgeleitet = False
                 Exit Sub

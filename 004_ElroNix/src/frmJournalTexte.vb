@@ -361,6 +361,8 @@ Public Class frmJournalTexte
                 ' The row was inserted by the stored procedure, not by da.Update. Accepting it
                 ' here marks it unchanged, so a later da.Update does not send it as an insert a
                 ' second time.
+                ' Mono drops a pending AddNew row on AcceptChanges, so the new row is ended first.
+                bs.EndEdit()
                 ds.AcceptChanges()
 
             Catch ex As Exception
@@ -382,7 +384,8 @@ Public Class frmJournalTexte
             ' The grid stays disabled during the insert, so the user cannot leave the new row.
             dgvDatenAnzeige.Enabled = False
 
-            bs.AddNew()
+            ' Mono leaves the position on the old row after AddNew.
+            bs.Position = bs.IndexOf(bs.AddNew())
             Me.Text = arrFormText(1)
             ' Add default values
             bs.Current("JNBuchungstextIdent") = 0
@@ -739,8 +742,12 @@ Public Class frmJournalTexte
     ''' <remarks></remarks>
     Private Sub frmOrte_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         Try
+            ' Mono validates every child on Close (.NET the active one only), and a bound number box
+            ' left empty never validates, so the close is not refused for it.
+            e.Cancel = False
             '' Closing Reason user clicked the X or alt+F4 killed the form - Form Termination wird abgebrochen
-            If (e.CloseReason = CloseReason.None) Or (Me.ClosingFehlgeleitet = True And Me.Aussensteuerung = True) Then
+            ' Mono raises the close of a button's DialogResult before its Click, as UserClosing with the DialogResult set
+            If (e.CloseReason = CloseReason.None) Or DialogResult <> DialogResult.None Then
                 e.Cancel = True
                 Me.ClosingFehlgeleitet = False
                 Exit Sub

@@ -302,6 +302,8 @@ Public Class frmLaender
             ' Datenübertragung
             bs.Current("LandIdent") = cmdNewRecord.Parameters("@identity").Value
             ' Grid aktualisieren
+            ' Mono drops a pending AddNew row on AcceptChanges, so the new row is ended first.
+            bs.EndEdit()
             ds.AcceptChanges()
 
         Catch exc As Exception
@@ -334,7 +336,8 @@ Public Class frmLaender
             ' in FormClosing enables it again.
             dgvDatenAnzeige.Enabled = False
 
-            bs.AddNew()
+            ' Mono leaves the position on the old row after AddNew.
+            bs.Position = bs.IndexOf(bs.AddNew())
             ' Form Text wechseln
             Me.Text = arrFormText(1)
             ' Neuer Datensatz mit Initialwerten
@@ -752,9 +755,12 @@ Public Class frmLaender
     Private Sub frmLand_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         ' ret-wert bei not bolchanges
         Try
-            ' And binds tighter than Or. Every close with CloseReason.None is cancelled; any other
-            ' close is cancelled only when both ClosingFehlgeleitet and Aussensteuerung are set.
-            If e.CloseReason = CloseReason.None Or ClosingFehlgeleitet And Aussensteuerung Then
+            ' Mono validates every child on Close (.NET the active one only), and a bound number box
+            ' left empty never validates, so the close is not refused for it.
+            e.Cancel = False
+            ' Every close with CloseReason.None is cancelled, and the one a button's DialogResult
+            ' raises under Mono (before the Click, as UserClosing with the DialogResult set).
+            If e.CloseReason = CloseReason.None Or DialogResult <> DialogResult.None Then
                 e.Cancel = True
                 ClosingFehlgeleitet = False
                 Exit Sub

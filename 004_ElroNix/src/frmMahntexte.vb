@@ -629,6 +629,8 @@ Public Class frmMahntexte
             ' Replaces the placeholder 0 set in btnInsert_Click. AcceptChanges below marks every
             ' row of ds as unchanged, not only this one.
             bs.Current("MahntextIdent") = cmd.Parameters("@identity").Value
+            ' Mono drops a pending AddNew row on AcceptChanges, so the new row is ended first.
+            bs.EndEdit()
             ds.AcceptChanges()
 
         Catch ex As Exception
@@ -660,7 +662,8 @@ Public Class frmMahntexte
             bolStart = False
             dgvDatenAnzeige.Enabled = False
 
-            bs.AddNew()
+            ' Mono leaves the position on the old row after AddNew.
+            bs.Position = bs.IndexOf(bs.AddNew())
             Me.Text = arrFormText(1)      'Änderung des Textes (Titel) der Form um Änderungen zu signalisieren
 
             ' Placeholder key until subNewRecord returns the real identity.
@@ -1008,13 +1011,16 @@ Public Class frmMahntexte
     Private Sub frmOrte_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing   'Damit Daten auch bei Close des Fensters ohne OK oder Abbrechen gesichert werden
         ' A close with CloseReason.None (as when a button's DialogResult closes a modal form;
         ' btnInsert and btnAbbrechen carry Cancel) is refused, so only explicit Close calls reach
-        ' the save logic below. The same happens once after btnInsert_Click when Aussensteuerung
-        ' is set.
+        ' the save logic below. Mono raises that close before the button's Click, as UserClosing
+        ' with the DialogResult set.
         Try
+            ' Mono validates every child on Close (.NET the active one only), and a bound number box
+            ' left empty never validates, so the close is not refused for it.
+            e.Cancel = False
             'Geghört Close-Event wirklich zum Form oder kommt es aus einem anderen Control?
             'Abfangen des Neuen Aufrufs eines Controls innerhalb einer Form
             'Damit wird z.B. der Click-Event des Controls Toolstrip erfasst, der fortan auf das Form weitergeleitet wurde
-            If e.CloseReason = CloseReason.None Or (ClosingFehlgeleitet And Aussensteuerung) Then
+            If e.CloseReason = CloseReason.None Or DialogResult <> DialogResult.None Then
                 e.Cancel = True
                 ClosingFehlgeleitet = False
                 Exit Sub

@@ -454,6 +454,8 @@ Public Class frmMe
             bs.Current("MeIdent") = cmdInsert.Parameters("@identity").Value
             ' Marks the inserted row as Unchanged, so a later da.Update does not insert it a
             ' second time. This accepts every pending change in the DataSet, not only this row.
+            ' Mono drops a pending AddNew row on AcceptChanges, so the new row is ended first.
+            bs.EndEdit()
             ds.AcceptChanges()
             ' Ausführen des Sort-Abgleichs
             Call subSortieren()
@@ -483,7 +485,8 @@ Public Class frmMe
             dgvDatenAnzeige.Enabled = False
             ' The grid stays disabled while the new row is edited. Leaving NEW mode happens only
             ' through FormClosing.
-            bs.AddNew()
+            ' Mono leaves the position on the old row after AddNew.
+            bs.Position = bs.IndexOf(bs.AddNew())
             Me.Text = arrFormText(1)
 
 
@@ -931,9 +934,12 @@ Public Class frmMe
     ''' </summary>
     Private Sub frmOrte_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Try
-            ' Closes with CloseReason.None are always cancelled. The flag from btnInsert_Click
-            ' cancels exactly one more when Aussensteuerung is set.
-            If e.CloseReason = CloseReason.None Or (ClosingFehlgeleitet And Aussensteuerung) Then
+            ' Mono validates every child on Close (.NET the active one only), and a bound number box
+            ' left empty never validates, so the close is not refused for it.
+            e.Cancel = False
+            ' Closes with CloseReason.None are always cancelled, and the one a button's DialogResult
+            ' raises under Mono (before the Click, as UserClosing with the DialogResult set).
+            If e.CloseReason = CloseReason.None Or DialogResult <> DialogResult.None Then
                 e.Cancel = True
                 ClosingFehlgeleitet = False
                 Exit Sub

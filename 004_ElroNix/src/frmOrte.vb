@@ -413,6 +413,8 @@ Public Class frmOrte
             ' Identity ID an Stelle des Datafields aufnehmen (Parameter-Rückgabe, also Stelle des Outputs der Stored Procedure)
             bs.Current("OrtIdent") = myCmd.Parameters("@identity").Value
             ' Schreibt in die innere DataTable-Node und hält diese als Kopie zur äusseren Table und zur Datenbank aufrecht
+            ' Mono drops a pending AddNew row on AcceptChanges, so the new row is ended first.
+            bs.EndEdit()
             ds.AcceptChanges()
 
             ' Resortierung nach Neueingabe
@@ -439,7 +441,8 @@ Public Class frmOrte
             ' saved or discarded.
             dgvDatenAnzeige.Enabled = False
             ' Insert initiieren
-            bs.AddNew()
+            ' Mono leaves the position on the old row after AddNew.
+            bs.Position = bs.IndexOf(bs.AddNew())
             ' Form-Text soll Zustand anzeigen
             Text = arrFormText(1)
 
@@ -876,8 +879,12 @@ Public Class frmOrte
             ' ABBRECHEN       =   der Abbrechen-Button
             ' OK              =   der OK-Buton
 
-            ' Standard-Eigenschaft auf den Wert NONE = 0 reagieren oder auf eine fehlgeleitete Schließung bei Außensteuerung
-            If e.CloseReason = CloseReason.None Or ClosingFehlgeleitet = True And Aussensteuerung Then
+            ' Mono validates every child on Close (.NET the active one only), and a bound number box
+            ' left empty never validates, so the close is not refused for it.
+            e.Cancel = False
+            ' Standard-Eigenschaft auf den Wert NONE = 0 reagieren oder auf eine fehlgeleitete Schließung
+            ' (Mono raises the close of a button's DialogResult before its Click, as UserClosing with the DialogResult set)
+            If e.CloseReason = CloseReason.None Or DialogResult <> DialogResult.None Then
                 e.Cancel = True
                 ClosingFehlgeleitet = False
                 Exit Sub

@@ -537,6 +537,8 @@ Public Class frmSkontos
             ' AcceptChanges marks the inserted row as unchanged so a later da.Update does not
             ' insert it a second time. It also clears the pending state of every other row in the
             ' dataset.
+            ' Mono drops a pending AddNew row on AcceptChanges, so the new row is ended first.
+            bs.EndEdit()
             ds.AcceptChanges()
 
         Catch ex As Exception
@@ -573,7 +575,8 @@ Public Class frmSkontos
 
             dgvDatenAnzeige.Enabled = False
 
-            bs.AddNew()
+            ' Mono leaves the position on the old row after AddNew.
+            bs.Position = bs.IndexOf(bs.AddNew())
 
             Me.Text = arrFormText(1)
 
@@ -1147,12 +1150,14 @@ Public Class frmSkontos
         Dim strMessage() As String
         Try
 
+            ' Mono validates every child on Close (.NET the active one only), and a bound number box
+            ' left empty never validates, so the close is not refused for it.
+            e.Cancel = False
             ' A close with no reason is refused outright, such as the one a button with a
             ' DialogResult raises when the form is shown modally; btnInsert carries
-            ' DialogResult.Cancel. ClosingFehlgeleitet, set by btnInsert, swallows one more close
-            ' only when Aussensteuerung is also set, and is cleared so the next close goes
-            ' through.
-            If e.CloseReason = CloseReason.None Or (ClosingFehlgeleitet And Aussensteuerung) Then
+            ' DialogResult.Cancel. Mono raises that close before the button's Click, as
+            ' UserClosing with the DialogResult set.
+            If e.CloseReason = CloseReason.None Or DialogResult <> DialogResult.None Then
                 e.Cancel = True
                 ClosingFehlgeleitet = False
                 Exit Sub

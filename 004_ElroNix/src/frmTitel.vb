@@ -371,6 +371,8 @@ Public Class frmTitel
                 ' so a later da.Update does not insert it a second time.
                 bs.Current("TitelIdent") = cmdNew.Parameters("@identity").Value
 
+                ' Mono drops a pending AddNew row on AcceptChanges, so the new row is ended first.
+                bs.EndEdit()
                 ds.AcceptChanges()
 
             Catch ex As Exception
@@ -400,7 +402,8 @@ Public Class frmTitel
             dgvDatenAnzeige.Enabled = False
 
             ' Add new
-            bs.AddNew()
+            ' Mono leaves the position on the old row after AddNew.
+            bs.Position = bs.IndexOf(bs.AddNew())
 
             Me.Text = arrFormText(1)
 
@@ -801,11 +804,13 @@ weiter:
         ' ansonsten Thema: X-drücken beim Einfügen und "NEIN" zu "Soll Eintrag fortgesetzt?"
         ' Hinweis Close -> "OK" an dieser Stelle per Status="OK" umsetzen
         Try
+            ' Mono validates every child on Close (.NET the active one only), and a bound number box
+            ' left empty never validates, so the close is not refused for it.
+            e.Cancel = False
             ' A close with no reason is always refused. In a modal dialog that is what a button
-            ' carrying a DialogResult raises, and btnInsert carries Cancel. ClosingFehlgeleitet,
-            ' set by btnInsert, swallows one further close attempt, but only when Aussensteuerung
-            ' is True.
-            If (e.CloseReason = CloseReason.None Or (ClosingFehlgeleitet And Aussensteuerung = True)) Then
+            ' carrying a DialogResult raises, and btnInsert carries Cancel. Mono raises it before
+            ' the button's Click, as UserClosing with the DialogResult already set.
+            If (e.CloseReason = CloseReason.None Or DialogResult <> DialogResult.None) Then
                 e.Cancel = True
                 ClosingFehlgeleitet = False
                 Exit Sub

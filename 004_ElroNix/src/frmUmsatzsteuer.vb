@@ -577,6 +577,8 @@ Public Class frmUmsatzsteuer
             bs.Current("UmsatzsteuerIdent") = cmd.Parameters("@identity").Value
             ' AcceptChanges marks the new row as unchanged. Without it, a later da.Update would
             ' insert the row a second time through the builder's INSERT.
+            ' Mono drops a pending AddNew row on AcceptChanges, so the new row is ended first.
+            bs.EndEdit()
             ds.AcceptChanges()
 
         Catch e As Exception
@@ -611,7 +613,8 @@ Public Class frmUmsatzsteuer
             Me.dgvDatenAnzeige.Enabled = False
             ' AddNew moves the current row to the new record, so every bs.Current access below
             ' writes to the new row.
-            Me.bs.AddNew()
+            ' Mono leaves the position on the old row after AddNew.
+            Me.bs.Position = Me.bs.IndexOf(Me.bs.AddNew())
 
             ' The key is set to the placeholder 0 so that the duplicate check in fctValidierung
             ' ("UmsatzsteuerIdent <> 0") skips this row and compares it only against the stored
@@ -1089,10 +1092,13 @@ End Function
 
         Try
 
+            ' Mono validates every child on Close (.NET the active one only), and a bound number box
+            ' left empty never validates, so the close is not refused for it.
+            e.Cancel = False
             ' CloseReason.None is reported when a modal dialog is closed through a button's
-            ' DialogResult. Closes of that kind are cancelled, as is the single close marked by
-            ' ClosingFehlgeleitet.
-            If e.CloseReason = CloseReason.None Or (ClosingFehlgeleitet = True And Me.Aussensteuerung = True) Then
+            ' DialogResult. Closes of that kind are cancelled; Mono raises them before the button's
+            ' Click, as UserClosing with the DialogResult set.
+            If e.CloseReason = CloseReason.None Or DialogResult <> DialogResult.None Then
                 e.Cancel = True
                 ClosingFehlgeleitet = False
 

@@ -474,6 +474,8 @@ Public Class frmWarenGruppen
             bs.Current("WarenGruppenIdent") = cmd.Parameters.Item("@identity").Value
             ' After this, the inserted row counts as unchanged, so a later da.Update does not send
             ' it again through the builder's insert command.
+            ' Mono drops a pending AddNew row on AcceptChanges, so the new row is ended first.
+            bs.EndEdit()
             ds.AcceptChanges()
 
             subSortieren()
@@ -498,7 +500,8 @@ Public Class frmWarenGruppen
             bolStart = False
             dgvDatenAnzeige.Enabled = False
 
-            bs.AddNew()
+            ' Mono leaves the position on the old row after AddNew.
+            bs.Position = bs.IndexOf(bs.AddNew())
             Me.Text = arrFormText(1)
 
             bs.Current("WarengruppenIdent") = 0
@@ -925,12 +928,15 @@ Public Class frmWarenGruppen
 #Region "Form_Closing"
     Private Sub frmOrte_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Try
+            ' Mono validates every child on Close (.NET the active one only), and a bound number box
+            ' left empty never validates, so the close is not refused for it.
+            e.Cancel = False
             ' A close with CloseReason.None, which is what a modal dialog reports when it ends
             ' only because a DialogResult was set, is always cancelled. The save logic below
             ' therefore runs only for the title-bar cross or the explicit Close calls from OK and
-            ' Abbrechen. When Aussensteuerung is set, the one close that follows a click on Neu is
-            ' also cancelled, and the flag is then cleared.
-            If e.CloseReason = CloseReason.None Or (ClosingFehlgeleitet = True And Aussensteuerung = True) Then
+            ' Abbrechen. Mono raises the DialogResult close before the button's Click, as
+            ' UserClosing with the DialogResult set.
+            If e.CloseReason = CloseReason.None Or DialogResult <> DialogResult.None Then
                 e.Cancel = True
                 ClosingFehlgeleitet = False
                 Exit Sub

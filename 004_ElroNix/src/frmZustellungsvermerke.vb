@@ -361,6 +361,8 @@ Public Class frmZustellungsvermerke
             ''' 5.5 Rückübertragung des autonummerierten Identwertes in das aktuelle Bindingsource (bs)
             bs.Current("ZustellungsvermerkIdent") = cmd.Parameters("@identity").Value
             ''' 5.6 Aktualisierung des Datasets
+            ' Mono drops a pending AddNew row on AcceptChanges, so the new row is ended first.
+            bs.EndEdit()
             ds.AcceptChanges()
         Catch ex As Exception
             Dim strErrorText As String() = {Me.Name, "subNewRecord", Err.Number, Err.Description, "Anlegen eines Datensatzes nicht möglich"}
@@ -383,7 +385,8 @@ Public Class frmZustellungsvermerke
             dgvDatenAnzeige.Enabled = False
             ''' Ausführen des Bindingsource.Add...
             ''' ...erstellt einen neuen (leeren) Record im Bindingsource
-            bs.AddNew()
+            ' Mono leaves the position on the old row after AddNew.
+            bs.Position = bs.IndexOf(bs.AddNew())
             Me.Text = arrFormText(1)
             ''' Zusatzbefehle für die Initialisierung der neuen Datensatzhülle
             ''' Set the default value for the columns in the new record.
@@ -716,11 +719,14 @@ Public Class frmZustellungsvermerke
 
     Private Sub frmLand_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         Try
+            ' Mono validates every child on Close (.NET the active one only), and a bound number box
+            ' left empty never validates, so the close is not refused for it.
+            e.Cancel = False
             ''' Wenn die Form durch die Formelogik aufgerufen wird (OK, Cancel oder Verwerfung sind als Aufruf unterbunden.
             ''' Daher kann nur KREUZ (strCloseWoher) zum Form-Close führen
+            ''' Mono raises the close of a button's DialogResult before its Click, as UserClosing with the DialogResult set
             If e.CloseReason = CloseReason.None Or
-               ClosingFehlgeleitet = True And
-               Aussensteuerung = True Then
+               DialogResult <> DialogResult.None Then
                 e.Cancel = True
                 ClosingFehlgeleitet = False
                 Exit Sub
