@@ -22,7 +22,7 @@ Public Class BuchungenTests
     ''' and the book A-200 (10,00), each with its supplier's variant; print settings of the given document classes.</summary>
     Private Shared Sub Grunddaten(ParamArray klassen() As String)
         NeueDatenbank()
-        Ausfuehren("INSERT INTO tblMe (MeIdent, MeBezeichnungKurz, MeBezeichnung) SELECT MIN(MeIdent) - 1, 'Stk', 'Stück' FROM tblMe")
+        Ausfuehren("INSERT INTO tblMe (MeIdent, MeBezeichnungKurz, MeBezeichnung) VALUES (254, 'Stk', 'Stück')")
         Dim stk = CInt(Wert("SELECT MeIdent FROM tblMe WHERE MeBezeichnungKurz = 'Stk'"))
         Ausfuehren("INSERT INTO tblUmsatzsteuer (UmsatzsteuerNummer, UmsatzsteuerSatz, SatzArt) VALUES (1, 19, 'NS'), (2, 7, 'ES')")
         Ausfuehren("INSERT INTO tblAdressen (AdressenNummer, Matchcode, Adresse, Strasse, SkontoIdent, SkontobasisIdent, BuchungsbasisIdent, UmsatzsteuerBefreit) " &

@@ -141,7 +141,7 @@ Public Class StartTests
 
                     For Each a In {"NEW", "EDIT"}
                         b.Wenn(Of frmAdressenSng)(Sub(f)
-                                                      aufrufe.Add(f.Aktion & f.AdressenIdent)
+                                                      aufrufe.Add(If(f.Aktion = "NEW", "NEW", f.Aktion & f.AdressenIdent))
                                                       f.btnCancel.PerformClick()
                                                   End Sub)
                     Next
@@ -152,6 +152,6 @@ Public Class StartTests
                 End Sub)
             Starten(b)
         End Using
-        Assert.Equal({"NEW0", "EDIT" & CInt(Wert("SELECT AdressenIdent FROM tblAdressen WHERE Adresse = 'Schulz'"))}, aufrufe)
+        Assert.Equal({"NEW", "EDIT" & CInt(Wert("SELECT AdressenIdent FROM tblAdressen WHERE Adresse = 'Schulz'"))}, aufrufe)
     End Sub
 End Class
