@@ -128,6 +128,8 @@ Partial Public Class frmAdressenSng
         End Try
     End Sub      ' subLesenSettings
 
+    ' Drop-down lists: Mono raises no TextChanged when the choice changes, so SelectedIndexChanged
+    ' Drop-down lists: Mono raises no TextChanged when the choice changes, so SelectedIndexChanged
     Public Sub subGrossschrift()
         ' The parts are Name, then " Titel,", then " Name2", ", Strasse", ", PLZ" and " Ort", and
         ' empty parts are left out. An example is "Nord GmbH" with Strasse "Hafenweg 3", PLZ
@@ -147,10 +149,12 @@ Partial Public Class frmAdressenSng
                                     " " & cbOrt.Text, "")
     End Sub
 
-    Private Sub Grossschrift_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbBB.TextChanged, _
-                                                                                                                cbOrt.TextChanged, _
-                                                                                                                cbPostleitzahl.TextChanged, _
-                                                                                                                cbTitel.TextChanged, _
+    ' Drop-down lists: Mono raises no TextChanged when the choice changes, so SelectedIndexChanged
+    ' Drop-down lists: Mono raises no TextChanged when the choice changes, so SelectedIndexChanged
+    Private Sub Grossschrift_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbBB.SelectedIndexChanged, _
+                                                                                                                cbOrt.SelectedIndexChanged, _
+                                                                                                                cbPostleitzahl.SelectedIndexChanged, _
+                                                                                                                cbTitel.SelectedIndexChanged, _
                                                                                                                 txbName.TextChanged, _
                                                                                                                 txbName2.TextChanged
         ' The summary is rebuilt only once both combo boxes are bound to their lookup lists with
@@ -242,9 +246,10 @@ Partial Public Class frmAdressenSng
 
                 ' The filter must be removed before SelectedValue is set to 255. The "< 255"
                 ' filter from the Privat branch hides that entry, and a combo box cannot select a
-                ' value missing from its list.
+                ' value missing from its list. Mono finds it only as the list's type (tinyint: Byte,
+                ' smallint: Short).
                 dvTitel.RowFilter = Nothing
-                cbTitel.SelectedValue = 255
+                cbTitel.SelectedValue = CByte(255)
                 cbTitel.Enabled = False
                 cbAnrede.SelectedIndex = 1
                 btnTitel.Enabled = False
@@ -252,7 +257,7 @@ Partial Public Class frmAdressenSng
                 ' The same order applies here: the filter is cleared first so that value 255 is in
                 ' the list for cbBB.
                 dvBB.RowFilter = Nothing
-                cbBB.SelectedValue = 255
+                cbBB.SelectedValue = CShort(255)
                 cbBB.Enabled = False
                 btnBB.Enabled = False
 
@@ -332,10 +337,8 @@ Partial Public Class frmAdressenSng
 
             strAdressstatus = ""
             dvuAdressstatus = New DataView(dsCrossRefAdressen.Tables("Adressstatus"))
-            ' The filter uses the combo box's SelectedIndex, not its SelectedValue. This holds
-            ' only while each status sits at the list position equal to its AdressstatusIdent.
             ' With no matching row, Status stays ""; with several, the last one wins.
-            dvuAdressstatus.RowFilter = "AdressstatusIdent = " & cbAdressStatus.SelectedIndex
+            dvuAdressstatus.RowFilter = "AdressstatusIdent = " & CInt(cbAdressStatus.SelectedValue)
             For Each drwuAdressstatus In dvuAdressstatus
                 strAdressstatus = drwuAdressstatus("Adressstatus")
             Next

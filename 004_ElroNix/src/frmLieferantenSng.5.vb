@@ -167,8 +167,9 @@ Partial Public Class frmLieferantenSng
            IIf(cbOrt.Text.Length > 0 And Not (cbOrt.SelectedValue = 0), " " & cbOrt.Text, "")
     End Sub
 
+    ' Drop-down lists: Mono raises no TextChanged when the choice changes, so SelectedIndexChanged
     Private Sub Grossschrift_TextChanged(sender As System.Object, e As System.EventArgs) Handles txbName.TextChanged, txbName2.TextChanged, txbStrasse.TextChanged,
-        cbTitel.TextChanged, cbBB.TextChanged, cbOrt.TextChanged, cbPostleitzahl.TextChanged
+        cbTitel.SelectedIndexChanged, cbBB.SelectedIndexChanged, cbOrt.SelectedIndexChanged, cbPostleitzahl.SelectedIndexChanged
         ' The summary is built only once both combos display their Ort and Postleitzahl columns.
         ' Salutation and closing below are updated on every change regardless.
         If cbOrt.DisplayMember = "Ort" And cbPostleitzahl.DisplayMember = "Postleitzahl" Then
@@ -227,14 +228,14 @@ Partial Public Class frmLieferantenSng
                     intAnredeOld = cbAnrede.SelectedIndex
                     intBBOld = cbBB.SelectedIndex
                 End If
-                ' Filter deaktivieren 
+                ' Filter deaktivieren; Mono findet den Wert nur mit dem Typ der Liste (tinyint: Byte, smallint: Short)
                 dvTitel.RowFilter = Nothing
-                cbTitel.SelectedValue = 255
+                cbTitel.SelectedValue = CByte(255)
                 cbTitel.Enabled = False
                 btnTitel.Enabled = False
                 cbAnrede.SelectedIndex = 1
                 dvBB.RowFilter = Nothing
-                cbBB.SelectedValue = 255
+                cbBB.SelectedValue = CShort(255)
                 cbBB.Enabled = False
                 btnBB.Enabled = False
 
@@ -282,9 +283,8 @@ Partial Public Class frmLieferantenSng
 
             ' Ermittlung Adressstatus Text
             Dim dvAdressstatus As New DataView(dsCrossRefAdressen.Tables("Adressstatus"))
-            ' The combo position is compared against AdressstatusIdent, so the combo order must
-            ' match the idents. With no match the status stays empty.
-            dvAdressstatus.RowFilter = "AdressstatusIdent = " & cbAdressStatus.SelectedIndex
+            ' With no match the status stays empty.
+            dvAdressstatus.RowFilter = "AdressstatusIdent = " & CInt(cbAdressStatus.SelectedValue)
             For Each rowView As DataRowView In dvAdressstatus
                 strStatus = rowView("Adressstatus")
             Next
@@ -371,7 +371,7 @@ Partial Public Class frmLieferantenSng
                 System.Windows.Forms.MessageBox.Show("Die Adressennummer hat keinen Inhalt!" & vbNewLine & vbNewLine & "Bitte den Eintrag kontrollieren!", "Kontrolle Adressennummer", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 _01txbAdressennummer.Focus()
                 Return True
-            ElseIf (strAdressennummerOld <> _01txbAdressennummer.Text Or strAktion = "NEW") AndAlso fctSearchAdressenNummer(_01txbAdressennummer.Text) > 0 Then
+            ElseIf (strAdressennummerOld <> _01txbAdressennummer.Text Or strAktion = "NEW") AndAlso fctSearchLieferantenNummer(_01txbAdressennummer.Text) > 0 Then
                 ' Adressennummer schon im Bestand vorhanden
                 System.Windows.Forms.MessageBox.Show("Die Adressennummer ist nicht eindeutig!" & vbNewLine & vbNewLine & "Bitte den Eintrag überprüfen!", "Kontrolle Adressennummer", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 _01txbAdressennummer.Focus()
