@@ -223,20 +223,30 @@ Public Class BuchungenTests
 
     <Fact>
     Public Sub Bestellung_Lieferschein_und_Gutschrift()
-        Grunddaten("BG")
-        Dim text As String = Nothing
+        Grunddaten("BG", "GS")
+        Ausfuehren("INSERT INTO tblAlternativAdressen (AdressenIdent, LfdNummer, Adresse, Strasse) VALUES (1, 1, 'Meier Lager', 'Hafen 2')")
+        Dim text, gutschrift As String
         Using b As New Bediener
             b.Wenn(Of frmDataCenter)(
                 Sub(dc)
                     Neu(b, dc, "Bestellungen", "BE-C1", {{1, "10"}})
                     Neu(b, dc, "Lieferscheine", "LS-C1", {{1, "2"}})
-                    Neu(b, dc, "Gutschriften", "GS-C1", {{1, "-1"}})
+                    ' The credit note goes to the customer's alternative address and is printed from the form (Druckansicht)
+                    Neu(b, dc, "Gutschriften", "GS-C1", {}, Sub(f)
+                                                                          b.Wenn(Of frmAlternativAdressenSMMulti)(Sub(a) a.subUebertragen())
+                                                                          f.cmstAdresse_miAAUebersicht.PerformClick()
+                                                                          Position(b, f, f.cmstPositionen_miNeu, 1, "-1")
+                                                                          gutschrift = Ausdruck("GutschriftGS-C1.pdf", Sub() f.btnDruckansicht.PerformClick())
+                                                                      End Sub)
                     text = Ausdruck("BestellungBE-C1.pdf", Sub() Auf(dc, "Bestellungen", "BE-C1", dc.cmstDaten_miDrucken))
                     dc.Close()
                 End Sub)
             Starten(b)
-            Assert.DoesNotContain(b.Meldungen, Function(m) m <> "Die Anwendung schließen?")
+            Assert.Equal(2, b.Meldungen.Count)
+            Assert.StartsWith("Es liegen Änderungen an der Buchung vor!", b.Meldungen(0))
         End Using
+        Assert.Contains("Variable Adresse = Meier Lager", gutschrift)
+        Assert.Contains("Variable KundenNr = K1/1", gutschrift)
         ' Orders and delivery notes count quantities only; only the credit note moves stock, back into it
         Assert.Equal("BE-C1 6 10.000 0.0000 0.0000 # LS-C1 3 2.000 0.0000 0.0000 # GS-C1 4 -1.000 -2.5000 -2.9800",
                      Zeilen("SELECT b.BuchungsIdent AS o, CONCAT_WS(' ', BuchungsNummer, BuchungsArtIdent, Menge, PreisGesamt, GesamtUmsatz) AS x " &
@@ -309,8 +319,13 @@ Public Class BuchungenTests
                             Eingabe(f._01txbBuchungsNummer, "RE-101")
                             Assert.Equal("Die Buchungsnummer ist nicht eindeutig!", meldungen(f))
                             Eingabe(f._01txbBuchungsNummer, "RE-103")
-                            b.Wenn(Of frmAdressenSMMulti)(Sub(a) a.subUebertragen())
-                            f.cmstAdresse_miUebersicht.PerformClick()
+                            ' A new customer through the quick form
+                            b.Wenn(Of frmAdressenQuickSng)(Sub(q)
+                                                               Eingabe(q.txbName, "Neu AG")
+                                                               q.btnOK.PerformClick()
+                                                           End Sub)
+                            f.cmstAdresse_miNeu.PerformClick()
+                            Assert.Contains("Neu AG", f._lblAdresse.Text)
                             ' A line needs an article
                             b.Wenn(Of frmBuchungsDetailsSng)(Sub(d)
                                                                  b.Meldungen.Clear()
@@ -327,6 +342,7 @@ Public Class BuchungenTests
                 End Sub)
             Starten(b)
         End Using
-        Assert.Equal("RE-101 # RE-102 # RE-103", Zeilen("SELECT BuchungsIdent AS o, BuchungsNummer AS x FROM tblBuchungen WHERE IFNULL(DelFlag, 0) = 0"))
+        Assert.Equal("RE-101 Meier GmbH # RE-102 Meier GmbH # RE-103 Neu AG", Zeilen("SELECT BuchungsIdent AS o, CONCAT_WS(' ', BuchungsNummer, Adresse) AS x " &
+                     "FROM tblBuchungen b JOIN tblAdressen a ON a.AdressenIdent = b.AdressenIdent WHERE IFNULL(b.DelFlag, 0) = 0"))
     End Sub
 End Class
