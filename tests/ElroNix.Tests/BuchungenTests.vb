@@ -113,11 +113,13 @@ Public Class BuchungenTests
                         Sub(f) Assert.Equal("Meier GmbH", f._lblAdresse.Text.Trim().Split({vbLf}, StringSplitOptions.None)(0)))
                     Assert.Equal("27.5000|1.4200|1.4000|30.3200|97.000", Wert("SELECT CONCAT_WS('|', Umsatz, UmsatzsteuerNS, UmsatzsteuerES, GesamtUmsatz, " &
                                  "(SELECT LagerBestand FROM tblLager)) FROM tblBuchungen WHERE BuchungsNummer = 'RE-C1'"))
-                    ' EDIT: the screws' quantity and an overall discount of 10 %
+                    ' EDIT: the screws' quantity, the book moved up, an overall discount of 10 %
                     b.Wenn(Of frmBuchungenSng)(
                         Sub(f)
                             f.dgvPositionen.CurrentCell = f.dgvPositionen.Rows(0).Cells("BD_Artikelbezeichnung1")
                             Position(b, f, f.cmstPositionen_miBearbeiten, menge:="5")
+                            f.dgvPositionen.CurrentCell = f.dgvPositionen.Rows(1).Cells("BD_Artikelbezeichnung1")
+                            f.cmstPositionen_miOben.PerformClick()
                             Eingabe(f._03nbSummenRabatt, "10")
                             Assert.Equal("32,65", f._04nbGesamtUmsatz.Text)
                             f.btnOK.PerformClick()
@@ -129,7 +131,7 @@ Public Class BuchungenTests
             Starten(b)
             Assert.DoesNotContain(b.Meldungen, Function(m) m <> "Die Anwendung schließen?")
         End Using
-        Assert.Equal("1 A-100 5.000 12.5000 # 2 A-200 2.000 20.0000", Zeilen("SELECT BuchDetailIdent AS o, CONCAT_WS(' ', PositionsNummer, ArtikelNummer, Menge, PreisGesamt) AS x FROM tblBuchungsDetails"))
+        Assert.Equal("2 A-100 5.000 12.5000 # 1 A-200 2.000 20.0000", Zeilen("SELECT BuchDetailIdent AS o, CONCAT_WS(' ', PositionsNummer, ArtikelNummer, Menge, PreisGesamt) AS x FROM tblBuchungsDetails"))
         Assert.Equal("10.0000|32.6500|95.000", Wert("SELECT CONCAT_WS('|', SummenRabatt, GesamtUmsatz, (SELECT LagerBestand FROM tblLager)) FROM tblBuchungen"))
         ' The print run: the document's number, address, lines and totals, the class's header text and graphic
         For Each teil In {"Variable Nummer = RE-C1", "Variable Adresse = Meier GmbH", "Variable KundenNr = K1", "Variable SummeNettobetrag = 32,50",
@@ -139,6 +141,7 @@ Public Class BuchungenTests
                           "Variable Datum = " & Today.ToString("dd.MM.yyyy")}
             Assert.Contains(teil, text)
         Next
+        Assert.True(text.IndexOf("Bezeichnung=Fachbuch") < text.IndexOf("Bezeichnung=Schraube M8"))
         Dim grafik = text.Split({vbLf}, StringSplitOptions.None).Single(Function(z) z.StartsWith("Variable KopfgrafikErsteSeite = ")).Substring(32)
         Assert.True(IO.File.Exists(grafik), grafik)
     End Sub
