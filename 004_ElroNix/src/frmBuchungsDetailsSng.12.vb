@@ -681,7 +681,7 @@ Partial Public Class frmBuchungsDetailsSng
                         .Add("@Provision", SqlDbType.Bit).Value = bsDetailsSng.Current("Provision")
                         .Add("@SonderPreis", SqlDbType.Bit).Value = bsDetailsSng.Current("SonderPreis")
                         .Add("@KategoriePreis", SqlDbType.Bit).Value = bsDetailsSng.Current("KategoriePreis")
-                        .Add("@KundenPreis", SqlDbType.Bit).Value = bsDetailsSng.Current("KategoriePreis") 'identisch mit KategoriePreis
+                        .Add("@KundenPreis", SqlDbType.Bit).Value = bsDetailsSng.Current("KundenPreis")
                         .Add("@ArtikelRabatt", SqlDbType.Bit).Value = bsDetailsSng.Current("ArtikelRabatt")
                         .Add("@KundenRabatt", SqlDbType.Bit).Value = bsDetailsSng.Current("KundenRabatt")
                         .Add("@KategorieRabatt", SqlDbType.Bit).Value = bsDetailsSng.Current("KategorieRabatt")

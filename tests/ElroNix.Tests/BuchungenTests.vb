@@ -225,6 +225,28 @@ Public Class BuchungenTests
     End Sub
 
     <Fact>
+    Public Sub Kundenpreis_gilt_auch_wenn_die_Menge_geaendert_wird()
+        Grunddaten()
+        Ausfuehren("UPDATE tblAdressen SET Kundenpreis = 1")
+        Ausfuehren("INSERT INTO tblKundenPreise (AdressenIdent, ArtikelIdent, MEIdent, Kundenpreis) SELECT 1, 2, MeIdent, 8 FROM tblMe WHERE MeBezeichnungKurz = 'Stk'")
+        Using b As New Bediener
+            b.Wenn(Of frmDataCenter)(
+                Sub(dc)
+                    Neu(b, dc, "Rechnungen", "RE-C4", {{2, "1"}})
+                    b.Wenn(Of frmBuchungenSng)(Sub(f)
+                                                   f.dgvPositionen.CurrentCell = f.dgvPositionen.Rows(0).Cells("BD_Artikelbezeichnung1")
+                                                   Position(b, f, f.cmstPositionen_miBearbeiten, menge:="2")
+                                                   f.btnOK.PerformClick()
+                                               End Sub)
+                    Auf(dc, "Rechnungen", "RE-C4", dc.cmstDaten_miBearbeiten)
+                    dc.Close()
+                End Sub)
+            Starten(b)
+        End Using
+        Assert.Equal("2.000 8.0000 16.0000 1", Wert("SELECT CONCAT_WS(' ', Menge, Preis, PreisGesamt, KundenPreis) FROM tblBuchungsDetails"))
+    End Sub
+
+    <Fact>
     Public Sub Bestellung_Lieferschein_und_Gutschrift()
         Grunddaten("BG", "GS")
         Ausfuehren("INSERT INTO tblAlternativAdressen (AdressenIdent, LfdNummer, Adresse, Strasse) VALUES (1, 1, 'Meier Lager', 'Hafen 2')")
