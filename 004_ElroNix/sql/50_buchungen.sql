@@ -401,6 +401,9 @@ INSERT IGNORE INTO tblPreisBasen (PreisbasisIdent, PreisBasis, SRF) VALUES (1, '
 INSERT IGNORE INTO tblRabattArten (RabattartIdent, Rabattart, SRF) VALUES (1, 'Prozent', 1), (2, 'Betrag', 2);
 INSERT IGNORE INTO tblSkontos (SkontoIdent, SkontoBezeichnung, SRF, Sperre) VALUES (0, 'Kein Skonto', 0, 0), (255, 'entfällt', 255, 0);
 INSERT IGNORE INTO tblZustellungsvermerke (ZustellungsvermerkIdent, Zustellungsvermerk, Gruppe, SRF, Sperre) VALUES (0, '', '', 0, 0);
+-- The rounding of a Skonto (SumRndKenner, frmSkontos' choice): the total rounded down to 1, 5, 10, 100 or 1000 (udf_SkontoText)
+INSERT IGNORE INTO tblSkontoAbrunden (AbrundenIdent, AbrundenText) VALUES (0, '---'), (1, 'auf 1 abrunden'), (2, 'auf 5 abrunden'),
+  (3, 'auf 10 abrunden'), (4, 'auf 100 abrunden'), (5, 'auf 1000 abrunden');
 SET SESSION sql_mode = @sqlc_mode;
 
 -- The defaults a first document reads (frmBuchungenSng.subDoAction, frmBuchungsDetailsSng), as frmEinstellungen stores them:

@@ -163,6 +163,8 @@ Public Class BuchungenTests
                     Dim skonto As String = Nothing
                     ' The line goes into a new section "A Montage" and takes the variant B of the screw from the pick list
                     Neu(b, dc, "Angebote", "AG-C7", {}, Sub(f)
+                                                          b.Wenn(Of frmSkontos)(Sub(k) k.Close())
+                                                          f.btnSkonto.PerformClick()
                                                           Waehle(f.cbSkonto, CByte(2))
                                                           Position(b, f, f.cmstPositionen_miNeu, 1, "2",
                                                                    Sub(d)
