@@ -59,6 +59,74 @@ Public Class NotizenTests
         Assert.Equal("sa", Wert("SELECT DISTINCT DatenAnlageVon FROM tblNotizen"))
     End Sub
 
+    ''' <summary>Right-click on a note's list: the pick list opens and its first entry is taken.</summary>
+    Private Shared Sub Waehle(Of T As Form)(b As Bediener, cb As ComboBox)
+        b.Wenn(Of T)(Sub(s) CType(s.Controls.Find("btnUebernehmen", True)(0), Button).PerformClick())
+        GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(cb, {New MouseEventArgs(MouseButtons.Right, 1, 2, 2, 0)})
+    End Sub
+
+    <Fact>
+    Public Sub Notizen_zu_Kunde_und_Lieferant_mit_Auswahllisten_und_Wiedervorlage()
+        NeueDatenbank()
+        Ausfuehren("INSERT INTO tblAdressen (AdressenNummer, Adresse) VALUES ('K100', 'Meier')")
+        Ausfuehren("INSERT INTO tblArtikel (Artikelnummer, Artikelbezeichnung1) VALUES ('A1', 'Schraube')")
+        Ausfuehren("INSERT INTO tblLieferanten (LieferantenNummer, Adresse) VALUES ('L1', 'Lief')")
+        Dim m = Hauptfenster(
+            Sub(dc, b)
+                Klick(dc, "Stammdaten", "Adressen")
+                b.Wenn(Of frmAdressenSng)(
+                    Sub(a)
+                        a.tcAlleZusatzdaten.SelectedTab = a.tpZusatzinfos
+                        a.tcZusatzinfos.SelectedTab = a.tpNotizen
+                        For Each k In {"", "Erste", "Zweite"}
+                            b.Wenn(Of frmNotizenSng)(Sub(n)
+                                                         Assert.False(n.cbAdressennummer.Enabled)
+                                                         n.txbKurzNotiz.Text = k
+                                                         If k = "Zweite" Then
+                                                             Waehle(Of frmArtikelSMMulti)(b, n.cbArtikelnummer)
+                                                             Waehle(Of frmLieferantenSMMulti)(b, n.cbLieferantennummer)
+                                                         End If
+                                                         n.btnOK.PerformClick()
+                                                         If n.Visible Then n.btnAbbrechen.PerformClick()
+                                                     End Sub)
+                            a.cmstNotizen_miNeu.PerformClick()
+                        Next
+                        a.dgvNotizen.CurrentCell = a.dgvNotizen.Rows(0).Cells("NOZ_Kurznotiz")
+                        b.Wenn(Of frmNotizenSng)(Sub(n)
+                                                     n.txbKurzNotiz.Text = "Erste geändert"
+                                                     n.btnOK.PerformClick()
+                                                 End Sub)
+                        a.cmstNotizen_miBearbeiten.PerformClick()
+                        b.Wenn(Of frmWiedervorlagenSng)(Sub(w) w.btnOK.PerformClick())
+                        a.cmstNotizen_miWVSetzen.PerformClick()
+                        b.Wenn(Of frmNotizenSng)(Sub(n) n.btnOK.PerformClick())
+                        a.cmstNotizen_miKopieren.PerformClick()
+                        a.dgvNotizen.CurrentCell = a.dgvNotizen.Rows(1).Cells("NOZ_Kurznotiz")
+                        b.Wenn(Of frmNotizenSng)(Sub(n) n.btnOK.PerformClick())
+                        a.cmstNotizen_miLoeschen.PerformClick()
+                        Assert.Equal(2, a.dgvNotizen.Rows.Count)
+                        a.Close()
+                    End Sub)
+                dc.subAufruf("EDIT")
+                Klick(dc, "Stammdaten", "Lieferanten")
+                b.Wenn(Of frmLieferantenSng)(
+                    Sub(a)
+                        b.Wenn(Of frmNotizenSng)(Sub(n)
+                                                     n.txbKurzNotiz.Text = "Zum Lieferanten"
+                                                     Waehle(Of frmAdressenSMMulti)(b, n.cbAdressennummer)
+                                                     n.btnOK.PerformClick()
+                                                 End Sub)
+                        a.cmstNotizen_miNeu.PerformClick()
+                        a.Close()
+                    End Sub)
+                dc.subAufruf("EDIT")
+            End Sub)
+        Assert.Contains(m, Function(t) t.StartsWith("Die Kurznotiz darf nicht leer sein!"))
+        ' The second note, deleted at the customer, stays with the article and the supplier
+        Assert.Equal("Erste geändert|0|1|0|0; Zweite|0|0|1|1; Erste geändert|0|1|0|0; Zum Lieferanten|0|1|0|1", Notizen())
+        Assert.Equal("Erste geändert|0|1|2|K100|1", Wert("SELECT CONCAT_WS('|', Kurzbeschreibung, DelFlag, VerweisIdent, VerweisbasisIdent, VerweisNummer, StammIdent) FROM tblWiedervorlagen"))
+    End Sub
+
     ''' <summary>Opens and closes c's context menu as a right-click does under Mono (it names the control first), so
     ''' that its Opening sets the items up.</summary>
     Private Shared Sub Menue(c As Control)
