@@ -20,6 +20,52 @@ Public Class NotizenTests
         Return CStr(Wert("SELECT GROUP_CONCAT(CONCAT_WS('|', Kurznotiz, DelFlag, AdressenIdent, ArtikelIdent, LieferantenIdent) ORDER BY NotizenIdent SEPARATOR '; ') FROM tblNotizen"))
     End Function
 
+    Private Shared Function Wiedervorlagen() As String
+        Return CStr(Wert("SELECT GROUP_CONCAT(CONCAT_WS('|', Kurzbeschreibung, DelFlag, VerweisIdent, VerweisbasisIdent, DATE(StdAnzeigeDatum), PrioIdent, " &
+                         "VerantwortlicherIdent, Status, DatenAnlageVon) ORDER BY WiedervorlageIdent SEPARATOR '; ') FROM tblWiedervorlagen"))
+    End Function
+
+    ''' <summary>A customer K100 with a note and its follow-up, and a global note.</summary>
+    Private Shared Sub KundeMitNotizUndWiedervorlage()
+        Ausfuehren("INSERT INTO tblAdressen (AdressenNummer, Adresse) VALUES ('K100', 'Meier')")
+        Ausfuehren("INSERT INTO tblNotizen (AdressenIdent, ArtikelIdent, LieferantenIdent, Kurznotiz) VALUES (1, 0, 0, 'Kundennotiz'), (0, 0, 0, 'Global')")
+        Ausfuehren("INSERT INTO tblWiedervorlagen (VerweisIdent, VerweisNummer, VerweisbasisIdent, StammIdent, StdAnzeigeDatum, Kurzbeschreibung, " &
+                   "VerantwortlicherIdent, PrioIdent, DatenAnlageVon) VALUES (1, 'K100', 2, 1, @p0, 'Anrufen', 1, 2, 'sa')", Today)
+    End Sub
+
+    ''' <summary>Opens and closes c's context menu as a right-click does under Mono (it names the control first), so
+    ''' that its Opening sets the items up.</summary>
+    Private Shared Sub Menue(c As Control)
+        GetType(ContextMenuStrip).GetMethod("SetSourceControl", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c.ContextMenuStrip, {c})
+        c.ContextMenuStrip.Show(c, New Drawing.Point(5, 5))
+        c.ContextMenuStrip.Close()
+    End Sub
+
+    ''' <summary>Right-click on a note's list: the pick list opens and its first entry is taken.</summary>
+    Private Shared Sub Waehle(Of T As Form)(b As Bediener, cb As ComboBox)
+        b.Wenn(Of T)(Sub(s) CType(s.Controls.Find("btnUebernehmen", True)(0), Button).PerformClick())
+        GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(cb, {New MouseEventArgs(MouseButtons.Right, 1, 2, 2, 0)})
+    End Sub
+
+    ''' <summary>Clicks item i of c's context menu (ToolStrip.OnItemClicked, as a mouse click does).</summary>
+    Private Shared Sub Waehle(c As Control, i As Integer)
+        Menue(c)
+        GetType(ToolStrip).GetMethod("OnItemClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c.ContextMenuStrip, {New ToolStripItemClickedEventArgs(c.ContextMenuStrip.Items(i))})
+    End Sub
+
+    ''' <summary>Answers the next file dialog (Mono's own form) with pfad.</summary>
+    Private Shared Sub Datei(pfad As String)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               Dim f = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().Name = "DialogForm")
+                               If f Is Nothing Then Return
+                               t.Dispose()
+                               f.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = pfad
+                               DirectCast(f.AcceptButton, Button).PerformClick()
+                           End Sub
+        t.Start()
+    End Sub
+
     <Fact>
     Public Sub Globale_Notizen_anlegen_aendern_kopieren_loeschen()
         NeueDatenbank()
@@ -57,12 +103,6 @@ Public Class NotizenTests
         Assert.Contains(m, Function(t) t.StartsWith("Die Kurznotiz darf nicht leer sein!"))
         Assert.Equal("Erste geändert|0|0|0|0; Zweite|1|0|0|0; Zweite|0|0|0|0", Notizen())
         Assert.Equal("sa", Wert("SELECT DISTINCT DatenAnlageVon FROM tblNotizen"))
-    End Sub
-
-    ''' <summary>Right-click on a note's list: the pick list opens and its first entry is taken.</summary>
-    Private Shared Sub Waehle(Of T As Form)(b As Bediener, cb As ComboBox)
-        b.Wenn(Of T)(Sub(s) CType(s.Controls.Find("btnUebernehmen", True)(0), Button).PerformClick())
-        GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(cb, {New MouseEventArgs(MouseButtons.Right, 1, 2, 2, 0)})
     End Sub
 
     <Fact>
@@ -127,14 +167,6 @@ Public Class NotizenTests
         Assert.Equal("Erste geändert|0|1|2|K100|1", Wert("SELECT CONCAT_WS('|', Kurzbeschreibung, DelFlag, VerweisIdent, VerweisbasisIdent, VerweisNummer, StammIdent) FROM tblWiedervorlagen"))
     End Sub
 
-    ''' <summary>Opens and closes c's context menu as a right-click does under Mono (it names the control first), so
-    ''' that its Opening sets the items up.</summary>
-    Private Shared Sub Menue(c As Control)
-        GetType(ContextMenuStrip).GetMethod("SetSourceControl", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c.ContextMenuStrip, {c})
-        c.ContextMenuStrip.Show(c, New Drawing.Point(5, 5))
-        c.ContextMenuStrip.Close()
-    End Sub
-
     <Fact>
     Public Sub Notizen_Uebersicht_zeigt_aendert_und_kopiert()
         NeueDatenbank()
@@ -188,23 +220,100 @@ Public Class NotizenTests
         Assert.Equal("Kundennotiz geändert|0|1|0|0; Global|0|0|0|0; Artikel beim Lieferanten|0|0|1|1", Notizen())
     End Sub
 
-    ''' <summary>Clicks item i of c's context menu (ToolStrip.OnItemClicked, as a mouse click does).</summary>
-    Private Shared Sub Waehle(c As Control, i As Integer)
-        Menue(c)
-        GetType(ToolStrip).GetMethod("OnItemClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c.ContextMenuStrip, {New ToolStripItemClickedEventArgs(c.ContextMenuStrip.Items(i))})
+    <Fact>
+    Public Sub Wiedervorlagen_anlegen_aendern_kopieren_loeschen()
+        NeueDatenbank()
+        Dim morgen = Today.AddDays(1).ToString("yyyy-MM-dd")
+        Dim m = Hauptfenster(
+            Sub(dc, b)
+                b.Wenn(Of frmWiedervorlagenSMMulti)(
+                    Sub(uv)
+                        For Each k In {"Erste", "Zweite", ""}
+                            b.Wenn(Of frmWiedervorlagenSng)(Sub(w)
+                                                               Assert.True(w.txbKurzbeschreibung.Enabled)
+                                                               w.txbKurzbeschreibung.Text = k
+                                                               w.btnOK.PerformClick()
+                                                               If w.Visible Then w.btnAbbrechen.PerformClick()
+                                                           End Sub)
+                            uv.cmstWV_miNeu.PerformClick()
+                        Next
+                        b.Wenn(Of frmWiedervorlagenSng)(Sub(w)
+                                                           Assert.Equal("sa", w.txbDatenAnlageVon.Text)
+                                                           Assert.Equal(Today.AddDays(1).ToString("dd.MM.yyyy"), w.dtxbStdAnzeigeDatum.Text)
+                                                           w.txbKurzbeschreibung.Text = "Erste geändert"
+                                                           w.cbPrioritaet.SelectedIndex = 2
+                                                           w.chbErledigt.Checked = True
+                                                           w.btnOK.PerformClick()
+                                                       End Sub)
+                        uv.cmstWV_miBearbeiten.PerformClick()
+                        uv.dgvWV.CurrentCell = uv.dgvWV.Rows(1).Cells("Kurzbeschreibung")
+                        b.Wenn(Of frmWiedervorlagenSng)(Sub(w) w.btnOK.PerformClick())
+                        uv.cmstWV_miKopieren.PerformClick()
+                        b.Wenn(Of frmWiedervorlagenSng)(Sub(w) w.btnOK.PerformClick())
+                        uv.cmstWV_miLoeschen.PerformClick()
+                        Assert.Equal(2, uv.dgvWV.Rows.Count)
+                        uv.txbSuchbegriff.Text = "geä"
+                        Assert.Equal(1, uv.dgvWV.Rows.Count)
+                        uv.Close()
+                    End Sub)
+                dc.mstDC_Zusatzinfo_miWiedervorlagen.PerformClick()
+                Klick(dc, "Referenzen", "Wiedervorlagen")
+                Assert.Equal(2, Gitter(dc).Rows.Count)
+            End Sub)
+        Assert.Contains(m, Function(t) t.StartsWith("Die Kurzbeschreibung darf nicht leer sein!"))
+        Assert.Equal($"Erste geändert|0|0|0|{morgen}|3|1|Nicht angefangen|sa; Zweite|1|0|0|{morgen}|1|1|Nicht angefangen|sa; " &
+                     $"Zweite|0|0|0|{morgen}|1|1|Nicht angefangen|sa", Wiedervorlagen())
+        Assert.Equal("1,0,0", Wert("SELECT GROUP_CONCAT(Erledigt ORDER BY WiedervorlageIdent) FROM tblWiedervorlagen"))
     End Sub
 
-    ''' <summary>Answers the next file dialog (Mono's own form) with pfad.</summary>
-    Private Shared Sub Datei(pfad As String)
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               Dim f = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().Name = "DialogForm")
-                               If f Is Nothing Then Return
-                               t.Dispose()
-                               f.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = pfad
-                               DirectCast(f.AcceptButton, Button).PerformClick()
-                           End Sub
-        t.Start()
+    <Fact>
+    Public Sub Wiedervorlage_zur_globalen_Notiz_und_das_Kontextmenue_der_Uebersicht()
+        NeueDatenbank()
+        KundeMitNotizUndWiedervorlage()
+        Dim karte = 0, notiz = ""
+        Hauptfenster(
+            Sub(dc, b)
+                b.Wenn(Of frmNotizenSMMulti)(Sub(uv)
+                                                 b.Wenn(Of frmWiedervorlagenSng)(Sub(w)
+                                                                                    Assert.Equal("Globale Notiz", w.cbVerweisbasis.Text)
+                                                                                    w.btnOK.PerformClick()
+                                                                                End Sub)
+                                                 uv.cmstNotizen_miWVSetzen.PerformClick()
+                                                 uv.Close()
+                                             End Sub)
+                dc.mstDC_Zusatzinfo_miNotizenGlobal.PerformClick()
+                Klick(dc, "Referenzen", "Wiedervorlagen")
+                Menue(Gitter(dc))
+                dc.cmstDCWV_miCopyWVNr.PerformClick()
+                Assert.Equal("K100", Clipboard.GetText())
+                b.Wenn(Of frmAdressenSng)(Sub(a)
+                                              karte = a.AdressenIdent
+                                              a.Close()
+                                          End Sub)
+                dc.cmstDCWV_miNotizOverAdr.PerformClick()
+                b.Wenn(Of frmNotizenSng)(Sub(n)
+                                             notiz = n.txbKurzNotiz.Text
+                                             n.btnAbbrechen.PerformClick()
+                                         End Sub)
+                dc.cmstDCWV_miDirektanzeigeNotiz.PerformClick()
+                ' The follow-up of the global note: its note, then it is parted from the note
+                Gitter(dc).CurrentCell = Gitter(dc).Rows(1).Cells("Kurzbeschreibung")
+                Menue(Gitter(dc))
+                b.Wenn(Of frmWiedervorlagenSng)(Sub(w)
+                                                   b.Wenn(Of frmNotizenGlobalSng)(Sub(g)
+                                                                                     notiz &= "+" & g.txbKurzNotiz.Text
+                                                                                     g.btnAbbrechen.PerformClick()
+                                                                                 End Sub)
+                                                   w.cmstWVNotizen_miDirektAnsichtNotizGlobal.PerformClick()
+                                                   w.cmstWVNotizen_miNotizTrennen.PerformClick()
+                                                   w.btnOK.PerformClick()
+                                               End Sub)
+                dc.cmstDCWV_miDirektanzeige.PerformClick()
+            End Sub)
+        Assert.Equal(1, karte)
+        Assert.Equal("Kundennotiz+Global", notiz)
+        Assert.Equal("Anrufen|0|1|2|" & Today.ToString("yyyy-MM-dd") & "|2|1|sa; Global|0|0|0|" & Today.AddDays(1).ToString("yyyy-MM-dd") & "|1|1|Nicht angefangen|sa",
+                     Wiedervorlagen())
     End Sub
 
     <Fact>
@@ -283,115 +392,6 @@ Public Class NotizenTests
                      m.Where(Function(t) t.StartsWith("Suchtext") OrElse t.StartsWith("Der Wert")))
         Assert.Contains("Servus Welt, Servus Mond", IO.File.ReadAllText(rtf))
         Assert.Contains("Servus Welt, Servus Mond", CStr(Wert("SELECT Notiz FROM tblNotizen")))
-    End Sub
-
-    Private Shared Function Wiedervorlagen() As String
-        Return CStr(Wert("SELECT GROUP_CONCAT(CONCAT_WS('|', Kurzbeschreibung, DelFlag, VerweisIdent, VerweisbasisIdent, DATE(StdAnzeigeDatum), PrioIdent, " &
-                         "VerantwortlicherIdent, Status, DatenAnlageVon) ORDER BY WiedervorlageIdent SEPARATOR '; ') FROM tblWiedervorlagen"))
-    End Function
-
-    <Fact>
-    Public Sub Wiedervorlagen_anlegen_aendern_kopieren_loeschen()
-        NeueDatenbank()
-        Dim morgen = Today.AddDays(1).ToString("yyyy-MM-dd")
-        Dim m = Hauptfenster(
-            Sub(dc, b)
-                b.Wenn(Of frmWiedervorlagenSMMulti)(
-                    Sub(uv)
-                        For Each k In {"Erste", "Zweite", ""}
-                            b.Wenn(Of frmWiedervorlagenSng)(Sub(w)
-                                                               Assert.True(w.txbKurzbeschreibung.Enabled)
-                                                               w.txbKurzbeschreibung.Text = k
-                                                               w.btnOK.PerformClick()
-                                                               If w.Visible Then w.btnAbbrechen.PerformClick()
-                                                           End Sub)
-                            uv.cmstWV_miNeu.PerformClick()
-                        Next
-                        b.Wenn(Of frmWiedervorlagenSng)(Sub(w)
-                                                           Assert.Equal("sa", w.txbDatenAnlageVon.Text)
-                                                           Assert.Equal(Today.AddDays(1).ToString("dd.MM.yyyy"), w.dtxbStdAnzeigeDatum.Text)
-                                                           w.txbKurzbeschreibung.Text = "Erste geändert"
-                                                           w.cbPrioritaet.SelectedIndex = 2
-                                                           w.chbErledigt.Checked = True
-                                                           w.btnOK.PerformClick()
-                                                       End Sub)
-                        uv.cmstWV_miBearbeiten.PerformClick()
-                        uv.dgvWV.CurrentCell = uv.dgvWV.Rows(1).Cells("Kurzbeschreibung")
-                        b.Wenn(Of frmWiedervorlagenSng)(Sub(w) w.btnOK.PerformClick())
-                        uv.cmstWV_miKopieren.PerformClick()
-                        b.Wenn(Of frmWiedervorlagenSng)(Sub(w) w.btnOK.PerformClick())
-                        uv.cmstWV_miLoeschen.PerformClick()
-                        Assert.Equal(2, uv.dgvWV.Rows.Count)
-                        uv.txbSuchbegriff.Text = "geä"
-                        Assert.Equal(1, uv.dgvWV.Rows.Count)
-                        uv.Close()
-                    End Sub)
-                dc.mstDC_Zusatzinfo_miWiedervorlagen.PerformClick()
-                Klick(dc, "Referenzen", "Wiedervorlagen")
-                Assert.Equal(2, Gitter(dc).Rows.Count)
-            End Sub)
-        Assert.Contains(m, Function(t) t.StartsWith("Die Kurzbeschreibung darf nicht leer sein!"))
-        Assert.Equal($"Erste geändert|0|0|0|{morgen}|3|1|Nicht angefangen|sa; Zweite|1|0|0|{morgen}|1|1|Nicht angefangen|sa; " &
-                     $"Zweite|0|0|0|{morgen}|1|1|Nicht angefangen|sa", Wiedervorlagen())
-        Assert.Equal("1,0,0", Wert("SELECT GROUP_CONCAT(Erledigt ORDER BY WiedervorlageIdent) FROM tblWiedervorlagen"))
-    End Sub
-
-    ''' <summary>A customer K100 with a note and its follow-up, and a global note.</summary>
-    Private Shared Sub KundeMitNotizUndWiedervorlage()
-        Ausfuehren("INSERT INTO tblAdressen (AdressenNummer, Adresse) VALUES ('K100', 'Meier')")
-        Ausfuehren("INSERT INTO tblNotizen (AdressenIdent, ArtikelIdent, LieferantenIdent, Kurznotiz) VALUES (1, 0, 0, 'Kundennotiz'), (0, 0, 0, 'Global')")
-        Ausfuehren("INSERT INTO tblWiedervorlagen (VerweisIdent, VerweisNummer, VerweisbasisIdent, StammIdent, StdAnzeigeDatum, Kurzbeschreibung, " &
-                   "VerantwortlicherIdent, PrioIdent, DatenAnlageVon) VALUES (1, 'K100', 2, 1, @p0, 'Anrufen', 1, 2, 'sa')", Today)
-    End Sub
-
-    <Fact>
-    Public Sub Wiedervorlage_zur_globalen_Notiz_und_das_Kontextmenue_der_Uebersicht()
-        NeueDatenbank()
-        KundeMitNotizUndWiedervorlage()
-        Dim karte = 0, notiz = ""
-        Dim m = Hauptfenster(
-            Sub(dc, b)
-                b.Wenn(Of frmNotizenSMMulti)(Sub(uv)
-                                                 b.Wenn(Of frmWiedervorlagenSng)(Sub(w)
-                                                                                    Assert.Equal("Globale Notiz", w.cbVerweisbasis.Text)
-                                                                                    w.btnOK.PerformClick()
-                                                                                End Sub)
-                                                 uv.cmstNotizen_miWVSetzen.PerformClick()
-                                                 uv.Close()
-                                             End Sub)
-                dc.mstDC_Zusatzinfo_miNotizenGlobal.PerformClick()
-                Klick(dc, "Referenzen", "Wiedervorlagen")
-                Menue(Gitter(dc))
-                dc.cmstDCWV_miCopyWVNr.PerformClick()
-                Assert.Equal("K100", Clipboard.GetText())
-                b.Wenn(Of frmAdressenSng)(Sub(a)
-                                              karte = a.AdressenIdent
-                                              a.Close()
-                                          End Sub)
-                dc.cmstDCWV_miNotizOverAdr.PerformClick()
-                b.Wenn(Of frmNotizenSng)(Sub(n)
-                                             notiz = n.txbKurzNotiz.Text
-                                             n.btnAbbrechen.PerformClick()
-                                         End Sub)
-                dc.cmstDCWV_miDirektanzeigeNotiz.PerformClick()
-                ' The follow-up of the global note: its note, then it is parted from the note
-                Gitter(dc).CurrentCell = Gitter(dc).Rows(1).Cells("Kurzbeschreibung")
-                Menue(Gitter(dc))
-                b.Wenn(Of frmWiedervorlagenSng)(Sub(w)
-                                                   b.Wenn(Of frmNotizenGlobalSng)(Sub(g)
-                                                                                     notiz &= "+" & g.txbKurzNotiz.Text
-                                                                                     g.btnAbbrechen.PerformClick()
-                                                                                 End Sub)
-                                                   w.cmstWVNotizen_miDirektAnsichtNotizGlobal.PerformClick()
-                                                   w.cmstWVNotizen_miNotizTrennen.PerformClick()
-                                                   w.btnOK.PerformClick()
-                                               End Sub)
-                dc.cmstDCWV_miDirektanzeige.PerformClick()
-            End Sub)
-        Assert.Equal(1, karte)
-        Assert.Equal("Kundennotiz+Global", notiz)
-        Assert.Equal("Anrufen|0|1|2|" & Today.ToString("yyyy-MM-dd") & "|2|1|sa; Global|0|0|0|" & Today.AddDays(1).ToString("yyyy-MM-dd") & "|1|1|Nicht angefangen|sa",
-                     Wiedervorlagen())
     End Sub
 
 End Class
