@@ -84,6 +84,9 @@ Public Class NotizenTests
                         Next
                         b.Wenn(Of frmNotizenGlobalSng)(Sub(g)
                                                           Assert.Equal("Erste lang", g.rtbNotiz.Text.TrimEnd())
+                                                          g.txbKurzNotiz.SelectAll()
+                                                          Waehle(g.txbKurzNotiz, 3)
+                                                          Assert.Equal("Erste", Clipboard.GetText())
                                                           g.txbKurzNotiz.Text = "Erste geändert"
                                                           g.btnOK.PerformClick()
                                                       End Sub)
