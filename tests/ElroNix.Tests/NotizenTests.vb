@@ -104,6 +104,7 @@ Public Class NotizenTests
                 dc.mstDC_Zusatzinfo_miNotizenGlobal.PerformClick()
             End Sub)
         Assert.Contains(m, Function(t) t.StartsWith("Die Kurznotiz darf nicht leer sein!"))
+        Assert.All(m, Sub(t) Assert.True(t.StartsWith("Die Kurznotiz") OrElse t = "Die Anwendung schließen?", t))
         Assert.Equal("Erste geändert|0|0|0|0; Zweite|1|0|0|0; Zweite|0|0|0|0", Notizen())
         Assert.Equal("sa", Wert("SELECT DISTINCT DatenAnlageVon FROM tblNotizen"))
     End Sub
@@ -264,6 +265,7 @@ Public Class NotizenTests
                 Assert.Equal(2, Gitter(dc).Rows.Count)
             End Sub)
         Assert.Contains(m, Function(t) t.StartsWith("Die Kurzbeschreibung darf nicht leer sein!"))
+        Assert.All(m, Sub(t) Assert.True(t.StartsWith("Die Kurzbeschreibung") OrElse t = "Die Anwendung schließen?", t))
         Assert.Equal($"Erste geändert|0|0|0|{morgen}|3|1|Nicht angefangen|sa; Zweite|1|0|0|{morgen}|1|1|Nicht angefangen|sa; " &
                      $"Zweite|0|0|0|{morgen}|1|1|Nicht angefangen|sa", Wiedervorlagen())
         Assert.Equal("1,0,0", Wert("SELECT GROUP_CONCAT(Erledigt ORDER BY WiedervorlageIdent) FROM tblWiedervorlagen"))
