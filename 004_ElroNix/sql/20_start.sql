@@ -132,7 +132,7 @@ SELECT BerufsbezeichnungsIdent, Berufsbezeichnung, SRF FROM tblBerufsbezeichnung
 CREATE PROCEDURE usp_SelectLaenderOption()
 SELECT LandIdent, Land, LandKurzbezeichnung, SRF FROM tblLaender WHERE IFNULL(DelFlag, 0) = 0 AND IFNULL(Sperre, 0) = 0 ORDER BY SRF, Land$$
 
--- Places: Orte and Postleitzahlen hold the street places, PFPostleitzahlen the post-box places (Postfach = 1)
+-- Places: Orte and Postleitzahlen hold the street places, PFPostleitzahlen the post-box places (Postfach = 1), both after the "none" place 0
 CREATE PROCEDURE usp_SelectOrteOption()
 SELECT o.OrtIdent, o.Postleitzahl, o.Ort, CONCAT(o.Ort, ' (', o.Postleitzahl, ')') AS LongOrt, o.SRF_Ort AS SRF_1,
   o.LandIdent, l.Land, l.LandKurzbezeichnung
@@ -145,7 +145,7 @@ SELECT OrtIdent, Postleitzahl, Ort, CONCAT(Postleitzahl, ' ', Ort) AS LongPlz, S
 
 CREATE PROCEDURE usp_SelectOrte_PFPlzOption()
 SELECT OrtIdent, Postleitzahl, Ort, CONCAT(Postleitzahl, ' ', Ort) AS LongPlz, SRF_Postleitzahl AS SRF FROM tblOrte
- WHERE IFNULL(DelFlag, 0) = 0 AND IFNULL(Sperre, 0) = 0 AND Postfach = 1 ORDER BY SRF_Postleitzahl, Postleitzahl$$
+ WHERE IFNULL(DelFlag, 0) = 0 AND IFNULL(Sperre, 0) = 0 AND (Postfach = 1 OR OrtIdent = 0) ORDER BY SRF_Postleitzahl, Postleitzahl$$
 
 CREATE PROCEDURE usp_SelectBankenOption()
 SELECT Bankleitzahl, Bankkurzname FROM tblBanken ORDER BY Bankleitzahl$$
@@ -179,10 +179,13 @@ SELECT WarenGruppenIdent, WarenGruppe, WarengrpRabatt, WarengrpRabattVon, Wareng
 CREATE PROCEDURE usp_SelectMeOptionGruppe(p_Gruppe VARCHAR(15))
 SELECT MeIdent, MeBezeichnungKurz, MeBezeichnung, MeGruppe, SRFGruppe, MeBezeichnungKurz AS ME,
   CAST(BasisfaktorWert * POWER(10, IFNULL(BasisfaktorPotenz, 0)) AS DOUBLE) AS Faktor, BasisfaktorWert, BasisfaktorPotenz, BasisMeIdent, SRF
- FROM tblMe WHERE IFNULL(DelFlag, 0) = 0 AND IFNULL(Sperre, 0) = 0 AND (p_Gruppe IS NULL OR MeGruppe = p_Gruppe)
- ORDER BY SRFGruppe, SRF, MeBezeichnung$$
+ FROM tblMe WHERE IFNULL(DelFlag, 0) = 0 AND IFNULL(Sperre, 0) = 0 AND (p_Gruppe IS NULL OR MeGruppe = p_Gruppe OR MeIdent = 0)
+ ORDER BY MeIdent > 0, SRFGruppe, SRF, MeBezeichnung$$
 CREATE PROCEDURE usp_SelectMeAlleOption() CALL usp_SelectMeOptionGruppe(NULL)$$
-CREATE PROCEDURE usp_SelectMeAlleLBox() CALL usp_SelectMeOptionGruppe(NULL)$$
+-- The units that the card's tier list offers: not the empty choice (ident 0)
+CREATE PROCEDURE usp_SelectMeAlleLBox()
+SELECT MeIdent, MeBezeichnungKurz, MeBezeichnung, MeGruppe, SRFGruppe, SRF FROM tblMe
+ WHERE MeIdent > 0 AND IFNULL(DelFlag, 0) = 0 AND IFNULL(Sperre, 0) = 0 ORDER BY SRFGruppe, SRF, MeBezeichnung$$
 CREATE PROCEDURE usp_SelectMeEKOption() CALL usp_SelectMeOptionGruppe(NULL)$$
 CREATE PROCEDURE usp_SelectMeVKOption() CALL usp_SelectMeOptionGruppe(NULL)$$
 CREATE PROCEDURE usp_SelectMeLagerOption() CALL usp_SelectMeOptionGruppe(NULL)$$
@@ -219,13 +222,16 @@ CREATE PROCEDURE usp_SelectSkontoAbrundenOption()
 SELECT AbrundenIdent, AbrundenText FROM tblSkontoAbrunden ORDER BY AbrundenIdent$$
 
 -- Choice lists of modDB.subCrossRefZusatz -----------------------------------------------------------------------------
+-- Articles and customers after the "none" choice (ident 0) that the customer price forms start with
 CREATE PROCEDURE usp_SelectNotizenOptionArtikel()
-SELECT ArtikelIdent, NULLIF(CONCAT_WS(' / ', CONCAT_WS(' ', Artikelbezeichnung1, Artikelbezeichnung2), Artikelnummer), '') AS Artikel
-  FROM tblArtikel WHERE IFNULL(DelFlag, 0) = 0 ORDER BY Artikelbezeichnung1, Artikelbezeichnung2$$
+SELECT ArtikelIdent, Artikel FROM (SELECT 0 AS ArtikelIdent, '---' AS Artikel, '' AS s1, '' AS s2 UNION ALL
+  SELECT ArtikelIdent, NULLIF(CONCAT_WS(' / ', CONCAT_WS(' ', Artikelbezeichnung1, Artikelbezeichnung2), Artikelnummer), ''),
+   Artikelbezeichnung1, Artikelbezeichnung2 FROM tblArtikel WHERE IFNULL(DelFlag, 0) = 0) x ORDER BY ArtikelIdent > 0, s1, s2$$
 
 CREATE PROCEDURE usp_SelectNotizenOptionAdressen()
-SELECT AdressenIdent, NULLIF(CONCAT_WS(' / ', CONCAT_WS(' ', Adresse, Adresse2), AdressenNummer), '') AS Adresse
-  FROM tblAdressen WHERE IFNULL(DelFlag, 0) = 0 ORDER BY Adresse, Adresse2$$
+SELECT AdressenIdent, Adresse FROM (SELECT 0 AS AdressenIdent, '---' AS Adresse, '' AS s1, '' AS s2 UNION ALL
+  SELECT AdressenIdent, NULLIF(CONCAT_WS(' / ', CONCAT_WS(' ', Adresse, Adresse2), AdressenNummer), ''), Adresse, Adresse2
+   FROM tblAdressen WHERE IFNULL(DelFlag, 0) = 0) x ORDER BY AdressenIdent > 0, s1, s2$$
 
 CREATE PROCEDURE usp_SelectNotizenOptionLieferanten()
 SELECT LieferantenIdent, NULLIF(CONCAT_WS(' / ', CONCAT_WS(' ', Adresse, Adresse2), LieferantenNummer), '') AS Lieferant
@@ -424,7 +430,8 @@ RETURN (SELECT IF(IFNULL(b.DelFlag, 0) = 1, 0, IFNULL((SELECT SUM(IFNULL(j.Soll,
 -- its payment term (ZahlungsZiel) and never had a process, unless the customer's Mahnsperre holds today; proposals of
 -- invoices no longer open go. MahnStatus: Vorschlag / Aktiv / Abbruch / Bezahlt (nothing open); DoNextLevel (active
 -- processes): Mahnstufe erhöhen (TageNeueStufe passed) / Mahnzeit läuft / Erledigt; Cnt_JB: journal entries;
--- OP: open amount (udf_OffenerBetrag); RechBetrag: invoice amount
+-- OP: open amount (udf_OffenerBetrag); RechBetrag: invoice amount. MPAktiv and MPAbbruch as numbers: the context menu compares
+-- CInt of them with 1 (CInt of a bit is -1)
 CREATE PROCEDURE usp_SelectMahnungenDC()
 BEGIN
   DELETE FROM tblMahnungen WHERE IFNULL(MPAktiv, 0) = 0 AND IFNULL(MPAbbruch, 0) = 0 AND IFNULL(DelFlag, 0) = 0
@@ -439,7 +446,8 @@ BEGIN
     a.AdressenNummer AS Adressennummer, a.Adresse,
     CASE WHEN m.MPAbbruch = 1 THEN 'Abbruch' WHEN udf_OffenerBetrag(m.BuchungsIdent) <= 0 THEN 'Bezahlt' WHEN m.MPAktiv = 1 THEN 'Aktiv'
      ELSE 'Vorschlag' END AS MahnStatus,
-    m.MahntextIdent, m.Mahnstufe, m.MahnstufenDatum, m.MPAktiv, m.MPAbbruch, m.Mahntitel, m.Journalausgabe, m.Mahnkosten, m.TageNeueStufe,
+    m.MahntextIdent, m.Mahnstufe, m.MahnstufenDatum, CAST(m.MPAktiv AS SIGNED) AS MPAktiv, CAST(m.MPAbbruch AS SIGNED) AS MPAbbruch,
+    m.Mahntitel, m.Journalausgabe, m.Mahnkosten, m.TageNeueStufe,
     CASE WHEN m.MPAktiv = 1 AND IFNULL(m.MPAbbruch, 0) = 0 THEN
      CASE WHEN udf_OffenerBetrag(m.BuchungsIdent) <= 0 THEN 'Erledigt'
       WHEN m.MahnstufenDatum + INTERVAL IFNULL(m.TageNeueStufe, 0) DAY <= NOW() THEN 'Mahnstufe erhöhen' ELSE 'Mahnzeit läuft' END END AS DoNextLevel,
