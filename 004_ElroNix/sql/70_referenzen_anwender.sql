@@ -335,15 +335,6 @@ INSERT INTO tblAnwenderZRNamen (ZRKennung, DelFlag, ZRName, ZRNameUG1, ZRNameUG2
 ('SYS_SETT', 0, 'System', 'Einstellungen', NULL, 'Einstellungen (nur Administrator)', 0,0,0,0,1, 0,0,0,0,0, 112, 0),
 ('SYS_BURS', 0, 'System', 'Datensicherung', NULL, 'Daten sichern und wiederherstellen (nur Administrator)', 0,0,0,0,1, 0,0,0,0,0, 113, 0);
 
--- The empty choice ('---', ident 0) of the choice lists that a new user, address or contact starts on (frmAnwender sets
--- ident 0; modFunktionen reads a title or job beginning with '--' as none).
-SET SESSION sql_mode = CONCAT_WS(',', NULLIF(@@sql_mode, ''), 'NO_AUTO_VALUE_ON_ZERO');
-INSERT IGNORE INTO tblAnreden (AnredeIdent, DelFlag, AnredeKurzbezeichnung, Anrede, SRF, Sperre, SperreAPP, Privatanrede) VALUES (0, 0, '', '---', 0, 0, 0, 0);
-INSERT IGNORE INTO tblTitel (TitelIdent, DelFlag, Titel, SRF, Sperre, SperreAPP) VALUES (0, 0, '---', 0, 0, 0);
-INSERT IGNORE INTO tblBerufsbezeichnungen (BerufsbezeichnungsIdent, DelFlag, Berufsbezeichnung, SRF, Sperre) VALUES (0, 0, '---', 0, 0);
-INSERT IGNORE INTO tblBriefanreden (BriefanredeIdent, DelFlag, BriefanredeKurzbezeichnung, Briefanrede, SRF, Sperre, SperreAPP) VALUES (0, 0, '', '---', 0, 0, 0);
-INSERT IGNORE INTO tblBriefgruesse (BriefgrussIdent, DelFlag, BriefgrussKurzbezeichnung, Briefgruss, SRF, Sperre, SperreAPP) VALUES (0, 0, '', '---', 0, 0, 0);
-
 -- System settings whose controls in frmEinstellungen hold no 0 (their first choice); position numbers step by it (frmBuchungenSng)
 INSERT INTO tblSettings (Name, AnwenderIdent, Typ, Bereich, Wert, Sperre, Aktiv)
 SELECT n, 1, 'Byte', 'S', w, 0, 1 FROM (SELECT 'DefPosStellen' AS n, '2' AS w UNION ALL SELECT 'DefPosNumericStufung', '1') d

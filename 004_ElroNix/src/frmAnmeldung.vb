@@ -513,6 +513,11 @@ Public Class frmAnmeldung
 
             subStart()
 
+            ' subStart has loaded the pool anew, with a builder that compares every column: the log-off
+            ' overwrites its two columns as above, also after the user's row was changed meanwhile.
+            sdAnwender = New SqlCommandBuilder(daAPDetails)
+            sdAnwender.ConflictOption = ConflictOption.OverwriteChanges
+
             Dim dvAnwender As New DataView(dsAnwenderPool.Tables("AnwenderDetails"))
             dvAnwender.Sort = "AnwenderdetailsIdent"
 
@@ -556,9 +561,11 @@ Public Class frmAnmeldung
                 conTest.Open()
             End If
 
-            Me.ShowInTaskbar = False
-
+            ' Hidden first: Mono makes a new window for a shown form whose ShowInTaskbar changes and runs
+            ' Form_Load again, whose check would clear this user's login mark (the seat).
             Me.Hide()
+
+            Me.ShowInTaskbar = False
 
             subSettingPool()
             subAnwenderPool()

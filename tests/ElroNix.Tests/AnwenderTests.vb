@@ -35,6 +35,8 @@ Public Class AnwenderTests
         NeueDatenbank()
         Using b As New Bediener
             b.Wenn(Of frmDataCenter)(Sub(dc)
+                                         ' The demo's one seat stays taken while the session runs
+                                         Assert.True(CBool(Wert("SELECT LogInAktiv FROM tblAnwenderDetails WHERE AnwenderdetailsIdent = 1")))
                                          dc.mstDataCenter_miAV.PerformClick()
                                          dc.Close()
                                      End Sub)
@@ -79,13 +81,11 @@ Public Class AnwenderTests
         Assert.Equal("SD_ART:1:1:0", Wert("SELECT GROUP_CONCAT(CONCAT_WS(':', z.ZRKennung, z.ZRRead, z.ZRWrite, z.ZRNew)) FROM tblAnwenderZugriffsrechte z " &
                                           "JOIN tblAnwenderDetails a ON a.AnwenderdetailsIdent = z.AnwenderdetailsIdent WHERE a.LogInName = 'schulz'"))
     End Sub
-    ''' <summary>The reference rows the settings' choice lists fall back on (two VAT rates, a unit, a place ...).</summary>
+    ''' <summary>The reference rows the settings' choice lists fall back on (two VAT rates, a unit, a goods group), and a user.</summary>
     Private Shared Sub Referenzen()
         Ausfuehren("INSERT INTO tblUmsatzsteuer (UmsatzsteuerNummer, UmsatzsteuerSatz, SatzArt) VALUES (1, 19, 'V'), (2, 7, 'E')")
         Ausfuehren("INSERT INTO tblWarenGruppen (WarenGruppe) VALUES ('Holz')")
         Ausfuehren("INSERT INTO tblMe (MeIdent, MeBezeichnungKurz, MeBezeichnung, MeGruppe) VALUES (1, 'kg', 'Kilogramm', 'Gewicht')")
-        Ausfuehren("INSERT INTO tblAdressGruppen (AdressgruppenBezeichnung) VALUES ('Handel')")
-        Ausfuehren("INSERT INTO tblOrte (LandIdent, Postleitzahl, Ort, Postfach) VALUES (1, '10115', 'Berlin', 0), (1, '10001', 'Berlin', 1)")
         Ausfuehren("INSERT INTO tblAnwenderDetails (LogInName, Nachname) VALUES ('alt', 'Alt')")
     End Sub
 
@@ -148,9 +148,12 @@ Public Class AnwenderTests
                     dc.Close()
                 End Sub)
             Starten(b)
-            Assert.Contains(b.Meldungen, Function(m) m.StartsWith("Löschung führt zu Funktionsreduzierung!"))
+            ' After the user administration the log-off still frees the seat (no concurrency error)
+            Assert.Equal({"Keine Grafik ausgewählt", "Löschung führt zu Funktionsreduzierung!", "Die Anwendung schließen?"},
+                         b.Meldungen.Select(Function(m) m.Split(CChar(vbCr), CChar(vbLf))(0)))
         End Using
         Assert.False(CBool(Wert("SELECT DelFlag FROM tblAnwenderDetails WHERE LogInName = 'alt'")))
+        Assert.False(CBool(Wert("SELECT LogInAktiv FROM tblAnwenderDetails WHERE AnwenderdetailsIdent = 1")))
     End Sub
 
     <Fact>
@@ -191,7 +194,7 @@ Public Class AnwenderTests
                                                     f.btnOK.PerformClick()
                                                 End Sub)
                     dc.mstDataCenter_miBackup.PerformClick()
-                    Ausfuehren("INSERT INTO tblTitel (Titel) VALUES ('Dr.')")
+                    Ausfuehren("UPDATE tblAnwenderDetails SET Nachname = 'Geändert'")
                     b.Wenn(Of frmBackupRestore)(Sub(f)
                                                     Assert.Equal(datei, f.txbDateiname.Text)
                                                     f.btnOK.PerformClick()
@@ -205,7 +208,7 @@ Public Class AnwenderTests
                               Sub(m) Assert.StartsWith("Die Daten für die DB ElroNix", m))
         End Using
         Assert.True(IO.File.Exists(datei))
-        Assert.Equal(0, CInt(Wert("SELECT COUNT(*) FROM tblTitel WHERE Titel = 'Dr.'")))
+        Assert.Equal("Administrator", Wert("SELECT Nachname FROM tblAnwenderDetails WHERE AnwenderdetailsIdent = 1"))
     End Sub
 
     <Fact>
