@@ -147,6 +147,7 @@ Partial Public Class frmBuchungsDetailsSng
                     End Select
                 ' A branch runs only when strAktion matches none of the earlier cases. This branch
                 ' prompts without checking whether anything changed.
+                ' In effect COPY only: the copy is saved as a new line (fctIncludeRecord), the original stays.
                 Case "NEW", "COPY"
                     Select Case strClose
                         Case "CANCEL"
@@ -158,7 +159,7 @@ Partial Public Class frmBuchungsDetailsSng
                                     Exit Sub
                                 Else
                                     ' - Funktionsaufruf -------------------------------------------------------------------
-                                    fctDatenaktualisierung()
+                                    fctIncludeRecord()
                                 End If
                             End If
                         Case "OK"
@@ -170,7 +171,7 @@ Partial Public Class frmBuchungsDetailsSng
                                     Exit Sub
                                 Else
                                     ' - Funktionsaufruf -------------------------------------------------------------------
-                                    fctDatenaktualisierung()
+                                    fctIncludeRecord()
                                 End If
                             End If
                     End Select

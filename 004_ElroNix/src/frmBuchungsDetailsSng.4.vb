@@ -258,8 +258,12 @@ Partial Public Class frmBuchungsDetailsSng
 
                     Exit Sub
 
-                ' Copy, like any unknown action, does nothing.
+                ' Copy keeps the loaded line; fctIncludeRecord saves it as a new one and writes its
+                ' ident back, so the key column must be writable as for NEW.
                 Case "COPY"
+                    For Each dc As DataColumn In dsDetailsSng.Tables("Details").Columns
+                        dc.ReadOnly = False
+                    Next
             End Select
 
         Catch ex As System.Exception

@@ -227,7 +227,7 @@ Public Class BuchungenTests
     End Sub
 
     <Fact>
-    Public Sub Kundenpreis_gilt_auch_wenn_die_Menge_geaendert_wird()
+    Public Sub Kopierte_Zeile_und_geaenderte_Menge_behalten_den_Kundenpreis()
         Grunddaten()
         Ausfuehren("UPDATE tblAdressen SET Kundenpreis = 1")
         Ausfuehren("INSERT INTO tblKundenPreise (AdressenIdent, ArtikelIdent, MEIdent, Kundenpreis) SELECT 1, 2, MeIdent, 8 FROM tblMe WHERE MeBezeichnungKurz = 'Stk'")
@@ -237,6 +237,8 @@ Public Class BuchungenTests
                     Neu(b, dc, "Rechnungen", "RE-C4", {{2, "1"}})
                     b.Wenn(Of frmBuchungenSng)(Sub(f)
                                                    f.dgvPositionen.CurrentCell = f.dgvPositionen.Rows(0).Cells("BD_Artikelbezeichnung1")
+                                                   Position(b, f, f.cmstPositionen_miKopieren, vorher:=Sub(d) d.txbPosition.Text = "2")
+                                                   f.dgvPositionen.CurrentCell = f.dgvPositionen.Rows(1).Cells("BD_Artikelbezeichnung1")
                                                    Position(b, f, f.cmstPositionen_miBearbeiten, menge:="2")
                                                    f.btnOK.PerformClick()
                                                End Sub)
@@ -244,8 +246,10 @@ Public Class BuchungenTests
                     dc.Close()
                 End Sub)
             Starten(b)
+            Assert.DoesNotContain(b.Meldungen, Function(m) m <> "Die Anwendung schließen?")
         End Using
-        Assert.Equal("2.000 8.0000 16.0000 1", Wert("SELECT CONCAT_WS(' ', Menge, Preis, PreisGesamt, KundenPreis) FROM tblBuchungsDetails"))
+        Assert.Equal("1 1.000 8.0000 1 # 2 2.000 16.0000 1", Zeilen("SELECT BuchDetailIdent AS o, CONCAT_WS(' ', PositionsNummer, Menge, PreisGesamt, KundenPreis) AS x FROM tblBuchungsDetails"))
+        Assert.Equal("24.0000 25.6800", Wert("SELECT CONCAT_WS(' ', Umsatz, GesamtUmsatz) FROM tblBuchungen"))
     End Sub
 
     <Fact>
