@@ -408,7 +408,8 @@ Partial Public Class frmEinstellungen
         End Try
     End Sub
 
-    Private Sub cbGrafik_TextChanged(sender As Object, e As EventArgs) Handles ALL_cbGrafik.TextChanged
+    ' A drop-down list: Mono raises no TextChanged when the choice changes, so SelectedIndexChanged
+    Private Sub cbGrafik_TextChanged(sender As Object, e As EventArgs) Handles ALL_cbGrafik.SelectedIndexChanged
         Call subNamenAnzeigen()
     End Sub
 

@@ -136,7 +136,8 @@ Partial Public Class frmEinstellungen
 #End Region
 
 
-    Private Sub cbDokumentenGruppe_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ALL_cbDokumentenGruppe.TextChanged
+    ' A drop-down list: Mono raises no TextChanged when the choice changes, so SelectedIndexChanged
+    Private Sub cbDokumentenGruppe_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ALL_cbDokumentenGruppe.SelectedIndexChanged
         If Start = 1 Then
             ' The order matters: the old group's settings are saved before the new group's are
             ' loaded, and only then is the new text remembered as the old one.

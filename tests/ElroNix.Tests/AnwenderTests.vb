@@ -117,6 +117,7 @@ Public Class AnwenderTests
                                                                                       r.rtbGD.Text = "Bankverbindung: Sparkasse"
                                                                                       r.btnOK.PerformClick()
                                                                                   End Sub)
+                            f.ALL_cbDokumentenGruppe.SelectedItem = "Rechnung"
                             GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.ALL_rtbInformationsblock, {EventArgs.Empty})
                             f.btnUebernehmen.PerformClick()
                         End Sub)
@@ -125,6 +126,8 @@ Public Class AnwenderTests
             Starten(b)
         End Using
         Assert.Equal("RE-0000", Wert("SELECT Wert FROM tblSettings WHERE Name = 'StrgNumKreisRechnungenFormat' AND Bereich = 'S'"))
+        ' The invoice print reads the information block so
+        Assert.Contains("Bankverbindung: Sparkasse", modDBZugriffe.fctDBRTFText("RG", 4, 0))
 
         Using b As New Bediener
             b.Wenn(Of frmDataCenter)(
@@ -134,6 +137,7 @@ Public Class AnwenderTests
                             Assert.True(f.chbAktivRechnungen.Checked)
                             Assert.Equal("100", f.txbStartwertRechnungen.Text)
                             Assert.Equal("RE-0000", f.txbFormatRechnungen.Text)
+                            f.ALL_cbDokumentenGruppe.SelectedItem = "Rechnung"
                             Assert.Contains("Bankverbindung: Sparkasse", f.ALL_rtbInformationsblock.Text)
                             f.btnAbbrechen.PerformClick()
                         End Sub)
