@@ -509,7 +509,8 @@ Partial Public Class frmAnwender
         End Try
     End Sub
 
-    Private Sub txbNachname_TextChanged(sender As Object, e As EventArgs) Handles cbAnrede.TextChanged, cbBB.TextChanged, cbTitel.TextChanged, txbVorname.TextChanged, txbNachname.TextChanged
+    ' Drop-down lists: Mono raises no TextChanged when the choice changes, so SelectedIndexChanged
+    Private Sub txbNachname_TextChanged(sender As Object, e As EventArgs) Handles cbAnrede.SelectedIndexChanged, cbBB.SelectedIndexChanged, cbTitel.SelectedIndexChanged, txbVorname.TextChanged, txbNachname.TextChanged
         ' Zuerst wird die Anrede erzeugt (aufruf einer Funktion)
         modFunktionen.subBriefanredenChange(True, "AdresseAPP", txbNachname.Text.ToString(), txbVorname.Text.ToString(), cbTitel.Text.ToString(), cbBB.Text.ToString(), "")
 

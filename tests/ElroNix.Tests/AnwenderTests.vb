@@ -59,6 +59,9 @@ Public Class AnwenderTests
                                 z.chkWrite.Checked = True
                                 z.btnOK.PerformClick()
                             Next
+                            Zeile(z.dgvDatenAnzeige, "ZRKennung", "SD_ART")
+                            z.chkNew.Focus()
+                            z.chkNew.Checked = True
                             Zeile(z.dgvDatenAnzeige, "ZRKennung", "SD_ADR")
                             z.btnDelete.PerformClick()
                             z.btnOK.PerformClick()
@@ -78,7 +81,7 @@ Public Class AnwenderTests
         ' The password as the login compares it, and a new password is asked for at the first login
         Assert.Equal(modDBZugriffe.fctDBMakePWWithMD5("pw2"), Wert("SELECT Passwort FROM tblAnwenderDetails WHERE LogInName = 'schulz'"))
         Assert.True(CBool(Wert("SELECT NewPWAfterReset FROM tblAnwenderDetails WHERE LogInName = 'schulz'")))
-        Assert.Equal("SD_ART:1:1:0", Wert("SELECT GROUP_CONCAT(CONCAT_WS(':', z.ZRKennung, z.ZRRead, z.ZRWrite, z.ZRNew)) FROM tblAnwenderZugriffsrechte z " &
+        Assert.Equal("SD_ART:1:1:1", Wert("SELECT GROUP_CONCAT(CONCAT_WS(':', z.ZRKennung, z.ZRRead, z.ZRWrite, z.ZRNew)) FROM tblAnwenderZugriffsrechte z " &
                                           "JOIN tblAnwenderDetails a ON a.AnwenderdetailsIdent = z.AnwenderdetailsIdent WHERE a.LogInName = 'schulz'"))
     End Sub
     ''' <summary>The reference rows the settings' choice lists fall back on (two VAT rates, a unit, a goods group), and a user.</summary>
