@@ -25,6 +25,11 @@ Public Class AnwenderTests
         f.btnOK.PerformClick()
     End Sub
 
+    ''' <summary>The first line of each message shown, in order (any other message, an error too, fails the test).</summary>
+    Private Shared Function Meldungen(b As Bediener) As IEnumerable(Of String)
+        Return b.Meldungen.Select(Function(m) m.Split(CChar(vbCr), CChar(vbLf))(0))
+    End Function
+
     Private Shared Sub Zeile(g As DataGridView, spalte As String, wert As String)
         g.Focus()
         g.CurrentCell = g.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(spalte).Value) = wert).Cells(spalte)
@@ -73,8 +78,7 @@ Public Class AnwenderTests
                     f.btnOK.PerformClick()
                 End Sub)
             Starten(b)
-            Assert.Contains(b.Meldungen, Function(m) m.StartsWith("Das Feld Passwort muss gefüllt sein"))
-            Assert.Contains(b.Meldungen, Function(m) m.StartsWith("Der Anmelde-Name ist schon vorhanden!"))
+            Assert.Equal({"Das Feld Passwort muss gefüllt sein", "Der Anmelde-Name ist schon vorhanden!", "Die Anwendung schließen?"}, Meldungen(b))
         End Using
         Assert.True(CBool(Wert("SELECT DelFlag FROM tblAnwenderDetails WHERE LogInName = 'meier'")))
         Assert.Equal("Hans", Wert("SELECT Vorname FROM tblAnwenderDetails WHERE LogInName = 'schulz'"))
@@ -84,6 +88,7 @@ Public Class AnwenderTests
         Assert.Equal("SD_ART:1:1:1", Wert("SELECT GROUP_CONCAT(CONCAT_WS(':', z.ZRKennung, z.ZRRead, z.ZRWrite, z.ZRNew)) FROM tblAnwenderZugriffsrechte z " &
                                           "JOIN tblAnwenderDetails a ON a.AnwenderdetailsIdent = z.AnwenderdetailsIdent WHERE a.LogInName = 'schulz'"))
     End Sub
+
     ''' <summary>The reference rows the settings' choice lists fall back on (two VAT rates, a unit, a goods group), and a user.</summary>
     Private Shared Sub Referenzen()
         Ausfuehren("INSERT INTO tblUmsatzsteuer (UmsatzsteuerNummer, UmsatzsteuerSatz, SatzArt) VALUES (1, 19, 'V'), (2, 7, 'E')")
@@ -156,8 +161,7 @@ Public Class AnwenderTests
                 End Sub)
             Starten(b)
             ' After the user administration the log-off still frees the seat (no concurrency error)
-            Assert.Equal({"Keine Grafik ausgewählt", "Löschung führt zu Funktionsreduzierung!", "Die Anwendung schließen?"},
-                         b.Meldungen.Select(Function(m) m.Split(CChar(vbCr), CChar(vbLf))(0)))
+            Assert.Equal({"Keine Grafik ausgewählt", "Löschung führt zu Funktionsreduzierung!", "Die Anwendung schließen?"}, Meldungen(b))
         End Using
         Assert.False(CBool(Wert("SELECT DelFlag FROM tblAnwenderDetails WHERE LogInName = 'alt'")))
         Assert.False(CBool(Wert("SELECT LogInAktiv FROM tblAnwenderDetails WHERE AnwenderdetailsIdent = 1")))
@@ -180,8 +184,7 @@ Public Class AnwenderTests
                                          dc.Close()
                                      End Sub)
             Starten(b)
-            Assert.Collection(b.Meldungen.Take(2), Sub(m) Assert.StartsWith("Es handelt sich um eine Demoversion", m),
-                              Sub(m) Assert.StartsWith("Der 12-stellige Code ist weder gültig", m))
+            Assert.Equal({"Es handelt sich um eine Demoversion", "Der 12-stellige Code ist weder gültig", "Die Anwendung schließen?"}, Meldungen(b))
         End Using
         Assert.Equal("", Wert("SELECT KeyInformation FROM tblAnwenderLizenzen"))
     End Sub
@@ -210,9 +213,8 @@ Public Class AnwenderTests
                     dc.Close()
                 End Sub)
             Starten(b)
-            Assert.Collection(b.Meldungen.Take(3), Sub(m) Assert.StartsWith("Das vorgegebene Verzeichnis ist nicht vorhanden!", m),
-                              Sub(m) Assert.StartsWith("Datenbank ElroNix wurde gesichert!", m),
-                              Sub(m) Assert.StartsWith("Die Daten für die DB ElroNix", m))
+            Assert.Equal({"Das vorgegebene Verzeichnis ist nicht vorhanden!", "Datenbank ElroNix wurde gesichert!", "Die Daten für die DB ElroNix",
+                          "Die Anwendung schließen?"}, Meldungen(b))
         End Using
         Assert.True(IO.File.Exists(datei))
         Assert.Equal("Administrator", Wert("SELECT Nachname FROM tblAnwenderDetails WHERE AnwenderdetailsIdent = 1"))
@@ -239,7 +241,8 @@ Public Class AnwenderTests
                     dc.Close()
                 End Sub)
             Starten(b)
-            Assert.Equal({"Taschenrechner kann", "NotePad kann", "WordPad kann", "Das Handbuch"}, b.Meldungen.Take(4).Select(Function(m) m.Substring(0, m.IndexOf(" ", m.IndexOf(" ") + 1))))
+            Assert.Equal({"Taschenrechner kann nicht geöffnet werden!", "NotePad kann nicht geöffnet werden!", "WordPad kann nicht geöffnet werden!",
+                          "Das Handbuch ElroNix.pdf kann nicht geöffnet werden,", "Die Anwendung schließen?"}, Meldungen(b))
         End Using
     End Sub
 End Class
