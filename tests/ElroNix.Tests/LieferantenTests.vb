@@ -76,10 +76,11 @@ Public Class LieferantenTests
     End Sub
 
     <Fact>
-    Public Sub Kopie_eines_Lieferanten_mit_Ansprechpartnern()
+    Public Sub Kopie_eines_Lieferanten_und_seine_Notizen()
         NeueDatenbank()
         Ausfuehren("INSERT INTO tblLieferanten (LieferantenNummer, Adresse, AdressTyp, OrtIdent, PFOrtIdent, DelFlag) VALUES ('L1', 'Holz', 0, 0, 0, 0)")
         Ausfuehren("INSERT INTO tblAnsprechpartner (AdressenIdent, LieferantenIdent, Nachname) VALUES (0, 1, 'Krüger')")
+        Ausfuehren("INSERT INTO tblNotizen (LieferantenIdent, Kurznotiz) VALUES (1, 'Termin')")
         Using b As New Bediener
             b.Wenn(Of frmDataCenter)(
                 Sub(dc)
@@ -98,12 +99,21 @@ Public Class LieferantenTests
                         End Sub)
                     dc.cmstDaten_miKopieren.PerformClick()
                     Assert.Equal(2, Gitter(dc).Rows.Count)
+                    Klick(dc, "Referenzen", "Notizen")
+                    b.Wenn(Of frmLieferantenSng)(
+                        Sub(f)
+                            Assert.Equal({"Notizen", "Termin"}, {f.tcZusatzinfos.SelectedTab.Text, f.dgvNotizen.Rows(0).Cells("NOZ_Kurznotiz").Value})
+                            f.btnCancel.PerformClick()
+                        End Sub)
+                    Zeile(Gitter(dc), "Lieferantennummer", "L2")
+                    dc.cmstDataCenterNotizen_miLieferanten.PerformClick()
                     dc.Close()
                 End Sub)
             Starten(b)
             Assert.Equal("Die Anwendung schließen?", Gezeigt(b))
         End Using
-        Assert.Equal("Krüger", Wert("SELECT Nachname FROM tblAnsprechpartner WHERE LieferantenIdent = 2 AND AdressenIdent = 0"))
+        Assert.Equal("Krüger Termin", Wert("SELECT CONCAT_WS(' ', (SELECT Nachname FROM tblAnsprechpartner WHERE LieferantenIdent = 2 AND AdressenIdent = 0), " &
+                                           "(SELECT Kurznotiz FROM tblNotizen WHERE LieferantenIdent = 2))"))
     End Sub
 
     ''' <summary>Quick entry and pick list of a supplier, called as the order form calls them (frmBuchungenSng.5/.6).</summary>
