@@ -248,3 +248,14 @@ INSERT IGNORE INTO tblAdressArten (AdressartIdent, AdressartKurzbezeichnung, Adr
 VALUES (0, '', '---', 0, 0, 0);
 INSERT IGNORE INTO tblOrte (OrtIdent, LandIdent, Postleitzahl, Ort, SRF_Postleitzahl, SRF_Ort, Postfach) VALUES (0, 0, '', '', 0, 0, 0);
 SET SESSION sql_mode = @sqla_mode;
+
+-- The phonetic key of a name (the overviews' Soundex search), as fctSoundexServer makes it: the cards write it only into the
+-- overview pool, so the tables keep it themselves
+CREATE TRIGGER trgAdressenSoundexI BEFORE INSERT ON tblAdressen FOR EACH ROW SET NEW.SoundexID = LEFT(SOUNDEX(NEW.Adresse), 4);
+CREATE TRIGGER trgAdressenSoundexU BEFORE UPDATE ON tblAdressen FOR EACH ROW SET NEW.SoundexID = LEFT(SOUNDEX(NEW.Adresse), 4);
+CREATE TRIGGER trgLieferantenSoundexI BEFORE INSERT ON tblLieferanten FOR EACH ROW SET NEW.SoundexID = LEFT(SOUNDEX(NEW.Adresse), 4);
+CREATE TRIGGER trgLieferantenSoundexU BEFORE UPDATE ON tblLieferanten FOR EACH ROW SET NEW.SoundexID = LEFT(SOUNDEX(NEW.Adresse), 4);
+CREATE TRIGGER trgAlternativAdressenSoundexI BEFORE INSERT ON tblAlternativAdressen FOR EACH ROW SET NEW.SoundexID = LEFT(SOUNDEX(NEW.Adresse), 4);
+CREATE TRIGGER trgAlternativAdressenSoundexU BEFORE UPDATE ON tblAlternativAdressen FOR EACH ROW SET NEW.SoundexID = LEFT(SOUNDEX(NEW.Adresse), 4);
+CREATE TRIGGER trgAnsprechpartnerSoundexI BEFORE INSERT ON tblAnsprechpartner FOR EACH ROW SET NEW.SoundexID = LEFT(SOUNDEX(NEW.Nachname), 4);
+CREATE TRIGGER trgAnsprechpartnerSoundexU BEFORE UPDATE ON tblAnsprechpartner FOR EACH ROW SET NEW.SoundexID = LEFT(SOUNDEX(NEW.Nachname), 4);

@@ -96,6 +96,8 @@ Public Class AdressenTests
                      Wert("SELECT GROUP_CONCAT(CONCAT_WS(' ', AdressenNummer, DelFlag, AdressTyp, Adresse, AdressstatusIdent, AnredeIdent, BriefanredeIdent, " &
                           "BriefgrussIdent, TitelIdent, BerufsbezeichnungsIdent) ORDER BY AdressenIdent SEPARATOR '|') FROM tblAdressen"))
         Assert.False(modSettings.fctReadSize("frmAdressenSng_Size", "A"c, Nothing).IsEmpty)
+        ' The overview's Soundex search after a new start reads the stored key
+        Assert.Equal(modDBZugriffe.fctSoundexServer("Müller"), Wert("SELECT SoundexID FROM tblAdressen WHERE AdressenNummer = 'K100'"))
     End Sub
 
     <Fact>
