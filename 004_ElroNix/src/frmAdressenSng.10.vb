@@ -453,8 +453,8 @@ Partial Public Class frmAdressenSng
                 frmskonto.ShowDialog()
 
                 If frmskonto.DialogResult = Windows.Forms.DialogResult.Yes Then
-                    'Combos neu laden
-                    Call subCrossRefAdressen()
+                    'Combos neu laden (die Skontos stehen im Zusatz-Pool)
+                    Call subCrossRefZusatz()
 
                     'neu binden
                     Me.cbSkonto.DataBindings.Clear()

@@ -34,6 +34,11 @@ Public Class AdressenTests
         g.CurrentCell = g.Rows.Cast(Of DataGridViewRow).First(Function(r) Equals(r.Cells(spalte).Value, wert)).Cells(spalte)
     End Sub
 
+    ''' <summary>A click on a control that has no PerformClick (a link label).</summary>
+    Friend Shared Sub Klicken(c As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
     ''' <summary>Takes the message boxes shown so far.</summary>
     Friend Shared Function Gezeigt(b As Bediener) As String
         Gezeigt = String.Join(" | ", b.Meldungen)
@@ -211,14 +216,6 @@ Public Class AdressenTests
                         End Sub)
                     dc.cmstDaten_miBearbeiten.PerformClick()
 
-                    Klick(dc, "Referenzen", "AlternativAdressen")
-                    b.Wenn(Of frmAlternativAdressenSng)(
-                        Sub(a)
-                            Eingabe(a.txbStrasse, "Hafenweg 1")
-                            a.btnOK.PerformClick()
-                        End Sub)
-                    dc.cmstDataCenterAA_miEinzelansicht.PerformClick()
-                    Assert.Equal("Hafenweg 1", Gitter(dc).CurrentRow.Cells("Strasse").Value)
                     Klick(dc, "Referenzen", "Ansprechpartner")
                     b.Wenn(Of frmAdressenSng)(
                         Sub(f)
@@ -238,7 +235,7 @@ Public Class AdressenTests
             Starten(b)
             Assert.Equal("Die Anwendung schließen?", Gezeigt(b))
         End Using
-        Assert.Equal("1 0 Baustelle Hafenweg 1|2 1 Lager", Wert("SELECT GROUP_CONCAT(CONCAT_WS(' ', LfdNummer, DelFlag, Adresse, NULLIF(Strasse, '')) ORDER BY LfdNummer SEPARATOR '|') FROM tblAlternativAdressen WHERE AdressenIdent = 1 AND AdressartIdent = 4"))
+        Assert.Equal("1 0 Baustelle|2 1 Lager", Wert("SELECT GROUP_CONCAT(CONCAT_WS(' ', LfdNummer, DelFlag, Adresse, NULLIF(Strasse, '')) ORDER BY LfdNummer SEPARATOR '|') FROM tblAlternativAdressen WHERE AdressenIdent = 1 AND AdressartIdent = 4"))
         Assert.Equal("1 0 Schulz Eva", Wert("SELECT CONCAT_WS(' ', AdressenIdent, LieferantenIdent, Nachname, Vorname) FROM tblAnsprechpartner"))
     End Sub
 
@@ -279,6 +276,117 @@ Public Class AdressenTests
             Assert.Equal("Die Anwendung schließen?", Gezeigt(b))
         End Using
         Assert.Equal("1 1 1 0 1 12.5000", Wert("SELECT CONCAT_WS(' ', AdressenIdent, DelFlagAdressenIdent, ArtikelIdent, ArtikelvariantenIdent, MEIdent, Kundenpreis) FROM tblKundenPreise"))
+    End Sub
+
+    ''' <summary>
+    ''' A card's button opens a reference form: a row added there (Einfügen, the fields "Name=Text" on their tabs, Sichern, OK) is chosen in
+    ''' the card's list by the last field's text.
+    ''' </summary>
+    Private Shared Sub Referenz(Of T As Form)(b As Bediener, knopf As Button, liste As ComboBox, ParamArray felder() As String)
+        b.Wenn(Of T)(
+            Sub(r)
+                DirectCast(r.Controls.Find("btnInsert", True)(0), Button).PerformClick()
+                For Each feld In felder
+                    Dim c = r.Controls.Find(feld.Split("="c)(0), True)(0)
+                    ' The user shows the field's tab first
+                    For Each tp In {c.Parent, c.Parent.Parent}.OfType(Of TabPage)
+                        DirectCast(tp.Parent, TabControl).SelectedTab = tp
+                    Next
+                    Eingabe(c, feld.Split("="c)(1))
+                Next
+                DirectCast(r.Controls.Find("btnOK", True)(0), Button).PerformClick()
+                DirectCast(r.Controls.Find("btnOK", True)(0), Button).PerformClick()
+            End Sub)
+        knopf.PerformClick()
+        Wahl(liste, felder.Last().Split("="c)(1))
+    End Sub
+
+    <Fact>
+    Public Sub Referenztabellen_aus_der_Karte()
+        NeueDatenbank()
+        Ausfuehren("INSERT INTO tblAdressen (AdressenNummer, Adresse, AdressTyp, OrtIdent, DelFlag) VALUES ('K1', 'Erster', 1, 0, 0)")
+        Using b As New Bediener
+            b.Wenn(Of frmDataCenter)(
+                Sub(dc)
+                    Klick(dc, "Stammdaten", "Adressen")
+                    b.Wenn(Of frmAdressenSng)(
+                        Sub(f)
+                            Referenz(Of frmAnreden)(b, f.btnAnrede, f.cbAnrede, "txbAnredeKurzbezeichnung=Fr", "txbAnrede=Frau")
+                            Referenz(Of frmBriefanreden)(b, f.btnBriefanrede, f.cbBriefanrede, "txbBriefanredeKBZ=H", "txbBriefanrede=Hallo")
+                            Referenz(Of frmBriefgruesse)(b, f.btnBriefgruss, f.cbBriefgruss, "txbBriefgrussKBZ=G", "txbBriefgruss=Gruß")
+                            Referenz(Of frmOrte)(b, f.btnOrt, f.cbOrt, "txbPostleitzahl=12345", "txbOrt=Dorf")
+                            f.tcStammdaten.SelectedTab = f.tpSteuerung
+                            Referenz(Of frmSkontos)(b, f.btnZahlungsweise, f.cbSkonto, "_10txbMaskentext=M", "_10txbRechnungstext=R", "nbSkontoSatz1=2",
+                                                    "nudSkontoZeitraum1=10", "nudZahlungsziel=30", "txbSkontoBezeichnung=Sofort")
+                            Assert.Equal("12345", f.cbPostleitzahl.Text)
+                            f.btnOK.PerformClick()
+                        End Sub)
+                    dc.cmstDaten_miBearbeiten.PerformClick()
+                    dc.Close()
+                End Sub)
+            Starten(b)
+            Assert.Equal("Die Anwendung schließen?", Gezeigt(b))
+        End Using
+        Assert.Equal("Frau Hallo Gruß 12345 Dorf Sofort",
+                     Wert("SELECT CONCAT_WS(' ', an.Anrede, ba.Briefanrede, bg.Briefgruss, o.Postleitzahl, o.Ort, s.SkontoBezeichnung) " &
+                          "FROM tblAdressen a JOIN tblAnreden an USING (AnredeIdent) " &
+                          "JOIN tblBriefanreden ba USING (BriefanredeIdent) JOIN tblBriefgruesse bg USING (BriefgrussIdent) JOIN tblOrte o USING (OrtIdent) JOIN tblSkontos s USING (SkontoIdent)"))
+    End Sub
+
+    ''' <summary>
+    ''' The Referenzen overviews: a contact's single view, the customer card on its alternative addresses, no documents of an
+    ''' address yet, and the single view of a project address whose project leader is picked from the customer's contacts.
+    ''' </summary>
+    <Fact>
+    Public Sub Ansprechpartner_und_Projektadresse_aus_den_Uebersichten()
+        NeueDatenbank()
+        Ausfuehren("INSERT INTO tblAdressen (AdressenNummer, Adresse, AdressTyp, OrtIdent, DelFlag) VALUES ('K1', 'Erster', 1, 0, 0)")
+        Ausfuehren("INSERT INTO tblAnsprechpartner (AdressenIdent, LieferantenIdent, Nachname) VALUES (1, 0, 'Schulz'), (1, 0, 'Meier')")
+        Ausfuehren("INSERT INTO tblAlternativAdressen (AdressenIdent, LieferantenIdent, LfdNummer, AdressartIdent, Adresse, OrtIdent) VALUES (1, 0, 1, 3, 'Baustelle', 0)")
+        Using b As New Bediener
+            b.Wenn(Of frmDataCenter)(
+                Sub(dc)
+                    Klick(dc, "Referenzen", "Ansprechpartner")
+                    Zeile(Gitter(dc), "Nachname", "Meier")
+                    b.Wenn(Of frmAnsprechpartnerSng)(
+                        Sub(a)
+                            Eingabe(a.txbVorname, "Eva")
+                            a.btnOK.PerformClick()
+                        End Sub)
+                    dc.cmstDataCenterAP_miEinzelansicht.PerformClick()
+                    Assert.Equal("Eva", Gitter(dc).CurrentRow.Cells("Vorname").Value)
+
+                    Klick(dc, "Referenzen", "AlternativAdressen")
+                    b.Wenn(Of frmAdressenSng)(
+                        Sub(f)
+                            Assert.Equal({"Alternative Adressen", "Baustelle"}, {f.tcZusatzinfos.SelectedTab.Text, f.dgvAlternativAdressen.Rows(0).Cells("AA_Name").Value})
+                            f.btnCancel.PerformClick()
+                        End Sub)
+                    dc.cmstDataCenterAA_miOVKundenAA.PerformClick()
+                    dc.cmstDataCenterAA_miAlleBuchungen.PerformClick()
+                    Assert.Equal("Es liegen keine Buchungen vor!", Gezeigt(b))
+                    b.Wenn(Of frmAlternativAdressenSng)(
+                        Sub(a)
+                            a.tcAlternativAdressen.SelectedTab = a.tpProjektinfo
+                            b.Wenn(Of frmAnsprechpartnerSMMulti)(
+                                Sub(m)
+                                    Eingabe(m.txbSuchbegriff, "Mei")
+                                    Assert.Equal(1, m.dgvAnsprechpartner.Rows.Count)
+                                    m.btnUebernehmen.PerformClick()
+                                End Sub)
+                            Klicken(a.llblAuswahl)
+                            Assert.Equal("Meier Eva", a.lblPLAdresse.Text)
+                            Eingabe(a.txbStrasse, "Hafenweg 1")
+                            a.btnOK.PerformClick()
+                        End Sub)
+                    dc.cmstDataCenterAA_miEinzelansicht.PerformClick()
+                    Assert.Equal("Hafenweg 1", Gitter(dc).CurrentRow.Cells("Strasse").Value)
+                    dc.Close()
+                End Sub)
+            Starten(b)
+        End Using
+        Assert.Equal("Baustelle Hafenweg 1 2", Wert("SELECT CONCAT_WS(' ', Adresse, Strasse, ProjektleiterIdent) FROM tblAlternativAdressen"))
+        Assert.Equal("Schulz|Meier Eva", Wert("SELECT GROUP_CONCAT(CONCAT_WS(' ', Nachname, Vorname) ORDER BY AnsprechpartnerIdent SEPARATOR '|') FROM tblAnsprechpartner"))
     End Sub
 
     ''' <summary>
@@ -336,6 +444,17 @@ Public Class AdressenTests
                     Using q As New frmAlternativAdressenQuickSng With {.AAQuickSng_AlternativAdressenIdent = 0, .AAQuickSng_AdressenIdent = 3,
                             .AAQuickSng_Aktion = "NEW", .AAQuickSng_Projekt = False, .intBuchungsArt = 8}
                         Assert.Equal(DialogResult.OK, q.ShowDialog())
+                    End Using
+                    b.Wenn(Of frmAlternativAdressenSMMulti)(
+                        Sub(m)
+                            Assert.Equal(3, m.cbStammadresse.SelectedValue)
+                            Eingabe(m.txbSuchbegriff, "Baust")
+                            Assert.Equal(1, m.dgvAAdressen.Rows.Count)
+                            m.btnUebernehmen.PerformClick()
+                        End Sub)
+                    Using m As New frmAlternativAdressenSMMulti With {.AASMMulti_BuchungsArt = 8, .AASMMulti_AdressenIdent = 3}
+                        Assert.Equal(DialogResult.OK, m.ShowDialog())
+                        Assert.Equal({1, 3}, {m.AASMMulti_AlternativadressenIdent, m.AASMMulti_AdressenIdent})
                     End Using
                     dc.Close()
                 End Sub)
