@@ -189,29 +189,33 @@ Public Class AdressenTests
                     Klick(dc, "Stammdaten", "Adressen")
                     b.Wenn(Of frmAdressenSng)(
                         Sub(f)
-                            For Each name In {"Baustelle", "Lager"}
+                            For Each namen In {({"Baustelle", "Schulz"}), ({"Lager", "Weg"})}
                                 b.Wenn(Of frmAlternativAdressenSng)(
                                     Sub(a)
-                                        Eingabe(a.txbName, name)
+                                        Eingabe(a.txbName, namen(0))
                                         a.btnOK.PerformClick()
                                         Assert.StartsWith("Die Adress-Art darf nicht leer sein!", Gezeigt(b))
                                         Wahl(a.cbAdressArt, "Lieferadresse")
                                         a.btnOK.PerformClick()
                                     End Sub)
                                 f.cmstAlternativAdressen_miNeu.PerformClick()
+                                b.Wenn(Of frmAnsprechpartnerSng)(
+                                    Sub(a)
+                                        a.btnOK.PerformClick()
+                                        Assert.StartsWith("Der Nachname darf nicht leer sein!", Gezeigt(b))
+                                        Eingabe(a.txbNachname, namen(1))
+                                        a.btnOK.PerformClick()
+                                    End Sub)
+                                f.cmstAnsprechpartner_miNeu.PerformClick()
                             Next
                             b.Wenn(Of frmAlternativAdressenSng)(Sub(a) a.btnOK.PerformClick())
                             Zeile(f.dgvAlternativAdressen, "AA_Name", "Lager")
                             f.cmstAlternativAdressen_miLoeschen.PerformClick()
-                            b.Wenn(Of frmAnsprechpartnerSng)(
-                                Sub(a)
-                                    a.btnOK.PerformClick()
-                                    Assert.StartsWith("Der Nachname darf nicht leer sein!", Gezeigt(b))
-                                    Eingabe(a.txbNachname, "Schulz")
-                                    a.btnOK.PerformClick()
-                                End Sub)
-                            f.cmstAnsprechpartner_miNeu.PerformClick()
+                            b.Wenn(Of frmAnsprechpartnerSng)(Sub(a) a.btnOK.PerformClick())
+                            Zeile(f.dgvAnsprechpartner, "APP_Name", "Weg")
+                            f.cmstAnsprechpartner_miLoeschen.PerformClick()
                             Assert.Equal({"Baustelle", "Schulz"}, {f.dgvAlternativAdressen.Rows(0).Cells("AA_Name").Value, f.dgvAnsprechpartner.Rows(0).Cells("APP_Name").Value})
+                            Assert.Equal({1, 1}, {f.dgvAlternativAdressen.Rows.Count, f.dgvAnsprechpartner.Rows.Count})
                             f.btnOK.PerformClick()
                         End Sub)
                     dc.cmstDaten_miBearbeiten.PerformClick()
@@ -236,7 +240,7 @@ Public Class AdressenTests
             Assert.Equal("Die Anwendung schließen?", Gezeigt(b))
         End Using
         Assert.Equal("1 0 Baustelle|2 1 Lager", Wert("SELECT GROUP_CONCAT(CONCAT_WS(' ', LfdNummer, DelFlag, Adresse, NULLIF(Strasse, '')) ORDER BY LfdNummer SEPARATOR '|') FROM tblAlternativAdressen WHERE AdressenIdent = 1 AND AdressartIdent = 4"))
-        Assert.Equal("1 0 Schulz Eva", Wert("SELECT CONCAT_WS(' ', AdressenIdent, LieferantenIdent, Nachname, Vorname) FROM tblAnsprechpartner"))
+        Assert.Equal("1 0 Schulz Eva", Wert("SELECT GROUP_CONCAT(CONCAT_WS(' ', AdressenIdent, LieferantenIdent, Nachname, Vorname) SEPARATOR '|') FROM tblAnsprechpartner WHERE DelFlag = 0"))
     End Sub
 
     <Fact>
