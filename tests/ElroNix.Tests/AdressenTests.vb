@@ -359,6 +359,8 @@ Public Class AdressenTests
                         End Sub)
                     dc.cmstDataCenterAP_miEinzelansicht.PerformClick()
                     Assert.Equal("Eva", Gitter(dc).CurrentRow.Cells("Vorname").Value)
+                    dc.cmstDataCenterAP_miZA_AdressenNr.PerformClick()
+                    Assert.Equal("K1", Clipboard.GetText())
 
                     Klick(dc, "Referenzen", "AlternativAdressen")
                     b.Wenn(Of frmAdressenSng)(
@@ -385,6 +387,9 @@ Public Class AdressenTests
                         End Sub)
                     dc.cmstDataCenterAA_miEinzelansicht.PerformClick()
                     Assert.Equal("Hafenweg 1", Gitter(dc).CurrentRow.Cells("Strasse").Value)
+                    Gitter(dc).CurrentCell = Gitter(dc).CurrentRow.Cells("Adresse")
+                    dc.cmstDataCenterAA_miZA_WahlFeld.PerformClick()
+                    Assert.Equal("Baustelle", Clipboard.GetText())
                     dc.Close()
                 End Sub)
             Starten(b)
@@ -441,8 +446,11 @@ Public Class AdressenTests
                     End Using
                     b.Wenn(Of frmAlternativAdressenQuickSng)(
                         Sub(q)
-                            Wahl(q.cbAdressArt, "Lieferadresse")
+                            Wahl(q.cbAdressArt, "Projekt")
                             Eingabe(q.txbName, "Baustelle")
+                            q.btnOK.PerformClick()
+                            Assert.StartsWith("Die Adressart muss ungleich Projekt sein !", Gezeigt(b))
+                            Wahl(q.cbAdressArt, "Lieferadresse")
                             q.btnOK.PerformClick()
                         End Sub)
                     Using q As New frmAlternativAdressenQuickSng With {.AAQuickSng_AlternativAdressenIdent = 0, .AAQuickSng_AdressenIdent = 3,
