@@ -11,10 +11,10 @@ RETURN IFNULL(p_GueltigVon, NOW()) <= NOW() AND IFNULL(p_GueltigBis, NOW()) >= N
 
 -- Cards: one row of one base table each (the cards write back through SqlCommandBuilder) -----------------------------
 -- A new card first gets its row from usp_IdentityNew..., marked deleted (DelFlag 1) until it is saved, and reads it with
--- @DelFlag = 1; existing records are read with @DelFlag = 0.
+-- @DelFlag = 1; existing records are read with @DelFlag = 0. A new customer starts private, as the card shows it.
 CREATE OR REPLACE PROCEDURE usp_IdentityNewAdressen(OUT p_identity INT)
 BEGIN
-  INSERT INTO tblAdressen (DelFlag) VALUES (1);
+  INSERT INTO tblAdressen (DelFlag, AdressTyp) VALUES (1, 1);
   SET p_identity = LAST_INSERT_ID();
 END$$
 

@@ -60,6 +60,7 @@ Public Class AdressenTests
                             Eingabe(f._01txbAdressennummer, "K100")
                             f.btnOK.PerformClick()
                             Assert.StartsWith("Das Feld Nachname bzw. Firmenname hat keinen Inhalt!", Gezeigt(b))
+                            Assert.True(f.rbPrivat.Checked And f.cbTitel.Enabled And f.btnBB.Enabled)
                             Eingabe(f.txbName, "Müller")
                             Eingabe(f.txbName2, "Hans")
                             Wahl(f.cbAnrede, "Herr")
