@@ -268,10 +268,17 @@ Public Class AdressenTests
                                 End Sub)
                             Taste(f.dgvKundenPreise, Keys.Insert)
                             Assert.Equal({"A1", "12,50", "Stk"}, {f.dgvKundenPreise.Rows(0).Cells("KP_Artikelnummer").Value, f.dgvKundenPreise.Rows(0).Cells("KP_KundenPreis").FormattedValue, f.dgvKundenPreise.Rows(0).Cells("KP_Me").Value})
+                            b.Wenn(Of frmKundenpreiseAdresseSng)(
+                                Sub(k)
+                                    Wahl(k.cbArtikelnummer, "Zange / A2")
+                                    Eingabe(k.nbKundenpreis, "7")
+                                    k.btnOK.PerformClick()
+                                End Sub)
+                            Taste(f.dgvKundenPreise, Keys.Insert)
                             b.Wenn(Of frmKundenpreiseAdresseSng)(Sub(k) k.btnOK.PerformClick())
-                            f.dgvKundenPreise.CurrentCell = f.dgvKundenPreise.Rows(0).Cells("KP_KundenPreis")
+                            Zeile(f.dgvKundenPreise, "KP_Artikelnummer", "A1")
                             f.cmstKundenPreise_miLoeschen.PerformClick()
-                            Assert.Equal(0, f.dgvKundenPreise.Rows.Count)
+                            Assert.Equal("A2", f.dgvKundenPreise.Rows.Cast(Of DataGridViewRow).Single().Cells("KP_Artikelnummer").Value)
                             f.btnOK.PerformClick()
                         End Sub)
                     dc.cmstDaten_miBearbeiten.PerformClick()
@@ -280,7 +287,7 @@ Public Class AdressenTests
             Starten(b)
             Assert.Equal("Die Anwendung schließen?", Gezeigt(b))
         End Using
-        Assert.Equal("1 1 1 0 1 12.5000", Wert("SELECT CONCAT_WS(' ', AdressenIdent, DelFlagAdressenIdent, ArtikelIdent, ArtikelvariantenIdent, MEIdent, Kundenpreis) FROM tblKundenPreise"))
+        Assert.Equal("1 1 1 1 12.5000|1 0 2 1 7.0000", Wert("SELECT GROUP_CONCAT(CONCAT_WS(' ', AdressenIdent, DelFlagAdressenIdent, ArtikelIdent, MEIdent, Kundenpreis) ORDER BY ArtikelIdent SEPARATOR '|') FROM tblKundenPreise"))
     End Sub
 
     ''' <summary>
