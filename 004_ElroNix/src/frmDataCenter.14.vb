@@ -78,6 +78,8 @@ Partial Public Class frmDataCenter
                 cmstDaten_miKopieren.Enabled = True
                 cmstDaten_miLoeschen.Enabled = True
             End If
+            ' Shared by every group: a right refused in the last group must not stay refused here
+            cmstDaten_miNeu.Enabled = True : cmstDaten_miDrucken.Enabled = True : cmstDaten_miVorschau.Enabled = True
 
             'Die Rechte der einzelnen Module überprüfen.
             Select Case strDatenGruppe

@@ -1534,6 +1534,12 @@ lblStatistik:
                         End With
                     End With
                     intAnzRowsAPZR = daAPZR.Fill(dsAnwenderPool, "AnwenderZR")
+                    ' ZRAlleVerweis/ZRRefVerweis read the rights rows of the user referred to (ZRAnwenderVerweis) here too
+                    Dim drVerweis() As DataRow = dsAnwenderPool.Tables("AnwenderDetails").Select("ZRAnwenderVerweis > 1 AND AnwenderdetailsIdent = " & modUser.projAnwenderIdent)
+                    If drVerweis.Length > 0 Then
+                        cmdAPZR.Parameters("@AnwenderIdent").Value = drVerweis(0)("ZRAnwenderVerweis")
+                        intAnzRowsAPZR += daAPZR.Fill(dsAnwenderPool, "AnwenderZR")
+                    End If
 
                     conAnwenderPool.Close()
 

@@ -89,6 +89,114 @@ Public Class AnwenderTests
                                           "JOIN tblAnwenderDetails a ON a.AnwenderdetailsIdent = z.AnwenderdetailsIdent WHERE a.LogInName = 'schulz'"))
     End Sub
 
+    ''' <summary>In the rights form: a new row for the area found by suche, with the rights that setzen changes.</summary>
+    Private Shared Sub Recht(b As Bediener, z As frmAnwenderZugriffsrechte, suche As String, setzen As Action)
+        b.Wenn(Of frmAnwenderZRNamenSMMulti)(Sub(n)
+                                                 n.txbSuchbegriff.Text = suche
+                                                 n.btnUebernehmen.PerformClick()
+                                             End Sub)
+        z.btnInsert.PerformClick()
+        setzen()
+        z.btnOK.PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' The program after the login of a user (frmAnmeldung.subStart: pools, main window) as a test's own step: the name and
+    ''' password login needs an accepted licence key. Refusals are shown (the user's settings SysZRNoAccessAlle/-Ref).
+    ''' </summary>
+    Private Shared Function Als(login As String, tun As Action(Of frmDataCenter)) As List(Of String)
+        Dim ident = CInt(Wert("SELECT AnwenderdetailsIdent FROM tblAnwenderDetails WHERE LogInName = @p0", login))
+        Ausfuehren("INSERT INTO tblSettings (Name, AnwenderIdent, Typ, Bereich, Wert) VALUES ('SysZRNoAccessAlle', @p0, 'Boolean', 'A', 'True'), " &
+                   "('SysZRNoAccessRef', @p0, 'Boolean', 'A', 'True')", ident)
+        Try
+            modUser.projAnwenderIdent = ident
+            Using b As New Bediener, f As New frmAnmeldung
+                b.Wenn(Of frmDataCenter)(Sub(dc)
+                                             tun(dc)
+                                             dc.Close()
+                                         End Sub)
+                f.subStart()
+                Return Meldungen(b).ToList()
+            End Using
+        Finally
+            modUser.projAnwenderIdent = 1
+        End Try
+    End Function
+
+    ''' <summary>A start that opens ElroNix ▸ Anwender-Verwaltung, runs tun on it and ends.</summary>
+    Private Shared Sub Verwaltung(tun As Action(Of frmAnwender, Bediener))
+        Using b As New Bediener
+            b.Wenn(Of frmDataCenter)(Sub(dc)
+                                         dc.mstDataCenter_miAV.PerformClick()
+                                         dc.Close()
+                                     End Sub)
+            b.Wenn(Of frmAnwender)(Sub(f) tun(f, b))
+            Starten(b)
+            Assert.Equal("Die Anwendung schließen?", Meldungen(b).Single())
+        End Using
+    End Sub
+
+    Private Shared Function Aktiv(dc As frmDataCenter, gruppe As String, item As String) As Boolean
+        Return dc.OutBar.GroupItems(gruppe).MenuItems(item).Enabled
+    End Function
+
+    ''' <summary>The overview's context menu as it opens (right click): New, Edit, Copy, Delete enabled?</summary>
+    Private Shared Function Kontextmenue(dc As frmDataCenter) As Boolean()
+        dc.cmstDataCenter.Show(dc, Drawing.Point.Empty)
+        dc.cmstDataCenter.Close()
+        Return {dc.cmstDaten_miNeu.Enabled, dc.cmstDaten_miBearbeiten.Enabled, dc.cmstDaten_miKopieren.Enabled, dc.cmstDaten_miLoeschen.Enabled}
+    End Function
+
+    <Fact>
+    Public Sub Rechte_eines_Anwenders_und_seines_Verweises_im_Hauptfenster()
+        NeueDatenbank()
+        Ausfuehren("INSERT INTO tblAdressen (AdressenNummer, Adresse, DelFlag) VALUES ('K-1', 'Meier', 0)")
+        Verwaltung(Sub(f, b)
+                    Neu(f, "lager", "pw", "Lager")
+                    Sobald(Of frmAnwenderZugriffsrechte)(b, Function(z) z.gbDaten.Enabled,
+                        Sub(z)
+                            Recht(b, z, "Kunden", Sub() z.chkWrite.Checked = True)
+                            Recht(b, z, "Artikel", Sub() z.chkRead.Checked = False)
+                            Recht(b, z, "Orte", Sub() z.chkRead.Checked = False)
+                            ' A locked row is not in force: the area falls back on the user's rule (no reversal: all rights)
+                            Recht(b, z, "Rechnungen", Sub()
+                                                          z.chkRead.Checked = False
+                                                          z.chkSperre.Checked = True
+                                                      End Sub)
+                            z.btnOK.PerformClick()
+                        End Sub)
+                    f.btnZR.PerformClick()
+                    f.btnOK.PerformClick()
+                End Sub)
+        ' The users to refer to are read at the start: the next start makes a user with the rights of "lager"
+        Verwaltung(Sub(f, b)
+                       Neu(f, "vertreter", "pw", "Vertreter")
+                       f.cbAnwenderVerweis.Focus()
+                       f.cbAnwenderVerweis.SelectedIndex = f.cbAnwenderVerweis.FindStringExact("lager")
+                       f.btnOK.Focus()
+                       f.btnOK.PerformClick()
+                   End Sub)
+
+        Dim m = Als("lager", Sub(dc)
+                                 Assert.False(Aktiv(dc, "Stammdaten", "Artikel"))
+                                 Assert.True(Aktiv(dc, "Stammdaten", "Adressen") AndAlso Aktiv(dc, "Verkauf", "Rechnungen"))
+                                 Assert.Equal("Adressen", dc.strDatenGruppe)
+                                 Assert.Equal({False, True, False, False}, Kontextmenue(dc))
+                                 dc.subAufruf("NEW")
+                                 ' No rights row for suppliers: all rights
+                                 Klick(dc, "Stammdaten", "Lieferanten")
+                                 Assert.Equal({True, False, False, False}, Kontextmenue(dc))
+                                 dc.mstDC_RefTab_miOrte.PerformClick()
+                                 dc.mstDataCenter_miAV.PerformClick()
+                             End Sub)
+        Assert.Equal({"Für die gewünschte Aktion", "Sie besitzen keinerlei Rechte für die", "Für die gewünschte Aktion", "Die Anwendung schließen?"}, m)
+        m = Als("vertreter", Sub(dc)
+                                 Assert.False(Aktiv(dc, "Stammdaten", "Artikel"))
+                                 Assert.Equal({False, True, False, False}, Kontextmenue(dc))
+                             End Sub)
+        Assert.Equal({"Die Anwendung schließen?"}, m)
+    End Sub
+
     ''' <summary>The reference rows the settings' choice lists fall back on (two VAT rates, a unit, a goods group), and a user.</summary>
     Private Shared Sub Referenzen()
         Ausfuehren("INSERT INTO tblUmsatzsteuer (UmsatzsteuerNummer, UmsatzsteuerSatz, SatzArt) VALUES (1, 19, 'V'), (2, 7, 'E')")
