@@ -332,6 +332,13 @@ VALUES (p_ArtikelIdent, p_MeIdent, p_Position, IFNULL(p_DelFlag, 0), p_SRFGruppe
   p_GewichtMeIdent, p_Volumen, p_VolumenMeIdent, p_Flaeche, p_FlaecheMeIdent, IFNULL(p_VKMe, 0), IFNULL(p_EKMe, 0), IFNULL(p_BasisMe, 0),
   IFNULL(p_LagerMe, 0))$$
 
+-- A price or discount belongs to a variant of its own article: a variant of another article (a copy's source,
+-- frmArtikelDuplizieren) stands for the same supplier and QualID1 among the article's own variants, where there is one.
+CREATE OR REPLACE FUNCTION udf_VarianteDesArtikels(p_ArtikelIdent INT, p_ArtikelvariantenIdent INT) RETURNS INT READS SQL DATA
+RETURN IFNULL((SELECT MAX(n.ArtikelvariantenIdent) FROM tblArtikelVarianten o JOIN tblArtikelVarianten n ON n.ArtikelIdent = p_ArtikelIdent
+  AND n.LieferantenIdent <=> o.LieferantenIdent AND n.QualID1 <=> o.QualID1 AND IFNULL(n.DelFlag, 0) = 0
+  WHERE o.ArtikelvariantenIdent = p_ArtikelvariantenIdent AND o.ArtikelIdent <> p_ArtikelIdent), p_ArtikelvariantenIdent)$$
+
 -- Prices, discounts, variants, stock positions: one row each (the dialogs of the card) and their inserts
 CREATE OR REPLACE PROCEDURE usp_SelectArtikelPreiseStdSng(p_ArtikelPreisStdIdent INT)
 SELECT ArtikelPreisStdIdent, DelFlag, ArtikelIdent, ArtikelvariantenIdent, VKPreisNetto, MEIdent, GueltigVon, GueltigBis, Sperre, Bemerkung
@@ -341,7 +348,7 @@ CREATE OR REPLACE PROCEDURE usp_IdentityNewArtikelPreiseStd(p_ArtikelIdent INT, 
   p_MEIdent SMALLINT, p_GueltigVon DATETIME(3), p_GueltigBis DATETIME(3), p_Sperre TINYINT(1), p_Bemerkung LONGTEXT, OUT p_identity INT)
 BEGIN
   INSERT INTO tblArtikelPreiseStd (DelFlag, ArtikelIdent, ArtikelvariantenIdent, VKPreisNetto, MEIdent, GueltigVon, GueltigBis, Sperre, Bemerkung)
-  VALUES (0, p_ArtikelIdent, p_ArtikelvariantenIdent, p_VKPreisNetto, p_MEIdent, p_GueltigVon, p_GueltigBis, IFNULL(p_Sperre, 0), p_Bemerkung);
+  VALUES (0, p_ArtikelIdent, udf_VarianteDesArtikels(p_ArtikelIdent, p_ArtikelvariantenIdent), p_VKPreisNetto, p_MEIdent, p_GueltigVon, p_GueltigBis, IFNULL(p_Sperre, 0), p_Bemerkung);
   SET p_identity = LAST_INSERT_ID();
 END$$
 
@@ -354,7 +361,7 @@ CREATE OR REPLACE PROCEDURE usp_IdentityNewArtikelPreise(p_ArtikelIdent INT, p_A
   p_Sperre TINYINT(1), p_Bemerkung LONGTEXT, OUT p_identity INT)
 BEGIN
   INSERT INTO tblArtikelPreise (DelFlag, ArtikelIdent, ArtikelvariantenIdent, QualID2, MengeBis, MEIdent, ArtikelPreis, GueltigVon, GueltigBis, Sperre, Bemerkung)
-  VALUES (0, p_ArtikelIdent, p_ArtikelvariantenIdent, p_QualID2, p_MengeBis, p_MEIdent, p_ArtikelPreis, p_GueltigVon, p_GueltigBis,
+  VALUES (0, p_ArtikelIdent, udf_VarianteDesArtikels(p_ArtikelIdent, p_ArtikelvariantenIdent), p_QualID2, p_MengeBis, p_MEIdent, p_ArtikelPreis, p_GueltigVon, p_GueltigBis,
     IFNULL(p_Sperre, 0), p_Bemerkung);
   SET p_identity = LAST_INSERT_ID();
 END$$
@@ -368,7 +375,7 @@ CREATE OR REPLACE PROCEDURE usp_IdentityNewArtikelRabatte(p_ArtikelIdent INT, p_
   OUT p_identity INT)
 BEGIN
   INSERT INTO tblArtikelRabatte (DelFlag, ArtikelIdent, ArtikelvariantenIdent, MengeBis, MEIdent, ArtikelRabatt, GueltigVon, GueltigBis, Sperre, Bemerkung)
-  VALUES (0, p_ArtikelIdent, p_ArtikelvariantenIdent, p_MengeBis, p_MEIdent, p_Artikelrabatt, p_GueltigVon, p_GueltigBis, IFNULL(p_Sperre, 0), p_Bemerkung);
+  VALUES (0, p_ArtikelIdent, udf_VarianteDesArtikels(p_ArtikelIdent, p_ArtikelvariantenIdent), p_MengeBis, p_MEIdent, p_Artikelrabatt, p_GueltigVon, p_GueltigBis, IFNULL(p_Sperre, 0), p_Bemerkung);
   SET p_identity = LAST_INSERT_ID();
 END$$
 
@@ -421,14 +428,15 @@ CREATE OR REPLACE PROCEDURE usp_IdentityNewArtikelQuick(p_Artikelnummer VARCHAR(
   p_Bemerkung LONGTEXT, p_MeStaffelAktiv TINYINT(1), p_LieferantenIdent INT, p_QualID1 VARCHAR(10), p_QualID2 VARCHAR(10),
   p_VKPreisNetto DECIMAL(19,4), p_PreisEKNetto DECIMAL(19,4), p_LagerBestand DECIMAL(18,3), p_Autobestellung TINYINT(1),
   p_AutoBestandsanpassung TINYINT(1), p_BuchungUnterbestand TINYINT(1), p_Lagerhaltig TINYINT(1), p_Provision TINYINT(1), p_Skonto TINYINT(1),
-  p_Artikelrabatt TINYINT(1), OUT p_identityArtikel INT, OUT p_identityLager INT, OUT p_identityPreis INT, OUT p_identityVariante INT)
+  p_Artikelrabatt TINYINT(1), p_UmsatzsteuerNummer TINYINT UNSIGNED, OUT p_identityArtikel INT, OUT p_identityLager INT, OUT p_identityPreis INT, OUT p_identityVariante INT)
 BEGIN
   INSERT INTO tblArtikel (DelFlag, Artikelnummer, Matchcode, WarenGruppenIdent, Artikelbezeichnung1, Artikelbezeichnung2, Serienbezeichnung,
     Beschreibung, Bemerkung, VKMeIdent, EKMeIdent, LagerMeIdent, MeStaffelAktiv, AutoBestellung, AutoBestandsanpassung, BuchungUnterbestand,
-    Lagerhaltig, Provision, Skonto, Artikelrabatt)
+    Lagerhaltig, Provision, Skonto, Artikelrabatt, UmsatzsteuerNummer)
   VALUES (0, p_Artikelnummer, p_MatchCode, p_WarengruppenIdent, p_Artikelbezeichnung1, p_Artikelbezeichnung2, p_Serienbezeichnung, p_Beschreibung,
     p_Bemerkung, p_MeIdent, p_MeIdent, p_MeIdent, IFNULL(p_MeStaffelAktiv, 0), IFNULL(p_Autobestellung, 0), IFNULL(p_AutoBestandsanpassung, 0),
-    IFNULL(p_BuchungUnterbestand, 0), IFNULL(p_Lagerhaltig, 0), IFNULL(p_Provision, 0), IFNULL(p_Skonto, 0), IFNULL(p_Artikelrabatt, 0));
+    IFNULL(p_BuchungUnterbestand, 0), IFNULL(p_Lagerhaltig, 0), IFNULL(p_Provision, 0), IFNULL(p_Skonto, 0), IFNULL(p_Artikelrabatt, 0),
+    p_UmsatzsteuerNummer);
   SET p_identityArtikel = LAST_INSERT_ID();
   CALL usp_IdentityNewArtikelVarianten(p_identityArtikel, p_LieferantenIdent, p_QualID1, NULL, NULL, NULL, p_PreisEKNetto, p_VKPreisNetto, NULL,
     NULL, NULL, 1, NULL, 0, NULL, p_identityVariante);

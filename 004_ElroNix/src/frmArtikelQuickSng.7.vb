@@ -49,6 +49,7 @@ Partial Public Class frmArtikelQuickSng
             .Add("@Beschreibung", SqlDbType.NText).Value = bsArtikel.Current("Beschreibung")
             .Add("@Bemerkung", SqlDbType.Text).Value = bsArtikel.Current("Bemerkung")
             .Add("@MeStaffelAktiv", SqlDbType.Bit).Value = bsArtikel.Current("MeStaffelAktiv")
+            .Add("@UmsatzsteuerNummer", SqlDbType.TinyInt).Value = bsArtikel.Current("UmsatzsteuerNummer")
             'Tabelle tbl_ArtikelLieferanten
             .Add("@LieferantenIdent", SqlDbType.Int).Value = bsVarianten.Current("LieferantenIdent")
             .Add("@QualID1", SqlDbType.VarChar, 10).Value = bsVarianten.Current("QualID1")

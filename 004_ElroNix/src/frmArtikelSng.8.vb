@@ -274,6 +274,8 @@ Partial Public Class frmArtikelSng
                     rbMeStaffelAktiv_Standard.Checked = subReadBoolean("DefArtikelEinheiten", "A"c, Nothing)
                     rbMeStaffelAktiv_Staffel.Checked = Not subReadBoolean("DefArtikelEinheiten", "A"c, Nothing)
                     subMeStaffelAktiv()
+                    ' Mono selects a list entry only for a value of the list's own type: the row's typed values go to the lists
+                    bsArtikel.ResetCurrentItem()
                 Case "DEL"
                     ' DEL only sets the flag and commits the edit to the binding source; the row
                     ' is marked, not removed.

@@ -18,6 +18,9 @@ Module modSuchenFiltern
             ' Uses DataPropertyName, not the column name, because the filter applies to the bound
             ' data source fields.
             For Each spalten As DataGridViewColumn In DGV.Columns
+                ' Mono leaves ValueType empty on designer columns bound by DataPropertyName: the bound field's type then
+                Dim feld = If(DGV.DataSource Is Nothing, Nothing, DGV.BindingContext(DGV.DataSource, DGV.DataMember).GetItemProperties().Find(spalten.DataPropertyName, True))
+                If spalten.ValueType Is Nothing AndAlso feld IsNot Nothing Then spalten.ValueType = feld.PropertyType
 
                 'Versteckte Spalten nicht berücksichtigen
                 If spalten.ValueType Is Nothing Then
