@@ -508,12 +508,12 @@ SELECT FENBETOMerkmalIdent, DelFlag, FENBETOIdent, FENBETOMerkmalNummer, LabelTe
 
 CREATE OR REPLACE PROCEDURE usp_IdentityNewFENBETO(p_FENBETONummer VARCHAR(15), p_Bezeichnung VARCHAR(70), p_HauptGruppenIdent TINYINT UNSIGNED,
   p_GlobalFENBETO TINYINT(1), p_ErsatzZeichenMerkmal VARCHAR(20), p_ErsatzZeichenWert VARCHAR(10), p_ErsatzZeichenMe VARCHAR(10),
-  p_SRF TINYINT UNSIGNED, p_Sperre TINYINT(1), p_Bemerkung LONGTEXT, OUT p_identity INT)
+  p_SRF TINYINT UNSIGNED, p_Sperre TINYINT(1), p_Bemerkung LONGTEXT, p_MerkmaleDokument LONGTEXT, OUT p_identity INT)
 BEGIN
   INSERT INTO tblFENBETO (DelFlag, FENBETONummer, Bezeichnung, HauptGruppenIdent, GlobalFENBETO, ErsatzZeichenMerkmal, ErsatzZeichenWert,
-    ErsatzZeichenMe, SRF, Sperre, Bemerkung)
+    ErsatzZeichenMe, SRF, Sperre, Bemerkung, MerkmaleDokument)
   VALUES (0, p_FENBETONummer, p_Bezeichnung, p_HauptGruppenIdent, IFNULL(p_GlobalFENBETO, 0), p_ErsatzZeichenMerkmal, p_ErsatzZeichenWert,
-    p_ErsatzZeichenMe, p_SRF, IFNULL(p_Sperre, 0), p_Bemerkung);
+    p_ErsatzZeichenMe, p_SRF, IFNULL(p_Sperre, 0), p_Bemerkung, p_MerkmaleDokument);
   SET p_identity = LAST_INSERT_ID();
 END$$
 
@@ -524,17 +524,17 @@ CREATE OR REPLACE PROCEDURE usp_IdentityNewFENBETOMeta(p_FENBETOIdent SMALLINT, 
   p_NegativWert TINYINT(1), p_MinWert VARCHAR(50), p_MaxWert VARCHAR(50), p_Lesend TINYINT(1), p_WertAusrichtung TINYINT UNSIGNED,
   p_Hilfe VARCHAR(2000), p_BoxTypMe TINYINT UNSIGNED, p_BoxTypMeHeight SMALLINT, p_BoxTypMeDefaultWert VARCHAR(50), p_BoxTypMeItemWerte LONGTEXT,
   p_BoxTypMeNurItemWerte TINYINT(1), p_LesendMe TINYINT(1), p_WertAusrichtungMe TINYINT UNSIGNED, p_HilfeMe VARCHAR(2000), p_SRF TINYINT UNSIGNED,
-  p_Sperre TINYINT(1), p_AnzeigeDC TINYINT(1), p_Bemerkung LONGTEXT, OUT p_identity INT)
+  p_Sperre TINYINT(1), p_AnzeigeDC TINYINT(1), p_AnzeigeDCSML TINYINT(1), p_Bemerkung LONGTEXT, OUT p_identity INT)
 BEGIN
   INSERT INTO tblFENBETOMeta (DelFlag, FENBETOIdent, FENBETOMerkmalNummer, LabelText, LabelAusrichtung, RepLabelText, RepLabelAusrichtung, GridLabelText,
     GridLabelAusrichtung, BoxTyp, BoxTypHeight, BoxTypDefaultWert, BoxTypItemWerte, BoxTypNurItemWerte, AnzahlStellen, AnzahlDezimalstellen, NegativWert,
     MinWert, MaxWert, Lesend, WertAusrichtung, Hilfe, BoxTypMe, BoxTypMeHeight, BoxTypMeDefaultWert, BoxTypMeItemWerte, BoxTypMeNurItemWerte, LesendMe,
-    WertAusrichtungMe, HilfeMe, SRF, Sperre, AnzeigeDC, Bemerkung)
+    WertAusrichtungMe, HilfeMe, SRF, Sperre, AnzeigeDC, AnzeigeDCSML, Bemerkung)
   VALUES (0, p_FENBETOIdent, p_FENBETOMerkmalNummer, p_LabelText, p_LabelAusrichtung, p_RepLabelText, p_RepLabelAusrichtung, p_GridLabelText,
     p_GridLabelAusrichtung, p_BoxTyp, p_BoxTypHeight, p_BoxTypDefaultWert, p_BoxTypItemWerte, IFNULL(p_BoxTypNurItemWerte, 0), p_AnzahlStellen,
     p_AnzahlDezimalstellen, IFNULL(p_NegativWert, 0), p_MinWert, p_MaxWert, IFNULL(p_Lesend, 0), p_WertAusrichtung, p_Hilfe, p_BoxTypMe,
     p_BoxTypMeHeight, p_BoxTypMeDefaultWert, p_BoxTypMeItemWerte, IFNULL(p_BoxTypMeNurItemWerte, 0), IFNULL(p_LesendMe, 0), p_WertAusrichtungMe,
-    p_HilfeMe, p_SRF, IFNULL(p_Sperre, 0), IFNULL(p_AnzeigeDC, 0), p_Bemerkung);
+    p_HilfeMe, p_SRF, IFNULL(p_Sperre, 0), IFNULL(p_AnzeigeDC, 0), IFNULL(p_AnzeigeDCSML, 0), p_Bemerkung);
   SET p_identity = LAST_INSERT_ID();
 END$$
 

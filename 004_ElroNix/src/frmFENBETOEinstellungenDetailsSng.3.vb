@@ -543,7 +543,8 @@ Partial Public Class frmFENBETOEinstellungenDetailsSng
 
             '---SRF
             '--- zuweisen der Datenbindung
-            Me.nudSRF.DataBindings.Add("Text", Me.bsFENBETOEinstellungenDetailsSng, "SRF")
+            ' Formatted as the other boxes here: Mono validates every box on closing, and an empty one is then no value
+            Me.nudSRF.DataBindings.Add("Text", Me.bsFENBETOEinstellungenDetailsSng, "SRF", True)
 
             '--- Sperre
             '--- zuweisen der Datenbindung

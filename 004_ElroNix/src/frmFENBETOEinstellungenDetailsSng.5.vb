@@ -52,6 +52,7 @@ Partial Public Class frmFENBETOEinstellungenDetailsSng
                 .Add("@SRF", SqlDbType.TinyInt).Value = IIf(IsDBNull(bsFENBETOEinstellungenDetailsSng.Current("SRF")), 0, bsFENBETOEinstellungenDetailsSng.Current("SRF"))
                 .Add("@Sperre", SqlDbType.Bit).Value = IIf(IsDBNull(bsFENBETOEinstellungenDetailsSng.Current("Sperre")), 0, bsFENBETOEinstellungenDetailsSng.Current("Sperre"))
                 .Add("@AnzeigeDC", SqlDbType.Bit).Value = IIf(IsDBNull(bsFENBETOEinstellungenDetailsSng.Current("AnzeigeDC")), 0, bsFENBETOEinstellungenDetailsSng.Current("AnzeigeDC"))
+                .Add("@AnzeigeDCSML", SqlDbType.Bit).Value = IIf(IsDBNull(bsFENBETOEinstellungenDetailsSng.Current("AnzeigeDCSML")), 0, bsFENBETOEinstellungenDetailsSng.Current("AnzeigeDCSML"))
                 .Add("@Bemerkung", SqlDbType.Text).Value = bsFENBETOEinstellungenDetailsSng.Current("Bemerkung")
                 ' This value can only be read after ExecuteNonQuery has run.
                 .Add("@identity", SqlDbType.Int).Direction = ParameterDirection.Output

@@ -173,6 +173,8 @@ Public Class frmFENBETOEinstellungenSng
             ' the dialog.
             intAnzahlFENBETOEinstellungen = daFENBETOEinstellungenSng.Fill(dsFENBETOEinstellungenSng, "FENBETO")
             dsFENBETOEinstellungenSng.EnforceConstraints = True
+            ' AddWithKey makes the identity read-only; NEW and the insert write it (as the other dialogs allow)
+            dsFENBETOEinstellungenSng.Tables("FENBETO").Columns("FENBETOIdent").ReadOnly = False
 
         Catch ex As Exception
             Dim strMSGTEXT() As String = {Me.Name, "subDBZugriff", Err.Number, Err.Description, "Fehler beim Datenbankzugriff"}
@@ -451,6 +453,7 @@ Public Class frmFENBETOEinstellungenSng
                 drFENBETOEinstellungenSng = dtFENBETOEinstellungenSng.NewRow
 
                 With drFENBETOEinstellungenSng
+                    .Item("FENBETOIdent") = intFENBETOIdent
                     .Item("FENBETONummer") = bsFENBETOEinstellungenSng.Current.Item("FENBETONummer")
                     .Item("Bezeichnung") = bsFENBETOEinstellungenSng.Current.Item("Bezeichnung")
                     .Item("HauptGruppe") = bsCrossRefFENBETOHauptgruppen.Current.Item("HauptGruppe")
@@ -507,6 +510,7 @@ Public Class frmFENBETOEinstellungenSng
             .Add("@SRF", SqlDbType.TinyInt).Value = IIf(IsDBNull(bsFENBETOEinstellungenSng.Current.Item("SRF")) OrElse bsFENBETOEinstellungenSng.Current.Item("SRF") = 0, 0, bsFENBETOEinstellungenSng.Current.Item("SRF"))
             .Add("@Sperre", SqlDbType.Bit).Value = IIf(IsDBNull(bsFENBETOEinstellungenSng.Current.Item("Sperre")), False, bsFENBETOEinstellungenSng.Current.Item("Sperre"))
             .Add("@Bemerkung", SqlDbType.Text).Value = bsFENBETOEinstellungenSng.Current.Item("Bemerkung")
+            .Add("@MerkmaleDokument", SqlDbType.NText).Value = bsFENBETOEinstellungenSng.Current.Item("MerkmaleDokument")
 
             .Add("@identity", SqlDbType.Int).Direction = ParameterDirection.Output
         End With

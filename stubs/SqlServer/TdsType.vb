@@ -4,7 +4,8 @@ Friend Class TdsType
     Public Const INTN As Byte = &H26, BITN As Byte = &H68, DECN As Byte = &H6A, NUMN As Byte = &H6C, FLTN As Byte = &H6D,
         MONEYN As Byte = &H6E, DTN As Byte = &H6F, GUID As Byte = &H24, DATEN As Byte = &H28, TIMEN As Byte = &H29,
         DT2N As Byte = &H2A, DTON As Byte = &H2B, NVARCHAR As Byte = &HE7, NCHAR As Byte = &HEF, VARCHAR As Byte = &HA7,
-        CHR As Byte = &HAF, VARBIN As Byte = &HA5, BIN As Byte = &HAD, TEXT As Byte = &H23, NTEXT As Byte = &H63, IMAGE As Byte = &H22
+        CHR As Byte = &HAF, VARBIN As Byte = &HA5, BIN As Byte = &HAD, TEXT As Byte = &H23, NTEXT As Byte = &H63, IMAGE As Byte = &H22,
+        SSVARIANT As Byte = &H62
     ''' <summary>The collation the server announces and string columns carry: Latin1, code page 1252.</summary>
     Public Shared ReadOnly Collation As Byte() = {&H9, &H4, &HD0, &H0, &H34}
     Private Shared ReadOnly Ansi As Encoding = Encoding.GetEncoding(1252)
@@ -30,13 +31,14 @@ Friend Class TdsType
             Case NVARCHAR, NCHAR, VARCHAR, CHR : t.Len = r.U16() : r.Pos += 5
             Case VARBIN, BIN : t.Len = r.U16()
             Case TEXT, NTEXT : t.Len = r.I32() : r.Pos += 5
-            Case IMAGE : t.Len = r.I32()
+            Case IMAGE, SSVARIANT : t.Len = r.I32()
             Case Else : Throw New NotSupportedException("TDS type 0x" & t.Id.ToString("X2"))
         End Select
         Return t
     End Function
 
     Public Function ReadValue(r As TdsReader) As Object
+        If Id = SSVARIANT Then Return ReadVariant(r)
         Select Case Id
             Case NVARCHAR, NCHAR, VARCHAR, CHR, VARBIN, BIN, TEXT, NTEXT, IMAGE
                 Dim b As Byte()
@@ -77,6 +79,30 @@ Friend Class TdsType
                 Dim tl = If(Id = DTON, l - 5, l - 3)
                 Return DateOf(r.B, p + tl).AddTicks(TimeOf(r.B, p, tl))
         End Select
+    End Function
+
+    ''' <summary>A sql_variant parameter (SqlDbType.Variant): its base type, properties and value, read as the matching
+    ''' nullable type reads it.</summary>
+    Private Shared Function ReadVariant(r As TdsReader) As Object
+        Dim n = r.I32()
+        If n = 0 Then Return DBNull.Value
+        Dim base = r.U8(), props = r.U8(), p = r.Pos, l = n - 2 - props
+        Dim t As TdsType
+        Select Case base
+            Case &H30, &H34, &H38, &H7F : t = New TdsType(INTN)
+            Case &H32 : t = New TdsType(BITN)
+            Case &H3B, &H3E : t = New TdsType(FLTN)
+            Case &H3C, &H7A : t = New TdsType(MONEYN)
+            Case &H3A, &H3D : t = New TdsType(DTN)
+            Case &H24 : t = New TdsType(GUID)
+            Case DECN, NUMN : t = New TdsType(DECN, 0, r.B(p), r.B(p + 1))
+            Case VARCHAR, CHR : t = New TdsType(VARCHAR, l)
+            Case NVARCHAR, NCHAR : t = New TdsType(NVARCHAR, l)
+            Case Else : t = New TdsType(VARBIN, l)
+        End Select
+        r.Pos = p + props + l
+        Dim kopf = If(t.Len > 0, BitConverter.GetBytes(CUShort(l)), {CByte(l)})
+        Return t.ReadValue(New TdsReader(kopf.Concat(r.B.Skip(p + props).Take(l)).ToArray()))
     End Function
 
     Private Shared Function DateOf(b As Byte(), p As Integer) As DateTime
