@@ -264,10 +264,11 @@ SELECT v.ArtikelvariantenIdent, v.ArtikelIdent, v.LieferantenIdent, l.AdressenKu
  WHERE v.ArtikelIdent = p_ArtikelIdent AND IFNULL(v.DelFlag, 0) = 0 AND IFNULL(v.DelFlagArtikelIdent, 0) = IFNULL(p_DelFlag, 0)
  ORDER BY l.AdressenKurzkennung, v.QualID1$$
 
--- The variants as a choice list of the customer price (frmKundenpreiseAdresseSng)
+-- The variants as a choice list of the customer price (frmKundenpreiseAdresseSng), after "no variant" (0), its first choice
 CREATE OR REPLACE PROCEDURE usp_SelectArtikelVariantenMulti_Adresse(p_ArtikelIdent INT)
-SELECT ArtikelvariantenIdent, ArtikelIdent, LieferantenIdent, QualID1, Sperre FROM tblArtikelVarianten
- WHERE ArtikelIdent = p_ArtikelIdent AND IFNULL(DelFlag, 0) = 0 AND IFNULL(DelFlagArtikelIdent, 0) = 0 ORDER BY QualID1$$
+SELECT * FROM (SELECT 0 AS ArtikelvariantenIdent, p_ArtikelIdent AS ArtikelIdent, 0 AS LieferantenIdent, NULL AS QualID1, 0 AS Sperre
+ UNION ALL SELECT ArtikelvariantenIdent, ArtikelIdent, LieferantenIdent, QualID1, Sperre FROM tblArtikelVarianten
+ WHERE ArtikelIdent = p_ArtikelIdent AND IFNULL(DelFlag, 0) = 0 AND IFNULL(DelFlagArtikelIdent, 0) = 0) x ORDER BY ArtikelvariantenIdent > 0, QualID1$$
 
 -- Stock positions of an article with their exceptions (count and value)
 CREATE OR REPLACE PROCEDURE usp_SelectLagerMulti(p_ArtikelIdent INT)
@@ -487,9 +488,10 @@ SELECT FENBETOIdent, DelFlag, FENBETONummer, Bezeichnung, HauptGruppenIdent, Glo
   MerkmaleDokument, SRF, Sperre, Bemerkung FROM tblFENBETO WHERE FENBETOIdent = p_FENBETOIdent$$
 CREATE OR REPLACE PROCEDURE usp_SelectFENBETOEinstellungenSng(p_FENBETOIdent SMALLINT) CALL usp_SelectFENBETOSng(p_FENBETOIdent)$$
 
--- The bars and their features in the settings (frmEinstellungen, tab FENBETO): those after the ident given, deleted or not
+-- The bars and their features in the settings (frmEinstellungen, tab FENBETO): those after the ident given, deleted or not;
+-- only the columns of its grids (the stored grid layout is restored before the data is bound)
 CREATE OR REPLACE PROCEDURE usp_SelectFENBETOEinstellungenMulti(p_FENBETOIdentLast INT, p_DelFlag TINYINT(1))
-SELECT f.FENBETOIdent, f.FENBETONummer, f.Bezeichnung, f.HauptGruppenIdent, h.Hauptgruppe AS HauptGruppe, f.GlobalFENBETO, f.SRF, f.Sperre
+SELECT f.FENBETOIdent, f.FENBETONummer, f.Bezeichnung, h.Hauptgruppe AS HauptGruppe, f.GlobalFENBETO, f.Sperre
  FROM tblFENBETO f LEFT JOIN tblFENBETOHauptgruppen h ON h.FENBETOHauptgruppenIdent = f.HauptGruppenIdent
  WHERE f.FENBETOIdent > IFNULL(p_FENBETOIdentLast, 0) AND IFNULL(f.DelFlag, 0) = IFNULL(p_DelFlag, 0) ORDER BY f.HauptGruppenIdent, f.SRF, f.FENBETONummer$$
 

@@ -334,3 +334,8 @@ INSERT INTO tblAnwenderZRNamen (ZRKennung, DelFlag, ZRName, ZRNameUG1, ZRNameUG2
 ('SYS_USRZR', 0, 'System', 'Anwender-Verwaltung', NULL, 'Anwender und Zugriffsrechte (nur Administrator)', 0,0,0,0,1, 0,0,0,0,0, 111, 0),
 ('SYS_SETT', 0, 'System', 'Einstellungen', NULL, 'Einstellungen (nur Administrator)', 0,0,0,0,1, 0,0,0,0,0, 112, 0),
 ('SYS_BURS', 0, 'System', 'Datensicherung', NULL, 'Daten sichern und wiederherstellen (nur Administrator)', 0,0,0,0,1, 0,0,0,0,0, 113, 0);
+
+-- System settings whose controls in frmEinstellungen hold no 0 (their first choice); position numbers step by it (frmBuchungenSng)
+INSERT INTO tblSettings (Name, AnwenderIdent, Typ, Bereich, Wert, Sperre, Aktiv)
+SELECT n, 1, 'Byte', 'S', w, 0, 1 FROM (SELECT 'DefPosStellen' AS n, '2' AS w UNION ALL SELECT 'DefPosNumericStufung', '1') d
+ WHERE NOT EXISTS (SELECT 1 FROM tblSettings s WHERE s.Name = d.n AND s.Bereich = 'S');

@@ -99,7 +99,8 @@ Partial Public Class frmAlternativAdressenQuickSng
         End Try
     End Sub
 
-    Private Sub BriefanredeAnpassung(sender As Object, e As System.EventArgs) Handles txbName.TextChanged, txbName2.TextChanged, cbTitel.TextChanged, cbBB.TextChanged, cbOrt.TextChanged
+    ' Drop-down lists: Mono raises no TextChanged when the choice changes, so SelectedIndexChanged
+    Private Sub BriefanredeAnpassung(sender As Object, e As System.EventArgs) Handles txbName.TextChanged, txbName2.TextChanged, cbTitel.SelectedIndexChanged, cbBB.SelectedIndexChanged, cbOrt.SelectedIndexChanged
 
         Try
             ' A title or job title of 0 or 255 adds nothing to the salutation. 255 is the value
@@ -161,11 +162,11 @@ Partial Public Class frmAlternativAdressenQuickSng
                 ' Remove the filter first, because ident 255 can only be selected once it is
                 ' visible in the list.
                 dvTitel.RowFilter = Nothing
-                cbTitel.SelectedValue = 255
+                cbTitel.SelectedValue = CByte(255)
                 cbTitel.Enabled = False
 
                 dvBB.RowFilter = Nothing
-                cbBB.SelectedValue = 255
+                cbBB.SelectedValue = CShort(255)
                 cbBB.Enabled = False
 
                 cbAnrede.SelectedIndex = 1
@@ -291,7 +292,8 @@ Partial Public Class frmAlternativAdressenQuickSng
 
     End Sub
 
-    Private Sub cbAnrede_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cbAnrede.TextChanged
+    ' Drop-down lists: Mono raises no TextChanged when the choice changes, so SelectedIndexChanged
+    Private Sub cbAnrede_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cbAnrede.SelectedIndexChanged
         Try
             If Start = 1 Then
                 ' Salutation 0 clears the letter salutation and the greeting. Any other value
@@ -311,8 +313,8 @@ Partial Public Class frmAlternativAdressenQuickSng
                         End If
                     End If
                 Else
-                    cbBriefanrede.SelectedValue = 0
-                    cbBriefgruss.SelectedValue = 0
+                    cbBriefanrede.SelectedValue = CByte(0)
+                    cbBriefgruss.SelectedValue = CByte(0)
                 End If
             End If
         Catch ex As System.Exception
