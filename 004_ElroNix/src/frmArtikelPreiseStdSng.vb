@@ -90,6 +90,8 @@ Public Class frmArtikelPreiseStdSng
         ' differs from the article's sales unit.
         cbMe.DropDownStyle = ComboBoxStyle.Simple
         cbMe.Enabled = False
+        ' Mono validates every child on close, also this hidden, unbound and empty box ("Eingabe fehlerhaft!")
+        nbMengeBis.CausesValidation = False
     End Sub
 
     Private Sub frmArtikelPreiseStdSng_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown

@@ -56,7 +56,6 @@ Partial Public Class frmEinstellungen
         ' are filled from loaded values.
         Call subLesenDesignSettings()
         Call subLesenSettings("")
-        If Environment.GetEnvironmentVariable("JOBBDEBUG") <> "" Then IO.File.AppendAllText("/tmp/jobB/err.txt", "vor subDBZugriff" & vbLf) 'JOBBDEBUG
         Call subDBZugriff()
         Call subSettingsDezimalstellen()
 
