@@ -154,7 +154,7 @@ Public Class frmArtikelDuplizieren
                             Continue For
                         Case "DatenAnlageAm" 'DatenAnlage ausgenommen
                             Continue For
-                        Case "DatenAnlageVom" 'DatenAnlage ausgenommen
+                        Case "DatenAnlageVon" 'DatenAnlage ausgenommen
                             Continue For
                         Case "DatenAnpassungAm" 'DatenAnpassung ausgenommen
                             Continue For
@@ -537,10 +537,10 @@ Public Class frmArtikelDuplizieren
                 End If
             End If
             If chbFENBETO.Checked Then '________________________________________________________________________________________________________________________________FENBETO duplizieren
-                ' Feature data are keyed by FENBETODataIdent, which holds the article ident. The copy
-                ' gets NewArtikelIdent in that column.
+                ' Feature data are keyed by FENBETODataIdent, which holds the article ident (DatenQuelle 2:
+                ' articles). The copy gets NewArtikelIdent in that column.
                 cmd.CommandText = "SELECT * FROM tblFENBETOData WHERE FENBETODataIdent = " & ArtikelIdent _
-                & " AND (DelFlag = 0 OR DelFlag IS NULL)"
+                & " AND DatenQuelle = 2 AND (DelFlag = 0 OR DelFlag IS NULL)"
                 Dim CountOriginalArtikelFENBETO = da.Fill(dsOriginalTabellen, "FENBETO")
                 'Hinzufügen-Command für DBZugriffe initialisieren
                 Dim cmdCopyFENBETOData As New SqlClient.SqlCommand

@@ -18,20 +18,24 @@ Public Class ArtikelTests
         Ausfuehren("INSERT INTO tblUmsatzsteuer (UmsatzsteuerNummer, UmsatzsteuerSatz, SatzArt, UmsatzsteuerVon, UmsatzsteuerBis) VALUES (1, 19, 'NS', '2000-01-01', '2099-12-31')")
         Ausfuehren("INSERT INTO tblWarenGruppen (WarenGruppe, SRF) VALUES ('Eisenwaren', 1)")
         Ausfuehren("INSERT INTO tblAdressen (AdressenNummer, Adresse, AdressenKurzkennung, DelFlag) VALUES ('K-1', 'Kunde AG', 'KUNDE', 0)")
-        Ausfuehren("INSERT INTO tblLieferanten (LieferantenNummer, Adresse, AdressenKurzkennung) VALUES ('L-1', 'Lieferer GmbH', 'LIEF')")
+        Ausfuehren("INSERT INTO tblLieferanten (LieferantenNummer, Adresse, AdressenKurzkennung) VALUES ('L-1', 'Lieferer GmbH', 'LIEF'), ('L-2', 'Zweiter KG', 'ZWEI')")
     End Sub
 
     ''' <summary>Chooses the entry of a bound list by its value.</summary>
     Private Shared Sub Waehle(c As ComboBox, wert As Object)
-        Dim p = c.Parent
-        Do Until p Is Nothing
-            If TypeOf p Is TabPage Then DirectCast(p.Parent, TabControl).SelectedTab = DirectCast(p, TabPage)
-            p = p.Parent
-        Loop
+        Zeige(c)
         c.SelectedIndex = Enumerable.Range(0, c.Items.Count).First(Function(i) CStr(DirectCast(c.Items(i), DataRowView)(c.ValueMember)) = CStr(wert))
         For Each bd As Binding In c.DataBindings
             bd.WriteValue()
         Next
+    End Sub
+
+    ''' <summary>Brings the tab of a control to the front, as the user does before working in it (its bindings start then).</summary>
+    Private Shared Sub Zeige(c As Control)
+        Do Until c Is Nothing
+            If TypeOf c Is TabPage Then DirectCast(c.Parent, TabControl).SelectedTab = DirectCast(c, TabPage)
+            c = c.Parent
+        Loop
     End Sub
 
     Private Shared Sub Artikel(nummer As String, bezeichnung As String)
@@ -174,5 +178,128 @@ Public Class ArtikelTests
         Log(CStr(Wert("SELECT CONCAT_WS(' | ', (SELECT GROUP_CONCAT(CONCAT_WS(' ', ArtikelvariantenIdent, MEIdent, VKPreisNetto)) FROM tblArtikelPreiseStd), " &
                       "(SELECT GROUP_CONCAT(CONCAT_WS(' ', MengeBis, ArtikelPreis, DelFlag)) FROM tblArtikelPreise), (SELECT GROUP_CONCAT(CONCAT_WS(' ', MengeBis, MEIdent, ArtikelRabatt)) FROM tblArtikelRabatte), " &
                       "(SELECT CONCAT_WS(' ', Artikelrabatt, ArtikelrabattBasis, ArtikelrabattVerfahren, ArtikelrabattArt) FROM tblArtikel))")))
+    End Sub
+
+    <Fact>
+    Public Sub Varianten_Kundenpreise_Einheiten_und_Notizen_der_Karte()
+        Grunddaten()
+        IO.File.WriteAllText("/tmp/jobB/log.txt", "")
+        Artikel("A-1", "Schraube")
+        Ausfuehren("UPDATE tblArtikel SET MeStaffelAktiv = 1, VKMeIdent = 0, EKMeIdent = 0, LagerMeIdent = 0")
+        Using b As New Bediener
+            b.Wenn(Of frmDataCenter)(
+                Sub(dc)
+                    Karte(b, dc, "A-1",
+                        Sub(f)
+                            Log("staffel " & f.rbMeStaffelAktiv_Staffel.Checked & " von " & String.Join(",", f.lbxVon.Items.Cast(Of Object)))
+                            Zeige(f.lbxVon)
+                            f.lbxVon.SelectedIndex = f.lbxVon.FindStringExact("Stück")
+                            f.btnMeHinzu.PerformClick()
+                            Log("hinzu " & Gezeigt(b))
+                            f.chbVKMe.Focus()
+                            For Each c In {f.chbVKMe, f.chbEKMe, f.chbLagerMe}
+                                c.Checked = True
+                                c.DataBindings(0).WriteValue()
+                            Next
+                            f.btnOK.Focus()
+                            Application.DoEvents()
+                            Log("zu " & String.Join(",", f.lbxZu.Items.Cast(Of Object)) & " " & Gezeigt(b))
+                            b.Wenn(Of frmUmrechnungMe)(Sub(u)
+                                                           Log("umr " & u._10txbMeldung.Text)
+                                                           u.btnOK.PerformClick()
+                                                       End Sub)
+                            GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.chbVKMe, {New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0)})
+                            Log("nach umr " & Gezeigt(b))
+                            For Each l In {"1|2,50", "2|3,00"}
+                                Dialog(Of frmArtikelVariantenSng)(b, f.cmstArtikelVarianten_miNeu,
+                                    Sub(v)
+                                        Waehle(v.cbLieferantennummer, CInt(l.Split("|"c)(0)))
+                                        Eingabe(v.nbEKPreisNetto, l.Split("|"c)(1))
+                                        Log("var " & v.nbEKPreisBrutto.Text)
+                                        v.btnOK.PerformClick()
+                                        If l(0) = "2"c Then
+                                            Log("var2 " & Gezeigt(b))
+                                            Eingabe(v.txbQualID1, "B")
+                                            v.btnOK.PerformClick()
+                                        End If
+                                    End Sub)
+                            Next
+                            Log("var " & f.dgvArtikelVarianten.Rows.Count)
+                            Dialog(Of frmKundenpreiseArtikelSng)(b, f.cmstKundenpreise_miNeu,
+                                Sub(p)
+                                    Waehle(p.cbAdressennummer, 1)
+                                    Eingabe(p.nbKundenpreis, "3,90")
+                                    p.btnOK.PerformClick()
+                                End Sub)
+                            Log("knd " & f.dgvKundenPreise.Rows.Count)
+                            Dialog(Of frmNotizenSng)(b, f.cmstNotizen_miNeu,
+                                Sub(n)
+                                    Eingabe(n.txbKurzNotiz, "Hinweis")
+                                    n.btnOK.PerformClick()
+                                End Sub)
+                            Log("not " & f.dgvNotizen.Rows.Count)
+                            Dialog(Of frmWiedervorlagenSng)(b, f.cmstNotizen_miWVSetzen,
+                                Sub(w)
+                                    Log("wv " & w.txbKurzbeschreibung.Text)
+                                    w.btnOK.PerformClick()
+                                End Sub)
+                        End Sub)
+                    Log("karte zu " & Gezeigt(b))
+                    dc.Close()
+                End Sub)
+            Starten(b)
+            Log(Gezeigt(b))
+        End Using
+        Log(CStr(Wert("SELECT CONCAT_WS(' | ', (SELECT GROUP_CONCAT(CONCAT_WS(' ', MeIdent, VKMe, EKMe, LagerMe)) FROM tblMeStaffel), " &
+                      "(SELECT GROUP_CONCAT(CONCAT_WS(' ', LieferantenIdent, PreisEKNetto)) FROM tblArtikelVarianten), (SELECT GROUP_CONCAT(CONCAT_WS(' ', AdressenIdent, ArtikelIdent, MEIdent, Kundenpreis)) FROM tblKundenPreise), " &
+                      "(SELECT GROUP_CONCAT(CONCAT_WS(' ', ArtikelIdent, Kurznotiz)) FROM tblNotizen), (SELECT GROUP_CONCAT(CONCAT_WS(' ', Kurzbeschreibung, VerweisbasisIdent, StammIdent)) FROM tblWiedervorlagen))")))
+    End Sub
+
+    <Fact>
+    Public Sub Kopie_mit_Varianten_Preisen_und_Karte_der_Kopie()
+        Grunddaten()
+        IO.File.WriteAllText("/tmp/jobB/log.txt", "")
+        Artikel("A-1", "Schraube")
+        Ausfuehren("UPDATE tblArtikel SET DatenAnlageVon = 'Alt'")
+        Ausfuehren("INSERT INTO tblArtikelVarianten (ArtikelIdent, LieferantenIdent, QualID1, PreisEKNetto) VALUES (1, 1, '', 2.5)")
+        Ausfuehren("INSERT INTO tblArtikelPreiseStd (ArtikelIdent, ArtikelvariantenIdent, VKPreisNetto, MEIdent) VALUES (1, 1, 5, 1)")
+        Ausfuehren("INSERT INTO tblArtikelPreise (ArtikelIdent, ArtikelvariantenIdent, MengeBis, ArtikelPreis, MEIdent) VALUES (1, 1, 10, 4.5, 1)")
+        Ausfuehren("INSERT INTO tblNotizen (AdressenIdent, ArtikelIdent, LieferantenIdent, Kurznotiz) VALUES (0, 1, 0, 'Notiz')")
+        ' A customer's feature value under the same ident stays with the customer
+        Ausfuehren("INSERT INTO tblFENBETOData (FENBETODataIdent, FENBETOMerkmalIdent, DatenQuelle, DelFlag, FENBETOIdent, Wert) VALUES (1, 1, 1, 0, 0, 'Kunde')")
+        Using b As New Bediener
+            b.Wenn(Of frmDataCenter)(
+                Sub(dc)
+                    Klick(dc, "Stammdaten", "Artikel")
+                    b.Wenn(Of frmArtikelDuplizieren)(
+                        Sub(d)
+                            d.txbArtikelnummer.Text = ""
+                            d.btnOK.PerformClick()
+                            Assert.StartsWith("Die neue Artikelnummer ist leer!", Gezeigt(b))
+                            d.txbArtikelnummer.Text = "A-1"
+                            d.btnOK.PerformClick()
+                            Assert.StartsWith("Die Artikelnummer ist schon vorhanden!", Gezeigt(b))
+                            d.txbArtikelnummer.Text = "A-2"
+                            d.chbAlleAktivieren.Checked = True
+                            d.chbDirektAufruf.Checked = True
+                            d.btnOK.PerformClick()
+                        End Sub)
+                    b.Wenn(Of frmArtikelSng)(
+                        Sub(f)
+                            Log("karte " & f._01txbArtikelnummer.Text & " " & f.txbArtikelbezeichnung1.Text & " " & f.dgvArtikelVarianten.Rows.Count & f.dgvArtikelPreiseStd.Rows.Count & f.dgvSonderPreise.Rows.Count & f.dgvNotizen.Rows.Count)
+                            Eingabe(f.txbArtikelbezeichnung2, "Kopie")
+                            f.btnOK.PerformClick()
+                        End Sub)
+                    dc.cmstDaten_miKopieren.PerformClick()
+                    Log("zeilen " & Gitter(dc).Rows.Count)
+                    dc.Close()
+                End Sub)
+            Starten(b)
+            Log(Gezeigt(b))
+        End Using
+        Log(CStr(Wert("SELECT CONCAT_WS(' | ', (SELECT GROUP_CONCAT(CONCAT_WS(' ', ArtikelIdent, Artikelnummer, NULLIF(Artikelbezeichnung2, ''), IFNULL(DatenAnlageVon, '-'), VKMeIdent))  FROM tblArtikel), " &
+                      "(SELECT GROUP_CONCAT(CONCAT_WS(' ', ArtikelvariantenIdent, ArtikelIdent, PreisEKNetto)) FROM tblArtikelVarianten), (SELECT GROUP_CONCAT(CONCAT_WS(' ', ArtikelIdent, ArtikelvariantenIdent, VKPreisNetto)) FROM tblArtikelPreiseStd), " &
+                      "(SELECT GROUP_CONCAT(CONCAT_WS(' ', ArtikelIdent, ArtikelvariantenIdent, ArtikelPreis)) FROM tblArtikelPreise), (SELECT GROUP_CONCAT(CONCAT_WS(' ', ArtikelIdent, Kurznotiz)) FROM tblNotizen), " &
+                      "(SELECT GROUP_CONCAT(CONCAT_WS(' ', FENBETODataIdent, DatenQuelle, Wert)) FROM tblFENBETOData))")))
     End Sub
 End Class
