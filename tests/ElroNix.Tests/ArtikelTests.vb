@@ -112,18 +112,15 @@ Public Class ArtikelTests
         dc.cmstDaten_miBearbeiten.PerformClick()
     End Sub
 
+    ''' <summary>Runs tun on the dialog that the menu item of the card opens.</summary>
     Private Shared Sub Dialog(Of T As Form)(b As Bediener, menu As ToolStripMenuItem, tun As Action(Of T))
-        b.Wenn(Of T)(Sub(d)
-                         tun(d)
-                         Log("< " & GetType(T).Name & " " & Gezeigt(b))
-                     End Sub)
+        b.Wenn(Of T)(tun)
         menu.PerformClick()
     End Sub
 
     <Fact>
     Public Sub Preise_Rabatte_und_Preisvorschau_der_Karte()
         Grunddaten()
-        IO.File.WriteAllText("/tmp/jobB/log.txt", "")
         Artikel("A-1", "Schraube")
         Ausfuehren("INSERT INTO tblArtikelVarianten (ArtikelIdent, LieferantenIdent, QualID1, PreisEKNetto) VALUES (1, 1, '', 2.5)")
         Using b As New Bediener
@@ -134,7 +131,7 @@ Public Class ArtikelTests
                             Dialog(Of frmArtikelPreiseStdSng)(b, f.cmstArtikelPreiseStd_miNeu,
                                 Sub(p)
                                     Eingabe(p.nbVKPreisNetto, "5,00")
-                                    Log("VK " & p.nbVKPreisBrutto.Text)
+                                    Assert.Equal("5,95", p.nbVKPreisBrutto.Text.Trim())
                                     p.btnOK.PerformClick()
                                 End Sub)
                             For Each z In {"10|4,50", "0|4,00"}
@@ -151,8 +148,6 @@ Public Class ArtikelTests
                             Waehle(f.cbRabattVerfahren, 1)
                             Waehle(f.cbRabattArt, 1)
                             f.chbRabatt.Checked = True
-                            Log("T " & f.cbRabattBasis.DataBindings.Count & " " & f.cbRabattBasis.SelectedValue.GetType().Name & " " & DirectCast(f.bsArtikel.Current, DataRowView).Row.Table.Columns("ArtikelrabattBasis").DataType.Name & " " & CStr(DirectCast(f.cbRabattBasis.DataBindings(0).DataSource, BindingSource).Current("ArtikelrabattBasis")) & (f.cbRabattBasis.DataBindings(0).DataSource Is f.bsArtikel))
-                            Log("R1 " & CStr(f.bsArtikel.Current("ArtikelrabattBasis")) & CStr(f.bsArtikel.Current("ArtikelrabattArt")) & CStr(f.cbRabattBasis.SelectedValue))
                             Dialog(Of frmArtikelRabatteSng)(b, f.cmstArtikelRabatte_miNeu,
                                 Sub(p)
                                     Eingabe(p.nbWertBis, "10")
@@ -162,28 +157,29 @@ Public Class ArtikelTests
                             Dialog(Of frmArtikelRabatte_PreisVorschauSng)(b, f.cmstArtikelRabatte_miPreisVorschau,
                                 Sub(p)
                                     Eingabe(p.nbMenge, "5")
-                                    Log("5: " & p.nbEinzelpreisNetto.Text & " / " & p.nbGesamtpreisNetto.Text)
+                                    Assert.Equal("4,50 22,50", p.nbEinzelpreisNetto.Text.Trim() & " " & p.nbGesamtpreisNetto.Text.Trim())
+                                    ' Beyond the last discount tier there is no price
                                     Eingabe(p.nbMenge, "20")
-                                    Log("20: " & p.nbEinzelpreisNetto.Text & " / " & p.nbGesamtpreisNetto.Text & " " & Gezeigt(b))
+                                    Assert.StartsWith("Das System konnte keinen Preis errechnen!", Gezeigt(b))
                                     p.btnAbbrechen.PerformClick()
+                                    Gezeigt(b)
                                 End Sub)
-                            Log("R2 " & CStr(f.bsArtikel.Current("ArtikelrabattBasis")) & CStr(f.bsArtikel.Current("ArtikelrabattArt")) & CStr(f.cbRabattBasis.SelectedValue))
-                            Log("Zeilen " & f.dgvArtikelPreiseStd.Rows.Count & " " & f.dgvSonderPreise.Rows.Count & " " & f.dgvArtikelRabatte.Rows.Count)
+                            Assert.Equal({1, 1, 1}, {f.dgvArtikelPreiseStd.Rows.Count, f.dgvSonderPreise.Rows.Count, f.dgvArtikelRabatte.Rows.Count})
                         End Sub)
                     dc.Close()
                 End Sub)
             Starten(b)
-            Log(Gezeigt(b))
+            Assert.Equal("Die Anwendung schließen?", Gezeigt(b))
         End Using
-        Log(CStr(Wert("SELECT CONCAT_WS(' | ', (SELECT GROUP_CONCAT(CONCAT_WS(' ', ArtikelvariantenIdent, MEIdent, VKPreisNetto)) FROM tblArtikelPreiseStd), " &
-                      "(SELECT GROUP_CONCAT(CONCAT_WS(' ', MengeBis, ArtikelPreis, DelFlag)) FROM tblArtikelPreise), (SELECT GROUP_CONCAT(CONCAT_WS(' ', MengeBis, MEIdent, ArtikelRabatt)) FROM tblArtikelRabatte), " &
-                      "(SELECT CONCAT_WS(' ', Artikelrabatt, ArtikelrabattBasis, ArtikelrabattVerfahren, ArtikelrabattArt) FROM tblArtikel))")))
+        Assert.Equal("1 1 5.0000 | 10.000 4.5000 0,0.000 4.0000 1 | 10.000 1 10.0000 | 1 1 1 1",
+                     Wert("SELECT CONCAT_WS(' | ', (SELECT GROUP_CONCAT(CONCAT_WS(' ', ArtikelvariantenIdent, MEIdent, VKPreisNetto)) FROM tblArtikelPreiseStd), " &
+                          "(SELECT GROUP_CONCAT(CONCAT_WS(' ', MengeBis, ArtikelPreis, DelFlag)) FROM tblArtikelPreise), (SELECT GROUP_CONCAT(CONCAT_WS(' ', MengeBis, MEIdent, ArtikelRabatt)) FROM tblArtikelRabatte), " &
+                          "(SELECT CONCAT_WS(' ', Artikelrabatt, ArtikelrabattBasis, ArtikelrabattVerfahren, ArtikelrabattArt) FROM tblArtikel))"))
     End Sub
 
     <Fact>
-    Public Sub Varianten_Kundenpreise_Einheiten_und_Notizen_der_Karte()
+    Public Sub Einheiten_Varianten_Kundenpreise_und_Notizen_der_Karte()
         Grunddaten()
-        IO.File.WriteAllText("/tmp/jobB/log.txt", "")
         Artikel("A-1", "Schraube")
         Ausfuehren("UPDATE tblArtikel SET MeStaffelAktiv = 1, VKMeIdent = 0, EKMeIdent = 0, LagerMeIdent = 0")
         Using b As New Bediener
@@ -191,11 +187,10 @@ Public Class ArtikelTests
                 Sub(dc)
                     Karte(b, dc, "A-1",
                         Sub(f)
-                            Log("staffel " & f.rbMeStaffelAktiv_Staffel.Checked & " von " & String.Join(",", f.lbxVon.Items.Cast(Of Object)))
+                            ' Unit tiers: Stück as sales, purchase and stock unit, saved as the panel is left
                             Zeige(f.lbxVon)
                             f.lbxVon.SelectedIndex = f.lbxVon.FindStringExact("Stück")
                             f.btnMeHinzu.PerformClick()
-                            Log("hinzu " & Gezeigt(b))
                             f.chbVKMe.Focus()
                             For Each c In {f.chbVKMe, f.chbEKMe, f.chbLagerMe}
                                 c.Checked = True
@@ -203,62 +198,57 @@ Public Class ArtikelTests
                             Next
                             f.btnOK.Focus()
                             Application.DoEvents()
-                            Log("zu " & String.Join(",", f.lbxZu.Items.Cast(Of Object)) & " " & Gezeigt(b))
-                            b.Wenn(Of frmUmrechnungMe)(Sub(u)
-                                                           Log("umr " & u._10txbMeldung.Text)
-                                                           u.btnOK.PerformClick()
-                                                       End Sub)
+                            b.Wenn(Of frmUmrechnungMe)(
+                                Sub(u)
+                                    Assert.EndsWith("100,000 Stück ergeben 100,000 Stück", u._10txbMeldung.Text)
+                                    u.btnOK.PerformClick()
+                                End Sub)
                             GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.chbVKMe, {New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0)})
-                            Log("nach umr " & Gezeigt(b))
                             For Each l In {"1|2,50", "2|3,00"}
                                 Dialog(Of frmArtikelVariantenSng)(b, f.cmstArtikelVarianten_miNeu,
                                     Sub(v)
                                         Waehle(v.cbLieferantennummer, CInt(l.Split("|"c)(0)))
                                         Eingabe(v.nbEKPreisNetto, l.Split("|"c)(1))
-                                        Log("var " & v.nbEKPreisBrutto.Text)
                                         v.btnOK.PerformClick()
                                         If l(0) = "2"c Then
-                                            Log("var2 " & Gezeigt(b))
+                                            Assert.StartsWith("Eine identische Artikel-Variante existiert bereits!", Gezeigt(b))
                                             Eingabe(v.txbQualID1, "B")
                                             v.btnOK.PerformClick()
                                         End If
                                     End Sub)
                             Next
-                            Log("var " & f.dgvArtikelVarianten.Rows.Count)
                             Dialog(Of frmKundenpreiseArtikelSng)(b, f.cmstKundenpreise_miNeu,
                                 Sub(p)
                                     Waehle(p.cbAdressennummer, 1)
                                     Eingabe(p.nbKundenpreis, "3,90")
                                     p.btnOK.PerformClick()
                                 End Sub)
-                            Log("knd " & f.dgvKundenPreise.Rows.Count)
                             Dialog(Of frmNotizenSng)(b, f.cmstNotizen_miNeu,
                                 Sub(n)
                                     Eingabe(n.txbKurzNotiz, "Hinweis")
                                     n.btnOK.PerformClick()
                                 End Sub)
-                            Log("not " & f.dgvNotizen.Rows.Count)
                             Dialog(Of frmWiedervorlagenSng)(b, f.cmstNotizen_miWVSetzen,
                                 Sub(w)
-                                    Log("wv " & w.txbKurzbeschreibung.Text)
+                                    Assert.Equal("Hinweis", w.txbKurzbeschreibung.Text)
                                     w.btnOK.PerformClick()
                                 End Sub)
+                            Assert.Equal({2, 1, 1}, {f.dgvArtikelVarianten.Rows.Count, f.dgvKundenPreise.Rows.Count, f.dgvNotizen.Rows.Count})
                         End Sub)
-                    Log("karte zu " & Gezeigt(b))
                     dc.Close()
                 End Sub)
             Starten(b)
-            Log(Gezeigt(b))
+            Assert.Equal("Die Anwendung schließen?", Gezeigt(b))
         End Using
-        Log(CStr(Wert("SELECT CONCAT_WS(' | ', (SELECT GROUP_CONCAT(CONCAT_WS(' ', MeIdent, VKMe, EKMe, LagerMe)) FROM tblMeStaffel), " &
-                      "(SELECT GROUP_CONCAT(CONCAT_WS(' ', LieferantenIdent, PreisEKNetto)) FROM tblArtikelVarianten), (SELECT GROUP_CONCAT(CONCAT_WS(' ', AdressenIdent, ArtikelIdent, MEIdent, Kundenpreis)) FROM tblKundenPreise), " &
-                      "(SELECT GROUP_CONCAT(CONCAT_WS(' ', ArtikelIdent, Kurznotiz)) FROM tblNotizen), (SELECT GROUP_CONCAT(CONCAT_WS(' ', Kurzbeschreibung, VerweisbasisIdent, StammIdent)) FROM tblWiedervorlagen))")))
+        Assert.Equal("1 1 1 1 | 1 2.5000,2 3.0000 | 1 1 1 3.9000 | 1 Hinweis | Hinweis 1 1",
+                     Wert("SELECT CONCAT_WS(' | ', (SELECT GROUP_CONCAT(CONCAT_WS(' ', MeIdent, VKMe, EKMe, LagerMe)) FROM tblMeStaffel), " &
+                          "(SELECT GROUP_CONCAT(CONCAT_WS(' ', LieferantenIdent, PreisEKNetto)) FROM tblArtikelVarianten), (SELECT GROUP_CONCAT(CONCAT_WS(' ', AdressenIdent, ArtikelIdent, MEIdent, Kundenpreis)) FROM tblKundenPreise), " &
+                          "(SELECT GROUP_CONCAT(CONCAT_WS(' ', ArtikelIdent, Kurznotiz)) FROM tblNotizen), (SELECT GROUP_CONCAT(CONCAT_WS(' ', Kurzbeschreibung, VerweisbasisIdent, StammIdent)) FROM tblWiedervorlagen))"))
     End Sub
 
     <Fact>
     Public Sub Kopie_mit_Varianten_Preisen_und_Karte_der_Kopie()
         Grunddaten()
-        IO.File.WriteAllText("/tmp/jobB/log.txt", "")
         Artikel("A-1", "Schraube")
         Ausfuehren("UPDATE tblArtikel SET DatenAnlageVon = 'Alt'")
         Ausfuehren("INSERT INTO tblArtikelVarianten (ArtikelIdent, LieferantenIdent, QualID1, PreisEKNetto) VALUES (1, 1, '', 2.5)")
@@ -286,20 +276,23 @@ Public Class ArtikelTests
                         End Sub)
                     b.Wenn(Of frmArtikelSng)(
                         Sub(f)
-                            Log("karte " & f._01txbArtikelnummer.Text & " " & f.txbArtikelbezeichnung1.Text & " " & f.dgvArtikelVarianten.Rows.Count & f.dgvArtikelPreiseStd.Rows.Count & f.dgvSonderPreise.Rows.Count & f.dgvNotizen.Rows.Count)
+                            Assert.Equal("A-2 Schraube 1 1 1 1", String.Join(" ", f._01txbArtikelnummer.Text, f.txbArtikelbezeichnung1.Text, f.dgvArtikelVarianten.Rows.Count,
+                                                                             f.dgvArtikelPreiseStd.Rows.Count, f.dgvSonderPreise.Rows.Count, f.dgvNotizen.Rows.Count))
                             Eingabe(f.txbArtikelbezeichnung2, "Kopie")
                             f.btnOK.PerformClick()
                         End Sub)
                     dc.cmstDaten_miKopieren.PerformClick()
-                    Log("zeilen " & Gitter(dc).Rows.Count)
+                    Assert.Equal(2, Gitter(dc).Rows.Count)
                     dc.Close()
                 End Sub)
             Starten(b)
-            Log(Gezeigt(b))
+            Assert.Equal("Die Anwendung schließen?", Gezeigt(b))
         End Using
-        Log(CStr(Wert("SELECT CONCAT_WS(' | ', (SELECT GROUP_CONCAT(CONCAT_WS(' ', ArtikelIdent, Artikelnummer, NULLIF(Artikelbezeichnung2, ''), IFNULL(DatenAnlageVon, '-'), VKMeIdent))  FROM tblArtikel), " &
+        ' The copy has its own variant, to which its prices point, and not the creator of the original
+        Assert.Equal("1 A-1 Alt 1,2 A-2 Kopie - 1 | 1 1 2.5000,2 2 2.5000 | 1 1 5.0000,2 2 5.0000 | 1 1 4.5000,2 2 4.5000 | 1 Notiz,2 Notiz | 1 1 Kunde",
+                     Wert("SELECT CONCAT_WS(' | ', (SELECT GROUP_CONCAT(CONCAT_WS(' ', ArtikelIdent, Artikelnummer, NULLIF(Artikelbezeichnung2, ''), IFNULL(DatenAnlageVon, '-'), VKMeIdent))  FROM tblArtikel), " &
                       "(SELECT GROUP_CONCAT(CONCAT_WS(' ', ArtikelvariantenIdent, ArtikelIdent, PreisEKNetto)) FROM tblArtikelVarianten), (SELECT GROUP_CONCAT(CONCAT_WS(' ', ArtikelIdent, ArtikelvariantenIdent, VKPreisNetto)) FROM tblArtikelPreiseStd), " &
                       "(SELECT GROUP_CONCAT(CONCAT_WS(' ', ArtikelIdent, ArtikelvariantenIdent, ArtikelPreis)) FROM tblArtikelPreise), (SELECT GROUP_CONCAT(CONCAT_WS(' ', ArtikelIdent, Kurznotiz)) FROM tblNotizen), " &
-                      "(SELECT GROUP_CONCAT(CONCAT_WS(' ', FENBETODataIdent, DatenQuelle, Wert)) FROM tblFENBETOData))")))
+                      "(SELECT GROUP_CONCAT(CONCAT_WS(' ', FENBETODataIdent, DatenQuelle, Wert)) FROM tblFENBETOData))"))
     End Sub
 End Class
