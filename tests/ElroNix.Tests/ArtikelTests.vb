@@ -295,4 +295,66 @@ Public Class ArtikelTests
                       "(SELECT GROUP_CONCAT(CONCAT_WS(' ', ArtikelIdent, ArtikelvariantenIdent, ArtikelPreis)) FROM tblArtikelPreise), (SELECT GROUP_CONCAT(CONCAT_WS(' ', ArtikelIdent, Kurznotiz)) FROM tblNotizen), " &
                       "(SELECT GROUP_CONCAT(CONCAT_WS(' ', FENBETODataIdent, DatenQuelle, Wert)) FROM tblFENBETOData))"))
     End Sub
+
+    <Fact>
+    Public Sub Schnellerfassung_und_Auswahl_aus_der_Belegposition()
+        Grunddaten()
+        Artikel("A-1", "Schraube")
+        Ausfuehren("INSERT INTO tblArtikelVarianten (ArtikelIdent, LieferantenIdent, QualID1, PreisEKNetto, Favorit) VALUES (1, 1, '', 2.5, 1)")
+        Dim gewaehlt As New List(Of Object)
+        Using b As New Bediener
+            b.Wenn(Of frmDataCenter)(
+                Sub(dc)
+                    b.Wenn(Of frmBuchungenSng)(
+                        Sub(bf)
+                            Eingabe(bf._01txbBuchungsNummer, "RE-1")
+                            b.Wenn(Of frmAdressenSMMulti)(Sub(a) a.subUebertragen())
+                            bf.cmstAdresse_miUebersicht.PerformClick()
+                            b.Wenn(Of frmBuchungsDetailsSng)(
+                                Sub(d)
+                                    Dialog(Of frmArtikelQuickSng)(b, d.cmstArtikelnummer_miNeu,
+                                        Sub(q)
+                                            Eingabe(q._01txbArtikelnummer, "A-1")
+                                            Eingabe(q.txbArtikelbezeichnung1, "Mutter")
+                                            q.btnOK.PerformClick()
+                                            b.Warte(Function() b.Meldungen.Exists(Function(m) m.StartsWith("Die Artikelnummer ist nicht eindeutig!")))
+                                            Eingabe(q._01txbArtikelnummer, "A-3")
+                                            Wahl(q.cbWarenGruppe, "Eisenwaren")
+                                            Waehle(q.cbVKMe, 1)
+                                            For Each c In {"cbLieferant", "cbMwstVK", "cbMwstEK"}
+                                                Waehle(DirectCast(q.Controls.Find(c, True)(0), ComboBox), 1)
+                                            Next
+                                            Eingabe(q.Controls.Find("nbPreisEKNetto", True)(0), "1,00")
+                                            Eingabe(q.Controls.Find("nbPreisVKNetto", True)(0), "2,00")
+                                            Eingabe(q.Controls.Find("nbBestand", True)(0), "50")
+                                            q.btnOK.PerformClick()
+                                        End Sub)
+                                    gewaehlt.Add(d.cbArtikelIdent.SelectedValue)
+                                    Dialog(Of frmArtikelSMMulti)(b, d.cmstArtikelnummer_miUebersicht,
+                                        Sub(m)
+                                            Assert.Equal(2, m.dgvArtikel.Rows.Count)
+                                            m.txbSuchbegriff.Text = "Schraube"
+                                            Assert.Equal(1, m.dgvArtikel.Rows.Count)
+                                            m.btnUebernehmen.PerformClick()
+                                        End Sub)
+                                    gewaehlt.Add(d.cbArtikelIdent.SelectedValue)
+                                    d.btnAbbrechen.PerformClick()
+                                End Sub)
+                            bf.cmstPositionen_miNeu.PerformClick()
+                            bf.btnAbbrechen.PerformClick()
+                        End Sub)
+                    Klick(dc, "Verkauf", "Rechnungen")
+                    dc.cmstDaten_miNeu.PerformClick()
+                    dc.Close()
+                End Sub)
+            Starten(b)
+            ' Mono validates the empty price and stock boxes as the form closes: the first button resets them
+            Assert.Contains("Die Anwendung schließen?", b.Meldungen)
+        End Using
+        Assert.Equal({2, 1}, gewaehlt.Select(Function(x) CInt(x)))
+        Assert.Equal("2 A-3 0 Mutter 1 1 1 | 2 1 1.0000 | 2 2.0000 | 2 50.000",
+                     Wert("SELECT CONCAT_WS(' | ', (SELECT CONCAT_WS(' ', ArtikelIdent, Artikelnummer, DelFlag, Artikelbezeichnung1, VKMeIdent, WarenGruppenIdent, UmsatzsteuerNummer) FROM tblArtikel WHERE ArtikelIdent = 2), " &
+                          "(SELECT CONCAT_WS(' ', ArtikelIdent, LieferantenIdent, PreisEKNetto) FROM tblArtikelVarianten WHERE ArtikelIdent = 2), (SELECT GROUP_CONCAT(CONCAT_WS(' ', ArtikelIdent, VKPreisNetto)) FROM tblArtikelPreiseStd), " &
+                          "(SELECT GROUP_CONCAT(CONCAT_WS(' ', ArtikelIdent, LagerBestand)) FROM tblLager))"))
+    End Sub
 End Class
