@@ -208,7 +208,6 @@ Public Class NumericBox
         Else
             ' varTemp is True only when a negative number was rejected, so that case gets
             ' ErrorNegativMsg. Yes resets the box to zero.
-            If Environment.GetEnvironmentVariable("JOBBDEBUG") <> "" Then IO.File.AppendAllText("/tmp/jobB/err.txt", Name & " [" & Text & "] " & Environment.StackTrace & vbLf) 'JOBBDEBUG
             If MsgBox(IIf(varTemp = True, ErrorNegativMsg, ErrorMsg) & Chr(10) & Chr(13) & ErrorMsgPart, MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question, ErrorMsgTitle) = MsgBoxResult.Yes Then
 
                 Text = "0"

@@ -9,7 +9,6 @@ Module modDialoge
 
  'Fehlerdialoge
     Public Function fctShowMessageError(Err() As String, Optional ByVal Caption As String = "", Optional ByVal Buttons As MessageBoxButtons = Windows.Forms.MessageBoxButtons.OK, Optional ByVal Icon As MessageBoxIcon = Windows.Forms.MessageBoxIcon.None, Optional ByVal DefaultButton As MessageBoxDefaultButton = Windows.Forms.MessageBoxDefaultButton.Button1) As DialogResult
-        If Environment.GetEnvironmentVariable("JOBBDEBUG") <> "" Then IO.File.AppendAllText("/tmp/jobB/err.txt", Microsoft.VisualBasic.Information.Err.GetException()?.ToString() & vbLf & "----" & vbLf) 'JOBBDEBUG
         ' Err must hold at least five entries, in this order: module, procedure, error number,
         ' error text, extra text. A shorter array throws IndexOutOfRangeException before anything
         ' is shown.

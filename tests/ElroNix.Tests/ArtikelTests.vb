@@ -7,10 +7,6 @@ Imports ElroNix.Tests.AdressenTests
 ''' </summary>
 Public Class ArtikelTests
 
-    Shared Sub Log(s As String)
-        IO.File.AppendAllText("/tmp/jobB/log.txt", s & vbLf)
-    End Sub
-
     ''' <summary>The units Stk and kg, VAT 19 % (number 1), a product group, a customer and a supplier.</summary>
     Private Shared Sub Grunddaten()
         NeueDatenbank()
@@ -356,5 +352,33 @@ Public Class ArtikelTests
                      Wert("SELECT CONCAT_WS(' | ', (SELECT CONCAT_WS(' ', ArtikelIdent, Artikelnummer, DelFlag, Artikelbezeichnung1, VKMeIdent, WarenGruppenIdent, UmsatzsteuerNummer) FROM tblArtikel WHERE ArtikelIdent = 2), " &
                           "(SELECT CONCAT_WS(' ', ArtikelIdent, LieferantenIdent, PreisEKNetto) FROM tblArtikelVarianten WHERE ArtikelIdent = 2), (SELECT GROUP_CONCAT(CONCAT_WS(' ', ArtikelIdent, VKPreisNetto)) FROM tblArtikelPreiseStd), " &
                           "(SELECT GROUP_CONCAT(CONCAT_WS(' ', ArtikelIdent, LagerBestand)) FROM tblLager))"))
+    End Sub
+
+    <Fact>
+    Public Sub Verkaufspreis_nach_Kundenpreis_Sonderpreis_Standardpreis_und_Rabatt()
+        Grunddaten()
+        Artikel("A-1", "Schraube")
+        Artikel("A-2", "Ohne Preis")
+        Ausfuehren("INSERT INTO tblArtikelPreiseStd (ArtikelIdent, VKPreisNetto, MEIdent) VALUES (1, 5, 1)")
+        Ausfuehren("INSERT INTO tblArtikelPreise (ArtikelIdent, MengeBis, ArtikelPreis, MEIdent) VALUES (1, 10, 4.5, 1)")
+        Ausfuehren("INSERT INTO tblKundenPreise (AdressenIdent, ArtikelIdent, MengeBis, Kundenpreis, MEIdent) VALUES (1, 1, 5, 3.9, 1)")
+        Ausfuehren("INSERT INTO tblArtikelRabatte (ArtikelIdent, MengeBis, ArtikelRabatt, MEIdent) VALUES (1, 100, 10, 1)")
+        Dim preise As New List(Of String)
+        Using b As New Bediener
+            b.Wenn(Of frmDataCenter)(
+                Sub(dc)
+                    For Each f In {"1 1 3", "1 0 3", "1 1 20", "1 0 50", "2 0 1"}
+                        Dim w = f.Split(" "c)
+                        If w(2) = "50" Then Ausfuehren("UPDATE tblArtikel SET Artikelrabatt = 1, ArtikelrabattBasis = 1, ArtikelrabattVerfahren = 1, ArtikelrabattArt = 1")
+                        Dim r As Object() = modDBZugriffe.fctVKPreisErmittlung(CInt(w(0)), CInt(w(1)), "", "", CSng(w(2)), 1, False, False)
+                        preise.Add(String.Join(" ", r.Select(Function(x) CStr(x).Trim())).Trim())
+                    Next
+                    dc.Close()
+                End Sub)
+            Starten(b)
+        End Using
+        ' Customer price up to 5 pieces, special price up to 10, else the standard price, which alone takes the article discount
+        Assert.Equal({"5,0000 3,9000 11,7000 KNP", "5,0000 4,5000 13,5000 SOP", "5,0000 5,0000 100,0000 STD", "5,0000 4,5000 225,0000 ARR GES",
+                      "0,0000 0,0000 0,0000   Kein Preis ermittelt"}, preise)
     End Sub
 End Class
