@@ -130,6 +130,12 @@ Public Class ArtikelTests
                                     Assert.Equal("5,95", p.nbVKPreisBrutto.Text.Trim())
                                     p.btnOK.PerformClick()
                                 End Sub)
+                            f.dgvArtikelPreiseStd.CurrentCell = f.dgvArtikelPreiseStd.Rows(0).Cells("APS_VKPreisNetto")
+                            Dialog(Of frmArtikelPreiseStdSng)(b, f.cmstArtikelPreiseStd_miBearbeiten,
+                                Sub(p)
+                                    Eingabe(p.nbVKPreisNetto, "5,50")
+                                    p.btnOK.PerformClick()
+                                End Sub)
                             For Each z In {"10|4,50", "0|4,00"}
                                 Dialog(Of frmArtikelPreiseSng)(b, f.cmstSonderPreise_miNeu,
                                     Sub(p)
@@ -153,7 +159,7 @@ Public Class ArtikelTests
                             Dialog(Of frmArtikelRabatte_PreisVorschauSng)(b, f.cmstArtikelRabatte_miPreisVorschau,
                                 Sub(p)
                                     Eingabe(p.nbMenge, "5")
-                                    Assert.Equal("4,50 22,50", p.nbEinzelpreisNetto.Text.Trim() & " " & p.nbGesamtpreisNetto.Text.Trim())
+                                    Assert.Equal("4,95 24,75", p.nbEinzelpreisNetto.Text.Trim() & " " & p.nbGesamtpreisNetto.Text.Trim())
                                     ' Beyond the last discount tier there is no price
                                     Eingabe(p.nbMenge, "20")
                                     Assert.StartsWith("Das System konnte keinen Preis errechnen!", Gezeigt(b))
@@ -167,7 +173,7 @@ Public Class ArtikelTests
             Starten(b)
             Assert.Equal("Die Anwendung schließen?", Gezeigt(b))
         End Using
-        Assert.Equal("1 1 5.0000 | 10.000 4.5000 0,0.000 4.0000 1 | 10.000 1 10.0000 | 1 1 1 1",
+        Assert.Equal("1 1 5.5000 | 10.000 4.5000 0,0.000 4.0000 1 | 10.000 1 10.0000 | 1 1 1 1",
                      Wert("SELECT CONCAT_WS(' | ', (SELECT GROUP_CONCAT(CONCAT_WS(' ', ArtikelvariantenIdent, MEIdent, VKPreisNetto)) FROM tblArtikelPreiseStd), " &
                           "(SELECT GROUP_CONCAT(CONCAT_WS(' ', MengeBis, ArtikelPreis, DelFlag)) FROM tblArtikelPreise), (SELECT GROUP_CONCAT(CONCAT_WS(' ', MengeBis, MEIdent, ArtikelRabatt)) FROM tblArtikelRabatte), " &
                           "(SELECT CONCAT_WS(' ', Artikelrabatt, ArtikelrabattBasis, ArtikelrabattVerfahren, ArtikelrabattArt) FROM tblArtikel))"))
