@@ -340,6 +340,11 @@ Public Class ArtikelTests
                                             m.btnUebernehmen.PerformClick()
                                         End Sub)
                                     gewaehlt.Add(d.cbArtikelIdent.SelectedValue)
+                                    Dialog(Of frmArtikelQuickSng)(b, d.cmstArtikelnummer_miAnzeigen,
+                                        Sub(q)
+                                            gewaehlt.Add(q._01txbArtikelnummer.Text & " " & q.txbArtikelbezeichnung1.Text)
+                                            q.btnAbbrechen.PerformClick()
+                                        End Sub)
                                     d.btnAbbrechen.PerformClick()
                                 End Sub)
                             bf.cmstPositionen_miNeu.PerformClick()
@@ -353,7 +358,7 @@ Public Class ArtikelTests
             ' Mono validates the empty price and stock boxes as the form closes: the first button resets them
             Assert.Contains("Die Anwendung schließen?", b.Meldungen)
         End Using
-        Assert.Equal({2, 1}, gewaehlt.Select(Function(x) CInt(x)))
+        Assert.Equal({"2", "1", "A-1 Schraube"}, gewaehlt.Select(Function(x) CStr(x)))
         Assert.Equal("2 A-3 0 Mutter 1 1 1 | 2 1 1.0000 | 2 2.0000 | 2 50.000",
                      Wert("SELECT CONCAT_WS(' | ', (SELECT CONCAT_WS(' ', ArtikelIdent, Artikelnummer, DelFlag, Artikelbezeichnung1, VKMeIdent, WarenGruppenIdent, UmsatzsteuerNummer) FROM tblArtikel WHERE ArtikelIdent = 2), " &
                           "(SELECT CONCAT_WS(' ', ArtikelIdent, LieferantenIdent, PreisEKNetto) FROM tblArtikelVarianten WHERE ArtikelIdent = 2), (SELECT GROUP_CONCAT(CONCAT_WS(' ', ArtikelIdent, VKPreisNetto)) FROM tblArtikelPreiseStd), " &
