@@ -34,6 +34,7 @@ Public Class ArtikelTests
         Loop
     End Sub
 
+    ''' <summary>An active article with Stk as sales, purchase and stock unit and VAT number 1.</summary>
     Private Shared Sub Artikel(nummer As String, bezeichnung As String)
         Ausfuehren("INSERT INTO tblArtikel (Artikelnummer, Artikelbezeichnung1, VKMeIdent, EKMeIdent, LagerMeIdent, UmsatzsteuerNummer, MeStaffelAktiv, ArtikelstatusIdent, WarenGruppenIdent) " &
                    "VALUES (@p0, @p1, 1, 1, 1, 1, 0, 1, 0)", nummer, bezeichnung)
