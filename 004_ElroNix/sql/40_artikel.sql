@@ -478,9 +478,9 @@ SELECT FENBETODataIdent, DatenQuelle, FENBETOMerkmalIdent, FENBETOIdent, Wert, W
  WHERE FENBETODataIdent = p_FENBETODataIdent AND FENBETOIdent = p_FENBETOIdent AND FENBETOMerkmalIdent = p_FENBETOMerkmalIdent$$
 
 CREATE OR REPLACE PROCEDURE usp_IdentityNewFENBETOData(p_FENBETODataIdent INT, p_FENBETOMerkmalIdent INT, p_DatenQuelle TINYINT UNSIGNED,
-  p_DelFlag TINYINT(1), p_FENBETOIdent SMALLINT, p_Wert VARCHAR(4000), p_WertMe VARCHAR(20))
-INSERT INTO tblFENBETOData (FENBETODataIdent, DatenQuelle, FENBETOMerkmalIdent, DelFlag, FENBETOIdent, Wert, WertMe)
-VALUES (p_FENBETODataIdent, p_DatenQuelle, p_FENBETOMerkmalIdent, IFNULL(p_DelFlag, 0), p_FENBETOIdent, p_Wert, p_WertMe)$$
+  p_DelFlag TINYINT(1), p_FENBETOIdent SMALLINT, p_Wert VARCHAR(4000), p_WertMe VARCHAR(20), p_WertRTB LONGTEXT)
+INSERT INTO tblFENBETOData (FENBETODataIdent, DatenQuelle, FENBETOMerkmalIdent, DelFlag, FENBETOIdent, Wert, WertMe, WertRTB)
+VALUES (p_FENBETODataIdent, p_DatenQuelle, p_FENBETOMerkmalIdent, IFNULL(p_DelFlag, 0), p_FENBETOIdent, p_Wert, p_WertMe, p_WertRTB)$$
 
 -- The bar itself (its document template and replacement marks, frmBuchungsDetailsSng)
 CREATE OR REPLACE PROCEDURE usp_SelectFENBETOSng(p_FENBETOIdent SMALLINT)

@@ -555,6 +555,7 @@ Public Class frmArtikelDuplizieren
                     .Add("@FENBETOIdent", SqlDbType.SmallInt)
                     .Add("@Wert", SqlDbType.Variant)
                     .Add("@WertMe", SqlDbType.VarChar, 20)
+                    .Add("@WertRTB", SqlDbType.Text)
                 End With
                 If dsOriginalTabellen.Tables("FENBETO").Rows.Count > 0 Then 'Wenn Daten gefunden wurden
                     If con.State = ConnectionState.Closed Then con.Open()
@@ -571,6 +572,7 @@ Public Class frmArtikelDuplizieren
                             .Parameters("@FENBETOIdent").Value = rowOriginalFENBETO.Item("FENBETOIdent")
                             .Parameters("@Wert").Value = rowOriginalFENBETO.Item("Wert")
                             .Parameters("@WertMe").Value = rowOriginalFENBETO.Item("WertMe")
+                            .Parameters("@WertRTB").Value = rowOriginalFENBETO.Item("WertRTB")
                         End With
                         cmdCopyFENBETOData.ExecuteNonQuery()
                     Next

@@ -258,8 +258,8 @@ Public Class ArtikelTests
         Ausfuehren("INSERT INTO tblArtikelPreiseStd (ArtikelIdent, ArtikelvariantenIdent, VKPreisNetto, MEIdent) VALUES (1, 1, 5, 1)")
         Ausfuehren("INSERT INTO tblArtikelPreise (ArtikelIdent, ArtikelvariantenIdent, MengeBis, ArtikelPreis, MEIdent) VALUES (1, 1, 10, 4.5, 1)")
         Ausfuehren("INSERT INTO tblNotizen (AdressenIdent, ArtikelIdent, LieferantenIdent, Kurznotiz) VALUES (0, 1, 0, 'Notiz')")
-        ' A customer's feature value under the same ident stays with the customer
-        Ausfuehren("INSERT INTO tblFENBETOData (FENBETODataIdent, FENBETOMerkmalIdent, DatenQuelle, DelFlag, FENBETOIdent, Wert) VALUES (1, 1, 1, 0, 0, 'Kunde')")
+        ' A customer's feature value under the same ident stays with the customer; the article's formatted one is copied
+        Ausfuehren("INSERT INTO tblFENBETOData (FENBETODataIdent, FENBETOMerkmalIdent, DatenQuelle, DelFlag, FENBETOIdent, Wert, WertRTB) VALUES (1, 1, 1, 0, 0, 'Kunde', NULL), (1, 2, 2, 0, 0, NULL, '{\rtf1 fein}')")
         Using b As New Bediener
             b.Wenn(Of frmDataCenter)(
                 Sub(dc)
@@ -292,11 +292,11 @@ Public Class ArtikelTests
             Assert.Equal("Die Anwendung schließen?", Gezeigt(b))
         End Using
         ' The copy has its own variant, to which its prices point, and not the creator of the original
-        Assert.Equal("1 A-1 Alt 1,2 A-2 Kopie - 1 | 1 1 2.5000,2 2 2.5000 | 1 1 5.0000,2 2 5.0000 | 1 1 4.5000,2 2 4.5000 | 1 Notiz,2 Notiz | 1 1 Kunde",
+        Assert.Equal("1 A-1 Alt 1,2 A-2 Kopie - 1 | 1 1 2.5000,2 2 2.5000 | 1 1 5.0000,2 2 5.0000 | 1 1 4.5000,2 2 4.5000 | 1 Notiz,2 Notiz | 1 1 Kunde,1 2 {\rtf1 fein},2 2 {\rtf1 fein}",
                      Wert("SELECT CONCAT_WS(' | ', (SELECT GROUP_CONCAT(CONCAT_WS(' ', ArtikelIdent, Artikelnummer, NULLIF(Artikelbezeichnung2, ''), IFNULL(DatenAnlageVon, '-'), VKMeIdent))  FROM tblArtikel), " &
                       "(SELECT GROUP_CONCAT(CONCAT_WS(' ', ArtikelvariantenIdent, ArtikelIdent, PreisEKNetto)) FROM tblArtikelVarianten), (SELECT GROUP_CONCAT(CONCAT_WS(' ', ArtikelIdent, ArtikelvariantenIdent, VKPreisNetto)) FROM tblArtikelPreiseStd), " &
                       "(SELECT GROUP_CONCAT(CONCAT_WS(' ', ArtikelIdent, ArtikelvariantenIdent, ArtikelPreis)) FROM tblArtikelPreise), (SELECT GROUP_CONCAT(CONCAT_WS(' ', ArtikelIdent, Kurznotiz)) FROM tblNotizen), " &
-                      "(SELECT GROUP_CONCAT(CONCAT_WS(' ', FENBETODataIdent, DatenQuelle, Wert)) FROM tblFENBETOData))"))
+                      "(SELECT GROUP_CONCAT(CONCAT_WS(' ', FENBETODataIdent, DatenQuelle, Wert, WertRTB) ORDER BY FENBETODataIdent, DatenQuelle) FROM tblFENBETOData))"))
     End Sub
 
     <Fact>
