@@ -220,6 +220,8 @@ Public Class ArtikelTests
                                         End If
                                     End Sub)
                             Next
+                            Zeile(f.dgvArtikelVarianten, "AV_QualID1", "B")
+                            Dialog(Of frmArtikelVariantenSng)(b, f.cmstArtikelVarianten_miLoeschen, Sub(v) v.btnOK.PerformClick())
                             Dialog(Of frmKundenpreiseArtikelSng)(b, f.cmstKundenpreise_miNeu,
                                 Sub(p)
                                     Waehle(p.cbAdressennummer, 1)
@@ -236,16 +238,16 @@ Public Class ArtikelTests
                                     Assert.Equal("Hinweis", w.txbKurzbeschreibung.Text)
                                     w.btnOK.PerformClick()
                                 End Sub)
-                            Assert.Equal({2, 1, 1}, {f.dgvArtikelVarianten.Rows.Count, f.dgvKundenPreise.Rows.Count, f.dgvNotizen.Rows.Count})
+                            Assert.Equal({1, 1, 1}, {f.dgvArtikelVarianten.Rows.Count, f.dgvKundenPreise.Rows.Count, f.dgvNotizen.Rows.Count})
                         End Sub)
                     dc.Close()
                 End Sub)
             Starten(b)
             Assert.Equal("Die Anwendung schließen?", Gezeigt(b))
         End Using
-        Assert.Equal("1 1 1 1 | 1 2.5000,2 3.0000 | 1 1 1 3.9000 | 1 Hinweis | Hinweis 1 1",
+        Assert.Equal("1 1 1 1 | 1 2.5000 0,2 3.0000 1 | 1 1 1 3.9000 | 1 Hinweis | Hinweis 1 1",
                      Wert("SELECT CONCAT_WS(' | ', (SELECT GROUP_CONCAT(CONCAT_WS(' ', MeIdent, VKMe, EKMe, LagerMe)) FROM tblMeStaffel), " &
-                          "(SELECT GROUP_CONCAT(CONCAT_WS(' ', LieferantenIdent, PreisEKNetto)) FROM tblArtikelVarianten), (SELECT GROUP_CONCAT(CONCAT_WS(' ', AdressenIdent, ArtikelIdent, MEIdent, Kundenpreis)) FROM tblKundenPreise), " &
+                          "(SELECT GROUP_CONCAT(CONCAT_WS(' ', LieferantenIdent, PreisEKNetto, DelFlagArtikelIdent)) FROM tblArtikelVarianten), (SELECT GROUP_CONCAT(CONCAT_WS(' ', AdressenIdent, ArtikelIdent, MEIdent, Kundenpreis)) FROM tblKundenPreise), " &
                           "(SELECT GROUP_CONCAT(CONCAT_WS(' ', ArtikelIdent, Kurznotiz)) FROM tblNotizen), (SELECT GROUP_CONCAT(CONCAT_WS(' ', Kurzbeschreibung, VerweisbasisIdent, StammIdent)) FROM tblWiedervorlagen))"))
     End Sub
 
