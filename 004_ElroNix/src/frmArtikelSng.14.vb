@@ -258,7 +258,8 @@ Partial Public Class frmArtikelSng
 
     End Sub
 
-    Private Sub cbFENBETO_TextChanged(ByVal sender As System.Object, e As System.EventArgs) Handles cbFENBETO.TextChanged
+    ' Drop-down list: Mono raises no TextChanged when the choice changes, so SelectedIndexChanged
+    Private Sub cbFENBETO_TextChanged(ByVal sender As System.Object, e As System.EventArgs) Handles cbFENBETO.SelectedIndexChanged
 
         Try
 

@@ -46,6 +46,9 @@ Partial Public Class frmFENBETOEinstellungenDetailsSng
     ''' Laden des Dialogs
     ''' </summary>
     Private Sub frmKundenPreise_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' Mono closes a modal form as soon as a button's DialogResult is set, before the button's Click
+        ' runs; Abbrechen closes the form through its own handler.
+        btnAbbrechen.DialogResult = DialogResult.None
         ' The order is fixed: DB access needs the ident from subLesenStartwerte, binding needs the
         ' loaded table, and subDoAction writes through the BindingSource made in subDatenBindung.
         Try
@@ -169,17 +172,17 @@ Partial Public Class frmFENBETOEinstellungenDetailsSng
                     ' holds the value even if the control never writes back.
                     Me.bsFENBETOEinstellungenDetailsSng.AddNew()
                     Me.bsFENBETOEinstellungenDetailsSng.Current("FENBETOIdent") = Me.intFENBETOIdent
-                    Me.cbFENBETO.SelectedValue = Me.intFENBETOIdent
+                    Me.cbFENBETO.SelectedValue = CShort(Me.intFENBETOIdent) ' SMALLINT, the lists below TINYINT: Mono matches SelectedValue by type
                     Me.bsFENBETOEinstellungenDetailsSng.Current("LabelAusrichtung") = 1
-                    Me.cbLabelAusrichtung.SelectedValue = 1
+                    Me.cbLabelAusrichtung.SelectedValue = CByte(1)
                     Me.bsFENBETOEinstellungenDetailsSng.Current("RepLabelAusrichtung") = 0
-                    Me.cbRepLabelAusrichtung.SelectedValue = 0
+                    Me.cbRepLabelAusrichtung.SelectedValue = CByte(0)
                     Me.bsFENBETOEinstellungenDetailsSng.Current("GridLabelAusrichtung") = 0
-                    Me.cbGridLabelAusrichtung.SelectedValue = 0
+                    Me.cbGridLabelAusrichtung.SelectedValue = CByte(0)
                     Me.bsFENBETOEinstellungenDetailsSng.Current("BoxTyp") = 1
-                    Me.cbWertAusrichtung.SelectedValue = 1
+                    Me.cbWertAusrichtung.SelectedValue = CByte(1)
                     Me.bsFENBETOEinstellungenDetailsSng.Current("WertAusrichtung") = 1
-                    Me.cbWertAusrichtung.SelectedValue = 1
+                    Me.cbWertAusrichtung.SelectedValue = CByte(1)
                     Me.bsFENBETOEinstellungenDetailsSng.Current("AnzahlStellen") = 0
                     Me.nudAnzahlStellen.Text = 0
                     Me.bsFENBETOEinstellungenDetailsSng.Current("AnzahlDezimalstellen") = 0
@@ -188,11 +191,11 @@ Partial Public Class frmFENBETOEinstellungenDetailsSng
                     Me.bsFENBETOEinstellungenDetailsSng.Current("MinWert") = 0
                     Me.nbMaxWert.Text = "0"
                     Me.bsFENBETOEinstellungenDetailsSng.Current("MaxWert") = 0
-                    Me.cbBoxTyp.SelectedValue = 1 '--- Defaultwert BoxTyp = 1 (Text)
+                    Me.cbBoxTyp.SelectedValue = CByte(1) '--- Defaultwert BoxTyp = 1 (Text)
                     Me.bsFENBETOEinstellungenDetailsSng.Current("WertAusrichtung") = 1 '--- Defaultwert WertAusrichtung = 1
                     Me.bsFENBETOEinstellungenDetailsSng.Current("BoxTypMe") = 0 '--- spezial für Me. Box
-                    Me.cbBoxTypMe.SelectedValue = 0
-                    Me.cbWertAusrichtungMe.SelectedValue = 0
+                    Me.cbBoxTypMe.SelectedValue = CByte(0)
+                    Me.cbWertAusrichtungMe.SelectedValue = CByte(0)
                     Me.bsFENBETOEinstellungenDetailsSng.Current("WertAusrichtungMe") = 0
                     Me.bsFENBETOEinstellungenDetailsSng.Current("Sperre") = False
                     Me.bsFENBETOEinstellungenDetailsSng.Current("DelFlag") = False

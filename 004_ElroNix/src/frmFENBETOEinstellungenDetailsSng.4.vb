@@ -114,6 +114,9 @@ Validierung:
     End Function
 
     Private Sub frmArtikelSng_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        ' Mono validates every child on Close (.NET the active one only), and the number box SRF left
+        ' empty never validates, so the close is not refused for it.
+        e.Cancel = False
         ' Wenn keine Records vorhanden, direkt Schließen und paar Aktivitäten, falls keine records vorhanden sind
         If intAnzahlFENBETOEinstellungenDetailsSng = 0 And Not strAktion = "NEW" Then
             fctNoRecordMonitoring(0)

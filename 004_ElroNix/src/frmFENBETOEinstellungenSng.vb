@@ -46,6 +46,9 @@ Public Class frmFENBETOEinstellungenSng
     ''' needs. The binding needs the filled DataSet, and subDoAction needs the BindingSource.
     ''' </summary>
     Private Sub frmFENBETOEinstellungen_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+        ' Mono closes a modal form as soon as a button's DialogResult is set, before the button's Click
+        ' runs; Abbrechen closes the form through its own handler.
+        btnAbbrechen.DialogResult = DialogResult.None
         subLesenSettings()                      'Lesen der Einstellungen
         subLesenStartwerte()                    'Steuerungswerte von übergebener Ebene lesen
         subDBZugriff()                          'Datenbankzugriff und Abfüllen der Ansicht

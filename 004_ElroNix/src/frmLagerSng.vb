@@ -59,6 +59,9 @@ Public Class frmLagerSng
     ''' unit, the data must be loaded before binding, and the binding must exist before subDoAction.
     ''' </summary>
     Private Sub frmLager_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' Mono closes a modal form as soon as a button's DialogResult is set, before the button's Click
+        ' runs; Abbrechen closes the form through its own handler.
+        btnAbbrechen.DialogResult = DialogResult.None
         'Aufbau Datenbank-Connections für die Artikel-Lagerplatznummern
         modDB.MakeDatenPool(False)
 
