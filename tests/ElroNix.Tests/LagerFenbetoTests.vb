@@ -1,0 +1,294 @@
+Imports ElroNix
+Imports System.Reflection
+
+''' <summary>Stock, its reports and the feature bars (FENBETO) of articles (issue 8), from an empty database.</summary>
+Public Class LagerFenbetoTests
+
+    ''' <summary>Runs tun on the main window after a demo start, then closes it.</summary>
+    Private Shared Function Hauptfenster(tun As Action(Of frmDataCenter, Bediener)) As List(Of String)
+        Using b As New Bediener
+            b.Wenn(Of frmDataCenter)(Sub(dc)
+                                         tun(dc, b)
+                                         dc.Close()
+                                     End Sub)
+            Starten(b)
+            Return b.Meldungen
+        End Using
+    End Function
+
+    ''' <summary>Leaves c and every box in it as the user does (validation writes it to its data).</summary>
+    Private Shared Sub Verlasse(c As Control)
+        Dim flags = BindingFlags.NonPublic Or BindingFlags.Instance
+        GetType(Control).GetMethod("OnValidating", flags).Invoke(c, {New ComponentModel.CancelEventArgs})
+        GetType(Control).GetMethod("OnValidated", flags).Invoke(c, {EventArgs.Empty})
+        For Each k As Control In c.Controls
+            Verlasse(k)
+        Next
+    End Sub
+
+    ''' <summary>Selects row i of grid g as a click does.</summary>
+    Private Shared Sub Zeile(g As DataGridView, i As Integer)
+        g.CurrentCell = g.Rows(i).Cells.Cast(Of DataGridViewCell).First(Function(z) z.Visible)
+    End Sub
+
+    ''' <summary>An article A-1 "Schraube" with a variant "G1" of supplier LIEF.</summary>
+    Private Shared Sub ArtikelMitVariante()
+        Ausfuehren("INSERT INTO tblMe (MeIdent, MeBezeichnungKurz, MeBezeichnung, MeGruppe, BasisfaktorWert, BasisfaktorPotenz) VALUES (1, 'Stk', 'Stück', 'Anzahl', 1, 0)")
+        Ausfuehren("INSERT INTO tblLieferanten (LieferantenNummer, Adresse, AdressenKurzkennung) VALUES ('L-1', 'Lieferer GmbH', 'LIEF')")
+        Ausfuehren("INSERT INTO tblArtikel (Artikelnummer, Artikelbezeichnung1, VKMeIdent, EKMeIdent, LagerMeIdent, UmsatzsteuerNummer, MeStaffelAktiv, ArtikelstatusIdent, WarenGruppenIdent) VALUES ('A-1', 'Schraube', 1, 1, 1, 1, 0, 1, 0)")
+        Ausfuehren("INSERT INTO tblArtikelVarianten (ArtikelIdent, LieferantenIdent, QualID1, PreisEKNetto) VALUES (1, 1, 'G1', 2.5)")
+    End Sub
+
+    Private Shared Function Lager() As String
+        Return CStr(Wert("SELECT GROUP_CONCAT(CONCAT_WS('|', LID1, LagerBestand, ArtikelvariantenIdent, DelFlag) ORDER BY LagerIdent SEPARATOR '; ') FROM tblLager"))
+    End Function
+
+    <Fact>
+    Public Sub Lager_am_Artikel_anlegen_aendern_kopieren_loeschen()
+        NeueDatenbank()
+        ArtikelMitVariante()
+        Dim m = Hauptfenster(
+            Sub(dc, b)
+                Klick(dc, "Stammdaten", "Artikel")
+                Zeile(Gitter(dc), 0)
+                b.Wenn(Of frmArtikelSng)(
+                    Sub(f)
+                        ' Each step fills the stock form that the next menu click opens
+                        Dim schritte As New Queue(Of Action(Of frmLagerSng))
+                        For Each n In {"10", "20"}
+                            schritte.Enqueue(Sub(l)
+                                                 l.nbLagerBestand.Text = n
+                                                 l.txbLID1.Text = "R" & n
+                                             End Sub)
+                        Next
+                        schritte.Enqueue(Sub(l) l.nbLagerBestand.Text = "15")
+                        schritte.Enqueue(Sub(l) l.txbLID1.Text = "R30")
+                        schritte.Enqueue(Sub(l) Assert.Equal("R20", l.txbLID1.Text))
+                        For Each eintrag In {f.cmstLager_miNeu, f.cmstLager_miNeu, f.cmstLager_miBearbeiten, f.cmstLager_miKopieren, f.cmstLager_miLoeschen}
+                            Dim schritt = schritte.Dequeue()
+                            b.Wenn(Of frmLagerSng)(Sub(l)
+                                                       Assert.Equal("Lieferer GmbH", l.cbLieferantennummer.Text.Trim)
+                                                       schritt(l)
+                                                       Verlasse(l)
+                                                       l.btnOK.PerformClick()
+                                                   End Sub)
+                            f.tcStammdaten.SelectedTab = f.tpLager
+                            If f.dgvLager.Rows.Count > 0 Then Zeile(f.dgvLager, If(eintrag Is f.cmstLager_miLoeschen, 1, 0))
+                            eintrag.PerformClick()
+                        Next
+                        Assert.Equal(2, f.dgvLager.Rows.Count)
+                        ' No supplier: refused, the form stays open until Abbrechen
+                        b.Wenn(Of frmLagerSng)(Sub(l)
+                                                   l.cbLieferantennummer.SelectedValue = 0
+                                                   l.btnOK.PerformClick()
+                                                   Assert.True(l.Visible)
+                                                   l.btnAbbrechen.PerformClick()
+                                               End Sub)
+                        f.cmstLager_miNeu.PerformClick()
+                        f.btnCancel.PerformClick()
+                    End Sub)
+                dc.cmstDaten_miBearbeiten.PerformClick()
+            End Sub)
+        Assert.Equal("R10|15.000|1|0; R20|20.000|1|1; R30|15.000|1|0", Lager())
+        Assert.Single(m, Function(t) t.StartsWith("Die Lieferanten-Bezeichnung darf nicht leer sein!"))
+    End Sub
+
+    ''' <summary>Two positions of A-1, the second locked.</summary>
+    Private Shared Sub ZweiLagerplaetze()
+        ArtikelMitVariante()
+        Ausfuehren("INSERT INTO tblLager (ArtikelIdent, ArtikelvariantenIdent, QualID2, LID1, LagerMeIdent, LagerBestand, Sperre) VALUES (1, 1, '', 'R1', 1, 100, 0), (1, 1, 'B', 'R2', 1, 7, 1)")
+    End Sub
+
+    <Fact>
+    Public Sub Lageruebersicht_Einzelansicht_aendert_den_Bestand()
+        NeueDatenbank()
+        ZweiLagerplaetze()
+        Hauptfenster(
+            Sub(dc, b)
+                Klick(dc, "Referenzen", "Lager")
+                Dim g = Gitter(dc)
+                Assert.Equal(2, g.Rows.Count)
+                Zeile(g, 0)
+                b.Wenn(Of frmLagerSng)(Sub(l)
+                                           Assert.Equal("Schraube  / A-1", l.cbArtikelnummer.Text)
+                                           l.nbLagerBestand.Text = "80"
+                                           Verlasse(l)
+                                           l.btnOK.PerformClick()
+                                       End Sub)
+                dc.cmstDataCenterLager_miEinzelansicht.PerformClick()
+                Assert.Equal("80", CStr(g.Rows(0).Cells("LagerBestand").FormattedValue).Split(","c)(0))
+            End Sub)
+        Assert.Equal("R1|80.000|1|0; R2|7.000|1|0", Lager())
+    End Sub
+
+    <Fact>
+    Public Sub Inventurliste_zeigt_die_gewaehlten_Lagerplaetze()
+        NeueDatenbank()
+        ZweiLagerplaetze()
+        Hauptfenster(
+            Sub(dc, b)
+                Klick(dc, "Referenzen", "Lager")
+                Zeile(Gitter(dc), 0)
+                b.Wenn(Of repLagerMulti)(Sub(r)
+                                             Dim alle = r.ReportViewer1.Text
+                                             Assert.Contains("rpSelectionBasis = Alle Lagerbestände", alle)
+                                             Assert.Contains("| R1 |", alle)
+                                             Assert.Contains("| R2 |", alle)
+                                             r.rbSperreJa.Checked = True
+                                             r.btnNeueWahl.PerformClick()
+                                             Dim gesperrt = r.ReportViewer1.Text
+                                             Assert.Contains("rpSelectionBasis = (Lagereintrag gesperrt)", gesperrt)
+                                             Assert.DoesNotContain("| R1 |", gesperrt)
+                                             Assert.Contains("| B | Stk | R2 |", gesperrt)
+                                             r.btnOK.PerformClick()
+                                         End Sub)
+                dc.cmstDataCenterLager_miInventurliste.PerformClick()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Lager_drucken_vom_Artikel_aus_der_Lageruebersicht()
+        NeueDatenbank()
+        ZweiLagerplaetze()
+        Hauptfenster(
+            Sub(dc, b)
+                Klick(dc, "Referenzen", "Lager")
+                Zeile(Gitter(dc), 0)
+                b.Wenn(Of frmArtikelSng)(Sub(f)
+                                             Assert.Same(f.tpLager, f.tcStammdaten.SelectedTab)
+                                             b.Wenn(Of repLagerSng)(Sub(r)
+                                                                        Assert.Contains("| R1 |", r.ReportViewer1.Text)
+                                                                        r.rbGesperrte.PerformClick()
+                                                                        Assert.Contains("rpSelectionBasis = Liste mit gesperrten Lagerbeständen", r.ReportViewer1.Text)
+                                                                        Assert.DoesNotContain("| R1 |", r.ReportViewer1.Text)
+                                                                        Assert.Contains("| R2 |", r.ReportViewer1.Text)
+                                                                        r.btnOK.PerformClick()
+                                                                    End Sub)
+                                             Zeile(f.dgvLager, 0)
+                                             f.cmstLager_miLagerDrucken.PerformClick()
+                                             f.btnCancel.PerformClick()
+                                         End Sub)
+                dc.cmstDataCenterLager_miOVArtikel.PerformClick()
+            End Sub)
+    End Sub
+
+    Private Shared Function Leisten() As String
+        Return CStr(Wert("SELECT GROUP_CONCAT(CONCAT_WS('|', FENBETONummer, Bezeichnung, HauptGruppenIdent, DelFlag) ORDER BY FENBETOIdent SEPARATOR '; ') FROM tblFENBETO WHERE FENBETOIdent > 0"))
+    End Function
+
+    Private Shared Function Merkmale() As String
+        Return CStr(Wert("SELECT GROUP_CONCAT(CONCAT_WS('|', FENBETOIdent, FENBETOMerkmalNummer, LabelText, BoxTyp, LabelAusrichtung, AnzeigeDC, AnzeigeDCSML) ORDER BY FENBETOMerkmalIdent SEPARATOR '; ') FROM tblFENBETOMeta"))
+    End Function
+
+    <Fact>
+    Public Sub Sachmerkmal_Leisten_und_Merkmale_einstellen()
+        NeueDatenbank()
+        Dim m = Hauptfenster(
+            Sub(dc, b)
+                b.Wenn(Of frmEinstellungen)(
+                    Sub(e)
+                        For Each n In {"L1", "L2"}
+                            b.Wenn(Of frmFENBETOEinstellungenSng)(Sub(s)
+                                                                      s.txbFENBETONummer.Text = n
+                                                                      s.txbBezeichnung.Text = "Leiste " & n
+                                                                      s.cbHauptgruppe.SelectedValue = CByte(2)
+                                                                      Verlasse(s)
+                                                                      s.btnOK.PerformClick()
+                                                                  End Sub)
+                            e.cmstFENBETOEinstellungen_miNeu.PerformClick()
+                        Next
+                        ' Without a main group: refused, then Abbrechen
+                        b.Wenn(Of frmFENBETOEinstellungenSng)(Sub(s)
+                                                                  s.txbFENBETONummer.Text = "L3"
+                                                                  Verlasse(s)
+                                                                  s.btnOK.PerformClick()
+                                                                  Assert.True(s.Visible)
+                                                                  s.btnAbbrechen.PerformClick()
+                                                              End Sub)
+                        e.cmstFENBETOEinstellungen_miNeu.PerformClick()
+                        Zeile(e.dgvFENBETO, 1)
+                        b.Wenn(Of frmFENBETOEinstellungenSng)(Sub(s)
+                                                                  s.txbBezeichnung.Text = "Zweite"
+                                                                  Verlasse(s)
+                                                                  s.btnOK.PerformClick()
+                                                              End Sub)
+                        e.cmstFENBETOEinstellungen_miBearbeiten.PerformClick()
+                        b.Wenn(Of frmFENBETOEinstellungenSng)(Sub(s) s.btnOK.PerformClick())
+                        e.cmstFENBETOEinstellungen_miLoeschen.PerformClick()
+                        Assert.Equal(1, e.dgvFENBETO.Rows.Count)
+                        ' Features of L1, the second number given twice first (refused)
+                        Zeile(e.dgvFENBETO, 0)
+                        For Each n In {"1", "1", "2"}
+                            b.Wenn(Of frmFENBETOEinstellungenDetailsSng)(Sub(s)
+                                                                             Assert.Equal("Leiste L1", s.cbFENBETO.Text)
+                                                                             s.txbFENBETOMerkmalNummer.Text = n
+                                                                             s.txbLabelText.Text = "Merkmal " & n
+                                                                             s.chbAnzeigeDC.Checked = True
+                                                                             s.chbAnzeigeDCSML.Checked = True
+                                                                             Verlasse(s)
+                                                                             s.btnOK.PerformClick()
+                                                                             If s.Visible Then s.btnAbbrechen.PerformClick()
+                                                                         End Sub)
+                            e.cmstFENBETOEinstellungenDetails_miNeu.PerformClick()
+                        Next
+                        Zeile(e.dgvFENBETODetails, 1)
+                        b.Wenn(Of frmFENBETOEinstellungenDetailsSng)(Sub(s)
+                                                                         s.txbLabelText.Text = "Länge"
+                                                                         Verlasse(s)
+                                                                         s.btnOK.PerformClick()
+                                                                     End Sub)
+                        e.cmstFENBETOEinstellungenDetails_miBearbeiten.PerformClick()
+                        Assert.Equal(2, e.dgvFENBETODetails.Rows.Count)
+                        e.btnAbbrechen.PerformClick()
+                    End Sub)
+                dc.mstDataCenter_miFENBETO.PerformClick()
+            End Sub)
+        Assert.Equal("L1|Leiste L1|2|0; L2|Zweite|2|1", Leisten())
+        Assert.Equal("1|1|Merkmal 1|1|1|1|1; 1|2|Länge|1|1|1|1", Merkmale())
+        Assert.Single(m, Function(t) t.StartsWith("Die Hauptgruppe darf nicht leer sein!"))
+        Assert.Single(m, Function(t) t.StartsWith("Die Merkmalnummer >> 1 << " & vbNewLine & "ist bereits vorhanden!"))
+    End Sub
+
+    <Fact>
+    Public Sub Sachmerkmale_am_Artikel_und_in_der_Leisten_Uebersicht()
+        NeueDatenbank()
+        ArtikelMitVariante()
+        Ausfuehren("INSERT INTO tblFENBETO (FENBETONummer, Bezeichnung, HauptGruppenIdent) VALUES ('L1', 'Schrauben', 2)")
+        Ausfuehren("INSERT INTO tblFENBETOMeta (FENBETOIdent, FENBETOMerkmalNummer, LabelText, LabelAusrichtung, BoxTyp, BoxTypHeight, AnzahlStellen, " &
+                   "AnzahlDezimalstellen, WertAusrichtung, BoxTypMe, AnzeigeDC, SRF) VALUES (1, '1', 'Gewinde', 1, 1, 0, 0, 0, 1, 0, 1, 1), (1, '2', 'Länge', 1, 1, 0, 0, 0, 1, 0, 1, 2)")
+        Dim eingeben = Sub(f As frmArtikelSng, werte As String())
+                           For i = 0 To werte.Length - 1
+                               Dim box = f.tcStammdaten.Controls.Find("txb_" & (i + 1), True)(0)
+                               box.Text = werte(i)
+                               GetType(Control).GetMethod("OnLeave", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {EventArgs.Empty})
+                           Next
+                       End Sub
+        Hauptfenster(
+            Sub(dc, b)
+                Klick(dc, "Stammdaten", "Artikel")
+                Zeile(Gitter(dc), 0)
+                b.Wenn(Of frmArtikelSng)(Sub(f)
+                                             f.cbFENBETO.SelectedValue = CShort(1)
+                                             Verlasse(f.cbFENBETO)
+                                             Assert.Equal("FENBETO-Daten", f.tcStammdaten.SelectedTab.Text)
+                                             eingeben(f, {"M6", "40 mm"})
+                                             f.btnOK.PerformClick()
+                                         End Sub)
+                dc.cmstDaten_miBearbeiten.PerformClick()
+                ' The bar's item follows its main group's heading (both keyed by the bar's ident)
+                Dim leiste = dc.OutBar.GroupItems(1).MenuItems.Last()
+                Assert.Equal("Schrauben", leiste.Text.Trim)
+                GetType(sevSoft.OutBar).GetMethod("ClickPart", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(dc.OutBar, {leiste})
+                Dim g = Gitter(dc)
+                Assert.Equal("A-1|Schraube|M6|40 mm", String.Join("|", g.Rows(0).Cells.Cast(Of DataGridViewCell).Where(Function(z) z.Visible).Select(Function(z) CStr(z.FormattedValue))))
+                Zeile(g, 0)
+                b.Wenn(Of frmArtikelSng)(Sub(f)
+                                             Assert.Equal("FENBETO-Daten", f.tcStammdaten.SelectedTab.Text)
+                                             eingeben(f, {"M8"})
+                                             f.btnCancel.PerformClick()
+                                         End Sub)
+                dc.cmstDataCenterFENBETO_miBearbeiten.PerformClick()
+            End Sub)
+        Assert.Equal("1|2|1|1|M8; 1|2|2|1|40 mm", CStr(Wert("SELECT GROUP_CONCAT(CONCAT_WS('|', FENBETODataIdent, DatenQuelle, FENBETOMerkmalIdent, FENBETOIdent, Wert) ORDER BY FENBETOMerkmalIdent SEPARATOR '; ') FROM tblFENBETOData")))
+    End Sub
+End Class
