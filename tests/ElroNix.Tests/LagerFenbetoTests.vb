@@ -117,6 +117,8 @@ Public Class LagerFenbetoTests
                                        End Sub)
                 dc.cmstDataCenterLager_miEinzelansicht.PerformClick()
                 Assert.Equal("80", CStr(g.Rows(0).Cells("LagerBestand").FormattedValue).Split(","c)(0))
+                dc.cmstDataCenterLager_miAlleBuchungen.PerformClick()
+                Assert.Equal("Es liegen keine Buchungen vor!", b.Meldungen.Last())
             End Sub)
         Assert.Equal("R1|80.000|1|0; R2|7.000|1|0", Lager())
     End Sub
@@ -177,7 +179,7 @@ Public Class LagerFenbetoTests
     End Function
 
     Private Shared Function Merkmale() As String
-        Return CStr(Wert("SELECT GROUP_CONCAT(CONCAT_WS('|', FENBETOIdent, FENBETOMerkmalNummer, LabelText, BoxTyp, LabelAusrichtung, AnzeigeDC, AnzeigeDCSML) ORDER BY FENBETOMerkmalIdent SEPARATOR '; ') FROM tblFENBETOMeta"))
+        Return CStr(Wert("SELECT GROUP_CONCAT(CONCAT_WS('|', FENBETOIdent, FENBETOMerkmalNummer, LabelText, BoxTyp, LabelAusrichtung, AnzeigeDC, AnzeigeDCSML, DelFlag) ORDER BY FENBETOMerkmalIdent SEPARATOR '; ') FROM tblFENBETOMeta"))
     End Function
 
     <Fact>
@@ -238,13 +240,16 @@ Public Class LagerFenbetoTests
                                                                          s.btnOK.PerformClick()
                                                                      End Sub)
                         e.cmstFENBETOEinstellungenDetails_miBearbeiten.PerformClick()
-                        Assert.Equal(2, e.dgvFENBETODetails.Rows.Count)
+                        Zeile(e.dgvFENBETODetails, 0)
+                        b.Wenn(Of frmFENBETOEinstellungenDetailsSng)(Sub(s) s.btnOK.PerformClick())
+                        e.cmstFENBETOEinstellungenDetails_miLoeschen.PerformClick()
+                        Assert.Equal(1, e.dgvFENBETODetails.Rows.Count)
                         e.btnAbbrechen.PerformClick()
                     End Sub)
                 dc.mstDataCenter_miFENBETO.PerformClick()
             End Sub)
         Assert.Equal("L1|Leiste L1|2|0; L2|Zweite|2|1", Leisten())
-        Assert.Equal("1|1|Merkmal 1|1|1|1|1; 1|2|Länge|1|1|1|1", Merkmale())
+        Assert.Equal("1|1|Merkmal 1|1|1|1|1|1; 1|2|Länge|1|1|1|1|0", Merkmale())
         Assert.Single(m, Function(t) t.StartsWith("Die Hauptgruppe darf nicht leer sein!"))
         Assert.Single(m, Function(t) t.StartsWith("Die Merkmalnummer >> 1 << " & vbNewLine & "ist bereits vorhanden!"))
     End Sub
