@@ -88,9 +88,19 @@ Public Class LagerFenbetoTests
                         f.btnCancel.PerformClick()
                     End Sub)
                 dc.cmstDaten_miBearbeiten.PerformClick()
+                ' An article without a variant gets no stock
+                Ausfuehren("INSERT INTO tblArtikel (Artikelnummer, Artikelbezeichnung1, VKMeIdent, EKMeIdent, LagerMeIdent, MeStaffelAktiv, ArtikelstatusIdent, WarenGruppenIdent) VALUES ('A-2', 'Mutter', 1, 1, 1, 0, 1, 0)")
+                b.Wenn(Of frmArtikelSng)(Sub(f)
+                                             f.cmstLager_miNeu.PerformClick()
+                                             f.btnCancel.PerformClick()
+                                         End Sub)
+                Using f As New frmArtikelSng With {.ArtikelIdent = 2, .Aktion = "EDIT"}
+                    f.ShowDialog()
+                End Using
             End Sub)
         Assert.Equal("R10|15.000|1|0; R20|20.000|1|1; R30|15.000|1|0", Lager())
         Assert.Single(m, Function(t) t.StartsWith("Die Lieferanten-Bezeichnung darf nicht leer sein!"))
+        Assert.Single(m, Function(t) t.StartsWith("Bevor Sie Veränderungen am Lager vornehmen," & vbNewLine & "muss eine Variante aufgenommen werden!"))
     End Sub
 
     ''' <summary>Two positions of A-1, the second locked.</summary>
@@ -137,9 +147,11 @@ Public Class LagerFenbetoTests
                                              Assert.Contains("| R1 |", alle)
                                              Assert.Contains("| R2 |", alle)
                                              r.rbSperreJa.Checked = True
+                                             r.chbDW.Checked = True
+                                             r.dgvDW.Rows(0).Cells("AW").Value = True
                                              r.btnNeueWahl.PerformClick()
                                              Dim gesperrt = r.ReportViewer1.Text
-                                             Assert.Contains("rpSelectionBasis = (Lagereintrag gesperrt)", gesperrt)
+                                             Assert.Contains("rpSelectionBasis = (Gekennzeichnete Artikelnummern) und (Lagereintrag gesperrt)", gesperrt)
                                              Assert.DoesNotContain("| R1 |", gesperrt)
                                              Assert.Contains("| B | Stk | R2 |", gesperrt)
                                              r.btnOK.PerformClick()
