@@ -187,7 +187,7 @@ Public Class LagerFenbetoTests
     End Sub
 
     Private Shared Function Leisten() As String
-        Return CStr(Wert("SELECT GROUP_CONCAT(CONCAT_WS('|', FENBETONummer, Bezeichnung, HauptGruppenIdent, DelFlag) ORDER BY FENBETOIdent SEPARATOR '; ') FROM tblFENBETO WHERE FENBETOIdent > 0"))
+        Return CStr(Wert("SELECT GROUP_CONCAT(CONCAT_WS('|', FENBETONummer, Bezeichnung, HauptGruppenIdent, DelFlag, MerkmaleDokument LIKE '%Gewinde von L_%') ORDER BY FENBETOIdent SEPARATOR '; ') FROM tblFENBETO WHERE FENBETOIdent > 0"))
     End Function
 
     Private Shared Function Merkmale() As String
@@ -206,6 +206,7 @@ Public Class LagerFenbetoTests
                                                                       s.txbFENBETONummer.Text = n
                                                                       s.txbBezeichnung.Text = "Leiste " & n
                                                                       s.cbHauptgruppe.SelectedValue = CByte(2)
+                                                                      s.rtbMerkmaleDokument.Text = "Gewinde von " & n
                                                                       Verlasse(s)
                                                                       s.btnOK.PerformClick()
                                                                   End Sub)
@@ -260,7 +261,7 @@ Public Class LagerFenbetoTests
                     End Sub)
                 dc.mstDataCenter_miFENBETO.PerformClick()
             End Sub)
-        Assert.Equal("L1|Leiste L1|2|0; L2|Zweite|2|1", Leisten())
+        Assert.Equal("L1|Leiste L1|2|0|1; L2|Zweite|2|1|1", Leisten())
         Assert.Equal("1|1|Merkmal 1|1|1|1|1|1; 1|2|Länge|1|1|1|1|0", Merkmale())
         Assert.Single(m, Function(t) t.StartsWith("Die Hauptgruppe darf nicht leer sein!"))
         Assert.Single(m, Function(t) t.StartsWith("Die Merkmalnummer >> 1 << " & vbNewLine & "ist bereits vorhanden!"))
