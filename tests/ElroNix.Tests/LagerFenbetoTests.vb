@@ -274,6 +274,7 @@ Public Class LagerFenbetoTests
         Ausfuehren("INSERT INTO tblFENBETO (FENBETONummer, Bezeichnung, HauptGruppenIdent) VALUES ('L1', 'Schrauben', 2)")
         Ausfuehren("INSERT INTO tblFENBETOMeta (FENBETOIdent, FENBETOMerkmalNummer, LabelText, LabelAusrichtung, BoxTyp, BoxTypHeight, AnzahlStellen, " &
                    "AnzahlDezimalstellen, WertAusrichtung, BoxTypMe, AnzeigeDC, SRF) VALUES (1, '1', 'Gewinde', 1, 1, 0, 0, 0, 1, 0, 1, 1), (1, '2', 'Länge', 1, 1, 0, 0, 0, 1, 0, 1, 2)")
+        Ausfuehren("UPDATE tblFENBETOMeta SET AnzeigeDCSML = 1 WHERE FENBETOMerkmalNummer = '1'")
         Dim eingeben = Sub(f As frmArtikelSng, werte As String())
                            For i = 0 To werte.Length - 1
                                Dim box = f.tcStammdaten.Controls.Find("txb_" & (i + 1), True)(0)
@@ -293,6 +294,8 @@ Public Class LagerFenbetoTests
                                              f.btnOK.PerformClick()
                                          End Sub)
                 dc.cmstDaten_miBearbeiten.PerformClick()
+                ' The article overview names the features marked for it
+                Assert.Equal("Gewinde: M6", Gitter(dc).Rows(0).Cells("MerkmalText").Value)
                 ' The bar's item follows its main group's heading (both keyed by the bar's ident)
                 Dim leiste = dc.OutBar.GroupItems(1).MenuItems.Last()
                 Assert.Equal("Schrauben", leiste.Text.Trim)
