@@ -88,6 +88,8 @@ Public Class LagerFenbetoTests
                         f.btnCancel.PerformClick()
                     End Sub)
                 dc.cmstDaten_miBearbeiten.PerformClick()
+                Klick(dc, "Referenzen", "Lager")
+                Assert.Equal(2, Gitter(dc).Rows.Count)
                 ' An article without a variant gets no stock
                 Ausfuehren("INSERT INTO tblArtikel (Artikelnummer, Artikelbezeichnung1, VKMeIdent, EKMeIdent, LagerMeIdent, MeStaffelAktiv, ArtikelstatusIdent, WarenGruppenIdent) VALUES ('A-2', 'Mutter', 1, 1, 1, 0, 1, 0)")
                 b.Wenn(Of frmArtikelSng)(Sub(f)
