@@ -248,6 +248,7 @@ Public Class LagerFenbetoTests
                                                                          End Sub)
                             e.cmstFENBETOEinstellungenDetails_miNeu.PerformClick()
                         Next
+                        ' Changed, one deleted, one copied under another number
                         Zeile(e.dgvFENBETODetails, 1)
                         b.Wenn(Of frmFENBETOEinstellungenDetailsSng)(Sub(s)
                                                                          s.txbLabelText.Text = "Länge"
@@ -259,12 +260,20 @@ Public Class LagerFenbetoTests
                         b.Wenn(Of frmFENBETOEinstellungenDetailsSng)(Sub(s) s.btnOK.PerformClick())
                         e.cmstFENBETOEinstellungenDetails_miLoeschen.PerformClick()
                         Assert.Equal(1, e.dgvFENBETODetails.Rows.Count)
+                        Zeile(e.dgvFENBETODetails, 0)
+                        b.Wenn(Of frmFENBETOEinstellungenDetailsSng)(Sub(s)
+                                                                         s.txbFENBETOMerkmalNummer.Text = "3"
+                                                                         Verlasse(s)
+                                                                         s.btnOK.PerformClick()
+                                                                     End Sub)
+                        e.cmstFENBETOEinstellungenDetails_miKopieren.PerformClick()
+                        Assert.Equal(2, e.dgvFENBETODetails.Rows.Count)
                         e.btnAbbrechen.PerformClick()
                     End Sub)
                 dc.mstDataCenter_miFENBETO.PerformClick()
             End Sub)
         Assert.Equal("L1|Leiste L1|2|0|1; L2|Zweite|2|1|1", Leisten())
-        Assert.Equal("1|1|Merkmal 1|1|1|1|1|1; 1|2|Länge|1|1|1|1|0", Merkmale())
+        Assert.Equal("1|1|Merkmal 1|1|1|1|1|1; 1|2|Länge|1|1|1|1|0; 1|3|Länge|1|1|1|1|0", Merkmale())
         Assert.Single(m, Function(t) t.StartsWith("Die Hauptgruppe darf nicht leer sein!"))
         Assert.Single(m, Function(t) t.StartsWith("Die Merkmalnummer >> 1 << " & vbNewLine & "ist bereits vorhanden!"))
     End Sub
