@@ -320,6 +320,12 @@ Public Class LagerFenbetoTests
                                              f.btnCancel.PerformClick()
                                          End Sub)
                 dc.cmstDataCenterFENBETO_miBearbeiten.PerformClick()
+                ' Anzeigen shows the values read-only
+                b.Wenn(Of frmArtikelSng)(Sub(f)
+                                             Assert.True(CType(f.tcStammdaten.Controls.Find("txb_1", True)(0), TextBox).ReadOnly)
+                                             f.btnCancel.PerformClick()
+                                         End Sub)
+                dc.cmstDataCenterFENBETO_miAnzeigen.PerformClick()
             End Sub)
         Assert.Equal("1|2|1|1|M8; 1|2|2|1|40 mm", CStr(Wert("SELECT GROUP_CONCAT(CONCAT_WS('|', FENBETODataIdent, DatenQuelle, FENBETOMerkmalIdent, FENBETOIdent, Wert) ORDER BY FENBETOMerkmalIdent SEPARATOR '; ') FROM tblFENBETOData")))
     End Sub
