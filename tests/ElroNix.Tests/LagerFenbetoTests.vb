@@ -39,8 +39,13 @@ Public Class LagerFenbetoTests
         Ausfuehren("INSERT INTO tblArtikelVarianten (ArtikelIdent, LieferantenIdent, QualID1, PreisEKNetto) VALUES (1, 1, 'G1', 2.5)")
     End Sub
 
+    ''' <summary>The rows of tabelle in the order of schluessel, each as its spalten joined by |.</summary>
+    Private Shared Function Zeilen(tabelle As String, schluessel As String, spalten As String) As String
+        Return CStr(Wert("SELECT GROUP_CONCAT(CONCAT_WS('|', " & spalten & ") ORDER BY " & schluessel & " SEPARATOR '; ') FROM " & tabelle))
+    End Function
+
     Private Shared Function Lager() As String
-        Return CStr(Wert("SELECT GROUP_CONCAT(CONCAT_WS('|', LID1, LagerBestand, ArtikelvariantenIdent, DelFlag) ORDER BY LagerIdent SEPARATOR '; ') FROM tblLager"))
+        Return Zeilen("tblLager", "LagerIdent", "LID1, LagerBestand, ArtikelvariantenIdent, DelFlag")
     End Function
 
     <Fact>
@@ -189,11 +194,11 @@ Public Class LagerFenbetoTests
     End Sub
 
     Private Shared Function Leisten() As String
-        Return CStr(Wert("SELECT GROUP_CONCAT(CONCAT_WS('|', FENBETONummer, Bezeichnung, HauptGruppenIdent, DelFlag, MerkmaleDokument LIKE '%Gewinde von L_%') ORDER BY FENBETOIdent SEPARATOR '; ') FROM tblFENBETO WHERE FENBETOIdent > 0"))
+        Return Zeilen("tblFENBETO WHERE FENBETOIdent > 0", "FENBETOIdent", "FENBETONummer, Bezeichnung, HauptGruppenIdent, DelFlag, MerkmaleDokument LIKE '%Gewinde von L_%'")
     End Function
 
     Private Shared Function Merkmale() As String
-        Return CStr(Wert("SELECT GROUP_CONCAT(CONCAT_WS('|', FENBETOIdent, FENBETOMerkmalNummer, LabelText, BoxTyp, LabelAusrichtung, AnzeigeDC, AnzeigeDCSML, DelFlag) ORDER BY FENBETOMerkmalIdent SEPARATOR '; ') FROM tblFENBETOMeta"))
+        Return Zeilen("tblFENBETOMeta", "FENBETOMerkmalIdent", "FENBETOIdent, FENBETOMerkmalNummer, LabelText, BoxTyp, LabelAusrichtung, AnzeigeDC, AnzeigeDCSML, DelFlag")
     End Function
 
     <Fact>
@@ -327,6 +332,6 @@ Public Class LagerFenbetoTests
                                          End Sub)
                 dc.cmstDataCenterFENBETO_miAnzeigen.PerformClick()
             End Sub)
-        Assert.Equal("1|2|1|1|M8; 1|2|2|1|40 mm", CStr(Wert("SELECT GROUP_CONCAT(CONCAT_WS('|', FENBETODataIdent, DatenQuelle, FENBETOMerkmalIdent, FENBETOIdent, Wert) ORDER BY FENBETOMerkmalIdent SEPARATOR '; ') FROM tblFENBETOData")))
+        Assert.Equal("1|2|1|1|M8; 1|2|2|1|40 mm", Zeilen("tblFENBETOData", "FENBETOMerkmalIdent", "FENBETODataIdent, DatenQuelle, FENBETOMerkmalIdent, FENBETOIdent, Wert"))
     End Sub
 End Class
