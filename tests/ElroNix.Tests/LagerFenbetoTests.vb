@@ -144,21 +144,27 @@ Public Class LagerFenbetoTests
     Public Sub Inventurliste_zeigt_die_gewaehlten_Lagerplaetze()
         NeueDatenbank()
         ZweiLagerplaetze()
+        ' The first stock level is named and shown (settings, Artikel tab)
+        For Each s In {"StrgLagerLID1Name|String|Regal", "StrgLagerLID1Aktiv|Boolean|True"}
+            Ausfuehren("INSERT INTO tblSettings (Name, AnwenderIdent, Typ, Bereich, Wert, Sperre, Aktiv) VALUES (@p0, 1, @p1, 'S', @p2, 0, 1)", s.Split("|"c))
+        Next
         Hauptfenster(
             Sub(dc, b)
                 Klick(dc, "Referenzen", "Lager")
                 Zeile(Gitter(dc), 0)
                 b.Wenn(Of repLagerMulti)(Sub(r)
                                              Dim alle = r.ReportViewer1.Text
+                                             Assert.Contains("rpLID1Name = Regal" & Environment.NewLine & "rpLID1Aktiv = True", alle)
                                              Assert.Contains("rpSelectionBasis = Alle Lagerbestände", alle)
                                              Assert.Contains("| R1 |", alle)
                                              Assert.Contains("| R2 |", alle)
                                              r.rbSperreJa.Checked = True
                                              r.chbDW.Checked = True
                                              r.dgvDW.Rows(0).Cells("AW").Value = True
+                                             r.txbLID1.Text = "R2"
                                              r.btnNeueWahl.PerformClick()
                                              Dim gesperrt = r.ReportViewer1.Text
-                                             Assert.Contains("rpSelectionBasis = (Gekennzeichnete Artikelnummern) und (Lagereintrag gesperrt)", gesperrt)
+                                             Assert.Contains("rpSelectionBasis = (Gekennzeichnete Artikelnummern) und (Regal = R2) und (Lagereintrag gesperrt)", gesperrt)
                                              Assert.DoesNotContain("| R1 |", gesperrt)
                                              Assert.Contains("| B | Stk | R2 |", gesperrt)
                                              r.btnOK.PerformClick()
