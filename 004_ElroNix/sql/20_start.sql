@@ -88,57 +88,58 @@ SELECT Typ, Bereich, DefaultWert, Wert, Sperre, Aktiv, Bemerkung INTO p_Typ, p_B
 
 -- Choice lists of modDB.subCrossRefAdressen ---------------------------------------------------------------------------
 -- The ...Option lists leave out locked rows (Sperre); the ...APPOption lists (contact persons) those locked for them (SperreAPP).
+-- They start with the empty choice, ident 0 (SRF 0, 70_referenzen_anwender.sql), and put rows without SRF last.
 CREATE PROCEDURE usp_SelectAdressartenOption()
 SELECT AdressartIdent, Adressart, AdressartKurzbezeichnung, AdressenSperre, LieferantenSperre, SRF FROM tblAdressArten
- WHERE IFNULL(DelFlag, 0) = 0 AND IFNULL(Sperre, 0) = 0 ORDER BY SRF, Adressart$$
+ WHERE IFNULL(DelFlag, 0) = 0 AND IFNULL(Sperre, 0) = 0 ORDER BY IFNULL(SRF, 256), Adressart$$
 
 CREATE PROCEDURE usp_SelectAdressgruppenOption()
 SELECT AdressgruppenIdent, AdressgruppenBezeichnung, AdressgruppenKurzbezeichnung, LieferantenSperre, SRF FROM tblAdressGruppen
- WHERE IFNULL(DelFlag, 0) = 0 AND IFNULL(Sperre, 0) = 0 ORDER BY SRF, AdressgruppenBezeichnung$$
+ WHERE IFNULL(DelFlag, 0) = 0 AND IFNULL(Sperre, 0) = 0 ORDER BY IFNULL(SRF, 256), AdressgruppenBezeichnung$$
 
 CREATE PROCEDURE usp_SelectAdressstatusOption()
 SELECT AdressstatusIdent, Adressstatus, Status FROM tblAdressstatus ORDER BY AdressstatusIdent$$
 
 CREATE PROCEDURE usp_SelectAnredenOption(p_APP TINYINT(1))
 SELECT AnredeIdent, Anrede, AnredeKurzbezeichnung, Privatanrede, StdBriefanredeIdent, StdBriefgrussIdent, SRF FROM tblAnreden
- WHERE IFNULL(DelFlag, 0) = 0 AND IFNULL(IF(p_APP, SperreAPP, Sperre), 0) = 0 ORDER BY SRF, Anrede$$
+ WHERE IFNULL(DelFlag, 0) = 0 AND IFNULL(IF(p_APP, SperreAPP, Sperre), 0) = 0 ORDER BY IFNULL(SRF, 256), Anrede$$
 CREATE PROCEDURE usp_SelectAnredenAPPOption() CALL usp_SelectAnredenOption(1)$$
 
 CREATE PROCEDURE usp_SelectBriefanredenOption(p_APP TINYINT(1))
 SELECT BriefanredeIdent, Briefanrede, BriefanredeKurzbezeichnung, SRF FROM tblBriefanreden
- WHERE IFNULL(DelFlag, 0) = 0 AND IFNULL(IF(p_APP, SperreAPP, Sperre), 0) = 0 ORDER BY SRF, Briefanrede$$
+ WHERE IFNULL(DelFlag, 0) = 0 AND IFNULL(IF(p_APP, SperreAPP, Sperre), 0) = 0 ORDER BY IFNULL(SRF, 256), Briefanrede$$
 CREATE PROCEDURE usp_SelectBriefanredenAPPOption() CALL usp_SelectBriefanredenOption(1)$$
 
 CREATE PROCEDURE usp_SelectBriefgruesseOption(p_APP TINYINT(1))
 SELECT BriefgrussIdent, Briefgruss, BriefgrussKurzbezeichnung, SRF FROM tblBriefgruesse
- WHERE IFNULL(DelFlag, 0) = 0 AND IFNULL(IF(p_APP, SperreAPP, Sperre), 0) = 0 ORDER BY SRF, Briefgruss$$
+ WHERE IFNULL(DelFlag, 0) = 0 AND IFNULL(IF(p_APP, SperreAPP, Sperre), 0) = 0 ORDER BY IFNULL(SRF, 256), Briefgruss$$
 CREATE PROCEDURE usp_SelectBriefgruesseAPPOption() CALL usp_SelectBriefgruesseOption(1)$$
 
 CREATE PROCEDURE usp_SelectTitelOption(p_APP TINYINT(1))
-SELECT TitelIdent, Titel, SRF FROM tblTitel WHERE IFNULL(DelFlag, 0) = 0 AND IFNULL(IF(p_APP, SperreAPP, Sperre), 0) = 0 ORDER BY SRF, Titel$$
+SELECT TitelIdent, Titel, SRF FROM tblTitel WHERE IFNULL(DelFlag, 0) = 0 AND IFNULL(IF(p_APP, SperreAPP, Sperre), 0) = 0 ORDER BY IFNULL(SRF, 256), Titel$$
 CREATE PROCEDURE usp_SelectTitelAPPOption() CALL usp_SelectTitelOption(1)$$
 
 CREATE PROCEDURE usp_SelectBerufsbezeichnungenOption()
 SELECT BerufsbezeichnungsIdent, Berufsbezeichnung, SRF FROM tblBerufsbezeichnungen
- WHERE IFNULL(DelFlag, 0) = 0 AND IFNULL(Sperre, 0) = 0 ORDER BY SRF, Berufsbezeichnung$$
+ WHERE IFNULL(DelFlag, 0) = 0 AND IFNULL(Sperre, 0) = 0 ORDER BY IFNULL(SRF, 256), Berufsbezeichnung$$
 
 CREATE PROCEDURE usp_SelectLaenderOption()
-SELECT LandIdent, Land, LandKurzbezeichnung, SRF FROM tblLaender WHERE IFNULL(DelFlag, 0) = 0 AND IFNULL(Sperre, 0) = 0 ORDER BY SRF, Land$$
+SELECT LandIdent, Land, LandKurzbezeichnung, SRF FROM tblLaender WHERE IFNULL(DelFlag, 0) = 0 AND IFNULL(Sperre, 0) = 0 ORDER BY IFNULL(SRF, 256), Land$$
 
--- Places: Orte and Postleitzahlen hold the street places, PFPostleitzahlen the post-box places (Postfach = 1)
+-- Places: Orte and Postleitzahlen hold the street places, PFPostleitzahlen the post-box places (Postfach = 1), each after place 0
 CREATE PROCEDURE usp_SelectOrteOption()
-SELECT o.OrtIdent, o.Postleitzahl, o.Ort, CONCAT(o.Ort, ' (', o.Postleitzahl, ')') AS LongOrt, o.SRF_Ort AS SRF_1,
+SELECT o.OrtIdent, o.Postleitzahl, o.Ort, IF(o.OrtIdent = 0, o.Ort, CONCAT(o.Ort, ' (', o.Postleitzahl, ')')) AS LongOrt, o.SRF_Ort AS SRF_1,
   o.LandIdent, l.Land, l.LandKurzbezeichnung
  FROM tblOrte o LEFT JOIN tblLaender l ON l.LandIdent = o.LandIdent
- WHERE IFNULL(o.DelFlag, 0) = 0 AND IFNULL(o.Sperre, 0) = 0 AND IFNULL(o.Postfach, 0) = 0 ORDER BY o.SRF_Ort, o.Ort$$
+ WHERE IFNULL(o.DelFlag, 0) = 0 AND IFNULL(o.Sperre, 0) = 0 AND IFNULL(o.Postfach, 0) = 0 ORDER BY IFNULL(o.SRF_Ort, 256), o.Ort$$
 
 CREATE PROCEDURE usp_SelectOrte_PlzOption()
-SELECT OrtIdent, Postleitzahl, Ort, CONCAT(Postleitzahl, ' ', Ort) AS LongPlz, SRF_Postleitzahl AS SRF FROM tblOrte
- WHERE IFNULL(DelFlag, 0) = 0 AND IFNULL(Sperre, 0) = 0 AND IFNULL(Postfach, 0) = 0 ORDER BY SRF_Postleitzahl, Postleitzahl$$
+SELECT OrtIdent, Postleitzahl, Ort, IF(OrtIdent = 0, Ort, CONCAT(Postleitzahl, ' ', Ort)) AS LongPlz, SRF_Postleitzahl AS SRF FROM tblOrte
+ WHERE IFNULL(DelFlag, 0) = 0 AND IFNULL(Sperre, 0) = 0 AND IFNULL(Postfach, 0) = 0 ORDER BY IFNULL(SRF_Postleitzahl, 256), Postleitzahl$$
 
 CREATE PROCEDURE usp_SelectOrte_PFPlzOption()
-SELECT OrtIdent, Postleitzahl, Ort, CONCAT(Postleitzahl, ' ', Ort) AS LongPlz, SRF_Postleitzahl AS SRF FROM tblOrte
- WHERE IFNULL(DelFlag, 0) = 0 AND IFNULL(Sperre, 0) = 0 AND Postfach = 1 ORDER BY SRF_Postleitzahl, Postleitzahl$$
+SELECT OrtIdent, Postleitzahl, Ort, IF(OrtIdent = 0, Ort, CONCAT(Postleitzahl, ' ', Ort)) AS LongPlz, SRF_Postleitzahl AS SRF FROM tblOrte
+ WHERE IFNULL(DelFlag, 0) = 0 AND IFNULL(Sperre, 0) = 0 AND (Postfach = 1 OR OrtIdent = 0) ORDER BY IFNULL(SRF_Postleitzahl, 256), Postleitzahl$$
 
 CREATE PROCEDURE usp_SelectBankenOption()
 SELECT Bankleitzahl, Bankkurzname FROM tblBanken ORDER BY Bankleitzahl$$
@@ -165,15 +166,15 @@ SELECT ArtikelstatusIdent, Artikelstatus, Status FROM tblArtikelstatus ORDER BY 
 
 CREATE PROCEDURE usp_SelectWarenGruppenOption()
 SELECT WarenGruppenIdent, WarenGruppe, WarengrpRabatt, WarengrpRabattVon, WarengrpRabattBis, WarengrpRabattBasis, WarengrpRabattVerfahren,
-  WarengrpRabattArt, SRF FROM tblWarenGruppen WHERE IFNULL(DelFlag, 0) = 0 AND IFNULL(Sperre, 0) = 0 ORDER BY SRF, WarenGruppe$$
+  WarengrpRabattArt, SRF FROM tblWarenGruppen WHERE IFNULL(DelFlag, 0) = 0 AND IFNULL(Sperre, 0) = 0 ORDER BY IFNULL(SRF, 256), WarenGruppe$$
 
--- Units, all or of one MeGruppe; Faktor converts a quantity into the base unit. MeBezeichnung must stay the third column
+-- Units, all or of one MeGruppe, after unit 0 (none chosen); Faktor converts a quantity into the base unit. MeBezeichnung must stay the third column
 -- (frmArtikelSng reads MeAlleLBox by index).
 CREATE PROCEDURE usp_SelectMeOptionGruppe(p_Gruppe VARCHAR(15))
 SELECT MeIdent, MeBezeichnungKurz, MeBezeichnung, MeGruppe, SRFGruppe, MeBezeichnungKurz AS ME,
   CAST(BasisfaktorWert * POWER(10, IFNULL(BasisfaktorPotenz, 0)) AS DOUBLE) AS Faktor, BasisfaktorWert, BasisfaktorPotenz, BasisMeIdent, SRF
- FROM tblMe WHERE IFNULL(DelFlag, 0) = 0 AND IFNULL(Sperre, 0) = 0 AND (p_Gruppe IS NULL OR MeGruppe = p_Gruppe)
- ORDER BY SRFGruppe, SRF, MeBezeichnung$$
+ FROM tblMe WHERE IFNULL(DelFlag, 0) = 0 AND IFNULL(Sperre, 0) = 0 AND (p_Gruppe IS NULL OR MeGruppe = p_Gruppe OR MeIdent = 0)
+ ORDER BY MeIdent > 0, SRFGruppe, SRF, MeBezeichnung$$
 CREATE PROCEDURE usp_SelectMeAlleOption() CALL usp_SelectMeOptionGruppe(NULL)$$
 CREATE PROCEDURE usp_SelectMeAlleLBox() CALL usp_SelectMeOptionGruppe(NULL)$$
 CREATE PROCEDURE usp_SelectMeEKOption() CALL usp_SelectMeOptionGruppe(NULL)$$
@@ -186,7 +187,7 @@ CREATE PROCEDURE usp_SelectMeVolumenOption() CALL usp_SelectMeOptionGruppe('Volu
 -- frmMe edits this list through SqlCommandBuilder: tblMe columns only
 CREATE PROCEDURE usp_SelectMeKomplex()
 SELECT MeIdent, DelFlag, MeBezeichnungKurz, MeBezeichnung, MeGruppe, SRFGruppe, BasisMe, BasisfaktorWert, BasisfaktorPotenz, BasisMeIdent, SRF, Sperre
-  FROM tblMe WHERE IFNULL(DelFlag, 0) = 0 ORDER BY SRFGruppe, SRF, MeBezeichnung$$
+  FROM tblMe WHERE IFNULL(DelFlag, 0) = 0 AND MeIdent <> 0 ORDER BY SRFGruppe, SRF, MeBezeichnung$$
 
 -- The rate of each VAT number valid today, and all rates with their periods
 CREATE PROCEDURE usp_SelectUmsatzsteuerOption()
@@ -233,7 +234,7 @@ SELECT RabattBasisIdent, RabattBasis, SRF FROM tblRabattBasen ORDER BY SRF, Raba
 CREATE PROCEDURE usp_SelectSkontosOption()
 SELECT SkontoIdent, SkontoBezeichnung, SkontoSatz1, SkontoZeitraum1, SkontoSatz2, SkontoZeitraum2, SkontoSatz3, SkontoZeitraum3, SkontoSatz4,
   SkontoZeitraum4, ZahlungsZiel, SumRndKenner, MaskenText, RechnungsText, AngebotsText, SkontoZusatz, SRF FROM tblSkontos
- WHERE IFNULL(DelFlag, 0) = 0 AND IFNULL(Sperre, 0) = 0 ORDER BY SRF, SkontoIdent$$
+ WHERE IFNULL(DelFlag, 0) = 0 AND IFNULL(Sperre, 0) = 0 ORDER BY IFNULL(SRF, 256), SkontoIdent$$
 
 CREATE PROCEDURE usp_SelectBuchungsStatusOption()
 SELECT BuchungsstatusIdent, BuchungsStatus, SRF FROM tblBuchungsStatus ORDER BY BuchungsstatusIdent$$

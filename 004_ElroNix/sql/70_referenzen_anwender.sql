@@ -4,13 +4,14 @@ SET NAMES utf8mb4;
 DELIMITER $$
 
 -- Reference forms ------------------------------------------------------------------------------------------------------
--- *Komplex (usp_SelectAnreden for frmAnreden) lists the rows not deleted, from one base table with its key: the forms write
+-- *Komplex (usp_SelectAnreden for frmAnreden) lists the rows not deleted but the fixed ident 0 (the empty choice of the cards,
+-- below; a new row carries 0 until it is saved), from one base table with its key: the forms write
 -- back through SqlCommandBuilder or their own UPDATE (frmOrte, frmAnreden, frmMe, frmWarenGruppen). SORT*: the SRF with
 -- unsorted rows last. usp_IdentityNew* insert a row and hand back its key in @identity.
 CREATE OR REPLACE PROCEDURE usp_SelectOrteKomplex()
 SELECT OrtIdent, DelFlag, LandIdent, Postleitzahl, Ort, SRF_Postleitzahl, SRF_Ort, Postfach, Sperre,
   IFNULL(SRF_Postleitzahl, 256) AS SORT_Plz, IFNULL(SRF_Ort, 256) AS SORT_Ort
- FROM tblOrte WHERE IFNULL(DelFlag, 0) = 0 ORDER BY SORT_Plz, Postleitzahl, Ort$$
+ FROM tblOrte WHERE IFNULL(DelFlag, 0) = 0 AND OrtIdent <> 0 ORDER BY SORT_Plz, Postleitzahl, Ort$$
 
 CREATE OR REPLACE PROCEDURE usp_IdentityNewOrte(p_DelFlag TINYINT(1), p_LandIdent SMALLINT, p_Postleitzahl VARCHAR(10), p_Ort VARCHAR(50),
   p_SRF_Postleitzahl TINYINT UNSIGNED, p_SRF_Ort TINYINT UNSIGNED, p_Postfach TINYINT(1), p_Sperre TINYINT(1), OUT p_identity INT)
@@ -33,29 +34,31 @@ BEGIN
 END$$
 
 CREATE OR REPLACE PROCEDURE usp_SelectTitelKomplex()
-SELECT TitelIdent, DelFlag, Titel, SRF, Sperre, SperreAPP FROM tblTitel WHERE IFNULL(DelFlag, 0) = 0 ORDER BY SRF, Titel$$
+SELECT TitelIdent, DelFlag, Titel, SRF, Sperre, SperreAPP FROM tblTitel WHERE IFNULL(DelFlag, 0) = 0 AND TitelIdent <> 0 ORDER BY SRF, Titel$$
 
+-- Titel and Berufsbezeichnung 255 are the fixed company entries (below), so new rows take the next ident below it.
 CREATE OR REPLACE PROCEDURE usp_IdentityNewTitel(p_DelFlag TINYINT(1), p_Titel VARCHAR(30), p_SRF TINYINT UNSIGNED, p_Sperre TINYINT(1),
   p_SperreAPP TINYINT(1), OUT p_identity INT)
 BEGIN
-  INSERT INTO tblTitel (DelFlag, Titel, SRF, Sperre, SperreAPP) VALUES (p_DelFlag, p_Titel, p_SRF, p_Sperre, p_SperreAPP);
-  SET p_identity = LAST_INSERT_ID();
+  SELECT IFNULL(MAX(TitelIdent), 0) + 1 INTO p_identity FROM tblTitel WHERE TitelIdent < 255;
+  INSERT INTO tblTitel (TitelIdent, DelFlag, Titel, SRF, Sperre, SperreAPP) VALUES (p_identity, p_DelFlag, p_Titel, p_SRF, p_Sperre, p_SperreAPP);
 END$$
 
 CREATE OR REPLACE PROCEDURE usp_SelectBerufsbezeichnungenKomplex()
 SELECT BerufsbezeichnungsIdent, DelFlag, Berufsbezeichnung, SRF, Sperre FROM tblBerufsbezeichnungen
- WHERE IFNULL(DelFlag, 0) = 0 ORDER BY SRF, Berufsbezeichnung$$
+ WHERE IFNULL(DelFlag, 0) = 0 AND BerufsbezeichnungsIdent <> 0 ORDER BY SRF, Berufsbezeichnung$$
 
 CREATE OR REPLACE PROCEDURE usp_IdentityNewBerufsbezeichnungen(p_DelFlag TINYINT(1), p_Berufsbezeichnung VARCHAR(30), p_SRF TINYINT UNSIGNED,
   p_Sperre TINYINT(1), OUT p_identity INT)
 BEGIN
-  INSERT INTO tblBerufsbezeichnungen (DelFlag, Berufsbezeichnung, SRF, Sperre) VALUES (p_DelFlag, p_Berufsbezeichnung, p_SRF, p_Sperre);
-  SET p_identity = LAST_INSERT_ID();
+  SELECT IFNULL(MAX(BerufsbezeichnungsIdent), 0) + 1 INTO p_identity FROM tblBerufsbezeichnungen WHERE BerufsbezeichnungsIdent < 255;
+  INSERT INTO tblBerufsbezeichnungen (BerufsbezeichnungsIdent, DelFlag, Berufsbezeichnung, SRF, Sperre)
+  VALUES (p_identity, p_DelFlag, p_Berufsbezeichnung, p_SRF, p_Sperre);
 END$$
 
 CREATE OR REPLACE PROCEDURE usp_SelectBriefanredenKomplex()
 SELECT BriefanredeIdent, DelFlag, BriefanredeKurzbezeichnung, Briefanrede, SRF, Sperre, SperreAPP FROM tblBriefanreden
- WHERE IFNULL(DelFlag, 0) = 0 ORDER BY SRF, Briefanrede$$
+ WHERE IFNULL(DelFlag, 0) = 0 AND BriefanredeIdent <> 0 ORDER BY SRF, Briefanrede$$
 
 CREATE OR REPLACE PROCEDURE usp_IdentityNewBriefanreden(p_DelFlag TINYINT(1), p_BriefanredeKurzbezeichnung VARCHAR(3), p_Briefanrede VARCHAR(60),
   p_SRF TINYINT UNSIGNED, p_Sperre TINYINT(1), p_SperreAPP TINYINT(1), OUT p_identity INT)
@@ -67,7 +70,7 @@ END$$
 
 CREATE OR REPLACE PROCEDURE usp_SelectBriefgruesseKomplex()
 SELECT BriefgrussIdent, DelFlag, BriefgrussKurzbezeichnung, Briefgruss, SRF, Sperre, SperreAPP FROM tblBriefgruesse
- WHERE IFNULL(DelFlag, 0) = 0 ORDER BY SRF, Briefgruss$$
+ WHERE IFNULL(DelFlag, 0) = 0 AND BriefgrussIdent <> 0 ORDER BY SRF, Briefgruss$$
 
 CREATE OR REPLACE PROCEDURE usp_IdentityNewBriefgruesse(p_DelFlag TINYINT(1), p_BriefgrussKurzbezeichnung VARCHAR(3), p_Briefgruss VARCHAR(60),
   p_SRF TINYINT UNSIGNED, p_Sperre TINYINT(1), p_SperreAPP TINYINT(1), OUT p_identity INT)
@@ -80,7 +83,7 @@ END$$
 CREATE OR REPLACE PROCEDURE usp_SelectSkontosKomplex()
 SELECT SkontoIdent, DelFlag, SkontoBezeichnung, SkontoSatz1, SkontoZeitraum1, SkontoSatz2, SkontoZeitraum2, SkontoSatz3, SkontoZeitraum3,
   SkontoSatz4, SkontoZeitraum4, ZahlungsZiel, SumRndKenner, MaskenText, RechnungsText, AngebotsText, SkontoZusatz, SRF, Sperre, Bemerkung
- FROM tblSkontos WHERE IFNULL(DelFlag, 0) = 0 ORDER BY SRF, SkontoIdent$$
+ FROM tblSkontos WHERE IFNULL(DelFlag, 0) = 0 AND SkontoIdent <> 0 ORDER BY SRF, SkontoIdent$$
 
 -- Ident 255 is the fixed "no cash discount" row of the documents (frmBuchungenSng), so new terms take the next ident below it.
 CREATE OR REPLACE PROCEDURE usp_IdentityNewSkontos(p_DelFlag TINYINT(1), p_SkontoBezeichnung VARCHAR(100),
@@ -111,7 +114,7 @@ BEGIN
 END$$
 
 CREATE OR REPLACE PROCEDURE usp_SelectLaenderKomplex()
-SELECT LandIdent, DelFlag, LandKurzbezeichnung, Land, SRF, Sperre FROM tblLaender WHERE IFNULL(DelFlag, 0) = 0 ORDER BY SRF, Land$$
+SELECT LandIdent, DelFlag, LandKurzbezeichnung, Land, SRF, Sperre FROM tblLaender WHERE IFNULL(DelFlag, 0) = 0 AND LandIdent <> 0 ORDER BY SRF, Land$$
 
 CREATE OR REPLACE PROCEDURE usp_IdentityNewLaender(p_DelFlag TINYINT(1), p_LandKurzBezeichnung VARCHAR(3), p_Land VARCHAR(30), p_SRF TINYINT UNSIGNED,
   p_Sperre TINYINT(1), OUT p_identity INT)
@@ -139,7 +142,7 @@ END$$
 
 CREATE OR REPLACE PROCEDURE usp_SelectAdressartenKomplex()
 SELECT AdressartIdent, DelFlag, AdressartKurzbezeichnung, Adressart, AdressenSperre, LieferantenSperre, SRF, Sperre FROM tblAdressArten
- WHERE IFNULL(DelFlag, 0) = 0 ORDER BY SRF, Adressart$$
+ WHERE IFNULL(DelFlag, 0) = 0 AND AdressartIdent <> 0 ORDER BY SRF, Adressart$$
 
 CREATE OR REPLACE PROCEDURE usp_IdentityNewAdressArten(p_DelFlag TINYINT(1), p_AdressartKurzBezeichnung VARCHAR(3), p_Adressart VARCHAR(30),
   p_AdressenSperre TINYINT(1), p_LieferantenSperre TINYINT(1), p_SRF TINYINT UNSIGNED, p_Sperre TINYINT(1), OUT p_identity INT)
@@ -151,7 +154,7 @@ END$$
 
 CREATE OR REPLACE PROCEDURE usp_SelectAdressgruppenKomplex()
 SELECT AdressgruppenIdent, DelFlag, AdressgruppenKurzbezeichnung, AdressgruppenBezeichnung, SRF, Sperre, LieferantenSperre FROM tblAdressGruppen
- WHERE IFNULL(DelFlag, 0) = 0 ORDER BY SRF, AdressgruppenBezeichnung$$
+ WHERE IFNULL(DelFlag, 0) = 0 AND AdressgruppenIdent <> 0 ORDER BY SRF, AdressgruppenBezeichnung$$
 
 CREATE OR REPLACE PROCEDURE usp_IdentityNewAdressGruppen(p_DelFlag TINYINT(1), p_AdressGruppenKurzBezeichnung VARCHAR(3),
   p_AdressGruppenBezeichnung VARCHAR(50), p_SRF TINYINT UNSIGNED, p_Sperre TINYINT(1), p_LieferantenSperre TINYINT(1), OUT p_identity INT)
@@ -164,7 +167,7 @@ END$$
 CREATE OR REPLACE PROCEDURE usp_SelectAnreden()
 SELECT AnredeIdent, DelFlag, AnredeKurzbezeichnung, Anrede, StdBriefanredeIdent, StdBriefgrussIdent, SRF, Sperre, SperreAPP, Privatanrede,
   IFNULL(SRF, 256) AS SORT
- FROM tblAnreden WHERE IFNULL(DelFlag, 0) = 0 ORDER BY SORT, Anrede$$
+ FROM tblAnreden WHERE IFNULL(DelFlag, 0) = 0 AND AnredeIdent <> 0 ORDER BY SORT, Anrede$$
 
 CREATE OR REPLACE PROCEDURE usp_IdentityNewAnreden(p_DelFlag TINYINT(1), p_AnredeKurzbezeichnung VARCHAR(3), p_Anrede VARCHAR(40),
   p_SRF TINYINT UNSIGNED, p_Sperre TINYINT(1), p_SperreAPP TINYINT(1), p_Privatanrede TINYINT(1), p_StdBriefanredeIdent TINYINT UNSIGNED,
@@ -191,7 +194,7 @@ END$$
 CREATE OR REPLACE PROCEDURE usp_SelectWarenGruppenKomplex()
 SELECT WarenGruppenIdent, DelFlag, WarenGruppe, WarengrpRabatt, WarengrpRabattVon, WarengrpRabattBis, WarengrpRabattBasis, WarengrpRabattArt,
   WarengrpRabattVerfahren, SRF, Sperre, IFNULL(SRF, 256) AS SORT
- FROM tblWarenGruppen WHERE IFNULL(DelFlag, 0) = 0 ORDER BY SORT, WarenGruppe$$
+ FROM tblWarenGruppen WHERE IFNULL(DelFlag, 0) = 0 AND WarenGruppenIdent <> 0 ORDER BY SORT, WarenGruppe$$
 
 CREATE OR REPLACE PROCEDURE usp_IdentityNewWarenGruppen(p_DelFlag TINYINT(1), p_WarenGruppe VARCHAR(40), p_WarengrpRabatt TINYINT(1),
   p_WarengrpRabattVon DATETIME(3), p_WarengrpRabattBis DATETIME(3), p_WarengrpRabattBasis TINYINT UNSIGNED, p_WarengrpRabattVerfahren TINYINT UNSIGNED,
@@ -207,7 +210,7 @@ END$$
 CREATE OR REPLACE PROCEDURE usp_SelectZustellungsvermerkeKomplex()
 SELECT ZustellungsvermerkIdent, DelFlag, Zustellungsvermerk, Gruppe, SRF, Sperre, SperreDokument, SperreMahnung, SperreBericht,
   SperreKorrespondenz, SperreVersand
- FROM tblZustellungsvermerke WHERE IFNULL(DelFlag, 0) = 0 ORDER BY Gruppe, SRF, Zustellungsvermerk$$
+ FROM tblZustellungsvermerke WHERE IFNULL(DelFlag, 0) = 0 AND ZustellungsvermerkIdent <> 0 ORDER BY Gruppe, SRF, Zustellungsvermerk$$
 
 CREATE OR REPLACE PROCEDURE usp_IdentityNewZustellungsvermerke(p_DelFlag TINYINT(1), p_Zustellungsvermerk VARCHAR(60), p_Gruppe VARCHAR(2),
   p_SRF TINYINT UNSIGNED, p_Sperre TINYINT(1), p_SperreDokument TINYINT(1), p_SperreMahnung TINYINT(1), p_SperreBericht TINYINT(1),
@@ -267,14 +270,38 @@ SET @TSQL = CONCAT('RESTORE DATABASE ', DATABASE(), ' FROM DISK = ''', REPLACE(p
 DELIMITER ;
 
 -- Rows the program defines ------------------------------------------------------------------------------------------
--- Land 1 is Germany (frmOrte: default country, 5-digit postcodes); Adressart 3 is a project address (frmAlternativAdressenQuickSng,
+-- Ident 0 is the empty choice ('---') that the cards' choice lists show first (SRF 0; the lists put unsorted rows last) and
+-- that the cards write for "none chosen" (new records, DefAdresse/DefArtikel...Ident settings not yet set, frmMe's base unit;
+-- unit 0 is 'Sonstige', so the selling and buying unit lists, which leave that group out, keep a real unit). Titel and Berufsbezeichnung
+-- 255 are what a company address takes (subTypSteuerung), Anrede 1 the salutation it takes (list position 1). Land 1 is
+-- Germany (frmOrte: default country, 5-digit postcodes); Adressart 3 is a project address (frmAlternativAdressenQuickSng,
 -- frmDataCenter); Skonto 1 needs no texts (frmSkontos), Skonto 255 is the only choice of documents without cash discount
 -- (frmBuchungenSng); Me 255 is the Euro unit of discounts by price or turnover (frmArtikelRabatteSng).
-INSERT IGNORE INTO tblLaender (LandIdent, DelFlag, LandKurzbezeichnung, Land, Sperre) VALUES (1, 0, 'D', 'Deutschland', 0);
-INSERT IGNORE INTO tblAdressArten (AdressartIdent, DelFlag, AdressartKurzbezeichnung, Adressart, AdressenSperre, LieferantenSperre, Sperre)
-VALUES (3, 0, 'PRJ', 'Projekt', 0, 0, 0);
+SET @sqle_mode = @@sql_mode, SESSION sql_mode = CONCAT(@@sql_mode, ',NO_AUTO_VALUE_ON_ZERO');
+INSERT IGNORE INTO tblAnreden (AnredeIdent, DelFlag, AnredeKurzbezeichnung, Anrede, SRF, Sperre, SperreAPP, Privatanrede, StdBriefanredeIdent,
+  StdBriefgrussIdent) VALUES (0, 0, '---', '---', 0, 0, 0, 0, 0, 0), (1, 0, 'FA', 'Firma', 1, 0, 0, 0, 0, 0);
+INSERT IGNORE INTO tblTitel (TitelIdent, DelFlag, Titel, SRF, Sperre, SperreAPP) VALUES (0, 0, '---', 0, 0, 0), (255, 0, 'entfällt', 255, 0, 0);
+INSERT IGNORE INTO tblBerufsbezeichnungen (BerufsbezeichnungsIdent, DelFlag, Berufsbezeichnung, SRF, Sperre)
+VALUES (0, 0, '---', 0, 0), (255, 0, 'entfällt', 255, 0);
+INSERT IGNORE INTO tblBriefanreden (BriefanredeIdent, DelFlag, BriefanredeKurzbezeichnung, Briefanrede, SRF, Sperre, SperreAPP)
+VALUES (0, 0, '---', '---', 0, 0, 0);
+INSERT IGNORE INTO tblBriefgruesse (BriefgrussIdent, DelFlag, BriefgrussKurzbezeichnung, Briefgruss, SRF, Sperre, SperreAPP)
+VALUES (0, 0, '---', '---', 0, 0, 0);
+INSERT IGNORE INTO tblLaender (LandIdent, DelFlag, LandKurzbezeichnung, Land, SRF, Sperre) VALUES (0, 0, '---', '---', 0, 0), (1, 0, 'D', 'Deutschland', NULL, 0);
+INSERT IGNORE INTO tblOrte (OrtIdent, DelFlag, LandIdent, Postleitzahl, Ort, SRF_Postleitzahl, SRF_Ort, Postfach, Sperre)
+VALUES (0, 0, 0, '---', '---', 0, 0, 0, 0);
+INSERT IGNORE INTO tblAdressArten (AdressartIdent, DelFlag, AdressartKurzbezeichnung, Adressart, AdressenSperre, LieferantenSperre, SRF, Sperre)
+VALUES (0, 0, '---', '---', 0, 0, 0, 0), (3, 0, 'PRJ', 'Projekt', 0, 0, NULL, 0);
+INSERT IGNORE INTO tblAdressGruppen (AdressgruppenIdent, DelFlag, AdressgruppenKurzbezeichnung, AdressgruppenBezeichnung, SRF, Sperre, LieferantenSperre)
+VALUES (0, 0, '---', '---', 0, 0, 0);
+INSERT IGNORE INTO tblWarenGruppen (WarenGruppenIdent, DelFlag, WarenGruppe, WarengrpRabatt, SRF, Sperre) VALUES (0, 0, '---', 0, 0, 0);
 INSERT IGNORE INTO tblSkontos (SkontoIdent, DelFlag, SkontoBezeichnung, Sperre) VALUES (1, 0, 'Ohne Skonto', 0), (255, 0, 'Kein Skonto', 0);
-INSERT IGNORE INTO tblMe (MeIdent, DelFlag, MeBezeichnungKurz, MeBezeichnung, MeGruppe, BasisMe, Sperre) VALUES (255, 0, '€', 'Euro', 'Sonstige', 0, 0);
+INSERT IGNORE INTO tblMe (MeIdent, DelFlag, MeBezeichnungKurz, MeBezeichnung, MeGruppe, SRFGruppe, BasisMe, Sperre, SRF)
+VALUES (0, 0, '---', '---', 'Sonstige', 0, 0, 0, 0), (255, 0, '€', 'Euro', 'Sonstige', NULL, 0, 0, NULL);
+-- The rounding kinds of a payment term (frmSkontos; fctSkontoText and udf_SkontoText round down to 1, 5, 10, 100, 1000)
+INSERT IGNORE INTO tblSkontoAbrunden (AbrundenIdent, AbrundenText) VALUES
+  (0, '---'), (1, 'auf 1 €'), (2, 'auf 5 €'), (3, 'auf 10 €'), (4, 'auf 100 €'), (5, 'auf 1.000 €');
+SET SESSION sql_mode = @sqle_mode;
 
 -- The access areas the program tests (ZRRef: reference tables; ZRAlle: the other areas). Aktiv: the rights that apply to
 -- the area (R read, W write, N new, D delete, X execute: print, report, run); Std: the default of a new rights row (read).

@@ -848,12 +848,15 @@ Public Class frmAdressArten
 
 #Region "Eingabefelder "
 
+    ' Mono validates every child when the form closes (.NET the active control only), which refuses
+    ' the close for an empty number box and writes 0 for it into the row; the forms check their data.
+    Public Overrides Function ValidateChildren() As Boolean
+        Return True
+    End Function
+
     Private Sub frmAdressarten_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Try
 
-            ' Mono validates every child on Close (.NET the active one only), and a bound number box
-            ' left empty never validates, so the close is not refused for it.
-            e.Cancel = False
             'Change-Record Actions (Mono raises the close of a button's DialogResult before its Click, as UserClosing with the DialogResult set)
             If e.CloseReason = CloseReason.None Or DialogResult <> DialogResult.None Then
                 e.Cancel = True

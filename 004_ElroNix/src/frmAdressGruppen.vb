@@ -254,11 +254,13 @@ Public Class frmAdressGruppen
             With nudSRF
                 .DataBindings.Add(New Binding("Text", bs, "SRF"))
             End With
+            ' Mono's Binding constructor drops formattingEnabled, and an unformatted DBNull fails on
+            ' a new row; the collection's Add keeps it.
             With chbSperre
-                .DataBindings.Add(New Binding("Checked", bs, "Sperre", True))
+                .DataBindings.Add("Checked", bs, "Sperre", True)
             End With
             With chbLieferantenSperre
-                .DataBindings.Add(New Binding("Checked", bs, "LieferantenSperre", True))
+                .DataBindings.Add("Checked", bs, "LieferantenSperre", True)
             End With
 
 
@@ -667,12 +669,15 @@ Public Class frmAdressGruppen
         End Try
     End Sub
 
+    ' Mono validates every child when the form closes (.NET the active control only), which refuses
+    ' the close for an empty number box and writes 0 for it into the row; the forms check their data.
+    Public Overrides Function ValidateChildren() As Boolean
+        Return True
+    End Function
+
     Private Sub frmOrte_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
 
-            ' Mono validates every child on Close (.NET the active one only), and a bound number box
-            ' left empty never validates, so the close is not refused for it.
-            e.Cancel = False
             ' Closes with CloseReason.None are cancelled, and so is the one a button's DialogResult
             ' raises under Mono (before the Click, as UserClosing with the DialogResult set).
             If e.CloseReason = CloseReason.None Or DialogResult <> DialogResult.None Then

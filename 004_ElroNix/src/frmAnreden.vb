@@ -1097,6 +1097,12 @@ Public Class frmAnreden
 #End Region
 
 #Region "Form Closing"
+    ' Mono validates every child when the form closes (.NET the active control only), which refuses
+    ' the close for an empty number box and writes 0 for it into the row; the forms check their data.
+    Public Overrides Function ValidateChildren() As Boolean
+        Return True
+    End Function
+
     ''' <summary>
     ''' Closing is where saving happens. strCloseWoher decides the route: "KREUZ" (the default, the
     ''' window's close box) and "OK" save, "ABBRECHEN" discards. strAktion "NEW" sends it to the
@@ -1105,9 +1111,6 @@ Public Class frmAnreden
     ''' </summary>
     Private Sub frmOrte_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
-            ' Mono validates every child on Close (.NET the active one only), and a bound number box
-            ' left empty never validates, so the close is not refused for it.
-            e.Cancel = False
             ' A close with CloseReason.None is always refused; btnInsert carries DialogResult Cancel
             ' in the designer, so clicking it can raise this close request (Mono: before the Click,
             ' as UserClosing with the DialogResult set).

@@ -657,12 +657,16 @@ Public Class frmBerufsbezeichnungen
             fctShowMessageError({Me.Name, "subSchreibenSettings", Err.Number, Err.Description, "Fehler beim Schreiben der Einstellungen"}, "Schreiben Einstellungen", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         End Try
     End Sub
+
+    ' Mono validates every child when the form closes (.NET the active control only), which refuses
+    ' the close for an empty number box and writes 0 for it into the row; the forms check their data.
+    Public Overrides Function ValidateChildren() As Boolean
+        Return True
+    End Function
+
     Private Sub frmOrte_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' 11.11.2013 for X-Ansteuerung durch User
         Try
-            ' Mono validates every child on Close (.NET the active one only), and a bound number box
-            ' left empty never validates, so the close is not refused for it.
-            e.Cancel = False
             ' Any close with CloseReason None is cancelled outright. btnInsert and btnAbbrechen carry
             ' DialogResult Cancel in the designer, so in a modal dialog their click also starts a
             ' close (Mono: before the Click, as UserClosing with the DialogResult set). The real

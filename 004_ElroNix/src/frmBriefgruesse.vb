@@ -754,6 +754,12 @@ Public Class frmBriefgruesse
         End Try
     End Sub
 
+    ' Mono validates every child when the form closes (.NET the active control only), which refuses
+    ' the close for an empty number box and writes 0 for it into the row; the forms check their data.
+    Public Overrides Function ValidateChildren() As Boolean
+        Return True
+    End Function
+
     ''' <summary>
     ''' Die Ereignisprozedur zum vorgang des Schließens.
     ''' Closing-Settings geschrieben,
@@ -766,9 +772,6 @@ Public Class frmBriefgruesse
     ''' <remarks></remarks>
     Private Sub frmOrte_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Try
-            ' Mono validates every child on Close (.NET the active one only), and a bound number box
-            ' left empty never validates, so the close is not refused for it.
-            e.Cancel = False
             ' A close raised by a button's DialogResult arrives with CloseReason.None and is
             ' cancelled here; btnInsert carries DialogResult Cancel. Mono raises it before the
             ' button's Click, as UserClosing with the DialogResult set.

@@ -734,6 +734,12 @@ Public Class frmJournalTexte
 
 #End Region
 
+    ' Mono validates every child when the form closes (.NET the active control only), which refuses
+    ' the close for an empty number box and writes 0 for it into the row; the forms check their data.
+    Public Overrides Function ValidateChildren() As Boolean
+        Return True
+    End Function
+
     ''' <summary>
     ''' Validierung bei Form Closing....
     ''' </summary>
@@ -742,9 +748,6 @@ Public Class frmJournalTexte
     ''' <remarks></remarks>
     Private Sub frmOrte_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         Try
-            ' Mono validates every child on Close (.NET the active one only), and a bound number box
-            ' left empty never validates, so the close is not refused for it.
-            e.Cancel = False
             '' Closing Reason user clicked the X or alt+F4 killed the form - Form Termination wird abgebrochen
             ' Mono raises the close of a button's DialogResult before its Click, as UserClosing with the DialogResult set
             If (e.CloseReason = CloseReason.None) Or DialogResult <> DialogResult.None Then

@@ -747,6 +747,12 @@ Public Class frmLaender
         End Try
     End Sub
 
+    ' Mono validates every child when the form closes (.NET the active control only), which refuses
+    ' the close for an empty number box and writes 0 for it into the row; the forms check their data.
+    Public Overrides Function ValidateChildren() As Boolean
+        Return True
+    End Function
+
     ''' <summary>
     ''' Central save point for the dialog. In "NEW" mode it saves or discards the pending row and
     ''' always keeps the form open. In "EDIT" mode it saves or discards changes and then closes,
@@ -755,9 +761,6 @@ Public Class frmLaender
     Private Sub frmLand_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         ' ret-wert bei not bolchanges
         Try
-            ' Mono validates every child on Close (.NET the active one only), and a bound number box
-            ' left empty never validates, so the close is not refused for it.
-            e.Cancel = False
             ' Every close with CloseReason.None is cancelled, and the one a button's DialogResult
             ' raises under Mono (before the Click, as UserClosing with the DialogResult set).
             If e.CloseReason = CloseReason.None Or DialogResult <> DialogResult.None Then

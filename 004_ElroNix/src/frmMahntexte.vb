@@ -1008,15 +1008,18 @@ Public Class frmMahntexte
         End Try
     End Sub
 
+    ' Mono validates every child when the form closes (.NET the active control only), which refuses
+    ' the close for an empty number box and writes 0 for it into the row; the forms check their data.
+    Public Overrides Function ValidateChildren() As Boolean
+        Return True
+    End Function
+
     Private Sub frmOrte_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing   'Damit Daten auch bei Close des Fensters ohne OK oder Abbrechen gesichert werden
         ' A close with CloseReason.None (as when a button's DialogResult closes a modal form;
         ' btnInsert and btnAbbrechen carry Cancel) is refused, so only explicit Close calls reach
         ' the save logic below. Mono raises that close before the button's Click, as UserClosing
         ' with the DialogResult set.
         Try
-            ' Mono validates every child on Close (.NET the active one only), and a bound number box
-            ' left empty never validates, so the close is not refused for it.
-            e.Cancel = False
             'Geghört Close-Event wirklich zum Form oder kommt es aus einem anderen Control?
             'Abfangen des Neuen Aufrufs eines Controls innerhalb einer Form
             'Damit wird z.B. der Click-Event des Controls Toolstrip erfasst, der fortan auf das Form weitergeleitet wurde

@@ -422,7 +422,7 @@ Public Class frmMe
             Dim cmdInsert As New SqlCommand
             cmdInsert.Connection = con
             cmdInsert.CommandType = CommandType.StoredProcedure
-            cmdInsert.CommandText = "usp_IdentityNewOrte"
+            cmdInsert.CommandText = "usp_IdentityNewMe"
             With cmdInsert.Parameters
                 ' All values come from the current row, so the bound controls must already have
                 ' pushed their edits into it.
@@ -928,15 +928,18 @@ Public Class frmMe
         End Try
     End Sub
 
+    ' Mono validates every child when the form closes (.NET the active control only), which refuses
+    ' the close for an empty number box and writes 0 for it into the row; the forms check their data.
+    Public Overrides Function ValidateChildren() As Boolean
+        Return True
+    End Function
+
     ''' <summary>
     ''' In NEW mode every close path only ends the insert and cancels the close. The form really
     ''' closes only from EDIT mode, after pending changes were saved or discarded.
     ''' </summary>
     Private Sub frmOrte_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Try
-            ' Mono validates every child on Close (.NET the active one only), and a bound number box
-            ' left empty never validates, so the close is not refused for it.
-            e.Cancel = False
             ' Closes with CloseReason.None are always cancelled, and the one a button's DialogResult
             ' raises under Mono (before the Click, as UserClosing with the DialogResult set).
             If e.CloseReason = CloseReason.None Or DialogResult <> DialogResult.None Then
@@ -1113,7 +1116,7 @@ Public Class frmMe
     ' Sortieren der Datenquelle
     Public Sub subSortieren()
         ' Sorts by SRFGruppe, then SRF, then name. NULL sort fields come first.
-        bs.Sort = "SRFGruppe ASC, SRF, Mebezeichnung"
+        bs.Sort = "SRFGruppe ASC, SRF, MeBezeichnung"
         ' Durch Rücksetzen der Position wird die Sortierung aktiviert
         bs.Position = intAktuellePosition
     End Sub

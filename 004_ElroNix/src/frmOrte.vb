@@ -132,7 +132,7 @@ Public Class frmOrte
         ' bolStart stays False until the end of Load, so focusing and selecting the first row here
         ' cannot start a save through RowValidating.
         dgvDatenAnzeige.Focus()
-        dgvDatenAnzeige.Rows(0).Selected = True
+        If dgvDatenAnzeige.Rows.Count > 0 Then dgvDatenAnzeige.Rows(0).Selected = True
 
         ' Form Start ist OK
         bolStart = True
@@ -872,6 +872,12 @@ Public Class frmOrte
         End Try
     End Sub
 
+    ' Mono validates every child when the form closes (.NET the active control only), which refuses
+    ' the close for an empty number box and writes 0 for it into the row; the forms check their data.
+    Public Overrides Function ValidateChildren() As Boolean
+        Return True
+    End Function
+
     ' Event Closing-Fenster
     Private Sub frmOrte_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
@@ -879,9 +885,6 @@ Public Class frmOrte
             ' ABBRECHEN       =   der Abbrechen-Button
             ' OK              =   der OK-Buton
 
-            ' Mono validates every child on Close (.NET the active one only), and a bound number box
-            ' left empty never validates, so the close is not refused for it.
-            e.Cancel = False
             ' Standard-Eigenschaft auf den Wert NONE = 0 reagieren oder auf eine fehlgeleitete Schließung
             ' (Mono raises the close of a button's DialogResult before its Click, as UserClosing with the DialogResult set)
             If e.CloseReason = CloseReason.None Or DialogResult <> DialogResult.None Then

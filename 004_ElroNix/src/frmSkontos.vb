@@ -1146,13 +1146,16 @@ Public Class frmSkontos
 #End Region
 
 #Region "Form-Close-Geschichte"
+    ' Mono validates every child when the form closes (.NET the active control only), which refuses
+    ' the close for an empty number box and writes 0 for it into the row; the forms check their data.
+    Public Overrides Function ValidateChildren() As Boolean
+        Return True
+    End Function
+
     Private Sub frmOrte_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim strMessage() As String
         Try
 
-            ' Mono validates every child on Close (.NET the active one only), and a bound number box
-            ' left empty never validates, so the close is not refused for it.
-            e.Cancel = False
             ' A close with no reason is refused outright, such as the one a button with a
             ' DialogResult raises when the form is shown modally; btnInsert carries
             ' DialogResult.Cancel. Mono raises that close before the button's Click, as

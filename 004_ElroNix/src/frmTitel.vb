@@ -794,6 +794,12 @@ weiter:
 #End Region
 
 #Region "Form Closing"
+    ' Mono validates every child when the form closes (.NET the active control only), which refuses
+    ' the close for an empty number box and writes 0 for it into the row; the forms check their data.
+    Public Overrides Function ValidateChildren() As Boolean
+        Return True
+    End Function
+
     Private Sub frmOrte_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         '-----------------------------------------------
         ' Sicherheitsabfrage 
@@ -804,9 +810,6 @@ weiter:
         ' ansonsten Thema: X-drücken beim Einfügen und "NEIN" zu "Soll Eintrag fortgesetzt?"
         ' Hinweis Close -> "OK" an dieser Stelle per Status="OK" umsetzen
         Try
-            ' Mono validates every child on Close (.NET the active one only), and a bound number box
-            ' left empty never validates, so the close is not refused for it.
-            e.Cancel = False
             ' A close with no reason is always refused. In a modal dialog that is what a button
             ' carrying a DialogResult raises, and btnInsert carries Cancel. Mono raises it before
             ' the button's Click, as UserClosing with the DialogResult already set.

@@ -293,9 +293,7 @@ Public Class frmUmsatzsteuer
 
         'Focus an DGV übergeben...
         Me.dgvDatenAnzeige.Focus()
-        ' This assumes the filtered grid has at least one row. With no visible rates, Rows(0)
-        ' throws.
-        Me.dgvDatenAnzeige.Rows(0).Selected = True
+        If Me.dgvDatenAnzeige.Rows.Count > 0 Then Me.dgvDatenAnzeige.Rows(0).Selected = True
 
     End Sub
 
@@ -1082,6 +1080,12 @@ End Function
 
     End Sub
 
+    ' Mono validates every child when the form closes (.NET the active control only), which refuses
+    ' the close for an empty number box and writes 0 for it into the row; the forms check their data.
+    Public Overrides Function ValidateChildren() As Boolean
+        Return True
+    End Function
+
     ''' <summary>
     ''' Closing-Funktion...
     ''' </summary>
@@ -1092,9 +1096,6 @@ End Function
 
         Try
 
-            ' Mono validates every child on Close (.NET the active one only), and a bound number box
-            ' left empty never validates, so the close is not refused for it.
-            e.Cancel = False
             ' CloseReason.None is reported when a modal dialog is closed through a button's
             ' DialogResult. Closes of that kind are cancelled; Mono raises them before the button's
             ' Click, as UserClosing with the DialogResult set.

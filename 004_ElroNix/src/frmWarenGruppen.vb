@@ -365,7 +365,7 @@ Public Class frmWarenGruppen
             dgvDatenAnzeige.Columns("WarengrpRabattVerfahren").HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
             dgvDatenAnzeige.Columns("WarengrpRabattVerfahren").SortMode = DataGridViewColumnSortMode.NotSortable
             dgvDatenAnzeige.Columns("WarengrpRabattBasis").HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
-            dgvDatenAnzeige.Columns("WarengrpRabattbasis").SortMode = DataGridViewColumnSortMode.NotSortable
+            dgvDatenAnzeige.Columns("WarengrpRabattBasis").SortMode = DataGridViewColumnSortMode.NotSortable
             dgvDatenAnzeige.Columns("WarengrpRabattArt").HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
             dgvDatenAnzeige.Columns("WarengrpRabattArt").SortMode = DataGridViewColumnSortMode.NotSortable
             dgvDatenAnzeige.Columns("WarengrpRabatt").HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
@@ -926,11 +926,14 @@ Public Class frmWarenGruppen
 #End Region
 
 #Region "Form_Closing"
+    ' Mono validates every child when the form closes (.NET the active control only), which refuses
+    ' the close for an empty number box and writes 0 for it into the row; the forms check their data.
+    Public Overrides Function ValidateChildren() As Boolean
+        Return True
+    End Function
+
     Private Sub frmOrte_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Try
-            ' Mono validates every child on Close (.NET the active one only), and a bound number box
-            ' left empty never validates, so the close is not refused for it.
-            e.Cancel = False
             ' A close with CloseReason.None, which is what a modal dialog reports when it ends
             ' only because a DialogResult was set, is always cancelled. The save logic below
             ' therefore runs only for the title-bar cross or the explicit Close calls from OK and

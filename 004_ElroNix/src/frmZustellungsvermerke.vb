@@ -717,11 +717,14 @@ Public Class frmZustellungsvermerke
         End Try
     End Sub
 
+    ' Mono validates every child when the form closes (.NET the active control only), which refuses
+    ' the close for an empty number box and writes 0 for it into the row; the forms check their data.
+    Public Overrides Function ValidateChildren() As Boolean
+        Return True
+    End Function
+
     Private Sub frmLand_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         Try
-            ' Mono validates every child on Close (.NET the active one only), and a bound number box
-            ' left empty never validates, so the close is not refused for it.
-            e.Cancel = False
             ''' Wenn die Form durch die Formelogik aufgerufen wird (OK, Cancel oder Verwerfung sind als Aufruf unterbunden.
             ''' Daher kann nur KREUZ (strCloseWoher) zum Form-Close führen
             ''' Mono raises the close of a button's DialogResult before its Click, as UserClosing with the DialogResult set
