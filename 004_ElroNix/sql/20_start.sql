@@ -50,12 +50,19 @@ CREATE PROCEDURE usp_SelectAnwenderDetailsKomplex()
 SELECT AnwenderdetailsIdent, DelFlag, LogInName, Passwort, NewPWAfterReset, MultiLogIn, LogInAktiv, LogInSperre, LetzterLogIn,
   ZugriffsrechteUmkehr, Sperre, ZRAnwenderVerweis, AnredeIdent, BerufsbezeichnungsIdent, TitelIdent, Nachname, Vorname, Abteilung,
   DruckenAbteilung, Position, Funktion, Telefon, TelefonDW, Telefon2, Telefon2DW, MobilTelefon, FAX, FAXDW, eMailAdresse,
-  BriefanredeIdent, BriefgrussIdent, Geburtstag, Unterschrift, Bemerkung, DatenAnlageAm, DatenAnlageVon, DatenAnpassungAm, DatenAnpassungVon
+  BriefanredeIdent, BriefgrussIdent, Geburtstag, Unterschrift, Bemerkung
  FROM tblAnwenderDetails ORDER BY AnwenderdetailsIdent$$
 
+-- Ident 0 is the empty choice ('---'): no user (frmAnwender: no rights reference; frmWiedervorlagenSng leaves it out).
+-- The ident stays smallint like the columns it is chosen for.
 CREATE PROCEDURE usp_SelectAnwenderDetailsOption()
-SELECT AnwenderdetailsIdent, LogInName, NULLIF(CONCAT_WS(' ', Nachname, Vorname), '') AS Name, DelFlag, Sperre
-  FROM tblAnwenderDetails ORDER BY LogInName$$
+BEGIN
+  DECLARE Keiner SMALLINT DEFAULT 0;
+  SELECT Keiner AS AnwenderdetailsIdent, '---' AS LogInName, '---' AS Name, 0 AS DelFlag, 0 AS Sperre
+  UNION ALL
+  SELECT AnwenderdetailsIdent, LogInName, NULLIF(CONCAT_WS(' ', Nachname, Vorname), ''), DelFlag, Sperre FROM tblAnwenderDetails
+   ORDER BY AnwenderdetailsIdent > 0, LogInName;
+END$$
 
 CREATE PROCEDURE usp_SelectAnwenderZRNamenKomplex()
 SELECT ZRKennung, DelFlag, ZRName, ZRNameUG1, ZRNameUG2, Beschreibung, ZRReadAktiv, ZRWriteAktiv, ZRNewAktiv, ZRDeleteAktiv, ZRExecuteAktiv,
@@ -176,7 +183,10 @@ SELECT MeIdent, MeBezeichnungKurz, MeBezeichnung, MeGruppe, SRFGruppe, MeBezeich
  FROM tblMe WHERE IFNULL(DelFlag, 0) = 0 AND IFNULL(Sperre, 0) = 0 AND (p_Gruppe IS NULL OR MeGruppe = p_Gruppe OR MeIdent = 0)
  ORDER BY MeIdent > 0, SRFGruppe, SRF, MeBezeichnung$$
 CREATE PROCEDURE usp_SelectMeAlleOption() CALL usp_SelectMeOptionGruppe(NULL)$$
-CREATE PROCEDURE usp_SelectMeAlleLBox() CALL usp_SelectMeOptionGruppe(NULL)$$
+-- The units that the card's tier list offers: not the empty choice (ident 0)
+CREATE PROCEDURE usp_SelectMeAlleLBox()
+SELECT MeIdent, MeBezeichnungKurz, MeBezeichnung, MeGruppe, SRFGruppe, SRF FROM tblMe
+ WHERE MeIdent > 0 AND IFNULL(DelFlag, 0) = 0 AND IFNULL(Sperre, 0) = 0 ORDER BY SRFGruppe, SRF, MeBezeichnung$$
 CREATE PROCEDURE usp_SelectMeEKOption() CALL usp_SelectMeOptionGruppe(NULL)$$
 CREATE PROCEDURE usp_SelectMeVKOption() CALL usp_SelectMeOptionGruppe(NULL)$$
 CREATE PROCEDURE usp_SelectMeLagerOption() CALL usp_SelectMeOptionGruppe(NULL)$$
@@ -213,13 +223,16 @@ CREATE PROCEDURE usp_SelectSkontoAbrundenOption()
 SELECT AbrundenIdent, AbrundenText FROM tblSkontoAbrunden ORDER BY AbrundenIdent$$
 
 -- Choice lists of modDB.subCrossRefZusatz -----------------------------------------------------------------------------
+-- Articles and customers after the "none" choice (ident 0) that the customer price forms start with
 CREATE PROCEDURE usp_SelectNotizenOptionArtikel()
-SELECT ArtikelIdent, NULLIF(CONCAT_WS(' / ', CONCAT_WS(' ', Artikelbezeichnung1, Artikelbezeichnung2), Artikelnummer), '') AS Artikel
-  FROM tblArtikel WHERE IFNULL(DelFlag, 0) = 0 ORDER BY Artikelbezeichnung1, Artikelbezeichnung2$$
+SELECT ArtikelIdent, Artikel FROM (SELECT 0 AS ArtikelIdent, '---' AS Artikel, '' AS s1, '' AS s2 UNION ALL
+  SELECT ArtikelIdent, NULLIF(CONCAT_WS(' / ', CONCAT_WS(' ', Artikelbezeichnung1, Artikelbezeichnung2), Artikelnummer), ''),
+   Artikelbezeichnung1, Artikelbezeichnung2 FROM tblArtikel WHERE IFNULL(DelFlag, 0) = 0) x ORDER BY ArtikelIdent > 0, s1, s2$$
 
 CREATE PROCEDURE usp_SelectNotizenOptionAdressen()
-SELECT AdressenIdent, NULLIF(CONCAT_WS(' / ', CONCAT_WS(' ', Adresse, Adresse2), AdressenNummer), '') AS Adresse
-  FROM tblAdressen WHERE IFNULL(DelFlag, 0) = 0 ORDER BY Adresse, Adresse2$$
+SELECT AdressenIdent, Adresse FROM (SELECT 0 AS AdressenIdent, '---' AS Adresse, '' AS s1, '' AS s2 UNION ALL
+  SELECT AdressenIdent, NULLIF(CONCAT_WS(' / ', CONCAT_WS(' ', Adresse, Adresse2), AdressenNummer), ''), Adresse, Adresse2
+   FROM tblAdressen WHERE IFNULL(DelFlag, 0) = 0) x ORDER BY AdressenIdent > 0, s1, s2$$
 
 CREATE PROCEDURE usp_SelectNotizenOptionLieferanten()
 SELECT LieferantenIdent, NULLIF(CONCAT_WS(' / ', CONCAT_WS(' ', Adresse, Adresse2), LieferantenNummer), '') AS Lieferant
@@ -418,7 +431,8 @@ RETURN (SELECT IF(IFNULL(b.DelFlag, 0) = 1, 0, IFNULL((SELECT SUM(IFNULL(j.Soll,
 -- its payment term (ZahlungsZiel) and never had a process, unless the customer's Mahnsperre holds today; proposals of
 -- invoices no longer open go. MahnStatus: Vorschlag / Aktiv / Abbruch / Bezahlt (nothing open); DoNextLevel (active
 -- processes): Mahnstufe erhöhen (TageNeueStufe passed) / Mahnzeit läuft / Erledigt; Cnt_JB: journal entries;
--- OP: open amount (udf_OffenerBetrag); RechBetrag: invoice amount
+-- OP: open amount (udf_OffenerBetrag); RechBetrag: invoice amount. MPAktiv and MPAbbruch as numbers: the context menu compares
+-- CInt of them with 1 (CInt of a bit is -1)
 CREATE PROCEDURE usp_SelectMahnungenDC()
 BEGIN
   DELETE FROM tblMahnungen WHERE IFNULL(MPAktiv, 0) = 0 AND IFNULL(MPAbbruch, 0) = 0 AND IFNULL(DelFlag, 0) = 0
@@ -433,7 +447,8 @@ BEGIN
     a.AdressenNummer AS Adressennummer, a.Adresse,
     CASE WHEN m.MPAbbruch = 1 THEN 'Abbruch' WHEN udf_OffenerBetrag(m.BuchungsIdent) <= 0 THEN 'Bezahlt' WHEN m.MPAktiv = 1 THEN 'Aktiv'
      ELSE 'Vorschlag' END AS MahnStatus,
-    m.MahntextIdent, m.Mahnstufe, m.MahnstufenDatum, m.MPAktiv, m.MPAbbruch, m.Mahntitel, m.Journalausgabe, m.Mahnkosten, m.TageNeueStufe,
+    m.MahntextIdent, m.Mahnstufe, m.MahnstufenDatum, CAST(m.MPAktiv AS SIGNED) AS MPAktiv, CAST(m.MPAbbruch AS SIGNED) AS MPAbbruch,
+    m.Mahntitel, m.Journalausgabe, m.Mahnkosten, m.TageNeueStufe,
     CASE WHEN m.MPAktiv = 1 AND IFNULL(m.MPAbbruch, 0) = 0 THEN
      CASE WHEN udf_OffenerBetrag(m.BuchungsIdent) <= 0 THEN 'Erledigt'
       WHEN m.MahnstufenDatum + INTERVAL IFNULL(m.TageNeueStufe, 0) DAY <= NOW() THEN 'Mahnstufe erhöhen' ELSE 'Mahnzeit läuft' END END AS DoNextLevel,

@@ -95,9 +95,9 @@ Partial Public Class frmBuchungenSng
             If chbUmsatzsteuerBefreit.Checked Then
                 ' Exempt means both bases are forced to value 1 and locked. Unchecking only
                 ' unlocks them and keeps value 1 until the user changes it.
-                cbBuchungsBasis.SelectedValue = 1
+                cbBuchungsBasis.SelectedValue = CByte(1)
                 cbBuchungsBasis.Enabled = False
-                cbSkontoBasis.SelectedValue = 1
+                cbSkontoBasis.SelectedValue = CByte(1)
                 cbSkontoBasis.Enabled = False
             Else
                 cbBuchungsBasis.Enabled = True
@@ -211,6 +211,8 @@ Partial Public Class frmBuchungenSng
 
             ' Kontrollen, ob schon alle Eingaben im Header gemacht wurden
             If fctValidierung() Then Exit Sub
+            ' Mono: the dialog's views of the header table would index a row still in edit twice.
+            bsBuchungenSng.EndEdit()
 
             Dim frmSelPosDetails As New frmBuchungsDetailsSng
             ' A new item has no row in the grid yet, so its ident is 0 instead of being read from
