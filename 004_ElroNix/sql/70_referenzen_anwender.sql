@@ -86,6 +86,7 @@ SELECT SkontoIdent, DelFlag, SkontoBezeichnung, SkontoSatz1, SkontoZeitraum1, Sk
  FROM tblSkontos WHERE IFNULL(DelFlag, 0) = 0 AND SkontoIdent <> 0 ORDER BY SRF, SkontoIdent$$
 
 -- Ident 255 is the fixed "no cash discount" row of the documents (frmBuchungenSng), so new terms take the next ident below it.
+-- frmSkontos sends an unlocked Sperre as NULL but keeps False in its row, which its later UPDATE compares: 0 is stored.
 CREATE OR REPLACE PROCEDURE usp_IdentityNewSkontos(p_DelFlag TINYINT(1), p_SkontoBezeichnung VARCHAR(100),
   p_SkontoSatz1 DECIMAL(5,2), p_SkontoZeitraum1 TINYINT UNSIGNED, p_SkontoSatz2 DECIMAL(5,2), p_SkontoZeitraum2 TINYINT UNSIGNED,
   p_SkontoSatz3 DECIMAL(5,2), p_SkontoZeitraum3 TINYINT UNSIGNED, p_SkontoSatz4 DECIMAL(5,2), p_SkontoZeitraum4 TINYINT UNSIGNED,
@@ -98,7 +99,7 @@ BEGIN
     SkontoZeitraum3, SkontoSatz4, SkontoZeitraum4, ZahlungsZiel, SumRndKenner, MaskenText, RechnungsText, AngebotsText, SkontoZusatz, SRF, Sperre, Bemerkung)
   VALUES (p_identity, p_DelFlag, p_SkontoBezeichnung, p_SkontoSatz1, p_SkontoZeitraum1, p_SkontoSatz2, p_SkontoZeitraum2, p_SkontoSatz3,
     p_SkontoZeitraum3, p_SkontoSatz4, p_SkontoZeitraum4, p_ZahlungsZiel, p_SumRndKenner, p_MaskenText, p_RechnungsText, p_AngebotsText,
-    p_SkontoZusatz, p_SRF, p_Sperre, p_Bemerkung);
+    p_SkontoZusatz, p_SRF, IFNULL(p_Sperre, 0), p_Bemerkung);
 END$$
 
 CREATE OR REPLACE PROCEDURE usp_SelectJournalTexteKomplex()
@@ -128,6 +129,7 @@ SELECT MahntextIdent, DelFlag, Mahnbeschreibung, Mahnstufe, Mahntitel, Mahntitel
   Mahnkosten, TageNeueStufe, SRF, Sperre, VersendungsformIdent, SendungsartIdent, VorausverfuegungsIdent, Bemerkung
  FROM tblMahntexte WHERE IFNULL(DelFlag, 0) = 0 ORDER BY Mahnstufe, SRF, Mahnbeschreibung$$
 
+-- frmMahntexte sends an SRF of 0 as NULL but keeps 0 in its row, which its later UPDATE compares: 0 is stored.
 CREATE OR REPLACE PROCEDURE usp_IdentityNewMahntexte(p_DelFlag TINYINT(1), p_Mahnbeschreibung VARCHAR(100), p_Mahnstufe TINYINT UNSIGNED,
   p_Mahntitel VARCHAR(40), p_MahntitelKB VARCHAR(10), p_MahnObertext LONGTEXT, p_MahnUntertext LONGTEXT, p_Journalausgabe TINYINT(1),
   p_Favorit TINYINT(1), p_Mahnkosten DECIMAL(19,4), p_TageNeueStufe TINYINT UNSIGNED, p_SRF TINYINT UNSIGNED, p_Sperre TINYINT(1),
@@ -136,7 +138,7 @@ BEGIN
   INSERT INTO tblMahntexte (DelFlag, Mahnbeschreibung, Mahnstufe, Mahntitel, MahntitelKB, MahnObertext, MahnUntertext, Journalausgabe, Favorit,
     Mahnkosten, TageNeueStufe, SRF, Sperre, VersendungsformIdent, SendungsartIdent, VorausverfuegungsIdent, Bemerkung)
   VALUES (p_DelFlag, p_Mahnbeschreibung, p_Mahnstufe, p_Mahntitel, p_MahntitelKB, p_MahnObertext, p_MahnUntertext, p_Journalausgabe, p_Favorit,
-    p_Mahnkosten, p_TageNeueStufe, p_SRF, p_Sperre, p_VersendungsformIdent, p_SendungsartIdent, p_VorausverfuegungsIdent, p_Bemerkung);
+    p_Mahnkosten, p_TageNeueStufe, IFNULL(p_SRF, 0), p_Sperre, p_VersendungsformIdent, p_SendungsartIdent, p_VorausverfuegungsIdent, p_Bemerkung);
   SET p_identity = LAST_INSERT_ID();
 END$$
 

@@ -991,7 +991,7 @@ Public Class frmBriefgruesse
 
     Private Sub txbBriefanredeKBZ_LostFocus(sender As Object, e As EventArgs) Handles txbBriefgrussKBZ.LostFocus
         Try
-            bs.Current("BriefanredeKurzbezeichnung") = txbBriefgrussKBZ.Text.Trim
+            bs.Current("BriefgrussKurzbezeichnung") = txbBriefgrussKBZ.Text.Trim
             txbBriefgrussKBZ.Text = txbBriefgrussKBZ.Text.Trim
         Catch ex As Exception
         End Try
@@ -1000,7 +1000,7 @@ Public Class frmBriefgruesse
 
     Private Sub txbBriefanrede_LostFocus(sender As Object, e As EventArgs) Handles txbBriefgruss.LostFocus
         Try
-            bs.Current("Briefanrede") = txbBriefgruss.Text.Trim
+            bs.Current("Briefgruss") = txbBriefgruss.Text.Trim
             txbBriefgruss.Text = txbBriefgruss.Text.Trim
         Catch ex As Exception
         End Try

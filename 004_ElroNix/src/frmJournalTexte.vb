@@ -940,9 +940,9 @@ Public Class frmJournalTexte
         End Try
     End Sub
 
-    Private Sub txbJournalText_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txbJournalText_LostFocus(sender As Object, e As EventArgs) Handles txbJournalText.LostFocus
         Try
-            bs.Current("JNJournalText") = Me.txbJournalText.Text.Trim
+            bs.Current("JNBuchungsText") = Me.txbJournalText.Text.Trim
             txbJournalText.Text = Me.txbJournalText.Text.Trim
         Catch ex As Exception
         End Try

@@ -610,7 +610,7 @@ Public Class frmMahntexte
                 .Add("@Favorit", SqlDbType.Bit).Value = bs.Current("Favorit")
                 .Add("@Mahnkosten", SqlDbType.SmallMoney).Value = bs.Current("Mahnkosten")
                 .Add("@TageNeueStufe", SqlDbType.TinyInt).Value = bs.Current("TageNeueStufe")
-                ' Both 0 and NULL are stored as NULL, so the grid shows "..." for them.
+                ' Both 0 and NULL are sent as NULL (the procedure stores 0, as the row keeps it).
                 .Add("@SRF", SqlDbType.TinyInt).Value = IIf(IsDBNull(bs.Current("SRF")) = True OrElse bs.Current("SRF") = 0, DBNull.Value, bs.Current("SRF"))
                 .Add("@Sperre", SqlDbType.Bit).Value = bs.Current("Sperre")
                 .Add("@VersendungsformIdent", SqlDbType.TinyInt).Value = bs.Current("VersendungsformIdent")

@@ -402,7 +402,7 @@ Public Class frmOrte
                 .Add("@Postfach", SqlDbType.Bit).Value = bs.Current("Postfach")
                 .Add("@Sperre", SqlDbType.Bit).Value = bs.Current("Sperre")
 
-                .Add("@identity", SqlDbType.TinyInt).Direction = ParameterDirection.Output
+                .Add("@identity", SqlDbType.Int).Direction = ParameterDirection.Output
             End With
 
             ' Opens only when closed; the Finally block closes the connection again, even after an

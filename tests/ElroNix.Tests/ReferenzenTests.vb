@@ -1,146 +1,193 @@
 Imports ElroNix
+Imports E = ElroNix.Tests.AdressenTests
 
+''' <summary>
+''' The reference tables (issue 12): the sixteen forms of the main window's Referenztabellen menu, the rules their
+''' code checks, and a card's choice list that shows a new row.
+''' </summary>
 Public Class ReferenzenTests
 
-    Private Shared Sub Eingabe(c As Control, text As String)
-        c.Text = text
-        For Each bd As Binding In c.DataBindings
-            bd.WriteValue()
-        Next
-    End Sub
+    ''' <summary>A form of the menu: its item, how a row is filled (name "" for an empty one), its table and name column.</summary>
+    Private Class Tabelle
+        Public Menue As Func(Of frmDataCenter, ToolStripMenuItem)
+        Public Oeffne As Action(Of Bediener, Action(Of Form))
+        Public Fuellen As Action(Of Form, String)
+        Public Tabelle, Spalte As String
+        ''' <summary>What the rules test finds: an empty name refused, a duplicate refused, rows added.</summary>
+        Public Pruefung As String
+        ''' <summary>The name of the i-th new row (the VAT rates: their number).</summary>
+        Public Function Name(i As Integer) As String
+            Return If(Tabelle = "tblUmsatzsteuer", "", "Neu") & i
+        End Function
+    End Class
 
-    Private Shared Sub Log(s As String)
-        IO.File.AppendAllText("/tmp/e1/dbg.txt", s & vbLf)
-    End Sub
-
-    Private Shared Function Zeilen(f As Form) As String
-        Dim ds = CType(f.GetType().GetField("ds", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), DataSet)
-        Dim r = ""
-        For Each row As DataRow In ds.Tables(0).Rows
-            r &= "[" & row.RowState.ToString & ":" & String.Join(",", row.ItemArray.Select(Function(o) If(IsDBNull(o), "NULL", o.ToString))) & "]"
-        Next
-        Return r
+    Private Shared Function T(Of TForm As Form)(menue As Func(Of frmDataCenter, ToolStripMenuItem), tabelle As String, spalte As String,
+                                          fuellen As Action(Of TForm, String), Optional pruefung As String = "True True 1") As Tabelle
+        Return New Tabelle With {.Menue = menue, .Tabelle = tabelle, .Spalte = spalte, .Pruefung = pruefung,
+            .Oeffne = Sub(b, tun) b.Wenn(Of TForm)(Sub(f) tun(f)), .Fuellen = Sub(f, s) fuellen(DirectCast(f, TForm), s)}
     End Function
 
-    Private Shared Function K(f As Form, name As String) As Control
-        Return f.Controls.Find(name, True)(0)
+    Private Shared Function Kurz(s As String) As String
+        Return s.Replace("Neu", "N")
     End Function
+
+    ''' <summary>Fills a short name and a name.</summary>
+    Private Shared Sub Paar(kurz As Control, lang As Control, s As String)
+        E.Eingabe(kurz, ReferenzenTests.Kurz(s))
+        E.Eingabe(lang, s)
+    End Sub
+
+    Private Shared ReadOnly Alle As Tabelle() = {
+        T(Of frmOrte)(Function(dc) dc.mstDC_RefTab_miOrte, "tblOrte", "Ort", Sub(f, s)
+                                                                                  E.Eingabe(f.txbPostleitzahl, If(s = "", "", "1000" & s.Last))
+                                                                                  E.Eingabe(f.txbOrt, s)
+                                                                              End Sub),
+        T(Of frmUmsatzsteuer)(Function(dc) dc.mstDC_RefTab_miSteuersaetze, "tblUmsatzsteuer", "UmsatzsteuerNummer", Sub(f, s)
+                                                                                                                          If s = "" Then f.txbUStNr.Text = "" Else E.Eingabe(f.txbUStNr, s) ' no number: the binding keeps its value
+                                                                                                                          E.Eingabe(f.nbUStSatz, s & "0")
+                                                                                                                          E.Eingabe(f.txbUstArt, "V")
+                                                                                                                      End Sub),
+        T(Of frmTitel)(Function(dc) dc.mstDC_RefTab_miTitel, "tblTitel", "Titel", Sub(f, s) E.Eingabe(f.txbTitel, s)),
+        T(Of frmBerufsbezeichnungen)(Function(dc) dc.mstDC_RefTab_miBB, "tblBerufsbezeichnungen", "Berufsbezeichnung", Sub(f, s) E.Eingabe(f.txbBB, s)),
+        T(Of frmBriefanreden)(Function(dc) dc.mstDC_RefTab_miBriefanreden, "tblBriefanreden", "Briefanrede", Sub(f, s) Paar(f.txbBriefanredeKBZ, f.txbBriefanrede, s)),
+        T(Of frmBriefgruesse)(Function(dc) dc.mstDC_RefTab_miBriefgruesse, "tblBriefgruesse", "Briefgruss", Sub(f, s) Paar(f.txbBriefgrussKBZ, f.txbBriefgruss, s)),
+        T(Of frmSkontos)(Function(dc) dc.mstDC_RefTab_miSkontos, "tblSkontos", "SkontoBezeichnung", Sub(f, s)
+                                                                                                        E.Eingabe(f.txbSkontoBezeichnung, s)
+                                                                                                        f.tcAllgemein.SelectedTab = f.tpMaskentext
+                                                                                                        E.Eingabe(f._10txbMaskentext, "2 % in 10 Tagen")
+                                                                                                        f.tcAllgemein.SelectedTab = f.tpRechnungstext
+                                                                                                        E.Eingabe(f._10txbRechnungstext, "2 % in 10 Tagen")
+                                                                                                        E.Eingabe(f.nbSkontoSatz1, "2")
+                                                                                                        E.Eingabe(f.nudSkontoZeitraum1, "10")
+                                                                                                        E.Eingabe(f.nudZahlungsziel, "30")
+                                                                                                    End Sub),
+        T(Of frmJournalTexte)(Function(dc) dc.mstDC_RefTab_miJournalTexte, "tblJournalTexte", "JNBuchungsText", Sub(f, s) E.Eingabe(f.txbJournalText, s)),
+        T(Of frmLaender)(Function(dc) dc.mstDC_RefTab_miLaender, "tblLaender", "Land", Sub(f, s) Paar(f.txbLandKB, f.txbLand, s)),
+        T(Of frmMahntexte)(Function(dc) dc.mstDC_RefTab_miMahntexte, "tblMahntexte", "Mahnbeschreibung", Sub(f, s)
+                                                                                                        E.Eingabe(f.txbMahnbeschreibung, s)
+                                                                                                        E.Eingabe(f.nupMahnstufe, "1")
+                                                                                                        E.Eingabe(f.txbMahntitel, "Mahnung")
+                                                                                                    End Sub, Nothing),
+        T(Of frmAdressArten)(Function(dc) dc.mstDC_RefTab_miAdressArten, "tblAdressArten", "Adressart", Sub(f, s) Paar(f.txbAdressartKBZ, f.txbAdressart, s)),
+        T(Of frmAdressGruppen)(Function(dc) dc.mstDC_RefTab_miAdressGruppen, "tblAdressGruppen", "AdressgruppenBezeichnung", Sub(f, s) Paar(f.txbAdressGruppenKBZ, f.txbAdressGruppe, s)),
+        T(Of frmAnreden)(Function(dc) dc.mstDC_RefTab_miAnreden, "tblAnreden", "Anrede", Sub(f, s) Paar(f.txbAnredeKurzbezeichnung, f.txbAnrede, s)),
+        T(Of frmMe)(Function(dc) dc.mstDC_RefTab_miMengeneinheiten, "tblMe", "MeBezeichnung", Sub(f, s)
+                                                                                                  E.Eingabe(f.txbMeKB, Kurz(s))
+                                                                                                  E.Eingabe(f.txbMeBez, s)
+                                                                                                  E.Eingabe(f.cbMeGruppe, "Sonstige")
+                                                                                              End Sub),
+        T(Of frmWarenGruppen)(Function(dc) dc.mstDC_RefTab_miWarengruppen, "tblWarenGruppen", "WarenGruppe", Sub(f, s) E.Eingabe(f.txbWarenGruppe, s)),
+        T(Of frmZustellungsvermerke)(Function(dc) dc.mstDC_RefTab_miZustellungsvermerke, "tblZustellungsvermerke", "Zustellungsvermerk", Sub(f, s)
+                                                                                                                                               E.Eingabe(f.txbZustellungsvermerk, s)
+                                                                                                                                               E.Eingabe(f.txbGruppe, "VF")
+                                                                                                                                           End Sub, "True False 2")}
+
+    ''' <summary>Makes the row with the name the current one, as a click on it does.</summary>
+    Private Shared Sub Zeile(f As Form, r As Tabelle, name As String)
+        Dim g = Gitter(f)
+        Dim c = g.Columns.Cast(Of DataGridViewColumn).First(Function(x) String.Equals(x.DataPropertyName, r.Spalte, StringComparison.OrdinalIgnoreCase))
+        g.CurrentCell = g.Rows.Cast(Of DataGridViewRow).First(Function(z) Convert.ToString(z.Cells(c.Index).Value) = name).Cells.Cast(Of DataGridViewCell).First(Function(z) z.Visible)
+    End Sub
 
     Private Shared Sub Knopf(f As Form, name As String)
-        DirectCast(K(f, name), Button).PerformClick()
+        DirectCast(f.Controls.Find(name, True)(0), Button).PerformClick()
     End Sub
 
-    ''' <summary>Adds two rows (and refuses an empty one), changes the last, reopens and deletes one.</summary>
-    Private Shared Sub Pflege(Of T As Form)(b As Bediener, menu As ToolStripMenuItem, fuellen As Action(Of T, String, Integer))
-        Dim nur = Environment.GetEnvironmentVariable("NUR")
-        If Not String.IsNullOrEmpty(nur) AndAlso Not nur.Split(","c).Contains(GetType(T).Name) Then Return
-        b.Wenn(Of T)(
-            Sub(f)
-                Dim dsx = CType(f.GetType().GetField("ds", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), DataSet)
-                AddHandler dsx.Tables(0).ColumnChanged, Sub(o, e) If e.Column.ColumnName = "SRF" Then Log("SRF<-" & If(IsDBNull(e.ProposedValue), "NULL", e.ProposedValue.ToString) & vbLf & String.Join(vbLf, Environment.StackTrace.Split(CChar(vbLf)).Where(Function(l) l.Contains("ElroNix.frm") Or l.Contains("Forms.Binding") Or l.Contains("DataGridView") Or l.Contains("Currency") Or l.Contains("NumericUp") Or l.Contains("UpDown")).Take(12)))
-                For i = 1 To 2
-                    Knopf(f, "btnInsert")
-                    Log("after ins " & Zeilen(f))
-                    fuellen(f, "Neu" & i, i)
-                    Log("after fill " & Zeilen(f))
-                    Knopf(f, "btnOK")
-                    Log("after ok " & Zeilen(f))
-                    Log(GetType(T).Name & " ins " & i & ": " & f.Text & " M=" & String.Join("|", b.Meldungen))
-                Next
-                Knopf(f, "btnInsert")
-                Log("leer ins done")
-                fuellen(f, "", 3)
-                Log("leer fill done")
-                Knopf(f, "btnOK")
-                Log(GetType(T).Name & " leer: " & f.Text & " M=" & String.Join("|", b.Meldungen))
-                Knopf(f, "btnAbbrechen")
-                fuellen(f, "Neu3", 3)
-                Knopf(f, "btnOK")
-                Log(GetType(T).Name & " ok: vis=" & f.Visible & " M=" & String.Join("|", b.Meldungen))
-            End Sub)
-        menu.PerformClick()
-        b.Wenn(Of T)(
-            Sub(f)
-                Knopf(f, "btnDelete")
-                Knopf(f, "btnOK")
-                Log(GetType(T).Name & " del: vis=" & f.Visible & " M=" & String.Join("|", b.Meldungen))
-            End Sub)
-        menu.PerformClick()
-        b.Meldungen.Clear()
-    End Sub
-
-    <Fact>
-    Public Sub Alle_Erkunden()
+    ''' <summary>Runs tun on the main window of a started program.</summary>
+    Private Shared Sub Im_Programm(tun As Action(Of Bediener, frmDataCenter))
         NeueDatenbank()
-        IO.File.WriteAllText("/tmp/e1/dbg.txt", "")
-        AddHandler AppDomain.CurrentDomain.FirstChanceException, Sub(o, e) If Not TypeOf e.Exception Is IO.IOException AndAlso Not e.Exception.Message.Contains("Could not load") Then Log("FCE " & e.Exception.GetType().Name & ": " & e.Exception.Message & vbLf & String.Join(vbLf, New Diagnostics.StackTrace(1, False).ToString().Split(CChar(vbLf)).Take(14)))
         Using b As New Bediener
             b.Wenn(Of frmDataCenter)(
                 Sub(dc)
-                    Pflege(Of frmTitel)(b, dc.mstDC_RefTab_miTitel, Sub(f, s, i) Eingabe(f.txbTitel, s))
-                    Pflege(Of frmBerufsbezeichnungen)(b, dc.mstDC_RefTab_miBB, Sub(f, s, i) Eingabe(f.txbBB, s))
-                    Pflege(Of frmBriefanreden)(b, dc.mstDC_RefTab_miBriefanreden, Sub(f, s, i)
-                                                                                          Eingabe(f.txbBriefanredeKBZ, s.Replace("Neu", "N"))
-                                                                                          Eingabe(f.txbBriefanrede, s)
-                                                                                      End Sub)
-                    Pflege(Of frmBriefgruesse)(b, dc.mstDC_RefTab_miBriefgruesse, Sub(f, s, i)
-                                                                                          Eingabe(f.txbBriefgrussKBZ, s.Replace("Neu", "N"))
-                                                                                          Eingabe(f.txbBriefgruss, s)
-                                                                                      End Sub)
-                    Pflege(Of frmLaender)(b, dc.mstDC_RefTab_miLaender, Sub(f, s, i)
-                                                                                Eingabe(f.txbLandKB, s.Replace("Neu", "N"))
-                                                                                Eingabe(f.txbLand, s)
-                                                                            End Sub)
-                    Pflege(Of frmAdressArten)(b, dc.mstDC_RefTab_miAdressArten, Sub(f, s, i)
-                                                                                        Eingabe(f.txbAdressartKBZ, s.Replace("Neu", "N"))
-                                                                                        Eingabe(f.txbAdressart, s)
-                                                                                    End Sub)
-                    Pflege(Of frmAdressGruppen)(b, dc.mstDC_RefTab_miAdressGruppen, Sub(f, s, i)
-                                                                                            Eingabe(f.txbAdressGruppenKBZ, s.Replace("Neu", "N"))
-                                                                                            Eingabe(f.txbAdressGruppe, s)
-                                                                                        End Sub)
-                    Pflege(Of frmAnreden)(b, dc.mstDC_RefTab_miAnreden, Sub(f, s, i)
-                                                                                Eingabe(f.txbAnredeKurzbezeichnung, s.Replace("Neu", "N"))
-                                                                                Eingabe(f.txbAnrede, s)
-                                                                            End Sub)
-                    Pflege(Of frmZustellungsvermerke)(b, dc.mstDC_RefTab_miZustellungsvermerke, Sub(f, s, i)
-                                                                                                        Eingabe(f.txbZustellungsvermerk, s)
-                                                                                                        Eingabe(f.txbGruppe, "VF")
-                                                                                                    End Sub)
-                    Pflege(Of frmJournalTexte)(b, dc.mstDC_RefTab_miJournalTexte, Sub(f, s, i) Eingabe(f.txbJournalText, s))
-                    Pflege(Of frmWarenGruppen)(b, dc.mstDC_RefTab_miWarengruppen, Sub(f, s, i) Eingabe(f.txbWarenGruppe, s))
-                    Pflege(Of frmOrte)(b, dc.mstDC_RefTab_miOrte, Sub(f, s, i)
-                                                                          Eingabe(f.txbPostleitzahl, If(s = "", "", "1000" & i))
-                                                                          Eingabe(f.txbOrt, s)
-                                                                      End Sub)
-                    Pflege(Of frmMe)(b, dc.mstDC_RefTab_miMengeneinheiten, Sub(f, s, i)
-                                                                                   Eingabe(f.txbMeKB, s.Replace("Neu", "N"))
-                                                                                   Eingabe(f.txbMeBez, s)
-                                                                                   Eingabe(f.cbMeGruppe, "Sonstige")
-                                                                               End Sub)
-                    Pflege(Of frmUmsatzsteuer)(b, dc.mstDC_RefTab_miSteuersaetze, Sub(f, s, i)
-                                                                                          If s <> "" Then Eingabe(f.txbUStNr, CStr(i))
-                                                                                          Eingabe(f.nbUStSatz, CStr(5 * i))
-                                                                                          Eingabe(f.txbUstArt, "V")
-                                                                                      End Sub)
-                    Pflege(Of frmSkontos)(b, dc.mstDC_RefTab_miSkontos, Sub(f, s, i)
-                                                                                Eingabe(f.txbSkontoBezeichnung, s)
-                                                                                f.tcAllgemein.SelectedTab = f.tpMaskentext
-                                                                                Eingabe(f._10txbMaskentext, "M " & s)
-                                                                                f.tcAllgemein.SelectedTab = f.tpRechnungstext
-                                                                                Eingabe(f._10txbRechnungstext, "R " & s)
-                                                                                Eingabe(f.nbSkontoSatz1, "2")
-                                                                                Eingabe(f.nudSkontoZeitraum1, "10")
-                                                                                Eingabe(f.nudZahlungsziel, "30")
-                                                                            End Sub)
-                    Pflege(Of frmMahntexte)(b, dc.mstDC_RefTab_miMahntexte, Sub(f, s, i)
-                                                                                    Eingabe(f.txbMahnbeschreibung, s)
-                                                                                    Eingabe(f.nupMahnstufe, CStr(i))
-                                                                                    Eingabe(f.txbMahntitel, "T " & s)
-                                                                                End Sub)
+                    tun(b, dc)
                     dc.Close()
                 End Sub)
             Starten(b)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub Referenztabellen_anlegen_aendern_loeschen()
+        Im_Programm(
+            Sub(b, dc)
+                For Each r In Alle
+                    r.Oeffne(b, Sub(f)
+                                    For i = 1 To 2
+                                        Knopf(f, "btnInsert")
+                                        r.Fuellen(f, r.Name(i))
+                                        Knopf(f, "btnOK")
+                                    Next
+                                    Zeile(f, r, r.Name(2))
+                                    r.Fuellen(f, r.Name(3))
+                                    Knopf(f, "btnOK")
+                                End Sub)
+                    r.Menue(dc).PerformClick()
+                    r.Oeffne(b, Sub(f)
+                                    Zeile(f, r, r.Name(1))
+                                    Knopf(f, "btnDelete")
+                                    Knopf(f, "btnOK")
+                                End Sub)
+                    r.Menue(dc).PerformClick()
+                    ' The first row deleted (DelFlag), the second changed, and no message
+                    Assert.Equal(r.Tabelle & " 1,0,1", r.Tabelle & " " & CStr(Wert($"SELECT CONCAT(SUM({r.Spalte} = @p0 AND DelFlag = 1), ',', SUM({r.Spalte} = @p1), ',', " &
+                                                                   $"SUM({r.Spalte} = @p2 AND DelFlag = 0)) FROM {r.Tabelle}", r.Name(1), r.Name(2), r.Name(3))) & E.Gezeigt(b))
+                Next
+            End Sub)
+    End Sub
+
+    ''' <summary>Each form whose code checks it refuses an empty name and a name it holds already (Mahntexte checks neither;
+    ''' Zustellungsvermerke's duplicate check never sets its flag).</summary>
+    <Fact>
+    Public Sub Referenztabellen_lehnen_leeren_und_doppelten_Namen_ab()
+        Im_Programm(
+            Sub(b, dc)
+                Dim ergebnis As New List(Of String)
+                For Each r In Alle.Where(Function(x) x.Pruefung IsNot Nothing)
+                    Dim vorher = CInt(Wert("SELECT COUNT(*) FROM " & r.Tabelle))
+                    Dim m As New List(Of String)
+                    r.Oeffne(b, Sub(f)
+                                    Knopf(f, "btnInsert")
+                                    r.Fuellen(f, r.Name(1))
+                                    Knopf(f, "btnOK")
+                                    Knopf(f, "btnInsert")
+                                    For Each name In {"", r.Name(1)}
+                                        r.Fuellen(f, name)
+                                        Knopf(f, "btnOK")
+                                        m.Add(E.Gezeigt(b))
+                                    Next
+                                    Knopf(f, "btnAbbrechen")
+                                    Knopf(f, "btnAbbrechen")
+                                End Sub)
+                    r.Menue(dc).PerformClick()
+                    ergebnis.Add(r.Tabelle & " " & Text.RegularExpressions.Regex.IsMatch(m(0), "leer|nicht vorhanden") & " " &
+                                 Text.RegularExpressions.Regex.IsMatch(m(1), "vorhanden|mehrfach") & " " & (CInt(Wert("SELECT COUNT(*) FROM " & r.Tabelle)) - vorher))
+                Next
+                Assert.Equal(String.Join(vbLf, Alle.Where(Function(x) x.Pruefung IsNot Nothing).Select(Function(x) x.Tabelle & " " & x.Pruefung)), String.Join(vbLf, ergebnis))
+            End Sub)
+    End Sub
+
+    ''' <summary>A title added in its form is at once a choice of the customer card (modDB's pools), and the card keeps it.</summary>
+    <Fact>
+    Public Sub Neuer_Titel_in_der_Wahlliste_der_Kundenkarte()
+        Im_Programm(
+            Sub(b, dc)
+                b.Wenn(Of frmTitel)(Sub(f)
+                                        Knopf(f, "btnInsert")
+                                        E.Eingabe(f.txbTitel, "Prof. Dr.")
+                                        Knopf(f, "btnOK")
+                                        Knopf(f, "btnOK")
+                                    End Sub)
+                dc.mstDC_RefTab_miTitel.PerformClick()
+                Klick(dc, "Stammdaten", "Adressen")
+                b.Wenn(Of frmAdressenSng)(Sub(f)
+                                              E.Eingabe(f._01txbAdressennummer, "K100")
+                                              E.Eingabe(f.txbName, "Müller")
+                                              E.Wahl(f.cbTitel, "Prof. Dr.")
+                                              E.Wahl(f.cbAdressStatus, "Aktiv")
+                                              f.btnOK.PerformClick()
+                                          End Sub)
+                dc.cmstDaten_miNeu.PerformClick()
+                Assert.Equal("Prof. Dr.", Wert("SELECT t.Titel FROM tblAdressen a JOIN tblTitel t ON t.TitelIdent = a.TitelIdent WHERE a.Adressennummer = 'K100'"))
+            End Sub)
     End Sub
 End Class
