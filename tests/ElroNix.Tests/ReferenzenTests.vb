@@ -110,6 +110,7 @@ Public Class ReferenzenTests
     Public Sub Referenztabellen_anlegen_aendern_loeschen()
         Im_Programm(
             Sub(b, dc)
+                Ausfuehren("ALTER TABLE tblOrte AUTO_INCREMENT = 300") ' places beyond the tinyint range
                 For Each r In Alle
                     r.Oeffne(b, Sub(f)
                                     For i = 1 To 2
