@@ -344,7 +344,7 @@ Partial Public Class frmDataCenter
                 frmRefUmsatz.Aussensteuerung = True
                 frmRefUmsatz.ShowDialog()
                 If frmRefUmsatz.DialogResult = Windows.Forms.DialogResult.Yes Then
-                    subCrossRefAdressen()
+                    subCrossRefArtikel()
                 End If
             End Using
         Catch ex As Exception
@@ -461,7 +461,7 @@ Partial Public Class frmDataCenter
                 If frmRefSko.DialogResult = Windows.Forms.DialogResult.Yes Then
                     ' After this editor closes with Yes, the article cross-references are
                     ' refreshed, not the address ones.
-                    subCrossRefArtikel()
+                    subCrossRefZusatz()
                 End If
             End Using
         Catch ex As Exception
@@ -487,7 +487,7 @@ Partial Public Class frmDataCenter
                 If frmRefJouTex.DialogResult = Windows.Forms.DialogResult.Yes Then
                     ' Like the discount editor, this refreshes the article cross-references on
                     ' Yes.
-                    subCrossRefArtikel()
+                    subCrossRefZusatz()
                 End If
             End Using
         Catch ex As Exception
@@ -512,7 +512,7 @@ Partial Public Class frmDataCenter
                 frmRefLan.ShowDialog()
                 If frmRefLan.DialogResult = Windows.Forms.DialogResult.Yes Then
                     ' The country editor also refreshes the article cross-references on Yes.
-                    subCrossRefArtikel()
+                    subCrossRefAdressen()
                 End If
             End Using
         Catch ex As Exception
@@ -535,6 +535,7 @@ Partial Public Class frmDataCenter
                 frmRefMtx.Aussensteuerung = True
                 frmRefMtx.ShowDialog()
                 If frmRefMtx.DialogResult = Windows.Forms.DialogResult.Yes Then
+                    subCrossRefZusatz()
                 End If
             End Using
         Catch ex As Exception

@@ -33,7 +33,7 @@ Partial Public Class frmDataCenter
 
                 ' Yes means the table was changed, so the dependent cross references are rebuilt.
                 If frmNew.DialogResult = DialogResult.Yes Then
-                    subCrossRefAdressen()
+                    subCrossRefArtikel()
                 End If
             End Using
         Catch ex As Exception

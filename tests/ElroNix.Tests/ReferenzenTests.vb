@@ -129,9 +129,12 @@ Public Class ReferenzenTests
                                     Knopf(f, "btnOK")
                                 End Sub)
                     r.Menue(dc).PerformClick()
-                    ' The first row deleted (DelFlag), the second changed, and no message
-                    Assert.Equal(r.Tabelle & " 1,0,1", r.Tabelle & " " & CStr(Wert($"SELECT CONCAT(SUM({r.Spalte} = @p0 AND DelFlag = 1), ',', SUM({r.Spalte} = @p1), ',', " &
-                                                                   $"SUM({r.Spalte} = @p2 AND DelFlag = 0)) FROM {r.Tabelle}", r.Name(1), r.Name(2), r.Name(3))) & E.Gezeigt(b))
+                    ' The first row deleted (DelFlag), the second changed, the choice lists (modDB's pools) anew, and no message
+                    Dim pool = From ds In {modDB.dsCrossRefAdressen, modDB.dsCrossRefArtikel, modDB.dsCrossRefZusatz}, t In ds.Tables.Cast(Of DataTable)
+                               Where t.Columns.Contains(r.Spalte) From z In t.Rows.Cast(Of DataRow) Select Convert.ToString(z(r.Spalte))
+                    Assert.Equal(r.Tabelle & " 1,0,1 True False", r.Tabelle & " " & CStr(Wert($"SELECT CONCAT(SUM({r.Spalte} = @p0 AND DelFlag = 1), ',', SUM({r.Spalte} = @p1), ',', " &
+                                                                   $"SUM({r.Spalte} = @p2 AND DelFlag = 0)) FROM {r.Tabelle}", r.Name(1), r.Name(2), r.Name(3))) & " " &
+                                 pool.Contains(r.Name(3)) & " " & pool.Contains(r.Name(1)) & E.Gezeigt(b))
                 Next
             End Sub)
     End Sub
