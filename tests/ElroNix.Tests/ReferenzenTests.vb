@@ -194,4 +194,25 @@ Public Class ReferenzenTests
                 Assert.Equal("Prof. Dr.", Wert("SELECT t.Titel FROM tblAdressen a JOIN tblTitel t ON t.TitelIdent = a.TitelIdent WHERE a.Adressennummer = 'K100'"))
             End Sub)
     End Sub
+
+    ''' <summary>Letter closings and journal texts are kept without the blanks before them (their LostFocus handlers).</summary>
+    <Fact>
+    Public Sub Briefgruss_und_Journaltext_ohne_Leerzeichen()
+        Im_Programm(
+            Sub(b, dc)
+                For Each r In Alle.Where(Function(x) x.Tabelle = "tblBriefgruesse" OrElse x.Tabelle = "tblJournalTexte")
+                    r.Oeffne(b, Sub(f)
+                                    Knopf(f, "btnInsert")
+                                    r.Fuellen(f, "  Neu1")
+                                    For Each c In {"txbBriefgrussKBZ", "txbBriefgruss", "txbJournalText"}.SelectMany(Function(n) f.Controls.Find(n, True))
+                                        GetType(Control).GetMethod("OnLostFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+                                    Next
+                                    Knopf(f, "btnOK")
+                                    Knopf(f, "btnOK")
+                                End Sub)
+                    r.Menue(dc).PerformClick()
+                    Assert.Equal(r.Tabelle & " 1", r.Tabelle & " " & CStr(Wert($"SELECT COUNT(*) FROM {r.Tabelle} WHERE {r.Spalte} = 'Neu1'")))
+                Next
+            End Sub)
+    End Sub
 End Class
