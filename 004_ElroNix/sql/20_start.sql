@@ -95,7 +95,7 @@ SELECT Typ, Bereich, DefaultWert, Wert, Sperre, Aktiv, Bemerkung INTO p_Typ, p_B
 
 -- Choice lists of modDB.subCrossRefAdressen ---------------------------------------------------------------------------
 -- The ...Option lists leave out locked rows (Sperre); the ...APPOption lists (contact persons) those locked for them (SperreAPP).
--- They start with the empty choice, ident 0 (SRF 0, 70_referenzen_anwender.sql), and put rows without SRF last.
+-- They start with the empty choice, ident 0 (SRF 0, 30_adressen.sql), and put rows without SRF last.
 CREATE PROCEDURE usp_SelectAdressartenOption()
 SELECT AdressartIdent, Adressart, AdressartKurzbezeichnung, AdressenSperre, LieferantenSperre, SRF FROM tblAdressArten
  WHERE IFNULL(DelFlag, 0) = 0 AND IFNULL(Sperre, 0) = 0 ORDER BY IFNULL(SRF, 256), Adressart$$

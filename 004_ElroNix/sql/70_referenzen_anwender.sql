@@ -5,7 +5,7 @@ DELIMITER $$
 
 -- Reference forms ------------------------------------------------------------------------------------------------------
 -- *Komplex (usp_SelectAnreden for frmAnreden) lists the rows not deleted but the fixed ident 0 (the empty choice of the cards,
--- below; a new row carries 0 until it is saved), from one base table with its key: the forms write
+-- end of this file; a new row carries 0 until it is saved), from one base table with its key: the forms write
 -- back through SqlCommandBuilder or their own UPDATE (frmOrte, frmAnreden, frmMe, frmWarenGruppen). SORT*: the SRF with
 -- unsorted rows last. usp_IdentityNew* insert a row and hand back its key in @identity.
 CREATE OR REPLACE PROCEDURE usp_SelectOrteKomplex()
@@ -272,37 +272,16 @@ SET @TSQL = CONCAT('RESTORE DATABASE ', DATABASE(), ' FROM DISK = ''', REPLACE(p
 DELIMITER ;
 
 -- Rows the program defines ------------------------------------------------------------------------------------------
--- Ident 0 is the empty choice ('---') that the cards' choice lists show first (SRF 0; the lists put unsorted rows last) and
--- that the cards write for "none chosen" (new records, DefAdresse/DefArtikel...Ident settings not yet set, frmMe's base unit;
--- unit 0 is 'Sonstige', so the selling and buying unit lists, which leave that group out, keep a real unit). Titel and Berufsbezeichnung
--- 255 are what a company address takes (subTypSteuerung), Anrede 1 the salutation it takes (list position 1). Land 1 is
--- Germany (frmOrte: default country, 5-digit postcodes); Adressart 3 is a project address (frmAlternativAdressenQuickSng,
--- frmDataCenter); Skonto 1 needs no texts (frmSkontos), Skonto 255 is the only choice of documents without cash discount
--- (frmBuchungenSng); Me 255 is the Euro unit of discounts by price or turnover (frmArtikelRabatteSng).
+-- Ident 0, the empty choice that the cards' lists show first and write for "none chosen", comes with 30_adressen.sql,
+-- 40_artikel.sql and 50_buchungen.sql (Land 0 here); the Komplex lists above leave it out. Land 1 is Germany (frmOrte: default
+-- country, 5-digit postcodes); Adressart 3 is a project address (frmAlternativAdressenQuickSng, frmDataCenter); Skonto 1 needs
+-- no texts (frmSkontos); Me 255 is the Euro unit of discounts by price or turnover (frmArtikelRabatteSng).
 SET @sqle_mode = @@sql_mode, SESSION sql_mode = CONCAT(@@sql_mode, ',NO_AUTO_VALUE_ON_ZERO');
-INSERT IGNORE INTO tblAnreden (AnredeIdent, DelFlag, AnredeKurzbezeichnung, Anrede, SRF, Sperre, SperreAPP, Privatanrede, StdBriefanredeIdent,
-  StdBriefgrussIdent) VALUES (0, 0, '---', '---', 0, 0, 0, 0, 0, 0), (1, 0, 'FA', 'Firma', 1, 0, 0, 0, 0, 0);
-INSERT IGNORE INTO tblTitel (TitelIdent, DelFlag, Titel, SRF, Sperre, SperreAPP) VALUES (0, 0, '---', 0, 0, 0), (255, 0, 'entfällt', 255, 0, 0);
-INSERT IGNORE INTO tblBerufsbezeichnungen (BerufsbezeichnungsIdent, DelFlag, Berufsbezeichnung, SRF, Sperre)
-VALUES (0, 0, '---', 0, 0), (255, 0, 'entfällt', 255, 0);
-INSERT IGNORE INTO tblBriefanreden (BriefanredeIdent, DelFlag, BriefanredeKurzbezeichnung, Briefanrede, SRF, Sperre, SperreAPP)
-VALUES (0, 0, '---', '---', 0, 0, 0);
-INSERT IGNORE INTO tblBriefgruesse (BriefgrussIdent, DelFlag, BriefgrussKurzbezeichnung, Briefgruss, SRF, Sperre, SperreAPP)
-VALUES (0, 0, '---', '---', 0, 0, 0);
 INSERT IGNORE INTO tblLaender (LandIdent, DelFlag, LandKurzbezeichnung, Land, SRF, Sperre) VALUES (0, 0, '---', '---', 0, 0), (1, 0, 'D', 'Deutschland', NULL, 0);
-INSERT IGNORE INTO tblOrte (OrtIdent, DelFlag, LandIdent, Postleitzahl, Ort, SRF_Postleitzahl, SRF_Ort, Postfach, Sperre)
-VALUES (0, 0, 0, '---', '---', 0, 0, 0, 0);
 INSERT IGNORE INTO tblAdressArten (AdressartIdent, DelFlag, AdressartKurzbezeichnung, Adressart, AdressenSperre, LieferantenSperre, SRF, Sperre)
-VALUES (0, 0, '---', '---', 0, 0, 0, 0), (3, 0, 'PRJ', 'Projekt', 0, 0, NULL, 0);
-INSERT IGNORE INTO tblAdressGruppen (AdressgruppenIdent, DelFlag, AdressgruppenKurzbezeichnung, AdressgruppenBezeichnung, SRF, Sperre, LieferantenSperre)
-VALUES (0, 0, '---', '---', 0, 0, 0);
-INSERT IGNORE INTO tblWarenGruppen (WarenGruppenIdent, DelFlag, WarenGruppe, WarengrpRabatt, SRF, Sperre) VALUES (0, 0, '---', 0, 0, 0);
-INSERT IGNORE INTO tblSkontos (SkontoIdent, DelFlag, SkontoBezeichnung, Sperre) VALUES (1, 0, 'Ohne Skonto', 0), (255, 0, 'Kein Skonto', 0);
-INSERT IGNORE INTO tblMe (MeIdent, DelFlag, MeBezeichnungKurz, MeBezeichnung, MeGruppe, SRFGruppe, BasisMe, Sperre, SRF)
-VALUES (0, 0, '---', '---', 'Sonstige', 0, 0, 0, 0), (255, 0, '€', 'Euro', 'Sonstige', NULL, 0, 0, NULL);
--- The rounding kinds of a payment term (frmSkontos; fctSkontoText and udf_SkontoText round down to 1, 5, 10, 100, 1000)
-INSERT IGNORE INTO tblSkontoAbrunden (AbrundenIdent, AbrundenText) VALUES
-  (0, '---'), (1, 'auf 1 €'), (2, 'auf 5 €'), (3, 'auf 10 €'), (4, 'auf 100 €'), (5, 'auf 1.000 €');
+VALUES (3, 0, 'PRJ', 'Projekt', 0, 0, NULL, 0);
+INSERT IGNORE INTO tblSkontos (SkontoIdent, DelFlag, SkontoBezeichnung, Sperre) VALUES (1, 0, 'Ohne Skonto', 0);
+INSERT IGNORE INTO tblMe (MeIdent, DelFlag, MeBezeichnungKurz, MeBezeichnung, MeGruppe, BasisMe, Sperre) VALUES (255, 0, '€', 'Euro', 'Sonstige', 0, 0);
 SET SESSION sql_mode = @sqle_mode;
 
 -- The access areas the program tests (ZRRef: reference tables; ZRAlle: the other areas). Aktiv: the rights that apply to
