@@ -515,8 +515,8 @@ Public Class frmSkontos
 
                 .Add("@SkontoZusatz", SqlDbType.VarChar, 1000).Value = bs.Current("SkontoZusatz")
 
-                ' An SRF of 0 is sent as NULL, not 0; Sperre below follows the same rule, so an
-                ' unblocked term holds NULL in Sperre.
+                ' An SRF of 0 is sent as NULL, not 0; Sperre below follows the same rule (the
+                ' procedure stores 0 for it, as the row keeps it).
                 .Add("@SRF", SqlDbType.TinyInt).Value = IIf(IsDBNull(bs.Current("SRF")) OrElse bs.Current("SRF") = 0, _
                                                             DBNull.Value, bs.Current("SRF"))
 
