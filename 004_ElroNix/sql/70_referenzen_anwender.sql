@@ -4,13 +4,14 @@ SET NAMES utf8mb4;
 DELIMITER $$
 
 -- Reference forms ------------------------------------------------------------------------------------------------------
--- *Komplex (usp_SelectAnreden for frmAnreden) lists the rows not deleted, from one base table with its key: the forms write
+-- *Komplex (usp_SelectAnreden for frmAnreden) lists the rows not deleted but the fixed ident 0 (the empty choice of the cards,
+-- end of this file; a new row carries 0 until it is saved), from one base table with its key: the forms write
 -- back through SqlCommandBuilder or their own UPDATE (frmOrte, frmAnreden, frmMe, frmWarenGruppen). SORT*: the SRF with
 -- unsorted rows last. usp_IdentityNew* insert a row and hand back its key in @identity.
 CREATE OR REPLACE PROCEDURE usp_SelectOrteKomplex()
 SELECT OrtIdent, DelFlag, LandIdent, Postleitzahl, Ort, SRF_Postleitzahl, SRF_Ort, Postfach, Sperre,
   IFNULL(SRF_Postleitzahl, 256) AS SORT_Plz, IFNULL(SRF_Ort, 256) AS SORT_Ort
- FROM tblOrte WHERE IFNULL(DelFlag, 0) = 0 ORDER BY SORT_Plz, Postleitzahl, Ort$$
+ FROM tblOrte WHERE IFNULL(DelFlag, 0) = 0 AND OrtIdent <> 0 ORDER BY SORT_Plz, Postleitzahl, Ort$$
 
 CREATE OR REPLACE PROCEDURE usp_IdentityNewOrte(p_DelFlag TINYINT(1), p_LandIdent SMALLINT, p_Postleitzahl VARCHAR(10), p_Ort VARCHAR(50),
   p_SRF_Postleitzahl TINYINT UNSIGNED, p_SRF_Ort TINYINT UNSIGNED, p_Postfach TINYINT(1), p_Sperre TINYINT(1), OUT p_identity INT)
@@ -33,29 +34,31 @@ BEGIN
 END$$
 
 CREATE OR REPLACE PROCEDURE usp_SelectTitelKomplex()
-SELECT TitelIdent, DelFlag, Titel, SRF, Sperre, SperreAPP FROM tblTitel WHERE IFNULL(DelFlag, 0) = 0 ORDER BY SRF, Titel$$
+SELECT TitelIdent, DelFlag, Titel, SRF, Sperre, SperreAPP FROM tblTitel WHERE IFNULL(DelFlag, 0) = 0 AND TitelIdent <> 0 ORDER BY SRF, Titel$$
 
+-- Titel and Berufsbezeichnung 255 are the fixed company entries (below), so new rows take the next ident below it.
 CREATE OR REPLACE PROCEDURE usp_IdentityNewTitel(p_DelFlag TINYINT(1), p_Titel VARCHAR(30), p_SRF TINYINT UNSIGNED, p_Sperre TINYINT(1),
   p_SperreAPP TINYINT(1), OUT p_identity INT)
 BEGIN
-  INSERT INTO tblTitel (DelFlag, Titel, SRF, Sperre, SperreAPP) VALUES (p_DelFlag, p_Titel, p_SRF, p_Sperre, p_SperreAPP);
-  SET p_identity = LAST_INSERT_ID();
+  SELECT IFNULL(MAX(TitelIdent), 0) + 1 INTO p_identity FROM tblTitel WHERE TitelIdent < 255;
+  INSERT INTO tblTitel (TitelIdent, DelFlag, Titel, SRF, Sperre, SperreAPP) VALUES (p_identity, p_DelFlag, p_Titel, p_SRF, p_Sperre, p_SperreAPP);
 END$$
 
 CREATE OR REPLACE PROCEDURE usp_SelectBerufsbezeichnungenKomplex()
 SELECT BerufsbezeichnungsIdent, DelFlag, Berufsbezeichnung, SRF, Sperre FROM tblBerufsbezeichnungen
- WHERE IFNULL(DelFlag, 0) = 0 ORDER BY SRF, Berufsbezeichnung$$
+ WHERE IFNULL(DelFlag, 0) = 0 AND BerufsbezeichnungsIdent <> 0 ORDER BY SRF, Berufsbezeichnung$$
 
 CREATE OR REPLACE PROCEDURE usp_IdentityNewBerufsbezeichnungen(p_DelFlag TINYINT(1), p_Berufsbezeichnung VARCHAR(30), p_SRF TINYINT UNSIGNED,
   p_Sperre TINYINT(1), OUT p_identity INT)
 BEGIN
-  INSERT INTO tblBerufsbezeichnungen (DelFlag, Berufsbezeichnung, SRF, Sperre) VALUES (p_DelFlag, p_Berufsbezeichnung, p_SRF, p_Sperre);
-  SET p_identity = LAST_INSERT_ID();
+  SELECT IFNULL(MAX(BerufsbezeichnungsIdent), 0) + 1 INTO p_identity FROM tblBerufsbezeichnungen WHERE BerufsbezeichnungsIdent < 255;
+  INSERT INTO tblBerufsbezeichnungen (BerufsbezeichnungsIdent, DelFlag, Berufsbezeichnung, SRF, Sperre)
+  VALUES (p_identity, p_DelFlag, p_Berufsbezeichnung, p_SRF, p_Sperre);
 END$$
 
 CREATE OR REPLACE PROCEDURE usp_SelectBriefanredenKomplex()
 SELECT BriefanredeIdent, DelFlag, BriefanredeKurzbezeichnung, Briefanrede, SRF, Sperre, SperreAPP FROM tblBriefanreden
- WHERE IFNULL(DelFlag, 0) = 0 ORDER BY SRF, Briefanrede$$
+ WHERE IFNULL(DelFlag, 0) = 0 AND BriefanredeIdent <> 0 ORDER BY SRF, Briefanrede$$
 
 CREATE OR REPLACE PROCEDURE usp_IdentityNewBriefanreden(p_DelFlag TINYINT(1), p_BriefanredeKurzbezeichnung VARCHAR(3), p_Briefanrede VARCHAR(60),
   p_SRF TINYINT UNSIGNED, p_Sperre TINYINT(1), p_SperreAPP TINYINT(1), OUT p_identity INT)
@@ -67,7 +70,7 @@ END$$
 
 CREATE OR REPLACE PROCEDURE usp_SelectBriefgruesseKomplex()
 SELECT BriefgrussIdent, DelFlag, BriefgrussKurzbezeichnung, Briefgruss, SRF, Sperre, SperreAPP FROM tblBriefgruesse
- WHERE IFNULL(DelFlag, 0) = 0 ORDER BY SRF, Briefgruss$$
+ WHERE IFNULL(DelFlag, 0) = 0 AND BriefgrussIdent <> 0 ORDER BY SRF, Briefgruss$$
 
 CREATE OR REPLACE PROCEDURE usp_IdentityNewBriefgruesse(p_DelFlag TINYINT(1), p_BriefgrussKurzbezeichnung VARCHAR(3), p_Briefgruss VARCHAR(60),
   p_SRF TINYINT UNSIGNED, p_Sperre TINYINT(1), p_SperreAPP TINYINT(1), OUT p_identity INT)
@@ -80,9 +83,10 @@ END$$
 CREATE OR REPLACE PROCEDURE usp_SelectSkontosKomplex()
 SELECT SkontoIdent, DelFlag, SkontoBezeichnung, SkontoSatz1, SkontoZeitraum1, SkontoSatz2, SkontoZeitraum2, SkontoSatz3, SkontoZeitraum3,
   SkontoSatz4, SkontoZeitraum4, ZahlungsZiel, SumRndKenner, MaskenText, RechnungsText, AngebotsText, SkontoZusatz, SRF, Sperre, Bemerkung
- FROM tblSkontos WHERE IFNULL(DelFlag, 0) = 0 ORDER BY SRF, SkontoIdent$$
+ FROM tblSkontos WHERE IFNULL(DelFlag, 0) = 0 AND SkontoIdent <> 0 ORDER BY SRF, SkontoIdent$$
 
 -- Ident 255 is the fixed "no cash discount" row of the documents (frmBuchungenSng), so new terms take the next ident below it.
+-- frmSkontos sends an unlocked Sperre as NULL but keeps False in its row, which its later UPDATE compares: 0 is stored.
 CREATE OR REPLACE PROCEDURE usp_IdentityNewSkontos(p_DelFlag TINYINT(1), p_SkontoBezeichnung VARCHAR(100),
   p_SkontoSatz1 DECIMAL(5,2), p_SkontoZeitraum1 TINYINT UNSIGNED, p_SkontoSatz2 DECIMAL(5,2), p_SkontoZeitraum2 TINYINT UNSIGNED,
   p_SkontoSatz3 DECIMAL(5,2), p_SkontoZeitraum3 TINYINT UNSIGNED, p_SkontoSatz4 DECIMAL(5,2), p_SkontoZeitraum4 TINYINT UNSIGNED,
@@ -95,7 +99,7 @@ BEGIN
     SkontoZeitraum3, SkontoSatz4, SkontoZeitraum4, ZahlungsZiel, SumRndKenner, MaskenText, RechnungsText, AngebotsText, SkontoZusatz, SRF, Sperre, Bemerkung)
   VALUES (p_identity, p_DelFlag, p_SkontoBezeichnung, p_SkontoSatz1, p_SkontoZeitraum1, p_SkontoSatz2, p_SkontoZeitraum2, p_SkontoSatz3,
     p_SkontoZeitraum3, p_SkontoSatz4, p_SkontoZeitraum4, p_ZahlungsZiel, p_SumRndKenner, p_MaskenText, p_RechnungsText, p_AngebotsText,
-    p_SkontoZusatz, p_SRF, p_Sperre, p_Bemerkung);
+    p_SkontoZusatz, p_SRF, IFNULL(p_Sperre, 0), p_Bemerkung);
 END$$
 
 CREATE OR REPLACE PROCEDURE usp_SelectJournalTexteKomplex()
@@ -111,7 +115,7 @@ BEGIN
 END$$
 
 CREATE OR REPLACE PROCEDURE usp_SelectLaenderKomplex()
-SELECT LandIdent, DelFlag, LandKurzbezeichnung, Land, SRF, Sperre FROM tblLaender WHERE IFNULL(DelFlag, 0) = 0 ORDER BY SRF, Land$$
+SELECT LandIdent, DelFlag, LandKurzbezeichnung, Land, SRF, Sperre FROM tblLaender WHERE IFNULL(DelFlag, 0) = 0 AND LandIdent <> 0 ORDER BY SRF, Land$$
 
 CREATE OR REPLACE PROCEDURE usp_IdentityNewLaender(p_DelFlag TINYINT(1), p_LandKurzBezeichnung VARCHAR(3), p_Land VARCHAR(30), p_SRF TINYINT UNSIGNED,
   p_Sperre TINYINT(1), OUT p_identity INT)
@@ -125,6 +129,7 @@ SELECT MahntextIdent, DelFlag, Mahnbeschreibung, Mahnstufe, Mahntitel, Mahntitel
   Mahnkosten, TageNeueStufe, SRF, Sperre, VersendungsformIdent, SendungsartIdent, VorausverfuegungsIdent, Bemerkung
  FROM tblMahntexte WHERE IFNULL(DelFlag, 0) = 0 ORDER BY Mahnstufe, SRF, Mahnbeschreibung$$
 
+-- frmMahntexte sends an SRF of 0 as NULL but keeps 0 in its row, which its later UPDATE compares: 0 is stored.
 CREATE OR REPLACE PROCEDURE usp_IdentityNewMahntexte(p_DelFlag TINYINT(1), p_Mahnbeschreibung VARCHAR(100), p_Mahnstufe TINYINT UNSIGNED,
   p_Mahntitel VARCHAR(40), p_MahntitelKB VARCHAR(10), p_MahnObertext LONGTEXT, p_MahnUntertext LONGTEXT, p_Journalausgabe TINYINT(1),
   p_Favorit TINYINT(1), p_Mahnkosten DECIMAL(19,4), p_TageNeueStufe TINYINT UNSIGNED, p_SRF TINYINT UNSIGNED, p_Sperre TINYINT(1),
@@ -133,13 +138,13 @@ BEGIN
   INSERT INTO tblMahntexte (DelFlag, Mahnbeschreibung, Mahnstufe, Mahntitel, MahntitelKB, MahnObertext, MahnUntertext, Journalausgabe, Favorit,
     Mahnkosten, TageNeueStufe, SRF, Sperre, VersendungsformIdent, SendungsartIdent, VorausverfuegungsIdent, Bemerkung)
   VALUES (p_DelFlag, p_Mahnbeschreibung, p_Mahnstufe, p_Mahntitel, p_MahntitelKB, p_MahnObertext, p_MahnUntertext, p_Journalausgabe, p_Favorit,
-    p_Mahnkosten, p_TageNeueStufe, p_SRF, p_Sperre, p_VersendungsformIdent, p_SendungsartIdent, p_VorausverfuegungsIdent, p_Bemerkung);
+    p_Mahnkosten, p_TageNeueStufe, IFNULL(p_SRF, 0), p_Sperre, p_VersendungsformIdent, p_SendungsartIdent, p_VorausverfuegungsIdent, p_Bemerkung);
   SET p_identity = LAST_INSERT_ID();
 END$$
 
 CREATE OR REPLACE PROCEDURE usp_SelectAdressartenKomplex()
 SELECT AdressartIdent, DelFlag, AdressartKurzbezeichnung, Adressart, AdressenSperre, LieferantenSperre, SRF, Sperre FROM tblAdressArten
- WHERE IFNULL(DelFlag, 0) = 0 ORDER BY SRF, Adressart$$
+ WHERE IFNULL(DelFlag, 0) = 0 AND AdressartIdent <> 0 ORDER BY SRF, Adressart$$
 
 CREATE OR REPLACE PROCEDURE usp_IdentityNewAdressArten(p_DelFlag TINYINT(1), p_AdressartKurzBezeichnung VARCHAR(3), p_Adressart VARCHAR(30),
   p_AdressenSperre TINYINT(1), p_LieferantenSperre TINYINT(1), p_SRF TINYINT UNSIGNED, p_Sperre TINYINT(1), OUT p_identity INT)
@@ -151,7 +156,7 @@ END$$
 
 CREATE OR REPLACE PROCEDURE usp_SelectAdressgruppenKomplex()
 SELECT AdressgruppenIdent, DelFlag, AdressgruppenKurzbezeichnung, AdressgruppenBezeichnung, SRF, Sperre, LieferantenSperre FROM tblAdressGruppen
- WHERE IFNULL(DelFlag, 0) = 0 ORDER BY SRF, AdressgruppenBezeichnung$$
+ WHERE IFNULL(DelFlag, 0) = 0 AND AdressgruppenIdent <> 0 ORDER BY SRF, AdressgruppenBezeichnung$$
 
 CREATE OR REPLACE PROCEDURE usp_IdentityNewAdressGruppen(p_DelFlag TINYINT(1), p_AdressGruppenKurzBezeichnung VARCHAR(3),
   p_AdressGruppenBezeichnung VARCHAR(50), p_SRF TINYINT UNSIGNED, p_Sperre TINYINT(1), p_LieferantenSperre TINYINT(1), OUT p_identity INT)
@@ -164,7 +169,7 @@ END$$
 CREATE OR REPLACE PROCEDURE usp_SelectAnreden()
 SELECT AnredeIdent, DelFlag, AnredeKurzbezeichnung, Anrede, StdBriefanredeIdent, StdBriefgrussIdent, SRF, Sperre, SperreAPP, Privatanrede,
   IFNULL(SRF, 256) AS SORT
- FROM tblAnreden WHERE IFNULL(DelFlag, 0) = 0 ORDER BY SORT, Anrede$$
+ FROM tblAnreden WHERE IFNULL(DelFlag, 0) = 0 AND AnredeIdent <> 0 ORDER BY SORT, Anrede$$
 
 CREATE OR REPLACE PROCEDURE usp_IdentityNewAnreden(p_DelFlag TINYINT(1), p_AnredeKurzbezeichnung VARCHAR(3), p_Anrede VARCHAR(40),
   p_SRF TINYINT UNSIGNED, p_Sperre TINYINT(1), p_SperreAPP TINYINT(1), p_Privatanrede TINYINT(1), p_StdBriefanredeIdent TINYINT UNSIGNED,
@@ -191,7 +196,7 @@ END$$
 CREATE OR REPLACE PROCEDURE usp_SelectWarenGruppenKomplex()
 SELECT WarenGruppenIdent, DelFlag, WarenGruppe, WarengrpRabatt, WarengrpRabattVon, WarengrpRabattBis, WarengrpRabattBasis, WarengrpRabattArt,
   WarengrpRabattVerfahren, SRF, Sperre, IFNULL(SRF, 256) AS SORT
- FROM tblWarenGruppen WHERE IFNULL(DelFlag, 0) = 0 ORDER BY SORT, WarenGruppe$$
+ FROM tblWarenGruppen WHERE IFNULL(DelFlag, 0) = 0 AND WarenGruppenIdent <> 0 ORDER BY SORT, WarenGruppe$$
 
 CREATE OR REPLACE PROCEDURE usp_IdentityNewWarenGruppen(p_DelFlag TINYINT(1), p_WarenGruppe VARCHAR(40), p_WarengrpRabatt TINYINT(1),
   p_WarengrpRabattVon DATETIME(3), p_WarengrpRabattBis DATETIME(3), p_WarengrpRabattBasis TINYINT UNSIGNED, p_WarengrpRabattVerfahren TINYINT UNSIGNED,
@@ -207,7 +212,7 @@ END$$
 CREATE OR REPLACE PROCEDURE usp_SelectZustellungsvermerkeKomplex()
 SELECT ZustellungsvermerkIdent, DelFlag, Zustellungsvermerk, Gruppe, SRF, Sperre, SperreDokument, SperreMahnung, SperreBericht,
   SperreKorrespondenz, SperreVersand
- FROM tblZustellungsvermerke WHERE IFNULL(DelFlag, 0) = 0 ORDER BY Gruppe, SRF, Zustellungsvermerk$$
+ FROM tblZustellungsvermerke WHERE IFNULL(DelFlag, 0) = 0 AND ZustellungsvermerkIdent <> 0 ORDER BY Gruppe, SRF, Zustellungsvermerk$$
 
 CREATE OR REPLACE PROCEDURE usp_IdentityNewZustellungsvermerke(p_DelFlag TINYINT(1), p_Zustellungsvermerk VARCHAR(60), p_Gruppe VARCHAR(2),
   p_SRF TINYINT UNSIGNED, p_Sperre TINYINT(1), p_SperreDokument TINYINT(1), p_SperreMahnung TINYINT(1), p_SperreBericht TINYINT(1),
@@ -267,14 +272,17 @@ SET @TSQL = CONCAT('RESTORE DATABASE ', DATABASE(), ' FROM DISK = ''', REPLACE(p
 DELIMITER ;
 
 -- Rows the program defines ------------------------------------------------------------------------------------------
--- Land 1 is Germany (frmOrte: default country, 5-digit postcodes); Adressart 3 is a project address (frmAlternativAdressenQuickSng,
--- frmDataCenter); Skonto 1 needs no texts (frmSkontos), Skonto 255 is the only choice of documents without cash discount
--- (frmBuchungenSng); Me 255 is the Euro unit of discounts by price or turnover (frmArtikelRabatteSng).
-INSERT IGNORE INTO tblLaender (LandIdent, DelFlag, LandKurzbezeichnung, Land, Sperre) VALUES (1, 0, 'D', 'Deutschland', 0);
-INSERT IGNORE INTO tblAdressArten (AdressartIdent, DelFlag, AdressartKurzbezeichnung, Adressart, AdressenSperre, LieferantenSperre, Sperre)
-VALUES (3, 0, 'PRJ', 'Projekt', 0, 0, 0);
-INSERT IGNORE INTO tblSkontos (SkontoIdent, DelFlag, SkontoBezeichnung, Sperre) VALUES (1, 0, 'Ohne Skonto', 0), (255, 0, 'Kein Skonto', 0);
+-- Ident 0, the empty choice that the cards' lists show first and write for "none chosen", comes with 30_adressen.sql,
+-- 40_artikel.sql and 50_buchungen.sql (Land 0 here); the Komplex lists above leave it out. Land 1 is Germany (frmOrte: default
+-- country, 5-digit postcodes); Adressart 3 is a project address (frmAlternativAdressenQuickSng, frmDataCenter); Skonto 1 needs
+-- no texts (frmSkontos); Me 255 is the Euro unit of discounts by price or turnover (frmArtikelRabatteSng).
+SET @sqle_mode = @@sql_mode, SESSION sql_mode = CONCAT(@@sql_mode, ',NO_AUTO_VALUE_ON_ZERO');
+INSERT IGNORE INTO tblLaender (LandIdent, DelFlag, LandKurzbezeichnung, Land, SRF, Sperre) VALUES (0, 0, '---', '---', 0, 0), (1, 0, 'D', 'Deutschland', NULL, 0);
+INSERT IGNORE INTO tblAdressArten (AdressartIdent, DelFlag, AdressartKurzbezeichnung, Adressart, AdressenSperre, LieferantenSperre, SRF, Sperre)
+VALUES (3, 0, 'PRJ', 'Projekt', 0, 0, NULL, 0);
+INSERT IGNORE INTO tblSkontos (SkontoIdent, DelFlag, SkontoBezeichnung, Sperre) VALUES (1, 0, 'Ohne Skonto', 0);
 INSERT IGNORE INTO tblMe (MeIdent, DelFlag, MeBezeichnungKurz, MeBezeichnung, MeGruppe, BasisMe, Sperre) VALUES (255, 0, '€', 'Euro', 'Sonstige', 0, 0);
+SET SESSION sql_mode = @sqle_mode;
 
 -- The access areas the program tests (ZRRef: reference tables; ZRAlle: the other areas). Aktiv: the rights that apply to
 -- the area (R read, W write, N new, D delete, X execute: print, report, run); Std: the default of a new rights row (read).

@@ -610,7 +610,7 @@ Public Class frmMahntexte
                 .Add("@Favorit", SqlDbType.Bit).Value = bs.Current("Favorit")
                 .Add("@Mahnkosten", SqlDbType.SmallMoney).Value = bs.Current("Mahnkosten")
                 .Add("@TageNeueStufe", SqlDbType.TinyInt).Value = bs.Current("TageNeueStufe")
-                ' Both 0 and NULL are stored as NULL, so the grid shows "..." for them.
+                ' Both 0 and NULL are sent as NULL (the procedure stores 0, as the row keeps it).
                 .Add("@SRF", SqlDbType.TinyInt).Value = IIf(IsDBNull(bs.Current("SRF")) = True OrElse bs.Current("SRF") = 0, DBNull.Value, bs.Current("SRF"))
                 .Add("@Sperre", SqlDbType.Bit).Value = bs.Current("Sperre")
                 .Add("@VersendungsformIdent", SqlDbType.TinyInt).Value = bs.Current("VersendungsformIdent")
@@ -1008,15 +1008,18 @@ Public Class frmMahntexte
         End Try
     End Sub
 
+    ' Mono validates every child when the form closes (.NET the active control only), which refuses
+    ' the close for an empty number box and writes 0 for it into the row; the forms check their data.
+    Public Overrides Function ValidateChildren() As Boolean
+        Return True
+    End Function
+
     Private Sub frmOrte_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing   'Damit Daten auch bei Close des Fensters ohne OK oder Abbrechen gesichert werden
         ' A close with CloseReason.None (as when a button's DialogResult closes a modal form;
         ' btnInsert and btnAbbrechen carry Cancel) is refused, so only explicit Close calls reach
         ' the save logic below. Mono raises that close before the button's Click, as UserClosing
         ' with the DialogResult set.
         Try
-            ' Mono validates every child on Close (.NET the active one only), and a bound number box
-            ' left empty never validates, so the close is not refused for it.
-            e.Cancel = False
             'Geghört Close-Event wirklich zum Form oder kommt es aus einem anderen Control?
             'Abfangen des Neuen Aufrufs eines Controls innerhalb einer Form
             'Damit wird z.B. der Click-Event des Controls Toolstrip erfasst, der fortan auf das Form weitergeleitet wurde

@@ -515,8 +515,8 @@ Public Class frmSkontos
 
                 .Add("@SkontoZusatz", SqlDbType.VarChar, 1000).Value = bs.Current("SkontoZusatz")
 
-                ' An SRF of 0 is sent as NULL, not 0; Sperre below follows the same rule, so an
-                ' unblocked term holds NULL in Sperre.
+                ' An SRF of 0 is sent as NULL, not 0; Sperre below follows the same rule (the
+                ' procedure stores 0 for it, as the row keeps it).
                 .Add("@SRF", SqlDbType.TinyInt).Value = IIf(IsDBNull(bs.Current("SRF")) OrElse bs.Current("SRF") = 0, _
                                                             DBNull.Value, bs.Current("SRF"))
 
@@ -1146,13 +1146,16 @@ Public Class frmSkontos
 #End Region
 
 #Region "Form-Close-Geschichte"
+    ' Mono validates every child when the form closes (.NET the active control only), which refuses
+    ' the close for an empty number box and writes 0 for it into the row; the forms check their data.
+    Public Overrides Function ValidateChildren() As Boolean
+        Return True
+    End Function
+
     Private Sub frmOrte_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim strMessage() As String
         Try
 
-            ' Mono validates every child on Close (.NET the active one only), and a bound number box
-            ' left empty never validates, so the close is not refused for it.
-            e.Cancel = False
             ' A close with no reason is refused outright, such as the one a button with a
             ' DialogResult raises when the form is shown modally; btnInsert carries
             ' DialogResult.Cancel. Mono raises that close before the button's Click, as
