@@ -327,9 +327,12 @@ Public Class AdressenTests
                             Referenz(Of frmBriefanreden)(b, f.btnBriefanrede, f.cbBriefanrede, "txbBriefanredeKBZ=H", "txbBriefanrede=Hallo")
                             Referenz(Of frmBriefgruesse)(b, f.btnBriefgruss, f.cbBriefgruss, "txbBriefgrussKBZ=G", "txbBriefgruss=Gruß")
                             Referenz(Of frmOrte)(b, f.btnOrt, f.cbOrt, "txbPostleitzahl=12345", "txbOrt=Dorf")
+                            Referenz(Of frmTitel)(b, f.btnTitel, f.cbTitel, "txbTitel=Dr.")
+                            Referenz(Of frmBerufsbezeichnungen)(b, f.btnBB, f.cbBB, "txbBB=Maurer")
                             f.tcStammdaten.SelectedTab = f.tpSteuerung
                             Referenz(Of frmSkontos)(b, f.btnZahlungsweise, f.cbSkonto, "_10txbMaskentext=M", "_10txbRechnungstext=R", "nbSkontoSatz1=2",
                                                     "nudSkontoZeitraum1=10", "nudZahlungsziel=30", "txbSkontoBezeichnung=Sofort")
+                            Referenz(Of frmAdressGruppen)(b, f.btnAdressGruppen, f.cbAdressGruppe, "txbAdressGruppenKBZ=G1", "txbAdressGruppe=Bau")
                             Assert.Equal("12345", f.cbPostleitzahl.Text)
                             f.btnOK.PerformClick()
                         End Sub)
@@ -339,10 +342,11 @@ Public Class AdressenTests
             Starten(b)
             Assert.Equal("Die Anwendung schließen?", Gezeigt(b))
         End Using
-        Assert.Equal("Frau Hallo Gruß 12345 Dorf Sofort",
-                     Wert("SELECT CONCAT_WS(' ', an.Anrede, ba.Briefanrede, bg.Briefgruss, o.Postleitzahl, o.Ort, s.SkontoBezeichnung) " &
+        Assert.Equal("Frau Hallo Gruß 12345 Dorf Sofort Dr. Maurer Bau",
+                     Wert("SELECT CONCAT_WS(' ', an.Anrede, ba.Briefanrede, bg.Briefgruss, o.Postleitzahl, o.Ort, s.SkontoBezeichnung, t.Titel, bb.Berufsbezeichnung, g.AdressgruppenBezeichnung) " &
                           "FROM tblAdressen a JOIN tblAnreden an USING (AnredeIdent) " &
-                          "JOIN tblBriefanreden ba USING (BriefanredeIdent) JOIN tblBriefgruesse bg USING (BriefgrussIdent) JOIN tblOrte o USING (OrtIdent) JOIN tblSkontos s USING (SkontoIdent)"))
+                          "JOIN tblBriefanreden ba USING (BriefanredeIdent) JOIN tblBriefgruesse bg USING (BriefgrussIdent) JOIN tblOrte o USING (OrtIdent) JOIN tblSkontos s USING (SkontoIdent) " &
+                          "JOIN tblTitel t USING (TitelIdent) JOIN tblBerufsbezeichnungen bb USING (BerufsbezeichnungsIdent) JOIN tblAdressGruppen g USING (AdressgruppenIdent)"))
     End Sub
 
     ''' <summary>
