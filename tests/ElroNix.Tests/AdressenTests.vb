@@ -84,6 +84,11 @@ Public Class AdressenTests
                             Assert.True(f.rbPrivat.Checked)
                             Assert.Equal("Müller Hans", f.lblGrossschrift.Text)
                             Eingabe(f.txbStrasse, "Hafenweg 3")
+                            f.tcStammdaten.SelectedTab = f.tpKommunikation
+                            Eingabe(f.txbTelefon, "0421 77")
+                            Eingabe(f.txbeMailAdresse, "mueller@example.org")
+                            f.tcStammdaten.SelectedTab = f.tpBemerkung
+                            Eingabe(f._10txbBemerkung, "Stammkunde")
                             f.btnOK.PerformClick()
                         End Sub)
                     Zeile(Gitter(dc), "Adressennummer", "K100")
@@ -101,6 +106,7 @@ Public Class AdressenTests
         Assert.Equal("K100 0 1 Müller 1 2 1 1 0 0|K101 1 0 Nord GmbH 1 0 0 255 255",
                      Wert("SELECT GROUP_CONCAT(CONCAT_WS(' ', AdressenNummer, DelFlag, AdressTyp, Adresse, AdressstatusIdent, AnredeIdent, BriefanredeIdent, " &
                           "BriefgrussIdent, TitelIdent, BerufsbezeichnungsIdent) ORDER BY AdressenIdent SEPARATOR '|') FROM tblAdressen"))
+        Assert.Equal("0421 77 mueller@example.org Stammkunde", Wert("SELECT CONCAT_WS(' ', Telefon, eMailAdresse, Bemerkung) FROM tblAdressen WHERE AdressenNummer = 'K100'"))
         Assert.False(modSettings.fctReadSize("frmAdressenSng_Size", "A"c, Nothing).IsEmpty)
         ' The overview's Soundex search after a new start reads the stored key
         Assert.Equal(modDBZugriffe.fctSoundexServer("Müller"), Wert("SELECT SoundexID FROM tblAdressen WHERE AdressenNummer = 'K100'"))
