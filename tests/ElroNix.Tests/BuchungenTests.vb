@@ -1,15 +1,8 @@
 Imports ElroNix
+Imports ElroNix.Tests.AdressenTests
 
 ''' <summary>Documents (issue 9): quotes, invoices, credit notes, delivery notes, orders, their lines, copies, lists and printing.</summary>
 Public Class BuchungenTests
-
-    ''' <summary>Types into a box and leaves it, so that its binding takes the value.</summary>
-    Private Shared Sub Eingabe(c As Control, text As String)
-        c.Text = text
-        For Each bd As Binding In c.DataBindings
-            bd.WriteValue()
-        Next
-    End Sub
 
     Private Shared Sub Waehle(c As ComboBox, wert As Object)
         c.SelectedValue = wert

@@ -4,18 +4,6 @@ Imports System.Reflection
 ''' <summary>Stock, its reports and the feature bars (FENBETO) of articles (issue 8), from an empty database.</summary>
 Public Class LagerFenbetoTests
 
-    ''' <summary>Runs tun on the main window after a demo start, then closes it.</summary>
-    Private Shared Function Hauptfenster(tun As Action(Of frmDataCenter, Bediener)) As List(Of String)
-        Using b As New Bediener
-            b.Wenn(Of frmDataCenter)(Sub(dc)
-                                         tun(dc, b)
-                                         dc.Close()
-                                     End Sub)
-            Starten(b)
-            Return b.Meldungen
-        End Using
-    End Function
-
     ''' <summary>Leaves c and every box in it as the user does (validation writes it to its data).</summary>
     Private Shared Sub Verlasse(c As Control)
         Dim flags = BindingFlags.NonPublic Or BindingFlags.Instance

@@ -4,18 +4,6 @@ Imports System.Reflection
 ''' <summary>Notes, follow-ups and the rich-text editor (issue 11), from an empty database.</summary>
 Public Class NotizenTests
 
-    ''' <summary>Runs tun on the main window after a demo start, then closes it.</summary>
-    Private Shared Function Hauptfenster(tun As Action(Of frmDataCenter, Bediener)) As List(Of String)
-        Using b As New Bediener
-            b.Wenn(Of frmDataCenter)(Sub(dc)
-                                         tun(dc, b)
-                                         dc.Close()
-                                     End Sub)
-            Starten(b)
-            Return b.Meldungen
-        End Using
-    End Function
-
     Private Shared Function Notizen() As String
         Return CStr(Wert("SELECT GROUP_CONCAT(CONCAT_WS('|', Kurznotiz, DelFlag, AdressenIdent, ArtikelIdent, LieferantenIdent) ORDER BY NotizenIdent SEPARATOR '; ') FROM tblNotizen"))
     End Function

@@ -55,6 +55,18 @@ Public Module Programm
         Next
     End Sub
 
+    ''' <summary>Runs tun on the main window after a demo start, then closes it.</summary>
+    Public Function Hauptfenster(tun As Action(Of frmDataCenter, Bediener)) As List(Of String)
+        Using b As New Bediener
+            b.Wenn(Of frmDataCenter)(Sub(dc)
+                                         tun(dc, b)
+                                         dc.Close()
+                                     End Sub)
+            Starten(b)
+            Return b.Meldungen
+        End Using
+    End Function
+
     ''' <summary>Clicks an item of the main window's OutBar as the mouse does.</summary>
     Public Sub Klick(dc As frmDataCenter, gruppe As String, item As String)
         Dim mi = dc.OutBar.GroupItems(gruppe).MenuItems(item)

@@ -96,14 +96,7 @@ Public Class ReferenzenTests
     ''' <summary>Runs tun on the main window of a started program.</summary>
     Private Shared Sub Im_Programm(tun As Action(Of Bediener, frmDataCenter))
         NeueDatenbank()
-        Using b As New Bediener
-            b.Wenn(Of frmDataCenter)(
-                Sub(dc)
-                    tun(b, dc)
-                    dc.Close()
-                End Sub)
-            Starten(b)
-        End Using
+        Hauptfenster(Sub(dc, b) tun(b, dc))
     End Sub
 
     <Fact>
