@@ -113,10 +113,13 @@ Validierung:
         End Try
     End Function
 
+    ' Mono validates every child when the form closes (.NET the active control only), which refuses
+    ' the close for an empty number box (SRF); the form checks its data itself.
+    Public Overrides Function ValidateChildren() As Boolean
+        Return True
+    End Function
+
     Private Sub frmArtikelSng_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Mono validates every child on Close (.NET the active one only), and the number box SRF left
-        ' empty never validates, so the close is not refused for it.
-        e.Cancel = False
         ' Wenn keine Records vorhanden, direkt Schließen und paar Aktivitäten, falls keine records vorhanden sind
         If intAnzahlFENBETOEinstellungenDetailsSng = 0 And Not strAktion = "NEW" Then
             fctNoRecordMonitoring(0)
