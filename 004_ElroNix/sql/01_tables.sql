@@ -1,4 +1,4 @@
--- ElroNix database: the tables (MariaDB, see DB-CONVENTIONS). Names and columns as the code reads and writes them.
+-- ElroNix database: the tables (MariaDB, see the README, The database). Names and columns as the code reads and writes them.
 -- Columns stay nullable (the DataTables take AllowDBNull from here); yes/no columns default to 0.
 -- The Dat* columns of each table: DatenAnlageAm, DatenAnlageVon, DatenAnpassungAm, DatenAnpassungVon.
 ALTER DATABASE CHARACTER SET utf8mb4 COLLATE utf8mb4_general_ci;

@@ -1,6 +1,6 @@
 -- ElroNix database: procedures and functions of the program's start (login, licence, users and rights, settings,
 -- the data pools of modDB and the overviews of the main window). Run with the mariadb client (DELIMITER).
--- T-SQL @X is p_X; RETURN n is SET @RETURN_VALUE = n (DB-CONVENTIONS).
+-- T-SQL @X is p_X; RETURN n is SET @RETURN_VALUE = n (README, The database).
 SET NAMES utf8mb4;
 DELIMITER $$
 

@@ -1,6 +1,6 @@
 -- ElroNix database: customers (Adressen) and suppliers (Lieferanten), their alternative addresses, contact persons and
 -- customer prices (frmAdressen*, frmLieferanten*, frmAlternativAdressen*, frmAnsprechpartner*, frmKundenpreiseAdresseSng,
--- modDBZugriffe, modFunktionen's number ranges). T-SQL @X is p_X; RETURN n is SET @RETURN_VALUE = n (DB-CONVENTIONS).
+-- modDBZugriffe, modFunktionen's number ranges). T-SQL @X is p_X; RETURN n is SET @RETURN_VALUE = n (README, The database).
 SET NAMES utf8mb4;
 DELIMITER $$
 

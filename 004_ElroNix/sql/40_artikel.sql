@@ -1,5 +1,5 @@
 -- ElroNix database: articles, variants, prices, discounts, units of an article, stock and its reports, feature bars (FENBETO).
--- Run with the mariadb client (DELIMITER). T-SQL @X is p_X; RETURN n is SET @RETURN_VALUE = n (DB-CONVENTIONS).
+-- Run with the mariadb client (DELIMITER). T-SQL @X is p_X; RETURN n is SET @RETURN_VALUE = n (README, The database).
 -- The ...Sng procedures that the forms write back through SqlCommandBuilder select one base table with its key.
 SET NAMES utf8mb4;
 

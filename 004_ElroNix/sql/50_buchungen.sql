@@ -1,6 +1,6 @@
 -- ElroNix database: procedures and functions of the documents (Buchungen: frmBuchungenSng, frmBuchungsDetailsSng,
 -- frmBuchungsDetailsHGSng, frmBuchungenDuplizieren, the Buchungen pick lists) and of their printing (001_FktDruck, modDrucken),
--- and the fixed rows these forms test by ident. T-SQL @X is p_X; RETURN n is SET @RETURN_VALUE = n (DB-CONVENTIONS).
+-- and the fixed rows these forms test by ident. T-SQL @X is p_X; RETURN n is SET @RETURN_VALUE = n (README, The database).
 -- BuchungsArtIdent: 2 Rechnung, 3 Lieferschein, 4 Gutschrift, 6 Bestellung (AdressenIdent is then a supplier), 8 Angebot,
 -- 10 Auftragsbestätigung.
 SET NAMES utf8mb4;

@@ -1,5 +1,5 @@
 -- ElroNix database: open items, payment journal and dunning (Finanzen), notes and follow-ups (Referenzen).
--- Run with the mariadb client (DELIMITER). T-SQL @X is p_X; RETURN n is SET @RETURN_VALUE = n (DB-CONVENTIONS).
+-- Run with the mariadb client (DELIMITER). T-SQL @X is p_X; RETURN n is SET @RETURN_VALUE = n (README, The database).
 -- DatenAnlageVon of new rows is the database login (the program connects as 'sa' for user 1, else with the user's
 -- LogInName): @SUSER_SNAME when the session carries it, else the MariaDB user.
 SET NAMES utf8mb4;

@@ -1,5 +1,5 @@
 -- ElroNix database: the reference tables (Referenztabellen), users and rights, backup. Run with the mariadb client (DELIMITER).
--- T-SQL @X is p_X; RETURN n is SET @RETURN_VALUE = n (DB-CONVENTIONS).
+-- T-SQL @X is p_X; RETURN n is SET @RETURN_VALUE = n (README, The database).
 SET NAMES utf8mb4;
 DELIMITER $$
 
