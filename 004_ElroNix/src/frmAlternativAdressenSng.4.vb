@@ -8,9 +8,9 @@ Partial Public Class frmAlternativAdressenSng
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Rebuilds the BindingSource and binds the controls to it. An empty field name binds
-    ''' everything. A field name jumps to that control's block, binds it and leaves, so only that
-    ''' control moves to the new BindingSource.
+    ''' Binds the controls to the BindingSource. An empty field name builds the BindingSource and
+    ''' binds everything. A field name jumps to that control's block and binds it again to the same
+    ''' BindingSource, whose Current is still the record being edited or the new one of AddNew.
     ''' </summary>
     Public Sub subDatenBindung(Optional strFeldname As String = "")
 
@@ -18,9 +18,11 @@ Partial Public Class frmAlternativAdressenSng
             '==================================================
             'Steuerung des BindingSource-Objekts
             '==================================================
-            bsAlternativAdressenSng = New BindingSource
-            bsAlternativAdressenSng.DataMember = "AlternativAdressen"
-            bsAlternativAdressenSng.DataSource = dsAlternativAdressenSng
+            If strFeldname = "" Then
+                bsAlternativAdressenSng = New BindingSource
+                bsAlternativAdressenSng.DataMember = "AlternativAdressen"
+                bsAlternativAdressenSng.DataSource = dsAlternativAdressenSng
+            End If
 
             ' ADRESSART has no jump because its block runs first anyway. Under Option Compare Text
             ' the later checks such as strFeldname = "ADRESSART" ignore case, so "adressart" also

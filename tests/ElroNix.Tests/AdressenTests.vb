@@ -297,8 +297,8 @@ Public Class AdressenTests
     End Sub
 
     ''' <summary>
-    ''' A card's button opens a reference form: a row added there (Einfügen, the fields "Name=Text" on their tabs, Sichern, OK) is chosen in
-    ''' the card's list by the last field's text.
+    ''' A card's (or its dialog's) button opens a reference form: a row added there (Einfügen, the fields "Name=Text" on their tabs, Sichern,
+    ''' OK) is chosen in the list by the last field's text.
     ''' </summary>
     Private Shared Sub Referenz(Of T As Form)(b As Bediener, knopf As Button, liste As ComboBox, ParamArray felder() As String)
         b.Wenn(Of T)(
@@ -340,6 +340,14 @@ Public Class AdressenTests
                                                     "nudSkontoZeitraum1=10", "nudZahlungsziel=30", "txbSkontoBezeichnung=Sofort")
                             Referenz(Of frmAdressGruppen)(b, f.btnAdressGruppen, f.cbAdressGruppe, "txbAdressGruppenKBZ=G1", "txbAdressGruppe=Bau")
                             Assert.Equal("12345", f.cbPostleitzahl.Text)
+                            b.Wenn(Of frmAlternativAdressenSng)(
+                                Sub(a)
+                                    Eingabe(a.txbName, "Baustelle")
+                                    Referenz(Of frmAdressArten)(b, a.btnAdressArt, a.cbAdressArt, "txbAdressartKBZ=LA", "txbAdressart=Lager")
+                                    Referenz(Of frmTitel)(b, a.btnTitel, a.cbTitel, "txbTitel=Prof.")
+                                    a.btnOK.PerformClick()
+                                End Sub)
+                            f.cmstAlternativAdressen_miNeu.PerformClick()
                             f.btnOK.PerformClick()
                         End Sub)
                     dc.cmstDaten_miBearbeiten.PerformClick()
@@ -353,6 +361,9 @@ Public Class AdressenTests
                           "FROM tblAdressen a JOIN tblAnreden an USING (AnredeIdent) " &
                           "JOIN tblBriefanreden ba USING (BriefanredeIdent) JOIN tblBriefgruesse bg USING (BriefgrussIdent) JOIN tblOrte o USING (OrtIdent) JOIN tblSkontos s USING (SkontoIdent) " &
                           "JOIN tblTitel t USING (TitelIdent) JOIN tblBerufsbezeichnungen bb USING (BerufsbezeichnungsIdent) JOIN tblAdressGruppen g USING (AdressgruppenIdent)"))
+        ' The card's new alternative address, with the type and title its own buttons added
+        Assert.Equal("1 Baustelle Lager Prof.", Wert("SELECT CONCAT_WS(' ', aa.AdressenIdent, aa.Adresse, t.Adressart, ti.Titel) FROM tblAlternativAdressen aa " &
+                                                      "JOIN tblAdressArten t USING (AdressartIdent) JOIN tblTitel ti USING (TitelIdent)"))
     End Sub
 
     ''' <summary>
