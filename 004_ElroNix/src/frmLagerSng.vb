@@ -853,6 +853,7 @@ Public Class frmLagerSng
                         .Item("LID4") = IIf(IsDBNull(bsLagerSng.Current("LID4")) OrElse Len(bsLagerSng.Current("LID4")) = 0, String.Empty, bsLagerSng.Current("LID4"))
                         .Item("LID5") = IIf(IsDBNull(bsLagerSng.Current("LID5")) OrElse Len(bsLagerSng.Current("LID5")) = 0, String.Empty, bsLagerSng.Current("LID5"))
                         .Item("AdressenKurzKennung") = bsLieferantenDat.Current("AdressenKurzKennung")
+                        .Item("LieferantenIdent") = bsLieferantenDat.Current("LieferantenIdent")
                         .Item("ME") = bsMe.Current("MeBezeichnungKurz")
                         .Item("LagerBestand") = IIf(IsDBNull(bsLagerSng.Current("LagerBestand")) = True OrElse bsLagerSng.Current("LagerBestand") = 0, 0, bsLagerSng.Current("LagerBestand"))
                         .Item("Sperre") = bsLagerSng.Current("Sperre")
