@@ -247,6 +247,18 @@ Partial Public Class frmDataCenter
         ' the menu caption. Changing a caption changes which tab opens.
         frmN.TabNameLevel1 = sender.ToString
         frmN.ShowDialog()
+        subFENBETONeuLesen()
+    End Sub
+
+    ''' <summary>
+    ''' Reads the feature bars again after the settings: the OutBar group and the pools from which
+    ''' the cards offer them.
+    ''' </summary>
+    Private Sub subFENBETONeuLesen()
+        subDBZugriff()
+        subMakeOutBar()
+        subCrossRefAdressen()
+        subCrossRefArtikel()
     End Sub
     ''' <summary>
     ''' One handler serves every item of the note context menu.

@@ -89,6 +89,7 @@ Partial Public Class frmDataCenter
         Dim Form As New frmEinstellungen
         Form.TabNameLevel1 = "FENBETO"
         Form.ShowDialog()
+        subFENBETONeuLesen()
     End Sub
 
     Private Sub cmstDaten_miMenuleiste_Click(sender As System.Object, e As System.EventArgs) Handles cmstDaten_miMenuleiste.Click

@@ -228,8 +228,8 @@ Partial Public Class frmDataCenter
     End Sub
 
     ''' <summary>
-    ''' Appends one disabled bold heading per main group and one entry per list group from
-    ''' dsFENBETOOutBar to the group at index 1. Needs subDBZugriff to have filled "FENBETOOutBar" first, as
+    ''' Fills the group at index 1 anew with one disabled bold heading per main group and one entry
+    ''' per list group from dsFENBETOOutBar. Needs subDBZugriff to have filled "FENBETOOutBar" first, as
     ''' Load does; otherwise Tables("FENBETOOutBar") is Nothing and the error ends in the Catch.
     ''' </summary>
     Public Sub subMakeOutBar()
@@ -240,6 +240,7 @@ Partial Public Class frmDataCenter
             OutBar.BeginUpdate()
 
             miGroup = OutBar.GroupItems(1)
+            miGroup.MenuItems.Clear()
 
             ' -1 works as a start value only while no real HauptgruppenIdent is -1. Rows must come
             ' ordered by main group, because a heading is added whenever the ident differs from

@@ -110,22 +110,38 @@ Public Class LagerFenbetoTests
         ZweiLagerplaetze()
         Hauptfenster(
             Sub(dc, b)
+                ' A third position made on the article's card in this session
+                Klick(dc, "Stammdaten", "Artikel")
+                Zeile(Gitter(dc), 0)
+                b.Wenn(Of frmArtikelSng)(Sub(f)
+                                             b.Wenn(Of frmLagerSng)(Sub(l)
+                                                                        l.nbLagerBestand.Text = "40"
+                                                                        l.txbLID1.Text = "R-A"
+                                                                        Verlasse(l)
+                                                                        l.btnOK.PerformClick()
+                                                                    End Sub)
+                                             f.tcStammdaten.SelectedTab = f.tpLager
+                                             f.cmstLager_miNeu.PerformClick()
+                                             f.btnOK.PerformClick()
+                                         End Sub)
+                dc.cmstDaten_miBearbeiten.PerformClick()
                 Klick(dc, "Referenzen", "Lager")
                 Dim g = Gitter(dc)
-                Assert.Equal(2, g.Rows.Count)
-                Zeile(g, 0)
+                Assert.Equal(3, g.Rows.Count)
+                Zeile(g, 2)
                 b.Wenn(Of frmLagerSng)(Sub(l)
                                            Assert.Equal("Schraube  / A-1", l.cbArtikelnummer.Text)
+                                           Assert.Equal("R-A", l.txbLID1.Text)
                                            l.nbLagerBestand.Text = "80"
                                            Verlasse(l)
                                            l.btnOK.PerformClick()
                                        End Sub)
                 dc.cmstDataCenterLager_miEinzelansicht.PerformClick()
-                Assert.Equal("80", CStr(g.Rows(0).Cells("LagerBestand").FormattedValue).Split(","c)(0))
+                Assert.Equal("80", CStr(g.Rows(2).Cells("LagerBestand").FormattedValue).Split(","c)(0))
                 dc.cmstDataCenterLager_miAlleBuchungen.PerformClick()
                 Assert.Equal("Es liegen keine Buchungen vor!", b.Meldungen.Last())
             End Sub)
-        Assert.Equal("R1|80.000|1|0; R2|7.000|1|0", Lager())
+        Assert.Equal("R1|100.000|1|0; R2|7.000|1|0; R-A|80.000|1|0", Lager())
     End Sub
 
     <Fact>
@@ -187,6 +203,15 @@ Public Class LagerFenbetoTests
             End Sub)
     End Sub
 
+    ''' <summary>Enters the values of the card's features ab, ab + 1 … as the user does (each box is left).</summary>
+    Private Shared Sub Eingeben(f As frmArtikelSng, ab As Integer, ParamArray werte() As String)
+        For i = 0 To werte.Length - 1
+            Dim box = f.tcStammdaten.Controls.Find("txb_" & (ab + i), True)(0)
+            box.Text = werte(i)
+            GetType(Control).GetMethod("OnLeave", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {EventArgs.Empty})
+        Next
+    End Sub
+
     Private Shared Function Leisten() As String
         Return Zeilen("tblFENBETO WHERE FENBETOIdent > 0", "FENBETOIdent", "FENBETONummer, Bezeichnung, HauptGruppenIdent, DelFlag, MerkmaleDokument LIKE '%Gewinde von L_%'")
     End Function
@@ -198,6 +223,7 @@ Public Class LagerFenbetoTests
     <Fact>
     Public Sub Sachmerkmal_Leisten_und_Merkmale_einstellen()
         NeueDatenbank()
+        ArtikelMitVariante()
         Dim m = Hauptfenster(
             Sub(dc, b)
                 b.Wenn(Of frmEinstellungen)(
@@ -270,7 +296,19 @@ Public Class LagerFenbetoTests
                         e.btnAbbrechen.PerformClick()
                     End Sub)
                 dc.mstDataCenter_miFENBETO.PerformClick()
+                ' In this session the bar is in the OutBar and on the article card, which stores a value of it
+                Assert.Equal("Artikel|Leiste L1", String.Join("|", dc.OutBar.GroupItems(1).MenuItems.Select(Function(i) i.Text.Trim)))
+                Klick(dc, "Stammdaten", "Artikel")
+                Zeile(Gitter(dc), 0)
+                b.Wenn(Of frmArtikelSng)(Sub(f)
+                                             f.cbFENBETO.SelectedValue = CShort(1)
+                                             Verlasse(f.cbFENBETO)
+                                             Eingeben(f, 2, "M6")
+                                             f.btnOK.PerformClick()
+                                         End Sub)
+                dc.cmstDaten_miBearbeiten.PerformClick()
             End Sub)
+        Assert.Equal("1|2|M6", Zeilen("tblFENBETOData WHERE Wert <> ''", "FENBETOMerkmalIdent", "FENBETODataIdent, FENBETOMerkmalIdent, Wert"))
         Assert.Equal("L1|Leiste L1|2|0|1; L2|Zweite|2|1|1", Leisten())
         Assert.Equal("1|1|Merkmal 1|1|1|1|1|1; 1|2|Länge|1|1|1|1|0; 1|3|Länge|1|1|1|1|0", Merkmale())
         Assert.Single(m, Function(t) t.StartsWith("Die Hauptgruppe darf nicht leer sein!"))
@@ -285,13 +323,6 @@ Public Class LagerFenbetoTests
         Ausfuehren("INSERT INTO tblFENBETOMeta (FENBETOIdent, FENBETOMerkmalNummer, LabelText, LabelAusrichtung, BoxTyp, BoxTypHeight, AnzahlStellen, " &
                    "AnzahlDezimalstellen, WertAusrichtung, BoxTypMe, AnzeigeDC, SRF) VALUES (1, '1', 'Gewinde', 1, 1, 0, 0, 0, 1, 0, 1, 1), (1, '2', 'Länge', 1, 1, 0, 0, 0, 1, 0, 1, 2)")
         Ausfuehren("UPDATE tblFENBETOMeta SET AnzeigeDCSML = 1 WHERE FENBETOMerkmalNummer = '1'")
-        Dim eingeben = Sub(f As frmArtikelSng, werte As String())
-                           For i = 0 To werte.Length - 1
-                               Dim box = f.tcStammdaten.Controls.Find("txb_" & (i + 1), True)(0)
-                               box.Text = werte(i)
-                               GetType(Control).GetMethod("OnLeave", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {EventArgs.Empty})
-                           Next
-                       End Sub
         Hauptfenster(
             Sub(dc, b)
                 Klick(dc, "Stammdaten", "Artikel")
@@ -300,7 +331,7 @@ Public Class LagerFenbetoTests
                                              f.cbFENBETO.SelectedValue = CShort(1)
                                              Verlasse(f.cbFENBETO)
                                              Assert.Equal("FENBETO-Daten", f.tcStammdaten.SelectedTab.Text)
-                                             eingeben(f, {"M6", "40 mm"})
+                                             Eingeben(f, 1, "M6", "40 mm")
                                              f.btnOK.PerformClick()
                                          End Sub)
                 dc.cmstDaten_miBearbeiten.PerformClick()
@@ -315,7 +346,7 @@ Public Class LagerFenbetoTests
                 Zeile(g, 0)
                 b.Wenn(Of frmArtikelSng)(Sub(f)
                                              Assert.Equal("FENBETO-Daten", f.tcStammdaten.SelectedTab.Text)
-                                             eingeben(f, {"M8"})
+                                             Eingeben(f, 1, "M8")
                                              f.btnCancel.PerformClick()
                                          End Sub)
                 dc.cmstDataCenterFENBETO_miBearbeiten.PerformClick()
