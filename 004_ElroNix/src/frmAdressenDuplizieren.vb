@@ -245,6 +245,8 @@ Public Class frmAdressenDuplizieren
                 End With
 
             Next
+            ' The lists of customers (customer prices) come from the Zusatz pool.
+            subCrossRefZusatz()
 
             'Kundenpreise
             If chbKP.Checked Then

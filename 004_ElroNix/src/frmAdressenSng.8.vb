@@ -369,6 +369,8 @@ Partial Public Class frmAdressenSng
                     ' later data adapter Update on this table will not try to insert it a second
                     ' time.
                     dsDatenPool.Tables("Adressen").AcceptChanges()
+                    ' The lists of customers (customer prices of an article) come from the Zusatz pool.
+                    subCrossRefZusatz()
 
                 Case "EDIT"
                     dvuEdit = New DataView(dsDatenPool.Tables("Adressen"))

@@ -115,6 +115,16 @@ Public Class ArtikelTests
         menu.PerformClick()
     End Sub
 
+    ''' <summary>A customer price for the customer of that ident, made on the card.</summary>
+    Private Shared Sub Kundenpreis(b As Bediener, f As frmArtikelSng, kunde As Integer, preis As String)
+        Dialog(Of frmKundenpreiseArtikelSng)(b, f.cmstKundenpreise_miNeu,
+            Sub(p)
+                Waehle(p.cbAdressennummer, kunde)
+                Eingabe(p.nbKundenpreis, preis)
+                p.btnOK.PerformClick()
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub Preise_Rabatte_und_Preisvorschau_der_Karte()
         Grunddaten()
@@ -188,6 +198,16 @@ Public Class ArtikelTests
         Using b As New Bediener
             b.Wenn(Of frmDataCenter)(
                 Sub(dc)
+                    ' A customer saved in this session, then its copy, get customer prices on the card
+                    Klick(dc, "Stammdaten", "Adressen")
+                    b.Wenn(Of frmAdressenSng)(
+                        Sub(k)
+                            Eingabe(k._01txbAdressennummer, "K-7")
+                            Eingabe(k.txbName, "Sieben AG")
+                            k.rbFirma.PerformClick()
+                            k.btnOK.PerformClick()
+                        End Sub)
+                    dc.cmstDaten_miNeu.PerformClick()
                     Karte(b, dc, "A-1",
                         Sub(f)
                             ' Unit tiers: Stück as sales, purchase and stock unit, saved as the panel is left
@@ -222,12 +242,7 @@ Public Class ArtikelTests
                             Next
                             Zeile(f.dgvArtikelVarianten, "AV_QualID1", "B")
                             Dialog(Of frmArtikelVariantenSng)(b, f.cmstArtikelVarianten_miLoeschen, Sub(v) v.btnOK.PerformClick())
-                            Dialog(Of frmKundenpreiseArtikelSng)(b, f.cmstKundenpreise_miNeu,
-                                Sub(p)
-                                    Waehle(p.cbAdressennummer, 1)
-                                    Eingabe(p.nbKundenpreis, "3,90")
-                                    p.btnOK.PerformClick()
-                                End Sub)
+                            Kundenpreis(b, f, 2, "3,90")
                             Dialog(Of frmNotizenSng)(b, f.cmstNotizen_miNeu,
                                 Sub(n)
                                     Eingabe(n.txbKurzNotiz, "Hinweis")
@@ -240,12 +255,21 @@ Public Class ArtikelTests
                                 End Sub)
                             Assert.Equal({1, 1, 1}, {f.dgvArtikelVarianten.Rows.Count, f.dgvKundenPreise.Rows.Count, f.dgvNotizen.Rows.Count})
                         End Sub)
+                    Klick(dc, "Stammdaten", "Adressen")
+                    Zeile(Gitter(dc), "Adressennummer", "K-7")
+                    b.Wenn(Of frmAdressenDuplizieren)(
+                        Sub(d)
+                            d.txbAdressennummer.Text = "K-8"
+                            d.btnOK.PerformClick()
+                        End Sub)
+                    dc.cmstDaten_miKopieren.PerformClick()
+                    Karte(b, dc, "A-1", Sub(f) Kundenpreis(b, f, 3, "4,20"))
                     dc.Close()
                 End Sub)
             Starten(b)
             Assert.Equal("Die Anwendung schließen?", Gezeigt(b))
         End Using
-        Assert.Equal("1 1 1 1 | 1 2.5000 0,2 3.0000 1 | 1 1 1 3.9000 | 1 Hinweis | Hinweis 1 1",
+        Assert.Equal("1 1 1 1 | 1 2.5000 0,2 3.0000 1 | 2 1 1 3.9000,3 1 1 4.2000 | 1 Hinweis | Hinweis 1 1",
                      Wert("SELECT CONCAT_WS(' | ', (SELECT GROUP_CONCAT(CONCAT_WS(' ', MeIdent, VKMe, EKMe, LagerMe)) FROM tblMeStaffel), " &
                           "(SELECT GROUP_CONCAT(CONCAT_WS(' ', LieferantenIdent, PreisEKNetto, DelFlagArtikelIdent)) FROM tblArtikelVarianten), (SELECT GROUP_CONCAT(CONCAT_WS(' ', AdressenIdent, ArtikelIdent, MEIdent, Kundenpreis)) FROM tblKundenPreise), " &
                           "(SELECT GROUP_CONCAT(CONCAT_WS(' ', ArtikelIdent, Kurznotiz)) FROM tblNotizen), (SELECT GROUP_CONCAT(CONCAT_WS(' ', Kurzbeschreibung, VerweisbasisIdent, StammIdent)) FROM tblWiedervorlagen))"))
