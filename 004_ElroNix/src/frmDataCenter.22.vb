@@ -393,7 +393,7 @@ Partial Public Class frmDataCenter
                                             dblMahnkosten = If(IsDBNull(dvCR_Mahntexte_fctWriteMahnung.Item(i2Mahntexte).Item("Mahnkosten")), 0, dvCR_Mahntexte_fctWriteMahnung.Item(i2Mahntexte).Item("Mahnkosten"))
                                             booFavorit = If(IsDBNull(dvCR_Mahntexte_fctWriteMahnung.Item(i2Mahntexte).Item("Favorit")), False, dvCR_Mahntexte_fctWriteMahnung.Item(i2Mahntexte).Item("Favorit"))
                                             ' Favorit and Mahnbeschreibung are read for
-                                            ' completeness. Only title, level, journal flag, costs
+                                            ' completeness. Only title, level, text ident, journal flag, costs
                                             ' and days are written to the row below.
                                             sbyTage2neueStufe = If(IsDBNull(dvCR_Mahntexte_fctWriteMahnung.Item(i2Mahntexte).Item("TageNeueStufe")), 0, dvCR_Mahntexte_fctWriteMahnung.Item(i2Mahntexte).Item("TageNeueStufe"))
 
@@ -412,6 +412,7 @@ Partial Public Class frmDataCenter
                                             .Item(i2).BeginEdit()
                                             .Item(i2).Item("MahnStatus") = "Aktiv"
                                             .Item(i2).Item("Mahnstufe") = sbyMahnstufe
+                                            .Item(i2).Item("MahntextIdent") = intReturn
                                             ' The date is stored as day.month.year text without a
                                             ' time, so every change on the same day carries the
                                             ' same value. The previous level's date is
@@ -654,6 +655,7 @@ Partial Public Class frmDataCenter
                                         If i2 <> -1 Then
                                             .Item(i2).BeginEdit()
                                             .Item(i2).Item("Mahnstufe") = sbyMahnstufe
+                                            .Item(i2).Item("MahntextIdent") = intReturn
                                             .Item(i2).Item("MahnstufenDatum") = Date.Now.ToString("dd.MM.yyyy")
                                             .Item(i2).Item("Mahntitel") = strMahntitel.ToString
                                             .Item(i2).Item("Journalausgabe") = booJournalAusgabe
@@ -890,6 +892,7 @@ Partial Public Class frmDataCenter
                                         If i2 <> -1 Then
                                             .Item(i2).BeginEdit()
                                             .Item(i2).Item("Mahnstufe") = sbyMahnstufe
+                                            .Item(i2).Item("MahntextIdent") = intReturn
                                             .Item(i2).Item("MahnstufenDatum") = Date.Now.ToString("dd.MM.yyyy")
                                             .Item(i2).Item("Mahntitel") = strMahntitel.ToString
                                             .Item(i2).Item("Journalausgabe") = booJournalAusgabe
@@ -1121,6 +1124,7 @@ Partial Public Class frmDataCenter
                                             .Item(i2).BeginEdit()
                                             .Item(i2).Item("MahnStatus") = "Aktiv"
                                             .Item(i2).Item("Mahnstufe") = sbyMahnstufe
+                                            .Item(i2).Item("MahntextIdent") = intReturn
                                             .Item(i2).Item("MahnstufenDatum") = Date.Now.ToString("dd.MM.yyyy")
                                             .Item(i2).Item("Mahntitel") = strMahntitel.ToString
                                             .Item(i2).Item("Journalausgabe") = booJournalAusgabe

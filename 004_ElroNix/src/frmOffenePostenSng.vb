@@ -835,6 +835,7 @@ weiterMulti02:
                     ' Daten neu holen
                     subDatenPool("OFFENEPOSTEN", True, False)
                     subDatenPool("MAHNUNGEN", True, False)
+                    subLesenJournal()
                 End If
             End Using
 

@@ -905,6 +905,8 @@ lblLager:
 lblMahnungen:
                                 'Mahnungen
                                 cmdDatenPool.CommandText = "usp_SelectMahnungenDC"
+                                ' Emptied first: a sync Fill only updates and adds rows, so proposals the procedure dropped would stay.
+                                dsDatenPool.Tables("Mahnungen")?.Clear()
                                 intAnzRows = daDatenPool.Fill(dsDatenPool, "Mahnungen")
                                 'Primärschlüssel für Mahnungen setzen
                                 With dsDatenPool.Tables("Mahnungen")

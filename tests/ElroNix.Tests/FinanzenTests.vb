@@ -1,4 +1,5 @@
 Imports ElroNix
+Imports E = ElroNix.Tests.AdressenTests
 
 ''' <summary>Open items, payments and dunning with dunning letters (issue 10), from the Finanzen overviews.</summary>
 Public Class FinanzenTests
@@ -92,6 +93,7 @@ Public Class FinanzenTests
                             op.cmstJournal_miNeu.PerformClick()
                             Journal(b, "Zahlung", "0", "19,95")
                             op.cmstJournal_miNeu.PerformClick()
+                            Assert.Equal({"49,05", "119,00", "69,95", "3"}, {op.nbOffenerBetrag.Text, op.nbSoll.Text, op.nbHaben.Text, op.nbAnzahl.Text})
                             op.btnOK.PerformClick()
                         End Sub)
                     dc.bsDaten.Position = dc.bsDaten.Find("BuchungsNummer", "RE-1001")
@@ -243,5 +245,57 @@ Public Class FinanzenTests
             Assert.Equal("Die nächsthöhere Mahnstufe überspringt", ErsteZeilen(b)(0))
         End Using
         Assert.Equal("1 0", Wert("SELECT CONCAT_WS(' ', Mahnstufe, (SELECT COUNT(*) FROM tblJournal)) FROM tblMahnungen WHERE BuchungsIdent = 1"))
+    End Sub
+
+    ''' <summary>Direct setting after a level change of the same session, and a proposal whose invoice is paid in its open item leaves the overview.</summary>
+    <Fact>
+    Public Sub Direkt_setzen_nach_Aktivierung_und_bezahlter_Vorschlag()
+        Anlegen()
+        Hauptfenster(
+            Sub(dc, b)
+                Klick(dc, "Finanzen", "Mahnungen")
+                Steuerung(b)
+                Menue(dc, "RE-1001", dc.cmstDCMahnungen_miMPAktivieren)
+                Steuerung(b, 3)
+                Menue(dc, "RE-1001", dc.cmstDCMahnungen_miMPMahnstufeDirektSetzen)
+                Assert.Equal("3", Zeile(dc, "RE-1001")("Mahnstufe").ToString)
+                Klick(dc, "Finanzen", "OffenePosten")
+                b.Wenn(Of frmOffenePostenSng)(
+                    Sub(op)
+                        Journal(b, "Zahlung", "0", "238,5")
+                        op.cmstJournal_miNeu.PerformClick()
+                        op.btnOK.PerformClick()
+                    End Sub)
+                Menue(dc, "RE-1002", dc.cmstDatenCenterOP_miAnzeigeJournal)
+                Klick(dc, "Finanzen", "Mahnungen")
+                Assert.Null(Zeile(dc, "RE-1002"))
+            End Sub)
+        Assert.Equal("3 0", Wert("SELECT CONCAT_WS(' ', Mahnstufe, (SELECT COUNT(*) FROM tblMahnungen WHERE BuchungsIdent = 2)) FROM tblMahnungen WHERE BuchungsIdent = 1"))
+    End Sub
+
+    ''' <summary>The upper and lower texts typed into a dunning text (on their tab pages, as a user reaches them) are the letter's.</summary>
+    <Fact>
+    Public Sub Mahntexte_aus_der_Referenztabelle_im_Mahnbrief()
+        Anlegen()
+        BriefLoeschen(1)
+        Hauptfenster(
+            Sub(dc, b)
+                b.Wenn(Of frmMahntexte)(
+                    Sub(f)
+                        Gitter(f).CurrentCell = Gitter(f).Rows(0).Cells.Cast(Of DataGridViewCell).First(Function(z) z.Visible)
+                        f.tcMahntexte.SelectedTab = f.tpMahnObertext
+                        E.Eingabe(f.rtbMahnObertext, "Sehr geehrte Damen und Herren")
+                        f.tcMahntexte.SelectedTab = f.tpMahnUntertext
+                        E.Eingabe(f.rtbMahnUntertext, "Hochachtungsvoll")
+                        f.btnOK.PerformClick()
+                    End Sub)
+                dc.mstDC_RefTab_miMahntexte.PerformClick()
+                Klick(dc, "Finanzen", "Mahnungen")
+                Steuerung(b)
+                Menue(dc, "RE-1001", dc.cmstDCMahnungen_miMPAktivieren)
+            End Sub)
+        Dim text = Brief(1)
+        Assert.Contains("Sehr geehrte Damen und Herren", text)
+        Assert.Contains("Hochachtungsvoll", text)
     End Sub
 End Class
