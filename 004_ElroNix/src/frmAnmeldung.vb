@@ -350,6 +350,7 @@ Public Class frmAnmeldung
                                 Exit Sub
                             End If
                         Case Else
+                            drNewRow?.Delete()
                             rbAnmeldung.Focus()
                             MessageBox.Show("Der eingegebene Lizenz-Schlüssel ist ungültig" & Chr(13) & Chr(10) & Chr(13) & Chr(10) & _
                                             "Bitte wenden Sie sich an den Hersteller", "Ungültiger Schlüssel", MessageBoxButtons.OK, _
@@ -357,6 +358,12 @@ Public Class frmAnmeldung
                             Exit Sub
 
                     End Select
+                Else
+                    drNewRow?.Delete()
+                    txbOne.Focus()
+                    MessageBox.Show("Bitte den 12-stelligen Lizenz-Schlüssel eingeben!", "Lizenz-Schlüssel", MessageBoxButtons.OK, _
+                                    MessageBoxIcon.Information)
+                    Exit Sub
                 End If
 
             ElseIf strLizenzInfo.Length < 12 Then

@@ -84,19 +84,39 @@ Public Class StartTests
         Assert.StartsWith("Die Anzahl der Anmeldungen wurde", m.Single())
     End Sub
 
-    <Fact>
-    Public Sub Ein_Schluessel_wird_abgelehnt()
+    ''' <summary>
+    ''' Starts with a key (refused) or none under Freischaltung, then the demo on the same login form; the
+    ''' demo keeps its 30 days. Returns the message boxes shown.
+    ''' </summary>
+    Private Shared Function DemoNachFreischaltung(schluessel As String) As List(Of String)
         NeueDatenbank()
         Dim m As New List(Of String)
-        Assert.False(Oeffnet(m, Sub(f)
-                                    f.rbAnmeldung.Checked = True
-                                    f.txbOne.Text = "ABCD"
-                                    f.txbTwo.Text = "EFGH"
-                                    f.txbThree.Text = "JK12"
-                                End Sub))
-        Assert.Collection(m, Sub(t) Assert.StartsWith("Der 12-stellige Code ist weder gültig", t),
-                          Sub(t) Assert.StartsWith("Der eingegebene Lizenz-Schlüssel ist ungültig", t))
-        Assert.Equal(0, CInt(Wert("SELECT COUNT(*) FROM tblAnwenderLizenzen")))
+        Assert.True(Oeffnet(m, Sub(f)
+                                   f.rbAnmeldung.PerformClick()
+                                   f.txbOne.Text = Mid(schluessel, 1, 4)
+                                   f.txbTwo.Text = Mid(schluessel, 5, 4)
+                                   f.txbThree.Text = Mid(schluessel, 9, 4)
+                                   f.btnStart.PerformClick()
+                                   Assert.True(f.Visible)
+                                   f.rbDemo.PerformClick()
+                               End Sub))
+        Assert.Equal(Today.AddDays(30), CDate(Wert("SELECT DemoEndedatum FROM tblAnwenderLizenzen")))
+        Return m
+    End Function
+
+    <Fact>
+    Public Sub Ein_Schluessel_wird_abgelehnt_und_die_Demo_behaelt_ihre_30_Tage()
+        Assert.Collection(DemoNachFreischaltung("ABCDEFGHJK12"),
+                          Sub(t) Assert.StartsWith("Der 12-stellige Code ist weder gültig", t),
+                          Sub(t) Assert.StartsWith("Der eingegebene Lizenz-Schlüssel ist ungültig", t),
+                          Sub(t) Assert.Equal("Die Anwendung schließen?", t))
+    End Sub
+
+    <Fact>
+    Public Sub Ohne_Schluessel_startet_die_Freischaltung_nicht()
+        Assert.Collection(DemoNachFreischaltung(""),
+                          Sub(t) Assert.Equal("Bitte den 12-stelligen Lizenz-Schlüssel eingeben!", t),
+                          Sub(t) Assert.Equal("Die Anwendung schließen?", t))
     End Sub
 
     Private Shared Function Zeilen(g As DataGridView) As Integer
