@@ -559,13 +559,13 @@ Partial Public Class frmAdressenSng
     ''' bsAdressen.Current. There must be a current row, because there is no Try here and the
     ''' late-bound indexer on Nothing throws.
     ''' </summary>
-    Private Sub dtpSonderpreisVon_TextChanged(sender As Object, e As System.EventArgs) Handles dtpSonderpreisVon.TextChanged
+    Private Sub dtpSonderpreisVon_TextChanged(sender As Object, e As System.EventArgs) Handles dtpSonderpreisVon.ValueChanged
         Me.dtxbSonderpreisVon.DBValue = Me.dtpSonderpreisVon.Value
 
         Me.bsAdressen.Current("SonderpreisVon") = Me.dtpSonderpreisVon.Value
     End Sub
 
-    Private Sub dtpSonderpreisBis_TextChanged(sender As Object, e As System.EventArgs) Handles dtpSonderpreisBis.TextChanged
+    Private Sub dtpSonderpreisBis_TextChanged(sender As Object, e As System.EventArgs) Handles dtpSonderpreisBis.ValueChanged
         Me.dtxbSonderpreisBis.DBValue = Me.dtpSonderpreisBis.Value
 
         Me.bsAdressen.Current("SonderpreisBis") = Me.dtpSonderpreisBis.Value
@@ -591,13 +591,13 @@ Partial Public Class frmAdressenSng
         If IsDate(dtxbKundenpreisBis.Text) Then Me.dtpKundenpreisBis.Value = CDate(Me.dtxbKundenpreisBis.DBValue)
     End Sub
 
-    Private Sub dtpKundenpreisVon_TextChanged(sender As Object, e As System.EventArgs) Handles dtpKundenpreisVon.TextChanged
+    Private Sub dtpKundenpreisVon_TextChanged(sender As Object, e As System.EventArgs) Handles dtpKundenpreisVon.ValueChanged
         Me.dtxbKundenpreisVon.DBValue = Me.dtpKundenpreisVon.Value
 
         Me.bsAdressen.Current("KundenpreisVon") = Me.dtpKundenpreisVon.Value
     End Sub
 
-    Private Sub dtpKundenpreisBis_TextChanged(sender As Object, e As System.EventArgs) Handles dtpKundenpreisBis.TextChanged
+    Private Sub dtpKundenpreisBis_TextChanged(sender As Object, e As System.EventArgs) Handles dtpKundenpreisBis.ValueChanged
         Me.dtxbKundenpreisBis.DBValue = Me.dtpKundenpreisBis.Value
 
         Me.bsAdressen.Current("KundenpreisBis") = Me.dtpKundenpreisBis.Value
@@ -611,13 +611,13 @@ Partial Public Class frmAdressenSng
         If IsDate(dtxbMahnsperreBis.Text) Then Me.dtpMahnsperreBis.Value = CDate(Me.dtxbMahnsperreBis.DBValue)
     End Sub
 
-    Private Sub dtpMahnsperreVon_TextChanged(sender As Object, e As System.EventArgs) Handles dtpMahnsperreVon.TextChanged
+    Private Sub dtpMahnsperreVon_TextChanged(sender As Object, e As System.EventArgs) Handles dtpMahnsperreVon.ValueChanged
         Me.dtxbMahnsperreVon.DBValue = Me.dtpMahnsperreVon.Value
 
         Me.bsAdressen.Current("MahnsperreVon") = Me.dtpMahnsperreVon.Value
     End Sub
 
-    Private Sub dtpmahnsperreBis_TextChanged(sender As Object, e As System.EventArgs) Handles dtpMahnsperreBis.TextChanged
+    Private Sub dtpmahnsperreBis_TextChanged(sender As Object, e As System.EventArgs) Handles dtpMahnsperreBis.ValueChanged
         Me.dtxbMahnsperreBis.DBValue = Me.dtpMahnsperreBis.Value
 
         Me.bsAdressen.Current("MahnsperreBis") = Me.dtpMahnsperreBis.Value

@@ -1486,12 +1486,12 @@ Partial Public Class frmAnwenderZugriffsrechte
     End Sub
 
 
-    Private Sub dtpGueltigVon_TextChanged(sender As Object, e As EventArgs) Handles dtpGueltigVon.TextChanged
+    Private Sub dtpGueltigVon_TextChanged(sender As Object, e As EventArgs) Handles dtpGueltigVon.ValueChanged
         dtxbGueltigVon.DBValue = dtpGueltigVon.Value
         bsZR.Current("ZRDatumVon") = dtpGueltigVon.Value
     End Sub
 
-    Private Sub dtpGueltigbis_TextChanged(sender As Object, e As EventArgs) Handles dtpGueltigBis.TextChanged
+    Private Sub dtpGueltigbis_TextChanged(sender As Object, e As EventArgs) Handles dtpGueltigBis.ValueChanged
         dtxbGueltigBis.DBValue = dtpGueltigBis.Value
         bsZR.Current("ZRDatumBis") = dtpGueltigBis.Value
     End Sub

@@ -693,13 +693,13 @@ Public Class frmArtikelPreiseSng
     ''' The picker writes the row directly, so a picked date is stored even if the text box binding
     ''' has not pushed yet.
     ''' </summary>
-    Private Sub dtpGueltigVon_TextChanged(sender As Object, e As EventArgs) Handles dtpGueltigVon.TextChanged
+    Private Sub dtpGueltigVon_TextChanged(sender As Object, e As EventArgs) Handles dtpGueltigVon.ValueChanged
         dtxbGueltigVon.DBValue = dtpGueltigVon.Value
         bsSonderPreiseSng.Current("GueltigVon") = dtpGueltigVon.Value
 
     End Sub
 
-    Private Sub dtpGueltigbis_TextChanged(sender As Object, e As EventArgs) Handles dtpGueltigBis.TextChanged
+    Private Sub dtpGueltigbis_TextChanged(sender As Object, e As EventArgs) Handles dtpGueltigBis.ValueChanged
         dtxbGueltigBis.DBValue = dtpGueltigBis.Value
         bsSonderPreiseSng.Current("GueltigBis") = dtpGueltigBis.Value
     End Sub

@@ -801,12 +801,12 @@ Public Class frmArtikelPreiseStdSng
     ''' <summary>
     ''' The picker is not data-bound, so its value is copied to the text box and to the row by hand.
     ''' </summary>
-    Private Sub dtpGueltigVon_TextChanged(sender As Object, e As EventArgs) Handles dtpGueltigVon.TextChanged
+    Private Sub dtpGueltigVon_TextChanged(sender As Object, e As EventArgs) Handles dtpGueltigVon.ValueChanged
         dtxbGueltigVon.DBValue = dtpGueltigVon.Value
         bsArtikelPreiseStdSng.Current("GueltigVon") = dtpGueltigVon.Value
     End Sub
 
-    Private Sub dtpGueltigbis_TextChanged(sender As Object, e As EventArgs) Handles dtpGueltigBis.TextChanged
+    Private Sub dtpGueltigbis_TextChanged(sender As Object, e As EventArgs) Handles dtpGueltigBis.ValueChanged
         dtxbGueltigBis.DBValue = dtpGueltigBis.Value
         bsArtikelPreiseStdSng.Current("GueltigBis") = dtpGueltigBis.Value
 

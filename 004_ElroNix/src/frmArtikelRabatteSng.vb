@@ -955,14 +955,14 @@ Public Class frmArtikelRabatteSng
 
 #End Region '------------------------------------------------------------------------------------------
 
-    Private Sub dtpGueltigVon_TextChanged(sender As Object, e As EventArgs) Handles dtpGueltigVon.TextChanged
+    Private Sub dtpGueltigVon_TextChanged(sender As Object, e As EventArgs) Handles dtpGueltigVon.ValueChanged
         ' The picker writes both the text box and the row directly. Setting the picker from
         ' LostFocus fires this handler too.
         dtxbGueltigVon.DBValue = dtpGueltigVon.Value
         bsArtikelRabatteSng.Current("GueltigVon") = dtpGueltigVon.Value
     End Sub
 
-    Private Sub dtpGueltigbis_TextChanged(sender As Object, e As EventArgs) Handles dtpGueltigBis.TextChanged
+    Private Sub dtpGueltigbis_TextChanged(sender As Object, e As EventArgs) Handles dtpGueltigBis.ValueChanged
         dtxbGueltigBis.DBValue = dtpGueltigBis.Value
         bsArtikelRabatteSng.Current("GueltigBis") = dtpGueltigBis.Value
     End Sub

@@ -71,14 +71,14 @@ Partial Public Class frmArtikelSng
 
     End Sub
 
-    Private Sub dtpRabattVon_TextChanged(sender As Object, e As EventArgs) Handles dtpRabattVon.TextChanged
+    Private Sub dtpRabattVon_TextChanged(sender As Object, e As EventArgs) Handles dtpRabattVon.ValueChanged
         ' Keeps the text box and the bound article column in step with the picker. This also runs
         ' when the value is set from the text box on LostFocus.
         dtxbRabattVon.DBValue = dtpRabattVon.Value
         bsArtikel.Current("ArtikelrabattVon") = dtpRabattVon.Value
     End Sub
 
-    Private Sub dtpRabattBis_TextChanged(sender As Object, e As EventArgs) Handles dtpRabattBis.TextChanged
+    Private Sub dtpRabattBis_TextChanged(sender As Object, e As EventArgs) Handles dtpRabattBis.ValueChanged
         dtxbRabattBis.DBValue = dtpRabattBis.Value
         bsArtikel.Current("ArtikelrabattBis") = dtpRabattBis.Value
     End Sub
@@ -92,12 +92,12 @@ Partial Public Class frmArtikelSng
         If IsDate(dtxbRabattBis.Text) Then dtpRabattBis.Value = dtxbRabattBis.DBValue
     End Sub
 
-    Private Sub dtpSontoVon_TextChanged(sender As Object, e As EventArgs) Handles dtpSkontoVon.TextChanged
+    Private Sub dtpSontoVon_TextChanged(sender As Object, e As EventArgs) Handles dtpSkontoVon.ValueChanged
         dtxbSkontoVon.DBValue = dtpSkontoVon.Value
         bsArtikel.Current("SkontoVon") = dtpSkontoVon.Value
     End Sub
 
-    Private Sub dtpSkontoBis_TextChanged(sender As Object, e As EventArgs) Handles dtpSkontoBis.TextChanged
+    Private Sub dtpSkontoBis_TextChanged(sender As Object, e As EventArgs) Handles dtpSkontoBis.ValueChanged
         dtxbSkontoBis.DBValue = dtpSkontoBis.Value
         bsArtikel.Current("SkontoBis") = dtpSkontoBis.Value
     End Sub
@@ -110,12 +110,12 @@ Partial Public Class frmArtikelSng
         If IsDate(dtxbSkontoBis.Text) Then dtpSkontoBis.Value = dtxbSkontoBis.DBValue
     End Sub
 
-    Private Sub dtpProvisionVon_TextChanged(sender As Object, e As EventArgs) Handles dtpProvisionVon.TextChanged
+    Private Sub dtpProvisionVon_TextChanged(sender As Object, e As EventArgs) Handles dtpProvisionVon.ValueChanged
         dtxbProvisionVon.DBValue = dtpProvisionVon.Value
         bsArtikel.Current("ProvisionVon") = dtpProvisionVon.Value
     End Sub
 
-    Private Sub dtpProvisionBis_TextChanged(sender As Object, e As EventArgs) Handles dtpProvisionBis.TextChanged
+    Private Sub dtpProvisionBis_TextChanged(sender As Object, e As EventArgs) Handles dtpProvisionBis.ValueChanged
         dtxbProvisionBis.DBValue = dtpProvisionBis.Value
         bsArtikel.Current("ProvisionBis") = dtpProvisionBis.Value
     End Sub

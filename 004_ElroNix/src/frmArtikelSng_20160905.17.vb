@@ -711,7 +711,7 @@ Partial Public Class frmArtikelSng_20160905
 
 #Region "Datum Rabatt / Skonto / Provision"
 
-    Private Sub dtpRabattVon_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dtpRabattVon.TextChanged
+    Private Sub dtpRabattVon_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dtpRabattVon.ValueChanged
         ' Changed date in date control to text control
 
         dtxbRabattVon.DBValue = dtpRabattVon.Value
@@ -721,7 +721,7 @@ Partial Public Class frmArtikelSng_20160905
 
     End Sub
 
-    Private Sub dtpRabattBis_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dtpRabattBis.TextChanged
+    Private Sub dtpRabattBis_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dtpRabattBis.ValueChanged
         ' Changed date in date control to text control
 
         dtxbRabattBis.DBValue = dtpRabattBis.Value
@@ -753,7 +753,7 @@ Partial Public Class frmArtikelSng_20160905
 
     End Sub
 
-    Private Sub dtpSontoVon_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dtpSkontoVon.TextChanged
+    Private Sub dtpSontoVon_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dtpSkontoVon.ValueChanged
         ' Changed date in date control to text control
 
         dtxbSkontoVon.DBValue = dtpSkontoVon.Value

@@ -4,7 +4,7 @@ Partial Public Class frmArtikelSng_20160905
     Inherits System.Windows.Forms.Form
 
 
-    Private Sub dtpSkontoBis_TextChanged(sender As Object, e As EventArgs) Handles dtpSkontoBis.TextChanged
+    Private Sub dtpSkontoBis_TextChanged(sender As Object, e As EventArgs) Handles dtpSkontoBis.ValueChanged
         ' Keep the text box and the record column in step with the picker.
         dtxbSkontoBis.DBValue = dtpSkontoBis.Value
         bsArtikel.Current("SkontoBis") = dtpSkontoBis.Value
@@ -24,12 +24,12 @@ Partial Public Class frmArtikelSng_20160905
         End If
     End Sub
 
-    Private Sub dtpProvisionVon_TextChanged(sender As Object, e As EventArgs) Handles dtpProvisionVon.TextChanged
+    Private Sub dtpProvisionVon_TextChanged(sender As Object, e As EventArgs) Handles dtpProvisionVon.ValueChanged
         dtxbProvisionVon.DBValue = dtpProvisionVon.Value
         bsArtikel.Current("ProvisionVon") = dtpProvisionVon.Value
     End Sub
 
-    Private Sub dtpProvisionBis_TextChanged(sender As Object, e As EventArgs) Handles dtpProvisionBis.TextChanged
+    Private Sub dtpProvisionBis_TextChanged(sender As Object, e As EventArgs) Handles dtpProvisionBis.ValueChanged
         dtxbProvisionBis.DBValue = dtpProvisionBis.Value
         bsArtikel.Current("ProvisionBis") = dtpProvisionBis.Value
     End Sub

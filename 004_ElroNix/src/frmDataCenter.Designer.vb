@@ -1591,7 +1591,7 @@ Partial Class frmDataCenter
         Me.tstDataCenter.Location = New System.Drawing.Point(3, 24)
         Me.tstDataCenter.Name = "tstDataCenter"
         Me.tstDataCenter.Size = New System.Drawing.Size(128, 32)
-        Me.tstDataCenter.TabIndex = 0
+        Me.tstDataCenter.TabIndex = 7
         'tstAdressen_btnNeu
         Me.tstAdressen_btnNeu.Image = My.Resources.Resources.Neu2
         Me.tstAdressen_btnNeu.ImageTransparentColor = System.Drawing.Color.Magenta

@@ -1279,13 +1279,13 @@ Partial Public Class frmKundenpreiseAdresseSng
         End Try
     End Sub
 
-    Private Sub dtpGueltigVon_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpGueltigVon.TextChanged
+    Private Sub dtpGueltigVon_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpGueltigVon.ValueChanged
         dtxbGueltigVon.DBValue = dtpGueltigVon.Value
         ' Picking a date writes straight into the current row as well as into the text box.
         bsKundenPreiseSng.Current("GueltigVon") = dtpGueltigVon.Value
     End Sub
 
-    Private Sub dtpGueltigbis_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpGueltigBis.TextChanged
+    Private Sub dtpGueltigbis_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpGueltigBis.ValueChanged
         dtxbGueltigBis.DBValue = dtpGueltigBis.Value
         bsKundenPreiseSng.Current("GueltigBis") = dtpGueltigBis.Value
     End Sub

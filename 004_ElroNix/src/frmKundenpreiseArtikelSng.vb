@@ -1187,14 +1187,14 @@ Public Class frmKundenpreiseArtikelSng
     ''' Writes the picked date into the text box and directly into the row, so the row changes
     ''' without going through the text box binding.
     ''' </summary>
-    Private Sub dtpGueltigVon_TextChanged(sender As Object, e As EventArgs) Handles dtpGueltigVon.TextChanged
+    Private Sub dtpGueltigVon_TextChanged(sender As Object, e As EventArgs) Handles dtpGueltigVon.ValueChanged
 
         dtxbGueltigVon.DBValue = dtpGueltigVon.Value
         bsKundenPreiseSng.Current("GueltigVon") = dtpGueltigVon.Value
 
     End Sub
 
-    Private Sub dtpGueltigbis_TextChanged(sender As Object, e As EventArgs) Handles dtpGueltigBis.TextChanged
+    Private Sub dtpGueltigbis_TextChanged(sender As Object, e As EventArgs) Handles dtpGueltigBis.ValueChanged
 
         dtxbGueltigBis.DBValue = dtpGueltigBis.Value
         bsKundenPreiseSng.Current("GueltigBis") = dtpGueltigBis.Value

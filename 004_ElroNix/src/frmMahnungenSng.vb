@@ -809,7 +809,7 @@ Public Class frmMahnungenSng
         End If
     End Sub
 
-    Private Sub dtpMahnstufenDatum_TextChanged(sender As Object, e As EventArgs) Handles dtpMahnstufenDatum.TextChanged
+    Private Sub dtpMahnstufenDatum_TextChanged(sender As Object, e As EventArgs) Handles dtpMahnstufenDatum.ValueChanged
         ' The picker writes both the text box and the row directly, so a chosen date is stored
         ' even if the text box is never touched.
         dtxbMahnstufenDatum.DBValue = dtpMahnstufenDatum.Value

@@ -1225,14 +1225,14 @@ Public Class frmWarenGruppen
 #End Region
 
 #Region "DateTimePicker Änderungssteuerung"
-    Private Sub dtpGueltigVon_TextChanged(sender As Object, e As EventArgs) Handles dtpGueltigVon.TextChanged
+    Private Sub dtpGueltigVon_TextChanged(sender As Object, e As EventArgs) Handles dtpGueltigVon.ValueChanged
         ' The pickers are not data-bound. Each change is copied into the date text box and into
         ' the row by hand.
         dtxbWarengrpRabattVon.DBValue = dtpGueltigVon.Value
         bs.Current("WarengrpRabattVon") = dtpGueltigVon.Value
     End Sub
 
-    Private Sub dtpGueltigbis_TextChanged(sender As Object, e As EventArgs) Handles dtpGueltigBis.TextChanged
+    Private Sub dtpGueltigbis_TextChanged(sender As Object, e As EventArgs) Handles dtpGueltigBis.ValueChanged
         dtxbWarengrpRabattBis.DBValue = dtpGueltigBis.Value
         bs.Current("WarengrpRabattBis") = dtpGueltigBis.Value
     End Sub

@@ -823,7 +823,7 @@ Public Class frmWiedervorlagenSng
         End Try
     End Sub
 
-    Private Sub dtpStdAnzeigeDatum_TextChanged(sender As Object, e As EventArgs) Handles dtpStdAnzeigeDatum.TextChanged
+    Private Sub dtpStdAnzeigeDatum_TextChanged(sender As Object, e As EventArgs) Handles dtpStdAnzeigeDatum.ValueChanged
         'Übernahme des geänderten Wertes in den Databinding-Value
 
         dtxbStdAnzeigeDatum.DBValue = dtpStdAnzeigeDatum.Value                  'Zuweisung der Textboxwertes zum bindingsource für Schreiben in die Datenbank
@@ -843,7 +843,7 @@ Public Class frmWiedervorlagenSng
         End If
     End Sub
 
-    Private Sub dtpEndeDatum_TextChanged(sender As Object, e As EventArgs) Handles dtpEndeDatum.TextChanged
+    Private Sub dtpEndeDatum_TextChanged(sender As Object, e As EventArgs) Handles dtpEndeDatum.ValueChanged
         'Übernahme des geänderten Wertes in den Databinding-Value
 
         dtxbEndeDatum.DBValue = dtpEndeDatum.Value                              'Zuweisung der Textboxwertes zum bindingsource für Schreiben in die Datenbank
@@ -858,7 +858,7 @@ Public Class frmWiedervorlagenSng
         End If
     End Sub
 
-    Private Sub dtpZielDatum_TextChanged(sender As Object, e As EventArgs) Handles dtpZielDatum.TextChanged
+    Private Sub dtpZielDatum_TextChanged(sender As Object, e As EventArgs) Handles dtpZielDatum.ValueChanged
         'Übernahme des geänderten Wertes in den Databinding-Value
 
         dtxbZielDatum.DBValue = dtpZielDatum.Value                              'Zuweisung der Textboxwertes zum bindingsource für Schreiben in die Datenbank
@@ -873,7 +873,7 @@ Public Class frmWiedervorlagenSng
         End If
     End Sub
 
-    Private Sub dtpErledigtDatum_TextChanged(sender As Object, e As EventArgs) Handles dtpErledigtDatum.TextChanged
+    Private Sub dtpErledigtDatum_TextChanged(sender As Object, e As EventArgs) Handles dtpErledigtDatum.ValueChanged
         'Übernahme des geänderten Wertes in den Databinding-Value
 
         dtxbErledigtDatum.DBValue = dtpErledigtDatum.Value                              'Zuweisung der Textboxwertes zum bindingsource für Schreiben in die Datenbank

@@ -317,6 +317,14 @@ Public Class BuchungenTests
     End Sub
 
     <Fact>
+    Public Sub Im_Kalender_gewaehltes_Datum_wird_das_Rechnungsdatum()
+        Grunddaten()
+        Dim datum = Today.AddDays(-40)
+        Hauptfenster(Sub(dc, b) Neu(b, dc, "Rechnungen", "RE-D1", {{2, "1"}}, Sub(f) f.dtpErstellungsdatum.Value = datum))
+        Assert.Equal(datum, CDate(Wert("SELECT BuchungsDatum FROM tblBuchungen WHERE BuchungsNummer = 'RE-D1'")))
+    End Sub
+
+    <Fact>
     Public Sub Nummernkreis_und_was_ein_Dokument_braucht()
         Grunddaten()
         For Each st In {"AutoGenerate|True", "Format|RE-!N!N!N", "Startwert|100", "FormatLang|3"}

@@ -41,6 +41,23 @@ Public Class StartTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Menueleiste_steht_im_oberen_Feld_und_kommt_ueber_das_Kontextmenue_zurueck()
+        NeueDatenbank()
+        Hauptfenster(Sub(dc, b)
+                         Dim feld = dc.ToolStripContainer1.TopToolStripPanel
+                         Dim gezeigt = Sub() Assert.True(dc.mstDataCenter.Visible AndAlso feld.ClientRectangle.Contains(dc.mstDataCenter.Bounds),
+                                                         dc.mstDataCenter.Bounds.ToString() & " in " & feld.ClientRectangle.ToString())
+                         gezeigt()
+                         ' Ansicht ▸ Menüleiste: on a first start the item is not checked, its first click only checks it
+                         dc.mstDataCenter_miMenuleiste.PerformClick()
+                         dc.mstDataCenter_miMenuleiste.PerformClick()
+                         Assert.False(dc.mstDataCenter.Visible)
+                         dc.cmstDaten_miMenuleiste.PerformClick()
+                         gezeigt()
+                     End Sub)
+    End Sub
+
     Private Shared Sub Lizenz(ende As Date)
         Ausfuehren("INSERT INTO tblAnwenderLizenzen (InstallationsDatum, DemoEndedatum, DemoExtension, ResetNr, KeyInformation) " &
                    "VALUES (@p0, @p1, 0, 0, '')", ende.AddDays(-30), ende)
