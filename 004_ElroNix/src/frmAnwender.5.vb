@@ -301,6 +301,9 @@ Partial Public Class frmAnwender
                 Next
 
 
+            Else
+                ' Mono's scaling of the form leaves the fixed Panel2 a few pixels high: the designer's distance again
+                scDGV__Daten.SplitterDistance = 65
             End If
         Catch ex As Exception
             Dim arrMessage() As String = {Me.Name _

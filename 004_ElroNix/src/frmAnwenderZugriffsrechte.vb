@@ -1230,6 +1230,9 @@ Partial Public Class frmAnwenderZugriffsrechte
                         End If
                     End With
                 Next strGroupRow
+            Else
+                ' Mono's scaling of the form leaves the fixed Panel2 a few pixels high: the designer's distance again
+                Me.scDGV_Daten.SplitterDistance = 277
             End If
         Catch ex As Exception
             'IsEmpty setzen

@@ -197,6 +197,33 @@ Public Class AnwenderTests
         Assert.Equal({"Die Anwendung schließen?"}, m)
     End Sub
 
+    ''' <summary>Whether the control shows whole, inside each control around it.</summary>
+    Private Shared Function Lesbar(c As Control) As Boolean
+        Dim r = c.RectangleToScreen(c.ClientRectangle)
+        Dim p = c.Parent
+        Do Until p Is Nothing
+            If Not p.RectangleToScreen(p.ClientRectangle).Contains(r) Then Return False
+            p = p.Parent
+        Loop
+        Return True
+    End Function
+
+    <Fact>
+    Public Sub Anwender_und_Zugriffsrechte_zeigen_beim_Oeffnen_ihre_Einzelheiten()
+        NeueDatenbank()
+        Verwaltung(Sub(f, b)
+                       Assert.True(Lesbar(f.txbNachname) AndAlso Lesbar(f.txbPasswort), f.scDGV__Daten.SplitterDistance & " von " & f.scDGV__Daten.Height)
+                       Neu(f, "meier", "pw", "Meier")
+                       Sobald(Of frmAnwenderZugriffsrechte)(b, Function(z) z.gbDaten.Enabled,
+                           Sub(z)
+                               Assert.True(Lesbar(z.chkWrite) AndAlso Lesbar(z.dtpGueltigBis), z.scDGV_Daten.SplitterDistance & " von " & z.scDGV_Daten.Height)
+                               z.btnOK.PerformClick()
+                           End Sub)
+                       f.btnZR.PerformClick()
+                       f.btnOK.PerformClick()
+                   End Sub)
+    End Sub
+
     ''' <summary>The reference rows the settings' choice lists fall back on (two VAT rates, a unit, a goods group), and a user.</summary>
     Private Shared Sub Referenzen()
         Ausfuehren("INSERT INTO tblUmsatzsteuer (UmsatzsteuerNummer, UmsatzsteuerSatz, SatzArt) VALUES (1, 19, 'V'), (2, 7, 'E')")
