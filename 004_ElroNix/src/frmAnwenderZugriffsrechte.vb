@@ -1230,6 +1230,9 @@ Partial Public Class frmAnwenderZugriffsrechte
                         End If
                     End With
                 Next strGroupRow
+            Else
+                ' Mono's scaling of the form leaves the fixed Panel2 a few pixels high: the designer's distance again
+                Me.scDGV_Daten.SplitterDistance = 277
             End If
         Catch ex As Exception
             'IsEmpty setzen
@@ -1486,12 +1489,12 @@ Partial Public Class frmAnwenderZugriffsrechte
     End Sub
 
 
-    Private Sub dtpGueltigVon_TextChanged(sender As Object, e As EventArgs) Handles dtpGueltigVon.TextChanged
+    Private Sub dtpGueltigVon_TextChanged(sender As Object, e As EventArgs) Handles dtpGueltigVon.ValueChanged
         dtxbGueltigVon.DBValue = dtpGueltigVon.Value
         bsZR.Current("ZRDatumVon") = dtpGueltigVon.Value
     End Sub
 
-    Private Sub dtpGueltigbis_TextChanged(sender As Object, e As EventArgs) Handles dtpGueltigBis.TextChanged
+    Private Sub dtpGueltigbis_TextChanged(sender As Object, e As EventArgs) Handles dtpGueltigBis.ValueChanged
         dtxbGueltigBis.DBValue = dtpGueltigBis.Value
         bsZR.Current("ZRDatumBis") = dtpGueltigBis.Value
     End Sub
