@@ -321,7 +321,7 @@ SELECT a.LieferantenIdent, a.LieferantenNummer, a.AdressenKurzkennung, a.Adresse
  WHERE IFNULL(a.DelFlag, 0) = 0 ORDER BY a.Adresse, a.Adresse2$$
 
 CREATE PROCEDURE usp_SelectArtikelDC()
-SELECT a.ArtikelIdent, a.Artikelnummer, a.Artikelnummer AS NeueArtikelNummer, a.Artikelbezeichnung1, a.Artikelbezeichnung2,
+SELECT a.ArtikelIdent, a.Artikelnummer, a.Artikelbezeichnung1, a.Artikelbezeichnung2,
   w.WarenGruppe AS Warengruppe, a.Matchcode, a.Serienbezeichnung, udf_FormatSMLDC(a.ArtikelIdent, a.FENBETOIdent) AS MerkmalText,
   udf_FormatPreiseDC(a.ArtikelIdent) AS PreisText, a.SoundexID, s.Artikelstatus AS Status, a.FENBETOIdent, a.DelFlag
  FROM tblArtikel a LEFT JOIN tblWarenGruppen w ON w.WarenGruppenIdent = a.WarenGruppenIdent

@@ -18,7 +18,7 @@ Public Class ArtikelTests
     End Sub
 
     ''' <summary>Chooses the entry of a bound list by its value.</summary>
-    Private Shared Sub Waehle(c As ComboBox, wert As Object)
+    Friend Shared Sub Waehle(c As ComboBox, wert As Object)
         Zeige(c)
         c.SelectedIndex = Enumerable.Range(0, c.Items.Count).First(Function(i) CStr(DirectCast(c.Items(i), DataRowView)(c.ValueMember)) = CStr(wert))
         For Each bd As Binding In c.DataBindings

@@ -78,6 +78,18 @@ Public Class BuchungenTests
         menu.PerformClick()
     End Sub
 
+    ''' <summary>Opens the invoice from the overview (after vorher on its form) and changes the quantity of its line zeile, then OK.</summary>
+    Private Shared Sub Menge(b As Bediener, dc As frmDataCenter, nummer As String, zeile As Integer, menge As String,
+                             Optional vorher As Action(Of frmBuchungenSng) = Nothing)
+        b.Wenn(Of frmBuchungenSng)(Sub(f)
+                                       vorher?.Invoke(f)
+                                       f.dgvPositionen.CurrentCell = f.dgvPositionen.Rows(zeile).Cells("BD_Artikelbezeichnung1")
+                                       Position(b, f, f.cmstPositionen_miBearbeiten, menge:=menge)
+                                       f.btnOK.PerformClick()
+                                   End Sub)
+        Auf(dc, "Rechnungen", nummer, dc.cmstDaten_miBearbeiten)
+    End Sub
+
     ''' <summary>What the List &amp; Label stand-in wrote for the printed document (FktDruck names it by kind and number).</summary>
     Private Shared Function Ausdruck(datei As String, druck As Action) As String
         Dim pfad = IO.Path.Combine(IO.Path.GetTempPath(), datei)
@@ -228,14 +240,10 @@ Public Class BuchungenTests
             b.Wenn(Of frmDataCenter)(
                 Sub(dc)
                     Neu(b, dc, "Rechnungen", "RE-C4", {{2, "1"}})
-                    b.Wenn(Of frmBuchungenSng)(Sub(f)
-                                                   f.dgvPositionen.CurrentCell = f.dgvPositionen.Rows(0).Cells("BD_Artikelbezeichnung1")
-                                                   Position(b, f, f.cmstPositionen_miKopieren, vorher:=Sub(d) d.txbPosition.Text = "2")
-                                                   f.dgvPositionen.CurrentCell = f.dgvPositionen.Rows(1).Cells("BD_Artikelbezeichnung1")
-                                                   Position(b, f, f.cmstPositionen_miBearbeiten, menge:="2")
-                                                   f.btnOK.PerformClick()
-                                               End Sub)
-                    Auf(dc, "Rechnungen", "RE-C4", dc.cmstDaten_miBearbeiten)
+                    Menge(b, dc, "RE-C4", 1, "2", Sub(f)
+                                                      f.dgvPositionen.CurrentCell = f.dgvPositionen.Rows(0).Cells("BD_Artikelbezeichnung1")
+                                                      Position(b, f, f.cmstPositionen_miKopieren, vorher:=Sub(d) d.txbPosition.Text = "2")
+                                                  End Sub)
                     dc.Close()
                 End Sub)
             Starten(b)
@@ -368,5 +376,38 @@ Public Class BuchungenTests
         End Using
         Assert.Equal("RE-101 Meier GmbH # RE-102 Meier GmbH # RE-103 Neu AG", Zeilen("SELECT BuchungsIdent AS o, CONCAT_WS(' ', BuchungsNummer, Adresse) AS x " &
                      "FROM tblBuchungen b JOIN tblAdressen a ON a.AdressenIdent = b.AdressenIdent WHERE IFNULL(b.DelFlag, 0) = 0"))
+    End Sub
+
+    <Fact>
+    Public Sub Zeile_eines_Artikels_von_der_Karte_traegt_seine_Nummer_und_folgt_der_Menge()
+        Grunddaten()
+        ' The card lists units with a group and VAT rates with a period
+        Ausfuehren("UPDATE tblMe SET MeGruppe = 'Anzahl', BasisfaktorWert = 1, BasisfaktorPotenz = 0, SRF = 1")
+        Ausfuehren("UPDATE tblUmsatzsteuer SET UmsatzsteuerVon = '2000-01-01', UmsatzsteuerBis = '2099-12-31'")
+        Using b As New Bediener
+            b.Wenn(Of frmDataCenter)(
+                Sub(dc)
+                    ' The article is made on the card in this session, then sold and its quantity changed
+                    Klick(dc, "Stammdaten", "Artikel")
+                    b.Wenn(Of frmArtikelSng)(Sub(f)
+                                                 Eingabe(f._01txbArtikelnummer, "HAM-500")
+                                                 Eingabe(f.txbArtikelbezeichnung1, "Hammer")
+                                                 f.rbMeStaffelAktiv_Standard.PerformClick()
+                                                 ArtikelTests.Waehle(f.cbVKMe, 254)
+                                                 ArtikelTests.Waehle(f.cbUmsatzsteuer, 1)
+                                                 f.btnOK.PerformClick()
+                                             End Sub)
+                    dc.cmstDaten_miNeu.PerformClick()
+                    Ausfuehren("INSERT INTO tblArtikelPreiseStd (ArtikelIdent, VKPreisNetto, MEIdent) VALUES (3, 20, 254)")
+                    Ausfuehren("INSERT INTO tblArtikelVarianten (ArtikelIdent, LieferantenIdent, QualID1, Favorit) VALUES (3, 1, '', 1)")
+                    Neu(b, dc, "Rechnungen", "RE-C5", {{3, "2"}})
+                    Menge(b, dc, "RE-C5", 0, "4")
+                    dc.Close()
+                End Sub)
+            Starten(b)
+            Assert.DoesNotContain(b.Meldungen, Function(m) m <> "Die Anwendung schließen?")
+        End Using
+        Assert.Equal("HAM-500 4.000 80.0000 80.0000 95.2000", Wert("SELECT CONCAT_WS(' ', ArtikelNummer, Menge, PreisGesamt, Umsatz, GesamtUmsatz) " &
+                     "FROM tblBuchungsDetails d JOIN tblBuchungen b ON b.BuchungsIdent = d.BuchungsIdent"))
     End Sub
 End Class
