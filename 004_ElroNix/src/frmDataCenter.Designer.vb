@@ -1175,6 +1175,7 @@ Partial Class frmDataCenter
         Me.mstDataCenter_miSymbolleiste.TextImageRelation = System.Windows.Forms.TextImageRelation.TextBeforeImage
         Me.mstDataCenter_miSymbolleiste.Visible = False
         'mstDataCenter_miStatusleiste
+        Me.mstDataCenter_miStatusleiste.Checked = True
         Me.mstDataCenter_miStatusleiste.Name = "mstDataCenter_miStatusleiste"
         Me.mstDataCenter_miStatusleiste.Size = New System.Drawing.Size(142, 22)
         Me.mstDataCenter_miStatusleiste.Text = "Status&zeile"
@@ -1184,14 +1185,17 @@ Partial Class frmDataCenter
         Me.mstDataCenter_miQuickinfo.Text = "Quickinfo"
         Me.mstDataCenter_miQuickinfo.Visible = False
         'mstDataCenter_miKomfortfilter
+        Me.mstDataCenter_miKomfortfilter.Checked = True
         Me.mstDataCenter_miKomfortfilter.Name = "mstDataCenter_miKomfortfilter"
         Me.mstDataCenter_miKomfortfilter.Size = New System.Drawing.Size(142, 22)
         Me.mstDataCenter_miKomfortfilter.Text = "Komfortfilter"
         'mstDataCenter_miQuickfilter
+        Me.mstDataCenter_miQuickfilter.Checked = True
         Me.mstDataCenter_miQuickfilter.Name = "mstDataCenter_miQuickfilter"
         Me.mstDataCenter_miQuickfilter.Size = New System.Drawing.Size(142, 22)
         Me.mstDataCenter_miQuickfilter.Text = "Quickfilter"
         'mstDataCenter_miGrossschrift
+        Me.mstDataCenter_miGrossschrift.Checked = True
         Me.mstDataCenter_miGrossschrift.Name = "mstDataCenter_miGrossschrift"
         Me.mstDataCenter_miGrossschrift.Size = New System.Drawing.Size(142, 22)
         Me.mstDataCenter_miGrossschrift.Text = "Großschrift"
@@ -1200,6 +1204,7 @@ Partial Class frmDataCenter
         Me.mstDataCenter_miInfozeile.Size = New System.Drawing.Size(142, 22)
         Me.mstDataCenter_miInfozeile.Text = "Infozeile"
         'mstDataCenter_miMenuleiste
+        Me.mstDataCenter_miMenuleiste.Checked = True
         Me.mstDataCenter_miMenuleiste.Name = "mstDataCenter_miMenuleiste"
         Me.mstDataCenter_miMenuleiste.Size = New System.Drawing.Size(142, 22)
         Me.mstDataCenter_miMenuleiste.Text = "Menüleiste"

@@ -35,6 +35,8 @@ Public Class StartTests
             b.Wenn(Of frmDataCenter)(
                 Sub(dc)
                     Assert.Equal("Angebote", dc.strDatenGruppe)
+                    ' The bars shown on the first start show again (Ansicht's check marks are stored)
+                    Assert.True(dc.mstDataCenter.Visible AndAlso dc.panSuchen.Visible AndAlso dc.panFilter.Visible AndAlso dc.sstDataCenter.Visible)
                     dc.Close()
                 End Sub)
             Starten(b)
@@ -49,8 +51,6 @@ Public Class StartTests
                          Dim gezeigt = Sub() Assert.True(dc.mstDataCenter.Visible AndAlso feld.ClientRectangle.Contains(dc.mstDataCenter.Bounds),
                                                          dc.mstDataCenter.Bounds.ToString() & " in " & feld.ClientRectangle.ToString())
                          gezeigt()
-                         ' Ansicht ▸ Menüleiste: on a first start the item is not checked, its first click only checks it
-                         dc.mstDataCenter_miMenuleiste.PerformClick()
                          dc.mstDataCenter_miMenuleiste.PerformClick()
                          Assert.False(dc.mstDataCenter.Visible)
                          dc.cmstDaten_miMenuleiste.PerformClick()
