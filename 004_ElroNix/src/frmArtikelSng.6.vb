@@ -607,7 +607,7 @@ Partial Public Class frmArtikelSng
                             End With
                             ' The picker has only dtpTextChanged attached. The Leave handlers sit
                             ' on the date text box.
-                            AddHandler dtpMerkmal.TextChanged, AddressOf dtpTextChanged
+                            AddHandler dtpMerkmal.ValueChanged, AddressOf dtpTextChanged
                             scHMM_MeMM.Panel1.Controls.Add(dtxbMerkmal)
                             scHMM_MeMM.Panel1.Controls.Add(dtpMerkmal)
 

@@ -321,7 +321,7 @@ Public Class LagerFenbetoTests
         ArtikelMitVariante()
         Ausfuehren("INSERT INTO tblFENBETO (FENBETONummer, Bezeichnung, HauptGruppenIdent) VALUES ('L1', 'Schrauben', 2)")
         Ausfuehren("INSERT INTO tblFENBETOMeta (FENBETOIdent, FENBETOMerkmalNummer, LabelText, LabelAusrichtung, BoxTyp, BoxTypHeight, AnzahlStellen, " &
-                   "AnzahlDezimalstellen, WertAusrichtung, BoxTypMe, AnzeigeDC, SRF) VALUES (1, '1', 'Gewinde', 1, 1, 0, 0, 0, 1, 0, 1, 1), (1, '2', 'Länge', 1, 1, 0, 0, 0, 1, 0, 1, 2)")
+                   "AnzahlDezimalstellen, WertAusrichtung, BoxTypMe, AnzeigeDC, SRF) VALUES (1, '1', 'Gewinde', 1, 1, 0, 0, 0, 1, 0, 1, 1), (1, '2', 'Länge', 1, 1, 0, 0, 0, 1, 0, 1, 2), (1, '3', 'Geprüft', 1, 8, 0, 0, 0, 1, 0, 0, 3)")
         Ausfuehren("UPDATE tblFENBETOMeta SET AnzeigeDCSML = 1 WHERE FENBETOMerkmalNummer = '1'")
         Hauptfenster(
             Sub(dc, b)
@@ -332,6 +332,9 @@ Public Class LagerFenbetoTests
                                              Verlasse(f.cbFENBETO)
                                              Assert.Equal("FENBETO-Daten", f.tcStammdaten.SelectedTab.Text)
                                              Eingeben(f, 1, "M6", "40 mm")
+                                             ' A date picked in the picker fills the date feature's box
+                                             CType(f.tcStammdaten.Controls.Find("dtp_3", True)(0), DateTimePicker).Value = New Date(2026, 3, 1)
+                                             Assert.Equal("01.03.2026", f.tcStammdaten.Controls.Find("dtxb_3", True)(0).Text)
                                              f.btnOK.PerformClick()
                                          End Sub)
                 dc.cmstDaten_miBearbeiten.PerformClick()
