@@ -163,6 +163,10 @@ Partial Public Class frmArtikelSng
         Dim frm As New frmEinstellungen
         frm.TabNameLevel1 = "FENBETO"
         frm.ShowDialog()
+        ' The bars may have changed: the pool and the card's list of bars are read again.
+        subCrossRefArtikel()
+        cbFENBETO.DataBindings.Clear()
+        subDatenBindung("SMLARTIKEL")
     End Sub
 
     ''' <summary>

@@ -220,6 +220,19 @@ Public Class LagerFenbetoTests
         Return Zeilen("tblFENBETOMeta", "FENBETOMerkmalIdent", "FENBETOIdent, FENBETOMerkmalNummer, LabelText, BoxTyp, LabelAusrichtung, AnzeigeDC, AnzeigeDCSML, DelFlag")
     End Function
 
+    ''' <summary>Adds the bar nummer in the settings' FENBETO tab.</summary>
+    Private Shared Sub Leiste(b As Bediener, e As frmEinstellungen, nummer As String)
+        b.Wenn(Of frmFENBETOEinstellungenSng)(Sub(s)
+                                                  s.txbFENBETONummer.Text = nummer
+                                                  s.txbBezeichnung.Text = "Leiste " & nummer
+                                                  s.cbHauptgruppe.SelectedValue = CByte(2)
+                                                  s.rtbMerkmaleDokument.Text = "Gewinde von " & nummer
+                                                  Verlasse(s)
+                                                  s.btnOK.PerformClick()
+                                              End Sub)
+        e.cmstFENBETOEinstellungen_miNeu.PerformClick()
+    End Sub
+
     <Fact>
     Public Sub Sachmerkmal_Leisten_und_Merkmale_einstellen()
         NeueDatenbank()
@@ -228,17 +241,8 @@ Public Class LagerFenbetoTests
             Sub(dc, b)
                 b.Wenn(Of frmEinstellungen)(
                     Sub(e)
-                        For Each n In {"L1", "L2"}
-                            b.Wenn(Of frmFENBETOEinstellungenSng)(Sub(s)
-                                                                      s.txbFENBETONummer.Text = n
-                                                                      s.txbBezeichnung.Text = "Leiste " & n
-                                                                      s.cbHauptgruppe.SelectedValue = CByte(2)
-                                                                      s.rtbMerkmaleDokument.Text = "Gewinde von " & n
-                                                                      Verlasse(s)
-                                                                      s.btnOK.PerformClick()
-                                                                  End Sub)
-                            e.cmstFENBETOEinstellungen_miNeu.PerformClick()
-                        Next
+                        Leiste(b, e, "L1")
+                        Leiste(b, e, "L2")
                         ' Without a main group: refused, then Abbrechen
                         b.Wenn(Of frmFENBETOEinstellungenSng)(Sub(s)
                                                                   s.txbFENBETONummer.Text = "L3"
@@ -301,6 +305,13 @@ Public Class LagerFenbetoTests
                 Klick(dc, "Stammdaten", "Artikel")
                 Zeile(Gitter(dc), 0)
                 b.Wenn(Of frmArtikelSng)(Sub(f)
+                                             ' A bar made through the card's own button is offered at once
+                                             b.Wenn(Of frmEinstellungen)(Sub(e)
+                                                                             Leiste(b, e, "L4")
+                                                                             e.btnAbbrechen.PerformClick()
+                                                                         End Sub)
+                                             f.btnFENBETO.PerformClick()
+                                             Assert.Contains("Leiste L4", f.cbFENBETO.Items.Cast(Of DataRowView).Select(Function(r) CStr(r("Bezeichnung"))))
                                              f.cbFENBETO.SelectedValue = CShort(1)
                                              Verlasse(f.cbFENBETO)
                                              Eingeben(f, 2, "M6")
@@ -309,7 +320,7 @@ Public Class LagerFenbetoTests
                 dc.cmstDaten_miBearbeiten.PerformClick()
             End Sub)
         Assert.Equal("1|2|M6", Zeilen("tblFENBETOData WHERE Wert <> ''", "FENBETOMerkmalIdent", "FENBETODataIdent, FENBETOMerkmalIdent, Wert"))
-        Assert.Equal("L1|Leiste L1|2|0|1; L2|Zweite|2|1|1", Leisten())
+        Assert.Equal("L1|Leiste L1|2|0|1; L2|Zweite|2|1|1; L4|Leiste L4|2|0|1", Leisten())
         Assert.Equal("1|1|Merkmal 1|1|1|1|1|1; 1|2|Länge|1|1|1|1|0; 1|3|Länge|1|1|1|1|0", Merkmale())
         Assert.Single(m, Function(t) t.StartsWith("Die Hauptgruppe darf nicht leer sein!"))
         Assert.Single(m, Function(t) t.StartsWith("Die Merkmalnummer >> 1 << " & vbNewLine & "ist bereits vorhanden!"))
