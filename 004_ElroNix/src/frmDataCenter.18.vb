@@ -332,17 +332,19 @@ Partial Public Class frmDataCenter
                 cmstDataCenterAA_miOVLieferantenAA.Enabled = False
             End If
 
-            Select Case Me.bsDaten.Current("Gruppe").trim
-                Case "Kunde"
-                    If Not modZugriffsrechte.ZRAlle("ADR_AA", "EDIT", False) Then
-                        cmstDataCenterAA_miEinzelansicht.Enabled = False
-                        Exit Sub
-                    End If
-                Case Else
-                    If Not modZugriffsrechte.ZRAlle("LIEF_AA", "EDIT", False) Then
-                        cmstDataCenterAA_miEinzelansicht.Enabled = False
-                    End If
-            End Select
+            If bsDaten.Count > 0 Then
+                Select Case Me.bsDaten.Current("Gruppe").trim
+                    Case "Kunde"
+                        If Not modZugriffsrechte.ZRAlle("ADR_AA", "EDIT", False) Then
+                            cmstDataCenterAA_miEinzelansicht.Enabled = False
+                            Exit Sub
+                        End If
+                    Case Else
+                        If Not modZugriffsrechte.ZRAlle("LIEF_AA", "EDIT", False) Then
+                            cmstDataCenterAA_miEinzelansicht.Enabled = False
+                        End If
+                End Select
+            End If
         Catch ex As Exception
             Dim strMessage(4) As String
 

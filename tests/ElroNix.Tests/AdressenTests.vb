@@ -427,6 +427,20 @@ Public Class AdressenTests
         Assert.Equal("Schulz|Meier Eva", Wert("SELECT GROUP_CONCAT(CONCAT_WS(' ', Nachname, Vorname) ORDER BY AnsprechpartnerIdent SEPARATOR '|') FROM tblAnsprechpartner"))
     End Sub
 
+    ''' <summary>Right-click on the alternative-address overview while it is empty: the menu opens with its items disabled, without a message.</summary>
+    <Fact>
+    Public Sub Kontextmenue_der_leeren_Alternativadressen()
+        NeueDatenbank()
+        Dim m = Hauptfenster(
+            Sub(dc, b)
+                Klick(dc, "Referenzen", "AlternativAdressen")
+                Gitter(dc).ContextMenuStrip.Show(Gitter(dc), New Drawing.Point(5, 5))
+                Assert.Empty(dc.cmstDataCenterAA.Items.OfType(Of ToolStripMenuItem).Where(Function(i) i.Enabled))
+                dc.cmstDataCenterAA.Close()
+            End Sub)
+        Assert.Equal({"Die Anwendung schließen?"}, m)
+    End Sub
+
     ''' <summary>
     ''' Quick entry, its alternative address and the pick list of a customer, called as the document form calls them
     ''' (frmBuchungenSng.5/.6: Neu, Bearbeiten, Alt. Adresse neu, Übersicht).
