@@ -201,6 +201,8 @@ Partial Public Class frmArtikelSng
 
                 ' Stock positions are refreshed after every dialog, whatever the user did in it.
                 AktualisierenLagerPositionen()
+                ' The stock overview's single view takes the variants (Güte) from the pool.
+                subDatenPool("ARTIKELVARIANTEN", True, False)
             End Using
 
         Catch ex As Exception

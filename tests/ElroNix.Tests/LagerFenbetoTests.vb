@@ -108,12 +108,20 @@ Public Class LagerFenbetoTests
     Public Sub Lageruebersicht_Einzelansicht_aendert_den_Bestand()
         NeueDatenbank()
         ZweiLagerplaetze()
-        Hauptfenster(
+        Dim m = Hauptfenster(
             Sub(dc, b)
-                ' A third position made on the article's card in this session
+                ' A variant G2 and its position R-A, both made on the article's card in this session
                 Klick(dc, "Stammdaten", "Artikel")
                 Zeile(Gitter(dc), 0)
                 b.Wenn(Of frmArtikelSng)(Sub(f)
+                                             b.Wenn(Of frmArtikelVariantenSng)(Sub(v)
+                                                                                   ArtikelTests.Waehle(v.cbLieferantennummer, 1)
+                                                                                   v.txbQualID1.Text = "G2"
+                                                                                   Verlasse(v)
+                                                                                   v.btnOK.PerformClick()
+                                                                               End Sub)
+                                             f.cmstArtikelVarianten_miNeu.PerformClick()
+                                             Zeile(f.dgvArtikelVarianten, 1)
                                              b.Wenn(Of frmLagerSng)(Sub(l)
                                                                         l.nbLagerBestand.Text = "40"
                                                                         l.txbLID1.Text = "R-A"
@@ -130,18 +138,22 @@ Public Class LagerFenbetoTests
                 Assert.Equal(3, g.Rows.Count)
                 Zeile(g, 2)
                 b.Wenn(Of frmLagerSng)(Sub(l)
-                                           Assert.Equal("Schraube  / A-1", l.cbArtikelnummer.Text)
-                                           Assert.Equal("R-A", l.txbLID1.Text)
-                                           l.nbLagerBestand.Text = "80"
+                                           Assert.Equal("Schraube  / A-1|LIEF|G2|R-A", String.Join("|", l.cbArtikelnummer.Text, l.cbLieferantennummer.Text.Trim, l.cbQualID1.Text, l.txbLID1.Text))
+                                           l.nbLagerBestand.Text = "35"
                                            Verlasse(l)
                                            l.btnOK.PerformClick()
                                        End Sub)
                 dc.cmstDataCenterLager_miEinzelansicht.PerformClick()
-                Assert.Equal("80", CStr(g.Rows(2).Cells("LagerBestand").FormattedValue).Split(","c)(0))
+                Assert.Equal("35", CStr(g.Rows(2).Cells("LagerBestand").FormattedValue).Split(","c)(0))
+                b.Wenn(Of repLagerMulti)(Sub(r)
+                                             Assert.Contains("| G2 |  | Stk | R-A |  |  |  |  | 35,000 |", r.ReportViewer1.Text)
+                                             r.btnOK.PerformClick()
+                                         End Sub)
+                dc.cmstDataCenterLager_miInventurliste.PerformClick()
                 dc.cmstDataCenterLager_miAlleBuchungen.PerformClick()
-                Assert.Equal("Es liegen keine Buchungen vor!", b.Meldungen.Last())
             End Sub)
-        Assert.Equal("R1|100.000|1|0; R2|7.000|1|0; R-A|80.000|1|0", Lager())
+        Assert.Equal("R1|100.000|1|0; R2|7.000|1|0; R-A|35.000|2|0", Lager())
+        Assert.Equal({"Es liegen keine Buchungen vor!", "Die Anwendung schließen?"}, m)
     End Sub
 
     <Fact>
