@@ -48,10 +48,9 @@ Partial Public Class frmEinstellungen
                     scFENBETO.SplitterDistance, fctReadInt32("frmEinstellungen_scFENBETO_SD"))
 
 
-            ' From here on the stored value is applied with no zero check. The read key ends in
-            ' "Grafik_SD" and has to stay equal to the key written for scSteuerung__Grafiken
-            ' further down.
-            scSteuerung__Grafiken.SplitterDistance = fctReadInt32("frmEinstellungen_scSteuerung__Grafik_SD")
+            ' Same rule here. The read key ends in "Grafik_SD" and has to stay equal to the key
+            ' written for scSteuerung__Grafiken further down.
+            scSteuerung__Grafiken.SplitterDistance = If(fctReadInt32("frmEinstellungen_scSteuerung__Grafik_SD") = 0, scSteuerung__Grafiken.SplitterDistance, fctReadInt32("frmEinstellungen_scSteuerung__Grafik_SD"))
 
 
             subWriteInt32("frmEinstellungen_scALL_Steuerung__Grafiken_SD", scAll_Steuerung__Grafiken.SplitterDistance)
@@ -59,15 +58,15 @@ Partial Public Class frmEinstellungen
             subWriteInt32("frmEinstellungen_scALL_StrgGrafiken__Drucken_SD", scAll_StrgGrafiken__Drucken.SplitterDistance)
 
 
-            scAll_Kopf__Folgeseiten.SplitterDistance = fctReadInt32("frmEinstellungen_scALL_Kopf__Folgeseiten_SD")
+            scAll_Kopf__Folgeseiten.SplitterDistance = If(fctReadInt32("frmEinstellungen_scALL_Kopf__Folgeseiten_SD") = 0, scAll_Kopf__Folgeseiten.SplitterDistance, fctReadInt32("frmEinstellungen_scALL_Kopf__Folgeseiten_SD"))
 
 
-            scAll_Folgeseiten__Fuss.SplitterDistance = fctReadInt32("frmEinstellungen_scALL_Folgeseiten__Fuss_SD")
+            scAll_Folgeseiten__Fuss.SplitterDistance = If(fctReadInt32("frmEinstellungen_scALL_Folgeseiten__Fuss_SD") = 0, scAll_Folgeseiten__Fuss.SplitterDistance, fctReadInt32("frmEinstellungen_scALL_Folgeseiten__Fuss_SD"))
 
-            scAll_Infoblock__KopfFuss.SplitterDistance = fctReadInt32("frmEinstellungen_scALL_Infoblock__KopfFuss_SD")
+            scAll_Infoblock__KopfFuss.SplitterDistance = If(fctReadInt32("frmEinstellungen_scALL_Infoblock__KopfFuss_SD") = 0, scAll_Infoblock__KopfFuss.SplitterDistance, fctReadInt32("frmEinstellungen_scALL_Infoblock__KopfFuss_SD"))
 
 
-            scALL_Grafikangaben__Bild.SplitterDistance = fctReadInt32("frmEinstellungen_scALL_Grafikangaben__Bild_SD")
+            scALL_Grafikangaben__Bild.SplitterDistance = If(fctReadInt32("frmEinstellungen_scALL_Grafikangaben__Bild_SD") = 0, scALL_Grafikangaben__Bild.SplitterDistance, fctReadInt32("frmEinstellungen_scALL_Grafikangaben__Bild_SD"))
 
 
         Catch ex As Exception

@@ -303,6 +303,27 @@ Public Class AnwenderTests
     End Sub
 
     <Fact>
+    Public Sub Dokumentengestaltung_zeigt_beim_ersten_Oeffnen_ihre_Felder()
+        NeueDatenbank()
+        Hauptfenster(Sub(dc, b)
+                         Einstellungen(b, dc.mstDataCenter_miDrucken,
+                             Sub(f)
+                                 Dim gross = Function(c As Control) Lesbar(c) AndAlso Math.Min(c.Width, c.Height) > 50
+                                 Dim felder = {f.ALL_rtbInformationsblock, f.ALL_rtbKopfgrafikErsteSeite, f.ALL_rtbKopfgrafikFolgeseiten}
+                                 Assert.True(Lesbar(f.rbSysPosSpalteJa))
+                                 f.tcGruppen.SelectedTab = f.tpAlleDokumente
+                                 f.ALL_tcAlle.SelectedTab = f.tpDEInterneGrafik
+                                 Application.DoEvents()
+                                 Assert.True(felder.All(gross), String.Join(" ", felder.Select(Function(c) c.Size.ToString())))
+                                 f.ALL_tcAlle.SelectedTab = f.tpDEExterneGrafik
+                                 Application.DoEvents()
+                                 Assert.True(Lesbar(f.ALL_cbGrafik))
+                                 f.btnAbbrechen.PerformClick()
+                             End Sub)
+                     End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Lizenz_Aktivierung_lehnt_jeden_Schluessel_ab()
         NeueDatenbank()
         Using b As New Bediener
