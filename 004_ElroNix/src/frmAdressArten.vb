@@ -770,6 +770,9 @@ Public Class frmAdressArten
                     End With
 
                 Next
+            Else
+                ' Mono's scaling of the form leaves the fixed Panel2 a few pixels high: the designer's distance again
+                scDGV__Daten.SplitterDistance = 219
             End If
 
         Catch ex As Exception

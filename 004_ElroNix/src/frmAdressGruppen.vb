@@ -628,6 +628,9 @@ Public Class frmAdressGruppen
                         End If
                     End With
                 Next
+            Else
+                ' Mono's scaling of the form leaves the fixed Panel2 a few pixels high: the designer's distance again
+                Me.scDGV__Daten.SplitterDistance = 219
             End If
         Catch ex As Exception
             fctShowMessageError({Me.Name, "subLesenSettings", Err.Number, Err.Description, "Fehler beim Lesen der Einstellungen"}, "Lesen Einstellungen", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)

@@ -1032,6 +1032,9 @@ Public Class frmAnreden
                         End If
                     End With
                 Next strText
+            Else
+                ' Mono's scaling of the form leaves the fixed Panel2 a few pixels high: the designer's distance again
+                Me.scDGV__Daten.SplitterDistance = 219
             End If
 
         Catch ex As Exception

@@ -734,6 +734,9 @@ Public Class frmBriefanreden
                 Next
 
 
+            Else
+                ' Mono's scaling of the form leaves the fixed Panel2 a few pixels high: the designer's distance again
+                scDGV__Daten.SplitterDistance = 219
             End If
 
         Catch ex As Exception

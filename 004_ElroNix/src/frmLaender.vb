@@ -696,6 +696,9 @@ Public Class frmLaender
                         End If
                     End With
                 Next
+            Else
+                ' Mono's scaling of the form leaves the fixed Panel2 a few pixels high: the designer's distance again
+                scDGV__Daten.SplitterDistance = 219
             End If
         Catch exc As Exception
             Dim strErrorField(4) As String

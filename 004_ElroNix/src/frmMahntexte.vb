@@ -961,6 +961,9 @@ Public Class frmMahntexte
                     End With
 
                 Next
+            Else
+                ' Mono's scaling of the form leaves the fixed Panel2 a few pixels high: the designer's distance again
+                scDGV__Daten.SplitterDistance = 100
             End If
         Catch ex As Exception
             arrTexte = {Me.Name, "subLesenSettings", Err.Number, Err.Description, "Fehler beim Lesen der Einstellungen"}

@@ -830,6 +830,9 @@ Public Class frmOrte
                         End If
                     End With
                 Next
+            Else
+                ' Mono's scaling of the form leaves the fixed Panel2 a few pixels high: the designer's distance again
+                scDGV__Daten.SplitterDistance = 219
             End If
         Catch ex As Exception
             Dim arr As String() = {Me.Name, "subLesenSettings", Err.Number, Err.Description, "Fehler beim Lesen der Einstellungen"}

@@ -1078,6 +1078,9 @@ Public Class frmSkontos
                     End With
                 Next
 
+            Else
+                ' Mono's scaling of the form leaves the fixed Panel2 a few pixels high: the designer's distance again
+                scDGV__Daten.SplitterDistance = 111
             End If
 
         Catch ex As Exception

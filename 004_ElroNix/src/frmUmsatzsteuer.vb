@@ -987,6 +987,8 @@ End Function
 
             'Falls keine Werte dann diese Elemente nicht ändern...
             If WindowsSize.IsEmpty Then
+                ' Mono's scaling of the form leaves the fixed Panel2 a few pixels high: the designer's distance again
+                Me.scDGV__Daten.SplitterDistance = 219
             Else
 
                 'Einstellungen der Forms-Elemente lesen...

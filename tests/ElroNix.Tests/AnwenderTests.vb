@@ -197,17 +197,6 @@ Public Class AnwenderTests
         Assert.Equal({"Die Anwendung schließen?"}, m)
     End Sub
 
-    ''' <summary>Whether the control shows whole, inside each control around it.</summary>
-    Private Shared Function Lesbar(c As Control) As Boolean
-        Dim r = c.RectangleToScreen(c.ClientRectangle)
-        Dim p = c.Parent
-        Do Until p Is Nothing
-            If Not p.RectangleToScreen(p.ClientRectangle).Contains(r) Then Return False
-            p = p.Parent
-        Loop
-        Return True
-    End Function
-
     <Fact>
     Public Sub Anwender_und_Zugriffsrechte_zeigen_beim_Oeffnen_ihre_Einzelheiten()
         NeueDatenbank()

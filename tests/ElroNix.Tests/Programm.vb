@@ -82,6 +82,17 @@ Public Module Programm
         Return Nothing
     End Function
 
+    ''' <summary>Whether the control shows whole, inside each control around it.</summary>
+    Public Function Lesbar(c As Control) As Boolean
+        Dim r = c.RectangleToScreen(c.ClientRectangle)
+        Dim p = c.Parent
+        Do Until p Is Nothing
+            If Not p.RectangleToScreen(p.ClientRectangle).Contains(r) Then Return False
+            p = p.Parent
+        Loop
+        Return True
+    End Function
+
     Private Function Befehl(sql As String, werte() As Object) As SqlCommand
         modDB.subAktuelleDatenbank()
         Dim cmd As New SqlCommand(sql, New SqlConnection(modDB.strConnectionString))

@@ -132,6 +132,28 @@ Public Class ReferenzenTests
             End Sub)
     End Sub
 
+    ''' <summary>The visible fields in c (no labels), at any depth.</summary>
+    Private Shared Function Felder(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control).Where(Function(k) k.Visible AndAlso Not TypeOf k Is Label).SelectMany(Function(k) If(k.HasChildren, Felder(k), {k}))
+    End Function
+
+    ''' <summary>On a first open each form shows the fields of its detail box whole, under the grid.</summary>
+    <Fact>
+    Public Sub Referenztabellen_zeigen_beim_ersten_Oeffnen_ihre_Einzelheiten()
+        Im_Programm(
+            Sub(b, dc)
+                Dim ergebnis As New List(Of String)
+                For Each r In Alle
+                    r.Oeffne(b, Sub(f)
+                                    ergebnis.Add(r.Tabelle & " " & Felder(f.Controls.Find("panDaten", True)(0)).All(AddressOf Lesbar))
+                                    Knopf(f, "btnOK")
+                                End Sub)
+                    r.Menue(dc).PerformClick()
+                Next
+                Assert.Equal(String.Join(vbLf, Alle.Select(Function(x) x.Tabelle & " True")), String.Join(vbLf, ergebnis))
+            End Sub)
+    End Sub
+
     ''' <summary>Each form whose code checks it refuses an empty name and a name it holds already (Mahntexte checks neither;
     ''' Zustellungsvermerke's duplicate check never sets its flag).</summary>
     <Fact>
