@@ -733,6 +733,8 @@ Public Class frmAdressArten
 
         '1. Try
         Try
+            ' Mono lays the form out only on Show, where the grid gains the hidden panKopf's height: now, so a saved distance stays
+            PerformLayout()
 
             'Gespeicherte und sichtbare Spalten selektieren
             'Gespeicherte SortierungREihenfolge wieder herstellen

@@ -608,6 +608,8 @@ Public Class frmAdressGruppen
         Dim arrColumn() As String
 
         Try
+            ' Mono lays the form out only on Show, where the grid gains the hidden panKopf's height: now, so a saved distance stays
+            Me.PerformLayout()
             Dim sizActual As Size = fctReadSize("frmAdressGruppen_Size", "A", Nothing)
             If Not sizActual.IsEmpty Then
                 Me.Size = fctReadSize("frmAdressGruppen_Size", "A", Nothing)

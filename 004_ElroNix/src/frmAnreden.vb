@@ -1011,6 +1011,8 @@ Public Class frmAnreden
         Dim SpaltenArray() As String
 
         Try
+            ' Mono lays the form out only on Show, where the grid gains the hidden panKopf's height: now, so a saved distance stays
+            Me.PerformLayout()
             Dim spalten() As String
             Dim strText As String
 

@@ -260,6 +260,8 @@ Partial Public Class frmAnwender
 
     Sub subLesenSettings()
         Try
+            ' Mono lays the form out only on Show, where the grid gains the hidden panKopf's height: now, so a saved distance stays
+            PerformLayout()
 
             Dim arrSpalten() As String
             Dim strSpalte As String

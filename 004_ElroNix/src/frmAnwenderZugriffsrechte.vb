@@ -1193,6 +1193,8 @@ Partial Public Class frmAnwenderZugriffsrechte
         Dim sizControl As System.Drawing.Size
 
         Try
+            ' Mono lays the form out only on Show, where the grid gains the hidden panKopf's height: now, so a saved distance stays
+            Me.PerformLayout()
 
             sizControl = modSettings.fctReadSize("frmAnwZR_Size", "A", Nothing)
 

@@ -601,6 +601,8 @@ Public Class frmBerufsbezeichnungen
     ''' </summary>
     Sub subLesenSettings()
         Try
+            ' Mono lays the form out only on Show, where the grid gains the hidden panKopf's height: now, so a saved distance stays
+            PerformLayout()
             Dim AI() As String
             Dim Saetze() As String
             If Not fctReadSize("frmBB_Size", "A"c, Nothing).IsEmpty Then

@@ -704,6 +704,8 @@ Public Class frmBriefanreden
 #Region "Lese- Schreibe-Settings"
     Public Sub subLesenSettings()                                                                      'Benutzereinstellungen abrufen
         Try
+            ' Mono lays the form out only on Show, where the grid gains the hidden panKopf's height: now, so a saved distance stays
+            PerformLayout()
             Dim arrColumnInfos() As String
             Dim strColumnInfo As String
             Dim arrColumnDetails() As String

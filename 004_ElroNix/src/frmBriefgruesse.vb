@@ -664,6 +664,8 @@ Public Class frmBriefgruesse
     ''' <remarks></remarks>
     Public Sub subLesenSettings()
         Try
+            ' Mono lays the form out only on Show, where the grid gains the hidden panKopf's height: now, so a saved distance stays
+            PerformLayout()
             ' A stored size of (0,0) means no layout was saved or it was reset, so the designer
             ' defaults are kept.
             Dim siSize As Size = fctReadSize("frmBriefgruesse_Size", "A"c, Nothing)

@@ -655,6 +655,8 @@ Public Class frmJournalTexte
 
     Sub subLesenSettings()
         Try
+            ' Mono lays the form out only on Show, where the grid gains the hidden panKopf's height: now, so a saved distance stays
+            Me.PerformLayout()
             Dim strSpalten() As String
             Dim strSpalteneinstellung() As String
             Dim strSpalte As String

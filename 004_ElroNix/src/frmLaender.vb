@@ -660,6 +660,8 @@ Public Class frmLaender
     ' Settings lesen 
     Sub subLesenSettings()
         Try
+            ' Mono lays the form out only on Show, where the grid gains the hidden panKopf's height: now, so a saved distance stays
+            PerformLayout()
             Dim arrSI() As String
             Dim strSIGrapeSplit As String
             Dim arrSIGrapeSplit() As String

@@ -928,6 +928,8 @@ Public Class frmMahntexte
         Dim sTest As Size
 
         Try
+            ' Mono lays the form out only on Show, where the grid gains the hidden panKopf's height: now, so a saved distance stays
+            PerformLayout()
             'Einlesen der Daten aus den App-Settings
             '________________________Lesen Einstellungen 
             'Bildschirmausmaße = Top

@@ -854,6 +854,8 @@ Public Class frmMe
 
     Public Sub subLesenSettings()
         Try
+            ' Mono lays the form out only on Show, where the grid gains the hidden panKopf's height: now, so a saved distance stays
+            Me.PerformLayout()
             ' Prüfen ob bereits ein Eintrag vorhanden ist, Get
             ' Wenn ein Eintag existiert wird das eingelesen
             Dim strSettings As Drawing.Size

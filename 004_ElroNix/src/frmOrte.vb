@@ -796,6 +796,8 @@ Public Class frmOrte
     ' für den Handler fctFormSettings...
     Sub subLesenSettings()
         Try
+            ' Mono lays the form out only on Show, where the grid gains the hidden panKopf's height: now, so a saved distance stays
+            PerformLayout()
             Dim strLeserArray As String()
             Dim strSpaltenAttribute As String()
             Dim SI As New Size

@@ -1040,6 +1040,8 @@ Public Class frmSkontos
         Dim strMessage() As String
 
         Try
+            ' Mono lays the form out only on Show, where the grid gains the hidden panKopf's height: now, so a saved distance stays
+            PerformLayout()
 
             'Gespeicherte Settings anwenden
 

@@ -713,6 +713,8 @@ weiter:
         Dim _SizeWork As Size
 
         Try
+            ' Mono lays the form out only on Show, where the grid gains the hidden panKopf's height: now, so a saved distance stays
+            Me.PerformLayout()
             _SizeWork = fctReadSize("frmTitel_Size", "A"c, Nothing)
 
             ' An empty size means no layout is stored, or an earlier read failed and reset it. In

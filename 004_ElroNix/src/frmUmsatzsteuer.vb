@@ -981,6 +981,8 @@ End Function
         ' The saved column layout has the form "Name:DisplayIndex:Width;...", for example
         ' "UmsatzsteuerNummer:2:100;SatzArt:4:80". It is written by subSchreibenSettings.
         Try
+            ' Mono lays the form out only on Show, where the grid gains the hidden panKopf's height: now, so a saved distance stays
+            Me.PerformLayout()
 
             'Einstellungen der Forms-Elemente lesen...
             Dim WindowsSize As Size = fctReadSize("frmUmsatzsteuer_Size", "A"c, Nothing)

@@ -840,6 +840,8 @@ Public Class frmWarenGruppen
 #Region "Settings einlesen"
     Sub subLesenSettings()
         Try
+            ' Mono lays the form out only on Show, where the grid gains the hidden panKopf's height: now, so a saved distance stays
+            PerformLayout()
             'Formposition und Größe setzen
             '-----------------------------
 

@@ -654,6 +654,8 @@ Public Class frmZustellungsvermerke
 
     Public Sub subLesenSettings()
         Try
+            ' Mono lays the form out only on Show, where the grid gains the hidden panKopf's height: now, so a saved distance stays
+            PerformLayout()
             Dim listDatenDGV As String()
             Dim listDatenDGVColumn As String()
 

@@ -200,17 +200,23 @@ Public Class AnwenderTests
     <Fact>
     Public Sub Anwender_und_Zugriffsrechte_zeigen_beim_Oeffnen_ihre_Einzelheiten()
         NeueDatenbank()
-        Verwaltung(Sub(f, b)
-                       Assert.True(Lesbar(f.txbNachname) AndAlso Lesbar(f.txbPasswort), f.scDGV__Daten.SplitterDistance & " von " & f.scDGV__Daten.Height)
-                       Neu(f, "meier", "pw", "Meier")
-                       Sobald(Of frmAnwenderZugriffsrechte)(b, Function(z) z.gbDaten.Enabled,
-                           Sub(z)
-                               Assert.True(Lesbar(z.chkWrite) AndAlso Lesbar(z.dtpGueltigBis), z.scDGV_Daten.SplitterDistance & " von " & z.scDGV_Daten.Height)
-                               z.btnOK.PerformClick()
-                           End Sub)
-                       f.btnZR.PerformClick()
-                       f.btnOK.PerformClick()
-                   End Sub)
+        Dim d As New List(Of Integer) ' the second open shows the distances the first close stored
+        For i = 1 To 2
+            Verwaltung(Sub(f, b)
+                           Assert.True(Lesbar(f.txbNachname) AndAlso Lesbar(f.txbPasswort), f.scDGV__Daten.SplitterDistance & " von " & f.scDGV__Daten.Height)
+                           If d.Count = 0 Then Neu(f, "meier", "pw", "Meier") Else Zeile(f.dgvDatenAnzeige, "LogInName", "meier")
+                           d.Add(f.scDGV__Daten.SplitterDistance)
+                           Sobald(Of frmAnwenderZugriffsrechte)(b, Function(z) z.gbDaten.Enabled,
+                               Sub(z)
+                                   Assert.True(Lesbar(z.chkWrite) AndAlso Lesbar(z.dtpGueltigBis), z.scDGV_Daten.SplitterDistance & " von " & z.scDGV_Daten.Height)
+                                   d.Add(z.scDGV_Daten.SplitterDistance)
+                                   z.btnOK.PerformClick()
+                               End Sub)
+                           f.btnZR.PerformClick()
+                           f.btnOK.PerformClick()
+                       End Sub)
+        Next
+        Assert.Equal(d.Take(2), d.Skip(2))
     End Sub
 
     ''' <summary>The reference rows the settings' choice lists fall back on (two VAT rates, a unit, a goods group), and a user.</summary>

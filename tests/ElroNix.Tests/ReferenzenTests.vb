@@ -137,20 +137,26 @@ Public Class ReferenzenTests
         Return c.Controls.Cast(Of Control).Where(Function(k) k.Visible AndAlso Not TypeOf k Is Label).SelectMany(Function(k) If(k.HasChildren, Felder(k), {k}))
     End Function
 
-    ''' <summary>On a first open each form shows the fields of its detail box whole, under the grid.</summary>
+    ''' <summary>On a first open each form shows the fields of its detail box whole, under the grid, and a second open keeps the
+    ''' distance the first close stored.</summary>
     <Fact>
     Public Sub Referenztabellen_zeigen_beim_ersten_Oeffnen_ihre_Einzelheiten()
         Im_Programm(
             Sub(b, dc)
                 Dim ergebnis As New List(Of String)
                 For Each r In Alle
-                    r.Oeffne(b, Sub(f)
-                                    ergebnis.Add(r.Tabelle & " " & Felder(f.Controls.Find("panDaten", True)(0)).All(AddressOf Lesbar))
-                                    Knopf(f, "btnOK")
-                                End Sub)
-                    r.Menue(dc).PerformClick()
+                    Dim d = 0
+                    For i = 1 To 2
+                        r.Oeffne(b, Sub(f)
+                                        Dim s = DirectCast(f.Controls.Find("scDGV__Daten", True)(0), SplitContainer).SplitterDistance
+                                        ergebnis.Add(r.Tabelle & " " & Felder(f.Controls.Find("panDaten", True)(0)).All(AddressOf Lesbar) & " " & (d = 0 OrElse s = d))
+                                        d = s
+                                        Knopf(f, "btnOK")
+                                    End Sub)
+                        r.Menue(dc).PerformClick()
+                    Next
                 Next
-                Assert.Equal(String.Join(vbLf, Alle.Select(Function(x) x.Tabelle & " True")), String.Join(vbLf, ergebnis))
+                Assert.Equal(String.Join(vbLf, Alle.SelectMany(Function(x) {x.Tabelle & " True True", x.Tabelle & " True True"})), String.Join(vbLf, ergebnis))
             End Sub)
     End Sub
 
