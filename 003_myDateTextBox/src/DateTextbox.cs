@@ -66,9 +66,12 @@ namespace myDateTextBox
 
         private void OnClickCopy()
         {
-            // Clipboard.SetText throws on an empty string, so copying an empty box fails.
+            // Clipboard.SetText throws on an empty string, so an empty box only clears the clipboard.
             Clipboard.Clear();
-            Clipboard.SetText(Text);
+            if (!string.IsNullOrEmpty(Text))
+            {
+                Clipboard.SetText(Text);
+            }
         }
 
         protected override void OnKeyPress(KeyPressEventArgs e)
