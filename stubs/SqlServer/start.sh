@@ -34,12 +34,12 @@ if ! $SQL -e "SELECT 1" >/dev/null 2>&1; then
   $SQL -e "SELECT 1" >/dev/null || { echo "MariaDB did not start, see $DATA/error.log" >&2; exit 1; }
 fi
 
-# The database from 004_ElroNix/sql/*.sql, in file-name order; dropped again when a file fails.
+# The database from ElroNix/sql/*.sql, in file-name order; dropped again when a file fails.
 # ELRONIX_DB_NEU=1 drops it first, so that it is made anew (the tests start from an empty database).
 [ -n "${ELRONIX_DB_NEU:-}" ] && $SQL -e "DROP DATABASE IF EXISTS ElroNix"
-if ls "$ROOT"/004_ElroNix/sql/*.sql >/dev/null 2>&1 && [ -z "$($SQL -N -e "SHOW DATABASES LIKE 'elronix'")" ]; then
+if ls "$ROOT"/ElroNix/sql/*.sql >/dev/null 2>&1 && [ -z "$($SQL -N -e "SHOW DATABASES LIKE 'elronix'")" ]; then
   $SQL -e "CREATE DATABASE ElroNix CHARACTER SET utf8mb4"
-  for f in "$ROOT"/004_ElroNix/sql/*.sql; do
+  for f in "$ROOT"/ElroNix/sql/*.sql; do
     $SQL ElroNix < "$f" || { $SQL -e "DROP DATABASE ElroNix"; echo "failed: $f" >&2; exit 1; }
   done
 fi

@@ -26,7 +26,7 @@ Public Module Programm
         Return d.FullName
     End Function
 
-    ''' <summary>Makes the ElroNix database anew from 004_ElroNix/sql (stubs/SqlServer/start.sh).</summary>
+    ''' <summary>Makes the ElroNix database anew from ElroNix/sql (stubs/SqlServer/start.sh).</summary>
     Public Sub NeueDatenbank()
         Dim psi As New ProcessStartInfo("bash", "stubs/SqlServer/start.sh") With {.WorkingDirectory = Wurzel, .UseShellExecute = False}
         psi.EnvironmentVariables("ELRONIX_DB_NEU") = "1"

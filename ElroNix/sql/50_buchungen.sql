@@ -1,5 +1,5 @@
 -- ElroNix database: procedures and functions of the documents (Buchungen: frmBuchungenSng, frmBuchungsDetailsSng,
--- frmBuchungsDetailsHGSng, frmBuchungenDuplizieren, the Buchungen pick lists) and of their printing (001_FktDruck, modDrucken),
+-- frmBuchungsDetailsHGSng, frmBuchungenDuplizieren, the Buchungen pick lists) and of their printing (FktDruck, modDrucken),
 -- and the fixed rows these forms test by ident. T-SQL @X is p_X; RETURN n is SET @RETURN_VALUE = n (README, The database).
 -- BuchungsArtIdent: 2 Rechnung, 3 Lieferschein, 4 Gutschrift, 6 Bestellung (AdressenIdent is then a supplier), 8 Angebot,
 -- 10 Auftragsbestätigung.
@@ -322,7 +322,7 @@ SELECT b.BuchungsIdent, b.AdressenIdent, a.AdressenNummer, a.Adresse, a.Adresse2
    WHERE d.BuchungsIdent = b.BuchungsIdent AND d.ArtikelIdent = p_ArtikelIdent AND IFNULL(d.DelFlag, 0) = 0)
  ORDER BY a.Adresse, a.Adresse2, b.BuchungsDatum DESC$$
 
--- Printing (001_FktDruck CDataMan, modDrucken) --------------------------------------------------------------------------
+-- Printing (FktDruck CDataMan, modDrucken) --------------------------------------------------------------------------
 CREATE OR REPLACE FUNCTION udf_KopfinfoText(p_BuchungsIdent INT) RETURNS LONGTEXT READS SQL DATA
 RETURN (SELECT KopfInfo FROM tblBuchungen WHERE BuchungsIdent = p_BuchungsIdent)$$
 
