@@ -38,8 +38,11 @@ Public Class DateTextbox
     ''' Copies the whole Text, not just the selection, including NullText.
     ''' </summary>
     Private Sub OnClickCopy()
+        ' Clipboard.SetText throws on an empty string, so an empty box only clears the clipboard.
         System.Windows.Forms.Clipboard.Clear()
-        System.Windows.Forms.Clipboard.SetText(Text)
+        If Not String.IsNullOrEmpty(Text) Then
+            System.Windows.Forms.Clipboard.SetText(Text)
+        End If
     End Sub
 #End Region
 #Region "Überschriebene Methoden, Events und Properties"
