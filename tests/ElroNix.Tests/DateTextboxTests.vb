@@ -57,4 +57,14 @@ Public Class DateTextboxTests
         Assert.True(db.Taste("1"c).Handled)
         Assert.False(db.Taste(ChrW(3)).Handled)
     End Sub
+
+    <Fact>
+    Public Sub Kopieren_eines_leeren_Felds_leert_nur_die_Zwischenablage()
+        For Each db As TextBox In {Neu(), New ElroNix.DateTextbox}
+            Clipboard.SetText("alt")
+            db.Text = ""
+            db.ContextMenu.MenuItems(0).PerformClick()
+            Assert.False(Clipboard.ContainsText())
+        Next
+    End Sub
 End Class
