@@ -1,7 +1,7 @@
 Imports ElroNix
 
 ''' <summary>
-''' Customers (issue 6): the card from the Kunden overview, its copy, its alternative addresses, contacts and
+''' Customers: the card from the Kunden overview, its copy, its alternative addresses, contacts and
 ''' customer prices, and the quick entry and pick lists of a document.
 ''' </summary>
 Public Class AdressenTests

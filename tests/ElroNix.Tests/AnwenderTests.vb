@@ -1,6 +1,6 @@
 Imports ElroNix
 
-''' <summary>Users and rights, settings, licence activation, backup and restore, system information (issue 13).</summary>
+''' <summary>Users and rights, settings, licence activation, backup and restore, system information.</summary>
 Public Class AnwenderTests
 
     ''' <summary>Runs tun on the form once bereit holds (Mono raises Shown only after the first steps were posted).</summary>

@@ -2,7 +2,7 @@ Imports ElroNix
 Imports ElroNix.Tests.AdressenTests
 
 ''' <summary>
-''' Articles (issue 8): the card from the Artikel overview with its prices, discounts, customer prices, variants,
+''' Articles: the card from the Artikel overview with its prices, discounts, customer prices, variants,
 ''' units and notes, the selling-price computation, the copy, the quick entry and the pick list of a document line.
 ''' </summary>
 Public Class ArtikelTests

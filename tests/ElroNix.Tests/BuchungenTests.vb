@@ -1,7 +1,7 @@
 Imports ElroNix
 Imports ElroNix.Tests.AdressenTests
 
-''' <summary>Documents (issue 9): quotes, invoices, credit notes, delivery notes, orders, their lines, copies, lists and printing.</summary>
+''' <summary>Documents: quotes, invoices, credit notes, delivery notes, orders, their lines, copies, lists and printing.</summary>
 Public Class BuchungenTests
 
     Private Shared Sub Waehle(c As ComboBox, wert As Object)

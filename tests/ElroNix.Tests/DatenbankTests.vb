@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
 Imports ElroNix
 
-''' <summary>The database behind the SQL Server stand-in, reached with FktDruck's own SQL text (issue 4).</summary>
+''' <summary>The database behind the SQL Server stand-in, reached with FktDruck's own SQL text.</summary>
 Public Class DatenbankTests
 
     <Fact>

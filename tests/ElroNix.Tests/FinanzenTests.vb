@@ -1,7 +1,7 @@
 Imports ElroNix
 Imports E = ElroNix.Tests.AdressenTests
 
-''' <summary>Open items, payments and dunning with dunning letters (issue 10), from the Finanzen overviews.</summary>
+''' <summary>Open items, payments and dunning with dunning letters, from the Finanzen overviews.</summary>
 Public Class FinanzenTests
 
     ''' <summary>A customer, two invoices 40 days old (no payment term) and a dunning text for each of the levels 1 to 3.</summary>

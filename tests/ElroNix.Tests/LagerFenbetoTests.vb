@@ -1,7 +1,7 @@
 Imports ElroNix
 Imports System.Reflection
 
-''' <summary>Stock, its reports and the feature bars (FENBETO) of articles (issue 8), from an empty database.</summary>
+''' <summary>Stock, its reports and the feature bars (FENBETO) of articles, from an empty database.</summary>
 Public Class LagerFenbetoTests
 
     ''' <summary>Leaves c and every box in it as the user does (validation writes it to its data).</summary>

@@ -1,7 +1,7 @@
 Imports ElroNix
 Imports ElroNix.Tests.AdressenTests
 
-''' <summary>Suppliers (issue 7): the card from the Lieferanten overview, its copy, and the quick entry and pick list of an order.</summary>
+''' <summary>Suppliers: the card from the Lieferanten overview, its copy, and the quick entry and pick list of an order.</summary>
 Public Class LieferantenTests
 
     <Fact>

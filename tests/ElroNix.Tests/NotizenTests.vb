@@ -1,7 +1,7 @@
 Imports ElroNix
 Imports System.Reflection
 
-''' <summary>Notes, follow-ups and the rich-text editor (issue 11), from an empty database.</summary>
+''' <summary>Notes, follow-ups and the rich-text editor, from an empty database.</summary>
 Public Class NotizenTests
 
     Private Shared Function Notizen() As String

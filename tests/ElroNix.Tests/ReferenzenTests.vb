@@ -2,7 +2,7 @@ Imports ElroNix
 Imports E = ElroNix.Tests.AdressenTests
 
 ''' <summary>
-''' The reference tables (issue 12): the sixteen forms of the main window's Referenztabellen menu, the rules their
+''' The reference tables: the sixteen forms of the main window's Referenztabellen menu, the rules their
 ''' code checks, and a card's choice list that shows a new row.
 ''' </summary>
 Public Class ReferenzenTests

@@ -1,6 +1,6 @@
 Imports ElroNix
 
-''' <summary>Start, login and the main window (issue 5), from an empty database.</summary>
+''' <summary>Start, login and the main window, from an empty database.</summary>
 Public Class StartTests
 
     Private Shared ReadOnly Uebersichten As String(,) = {
