@@ -214,7 +214,7 @@ Public Class CMahnungDruckObjekt : Inherits CDruckObjekt
                 ' example, 100.00 and -30.00 give a Saldo of 70.00.
                 SaldoGesamt = tmpPos.Sum(Function(j) j.Betrag)
 
-                items.Add(New CItem("Saldo", CDec(SaldoGesamt)))
+                items.Add(New CItem("Saldo", SaldoGesamt))
                 items.Add(New CItem("SaldoTitel", "Offener Betrag"))
 
                 ' The final print order is by LfdNr alone.
@@ -223,7 +223,7 @@ Public Class CMahnungDruckObjekt : Inherits CDruckObjekt
                 items.Add(New CItem("Journal_Drucken", "0"))
                 ' Saldo and SaldoTitel are still supplied so the template fields exist. Here
                 ' Saldo is an Integer, not a Decimal.
-                items.Add(New CItem("Saldo", CInt(0)))
+                items.Add(New CItem("Saldo", 0))
                 items.Add(New CItem("SaldoTitel", ""))
             End If
 

@@ -29,7 +29,7 @@ Friend Class CTitel
     Private fDatenAnlageAm As Date
     Public Property DatenAnlageAm As Date
         Get
-            Return CDate(Me.fDatenAnlageAm)
+            Return Me.fDatenAnlageAm
         End Get
         Set(ByVal Value As Date)
             Me.fDatenAnlageAm = Value
@@ -38,7 +38,7 @@ Friend Class CTitel
     Private fDatenAnlageVon As String
     Public Property DatenAnlageVon As String
         Get
-            Return CStr(Me.fDatenAnlageVon)
+            Return Me.fDatenAnlageVon
         End Get
         Set(ByVal Value As String)
             Me.fDatenAnlageVon = Value
@@ -47,7 +47,7 @@ Friend Class CTitel
     Private fDatenAnpassungAm As Date
     Public Property DatenAnpassungAm As Date
         Get
-            Return CDate(Me.fDatenAnpassungAm)
+            Return Me.fDatenAnpassungAm
         End Get
         Set(ByVal Value As Date)
             Me.fDatenAnpassungAm = Value
@@ -56,7 +56,7 @@ Friend Class CTitel
     Private fDatenAnpassungVon As String
     Public Property DatenAnpassungVon As String
         Get
-            Return CStr(Me.fDatenAnpassungVon)
+            Return Me.fDatenAnpassungVon
         End Get
         Set(ByVal Value As String)
             Me.fDatenAnpassungVon = Value
@@ -65,7 +65,7 @@ Friend Class CTitel
     Private fDelFlag As Boolean
     Public Property DelFlag As Boolean
         Get
-            Return CBool(Me.fDelFlag)
+            Return Me.fDelFlag
         End Get
         Set(ByVal Value As Boolean)
             Me.fDelFlag = Value
@@ -74,7 +74,7 @@ Friend Class CTitel
     Private fPrimarykey As Integer
     Public Property Primarykey As Integer
         Get
-            Return CInt(Me.fPrimarykey)
+            Return Me.fPrimarykey
         End Get
         Set(ByVal Value As Integer)
             Me.fPrimarykey = Value
@@ -83,7 +83,7 @@ Friend Class CTitel
     Private fSperre As Boolean
     Public Property Sperre As Boolean
         Get
-            Return CBool(Me.fSperre)
+            Return Me.fSperre
         End Get
         Set(ByVal Value As Boolean)
             Me.fSperre = Value
@@ -92,7 +92,7 @@ Friend Class CTitel
     Private fSperreAPP As Boolean
     Public Property SperreAPP As Boolean
         Get
-            Return CBool(Me.fSperreAPP)
+            Return Me.fSperreAPP
         End Get
         Set(ByVal Value As Boolean)
             Me.fSperreAPP = Value
@@ -101,7 +101,7 @@ Friend Class CTitel
     Private fSRF As Integer
     Public Property SRF As Integer
         Get
-            Return CInt(Me.fSRF)
+            Return Me.fSRF
         End Get
         Set(ByVal Value As Integer)
             Me.fSRF = Value
@@ -110,7 +110,7 @@ Friend Class CTitel
     Private fTitel As String
     Public Property Titel As String
         Get
-            Return CStr(Me.fTitel)
+            Return Me.fTitel
         End Get
         Set(ByVal Value As String)
             Me.fTitel = Value

@@ -29,7 +29,7 @@ Friend Class CZustellungsvermerk
     Private fDatenAnlageAm As Date
     Public Property DatenAnlageAm As Date
         Get
-            Return CDate(Me.fDatenAnlageAm)
+            Return Me.fDatenAnlageAm
         End Get
         Set(ByVal value As Date)
             Me.fDatenAnlageAm = value
@@ -38,7 +38,7 @@ Friend Class CZustellungsvermerk
     Private fDatenAnlageVon As String
     Public Property DatenAnlageVon As String
         Get
-            Return CStr(Me.fDatenAnlageVon)
+            Return Me.fDatenAnlageVon
         End Get
         Set(ByVal value As String)
             Me.fDatenAnlageVon = value
@@ -47,7 +47,7 @@ Friend Class CZustellungsvermerk
     Private fDatenAnpassungAm As Date
     Public Property DatenAnpassungAm As Date
         Get
-            Return CDate(Me.fDatenAnpassungAm)
+            Return Me.fDatenAnpassungAm
         End Get
         Set(ByVal value As Date)
             Me.fDatenAnpassungAm = value
@@ -56,7 +56,7 @@ Friend Class CZustellungsvermerk
     Private fDatenAnpassungVon As String
     Public Property DatenAnpassungVon As String
         Get
-            Return CStr(Me.fDatenAnpassungVon)
+            Return Me.fDatenAnpassungVon
         End Get
         Set(ByVal value As String)
             Me.fDatenAnpassungVon = value
@@ -65,7 +65,7 @@ Friend Class CZustellungsvermerk
     Private fGruppe As String
     Public Property Gruppe As String
         Get
-            Return CStr(Me.fGruppe)
+            Return Me.fGruppe
         End Get
         Set(ByVal value As String)
             Me.fGruppe = value
@@ -74,7 +74,7 @@ Friend Class CZustellungsvermerk
     Private fPrimarykey As Integer
     Public Property Primarykey As Integer
         Get
-            Return CInt(Me.fPrimarykey)
+            Return Me.fPrimarykey
         End Get
         Set(ByVal value As Integer)
             Me.fPrimarykey = value
@@ -83,7 +83,7 @@ Friend Class CZustellungsvermerk
     Private fSperre As Boolean
     Public Property Sperre As Boolean
         Get
-            Return CBool(Me.fSperre)
+            Return Me.fSperre
         End Get
         Set(ByVal value As Boolean)
             Me.fSperre = value
@@ -92,7 +92,7 @@ Friend Class CZustellungsvermerk
     Private fSRF As Integer
     Public Property SRF As Integer
         Get
-            Return CInt(Me.fSRF)
+            Return Me.fSRF
         End Get
         Set(ByVal value As Integer)
             Me.fSRF = value
@@ -101,7 +101,7 @@ Friend Class CZustellungsvermerk
     Private fZustellungsvermerk As String
     Public Property Zustellungsvermerk As String
         Get
-            Return CStr(Me.fZustellungsvermerk)
+            Return Me.fZustellungsvermerk
         End Get
         Set(ByVal value As String)
             Me.fZustellungsvermerk = value
