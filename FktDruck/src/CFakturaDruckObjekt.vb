@@ -222,7 +222,7 @@ Public Class CFakturaDruckObjekt : Inherits CDruckObjekt
       Fields.Add(New CItem("Mitarbeiter", ""))
       Fields.Add(New CItem("Logo_Drucken", "1"))
 
-      If BuchungsArt.Primarykey = 6 Then
+      If BuchungsArt.Primarykey = cBAIdent_Bestellung Then
         Fields.Add(New CItem("SpalteArtikelNr_Drucken", True))
       Else
         Fields.Add(New CItem("SpalteArtikelNr_Drucken", False))
