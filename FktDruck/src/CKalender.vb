@@ -32,19 +32,19 @@ Partial Friend Class CKalender
         ' slot.
         ReDim mFeiertage(13)
         ReDim mFeiertagsnamen(13)
-        mFeiertagsnamen(1) = "Ostersonntag"
-        mFeiertagsnamen(2) = "Ostermontag"
-        mFeiertagsnamen(3) = "Karfreitag"
-        mFeiertagsnamen(4) = "Pfingstsonntag"
-        mFeiertagsnamen(5) = "Pfingstmontag"
-        mFeiertagsnamen(6) = "Christi Himmelfahrt"
-        mFeiertagsnamen(7) = "Fronleichnam"
-        mFeiertagsnamen(8) = "Buß- u. Bettag"
-        mFeiertagsnamen(9) = "Neujahr"
-        mFeiertagsnamen(10) = "Tag der dt. Einheit"
-        mFeiertagsnamen(11) = "1. Weihnachtstag"
-        mFeiertagsnamen(12) = "2. Weihnachtstag"
-        mFeiertagsnamen(13) = "Maifeiertag"
+        mFeiertagsnamen(enumFeiertage.eFT_OsterSonntag) = "Ostersonntag"
+        mFeiertagsnamen(enumFeiertage.eFT_OsterMontag) = "Ostermontag"
+        mFeiertagsnamen(enumFeiertage.eFT_Karfreitag) = "Karfreitag"
+        mFeiertagsnamen(enumFeiertage.eFT_PfingstSonntag) = "Pfingstsonntag"
+        mFeiertagsnamen(enumFeiertage.eFT_PfingstMontag) = "Pfingstmontag"
+        mFeiertagsnamen(enumFeiertage.eFT_ChrHimmelfahrt) = "Christi Himmelfahrt"
+        mFeiertagsnamen(enumFeiertage.eFT_Fronleichnam) = "Fronleichnam"
+        mFeiertagsnamen(enumFeiertage.eFT_Buss_Bettag) = "Buß- u. Bettag"
+        mFeiertagsnamen(enumFeiertage.eFT_Neujahr) = "Neujahr"
+        mFeiertagsnamen(enumFeiertage.eFT_Tag_dt_Einheit) = "Tag der dt. Einheit"
+        mFeiertagsnamen(enumFeiertage.eFT_1_Weihnachtstag) = "1. Weihnachtstag"
+        mFeiertagsnamen(enumFeiertage.eFT_2_Weihnachtstag) = "2. Weihnachtstag"
+        mFeiertagsnamen(enumFeiertage.eFT_1_Mai) = "Maifeiertag"
     End Sub
 
     Friend Shared Function CurrentMonth() As Integer
