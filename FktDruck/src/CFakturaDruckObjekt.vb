@@ -452,10 +452,10 @@ Public Class CFakturaDruckObjekt : Inherits CDruckObjekt
           End If
 
           If Detail.LieferantenIdent <> 0 Then
-            Dim Red2 As CLieferant = CDataMan.GetLieferant(Detail.LieferantenIdent, db)
+            Dim Hersteller As CLieferant = CDataMan.GetLieferant(Detail.LieferantenIdent, db)
 
-            If Not Red2 Is Nothing AndAlso CString.HatInhalt(Red2.AdressenKurzkennung) Then
-              zs &= String.Format("{0}Hersteller: {1}", TrennerGueteTonalitäten, Red2.AdressenKurzkennung)
+            If Not Hersteller Is Nothing AndAlso CString.HatInhalt(Hersteller.AdressenKurzkennung) Then
+              zs &= String.Format("{0}Hersteller: {1}", TrennerGueteTonalitäten, Hersteller.AdressenKurzkennung)
             End If
           End If
 
@@ -593,9 +593,9 @@ Public Class CFakturaDruckObjekt : Inherits CDruckObjekt
       ' give "Rechnung1001.pdf".
       printOptions.DefaultPDFExportFilename = String.Format("{0}{1}.pdf", BuchungsArt.BuchungsArt, Buchung.BuchungsNummer)
 
-      Dim DefaultPrinter As String = Parameter.GetStringValue(cPRM_VorgabeDateiname)
+      Dim VorgabeDateiname As String = Parameter.GetStringValue(cPRM_VorgabeDateiname)
 
-      LL.Drucken(ReportDatei, DruckList, Fields, PagesPicture, printOptions, Nothing, DefaultPrinter)
+      LL.Drucken(ReportDatei, DruckList, Fields, PagesPicture, printOptions, Nothing, VorgabeDateiname)
 
       bRet = True
 
