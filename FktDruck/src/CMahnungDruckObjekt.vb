@@ -81,7 +81,7 @@ Public Class CMahnungDruckObjekt : Inherits CDruckObjekt
         Dim Gewaehlt As CAdresse
         Dim mLL As CListLabel
         Dim mPictureFiles As List(Of String)
-        Dim MahnungText As String = ""
+        Dim KundenNr As String = ""
         Dim tmpPos As List(Of C_DruckPosition)
         Dim items As List(Of CItem)
         Dim mdbMahnung As CMahnung
@@ -144,11 +144,11 @@ Public Class CMahnungDruckObjekt : Inherits CDruckObjekt
 
             'Adresse Holen
             Gewaehlt = Nothing
-            MahnungText = ""
+            KundenNr = ""
             Gewaehlt = CDataMan.GetAdresse(mdbMahnung.AdressenIdent, mDatenbank)
             If Gewaehlt Is Nothing Then RaiseException(enumExceptions.AdresseNichtGefunden, "Id:" & CStr(mdbMahnung.AdressenIdent))
             ' The customer number shown is the address number, not a letter text.
-            MahnungText = Gewaehlt.AdressenNummer
+            KundenNr = Gewaehlt.AdressenNummer
 
             mLL = New CListLabel
             items = New List(Of CItem)
@@ -179,7 +179,7 @@ Public Class CMahnungDruckObjekt : Inherits CDruckObjekt
             items.Add(New CItem("Fussinfo", CRTF.RemoveLastRTFAbsaetze(CRTF.RTFBereinigen(Parameter.GetStringValue(cPRM_RTFUntertext)), False)))
             items.Add(New CItem("KopfZeile2_Drucken", "0"))
             items.Add(New CItem("Kopfinfo", CRTF.RemoveLastRTFAbsaetze(CRTF.RTFBereinigen(Parameter.GetStringValue(cPRM_RTFObertext)), False)))
-            items.Add(New CItem("KundenNr", MahnungText))
+            items.Add(New CItem("KundenNr", KundenNr))
             items.Add(New CItem("Mitarbeiter", ""))
             items.Add(New CItem("Logo_Drucken", "1"))
             items.Add(New CItem("Währungssymbol", mWaehrungssymbol))
