@@ -402,15 +402,15 @@ Public Class CDB
     ''' count, so -1 alone does not mean failure.
     ''' </summary>
     Public Function ExecuteSQL(ByVal SQLBefehl As String, Optional ByVal FehlerIgnorieren As Boolean = False) As Integer
-        Dim RS As SqlClient.SqlCommand
+        Dim CMD As SqlClient.SqlCommand
         Dim Returnwert As Integer = -1
 
         If mOpenCounter > 0 AndAlso Not fDBConnection Is Nothing Then
             ' Passes fCurrentTransaction even when it is Nothing. While a transaction is open on
             ' the connection, SqlClient rejects commands that don't carry it.
-            RS = New SqlCommand(SQLBefehl, fDBConnection, fCurrentTransaction)
+            CMD = New SqlCommand(SQLBefehl, fDBConnection, fCurrentTransaction)
             Try
-                Returnwert = RS.ExecuteNonQuery()
+                Returnwert = CMD.ExecuteNonQuery()
             Catch ex As Exception
                 If FehlerIgnorieren = False Then
                     Throw ex

@@ -215,8 +215,8 @@ Friend Class CDataMan
     ''' Takes the ident of a delivery note record. Callers pass Versendungsform, Sendungsart and
     ''' Vorausverfuegung idents here.
     ''' </summary>
-    Friend Shared Function GetZustellvermerk(ByVal parOrtsIdent As Integer, ByVal parDB As CDB) As CZustellungsvermerk
-        Dim objRen As New CZustellungsvermerk(parOrtsIdent, parDB)
+    Friend Shared Function GetZustellvermerk(ByVal parZustellungsvermerkIdent As Integer, ByVal parDB As CDB) As CZustellungsvermerk
+        Dim objRen As New CZustellungsvermerk(parZustellungsvermerkIdent, parDB)
 
         If Not objRen.Primarykey = 0 Then
             Return objRen

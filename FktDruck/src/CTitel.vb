@@ -125,9 +125,9 @@ Friend Class CTitel
         Dim bReadOK As Boolean
         Dim DB As CDB = Nothing
         Dim RS As CRecordset
-        Dim cc As String
+        Dim strSQL As String
         bReadOK = False
-        cc = ""
+        strSQL = ""
         'Alle Komponenten erst mal auf leer setzen, falls kein gültiges Objekt gelesen wird
         ClearData()
         ' Key 0 means "no record", so the database is not touched at all.
@@ -137,9 +137,9 @@ Friend Class CTitel
             Else
                 DB = CApp.GetOpenDatenbank
             End If
-            cc = "SELECT * FROM tblTitel"
-            cc = cc & " WHERE TitelIdent= " & CDB.MakeZahlenString(parPrimarykey)
-            RS = DB.GetRecordset(cc)
+            strSQL = "SELECT * FROM tblTitel"
+            strSQL = strSQL & " WHERE TitelIdent= " & CDB.MakeZahlenString(parPrimarykey)
+            RS = DB.GetRecordset(strSQL)
             ' Only the current row is read, even if more rows were returned.
             If RS.EOR = False Then
                 bReadOK = Me.ReadFromRecordset(RS)

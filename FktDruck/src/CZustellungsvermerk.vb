@@ -116,9 +116,9 @@ Friend Class CZustellungsvermerk
         Dim bReadOK As Boolean
         Dim DB As CDB = Nothing
         Dim RS As CRecordset
-        Dim cc As String
+        Dim strSQL As String
         bReadOK = False
-        cc = ""
+        strSQL = ""
         'Alle Komponenten erst mal auf leer setzen, falls kein gültiges Objekt gelesen wird
         ClearData()
         ' Key 0 means "no record", so no query is run.
@@ -128,9 +128,9 @@ Friend Class CZustellungsvermerk
             Else
                 DB = CApp.GetOpenDatenbank
             End If
-            cc = "SELECT * FROM tblZustellungsvermerke"
-            cc = cc & " WHERE ZustellungsvermerkIdent= " & CDB.MakeZahlenString(parPrimarykey)
-            RS = DB.GetRecordset(cc)
+            strSQL = "SELECT * FROM tblZustellungsvermerke"
+            strSQL = strSQL & " WHERE ZustellungsvermerkIdent= " & CDB.MakeZahlenString(parPrimarykey)
+            RS = DB.GetRecordset(strSQL)
             If RS.EOR = False Then
                 bReadOK = Me.ReadFromRecordset(RS)
             End If
