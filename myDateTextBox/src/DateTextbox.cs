@@ -180,7 +180,7 @@ namespace myDateTextBox
 
             set
             {
-                if (value == (object)DBNull.Value)
+                if (value == DBNull.Value)
                 {
                     Value = DateTime.MinValue;
                 }
@@ -270,8 +270,6 @@ namespace myDateTextBox
         #region Private Methods
         private bool ValidateTextboxEntry()
         {
-            bool Result = false;
-
             // Clears any earlier error first, so a valid entry or the null state removes the icon.
             m_EP.SetError(this, "");
             if (IsNull == true) // Wenn NullDate erlaubt :-)
@@ -290,7 +288,7 @@ namespace myDateTextBox
                 return true;
             }
 
-            return Result;
+            return false;
         }
 
         private bool IsNull
