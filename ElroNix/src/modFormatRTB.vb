@@ -21,16 +21,16 @@ Module modFormatRTB
         Dim strFarb_Standard() As String
         Dim lngFarbNr As Integer
         Dim lngFarbPos As Integer
-        Dim lng_colortbl As Integer
+        Dim lng_Ende_colortbl As Integer
         Dim str_colortbl As String
         Dim str_colortbls As String
         Dim str_colortbl_Test As String
         Dim lng_colortbl_Test As Integer
-        Dim lng_ende_colortbl As Integer
+        Dim lng_Anfang_colortbl As Integer
         Dim RTF As String
-        Dim str_H_lng_Vorname As String
-        Dim str_Vorname As String
-        Dim str_H_Vorname As String
+        Dim str_Rot As String
+        Dim str_Blau As String
+        Dim str_Gruen As String
         '
         Dim _cursorPos As Integer
         Dim _lenNew As Integer
@@ -53,9 +53,9 @@ Module modFormatRTB
             _lenNew = RTB.Rtf.Length
             strBackcolorStd = Nothing
             strFarb_Standard = Nothing
-            str_H_lng_Vorname = Nothing
-            str_H_Vorname = Nothing
-            str_Vorname = Nothing
+            str_Rot = Nothing
+            str_Gruen = Nothing
+            str_Blau = Nothing
             str_colortbls = Nothing
             Try
                 ' For a color built from ARGB values, Color.ToString gives "Color [A=255, R=255,
@@ -66,10 +66,10 @@ Module modFormatRTB
                 strBackcolorStd = RTB.BackColor.ToString.Substring(0, RTB.BackColor.ToString.Length - 1)
                 With strBackcolorStd
                     strFarb_Standard = .Split(",")
-                    str_H_lng_Vorname = "\red" & strFarb_Standard(1).Substring(3)
-                    str_H_Vorname = "\green" & strFarb_Standard(2).Substring(3)
-                    str_Vorname = "\blue" & strFarb_Standard(3).Substring(3)
-                    str_colortbls = str_H_lng_Vorname & str_H_Vorname & str_Vorname
+                    str_Rot = "\red" & strFarb_Standard(1).Substring(3)
+                    str_Gruen = "\green" & strFarb_Standard(2).Substring(3)
+                    str_Blau = "\blue" & strFarb_Standard(3).Substring(3)
+                    str_colortbls = str_Rot & str_Gruen & str_Blau
                 End With
             Catch ex As Exception
                 MessageBox.Show("Lesen der Formatierung nicht möglich!", "Lesefehler")
@@ -77,9 +77,9 @@ Module modFormatRTB
                 Exit Function
             End Try
             RTF = RTB.Rtf
-            lng_ende_colortbl = RTF.IndexOf("{\colortbl")                               ' Anfang des RTF-Farbstrings
-            lng_colortbl = RTF.IndexOf("}", lng_ende_colortbl)                          ' Ende des RTF-Farbstrings
-            str_colortbl = RTF.Substring(lng_ende_colortbl, lng_colortbl - lng_ende_colortbl)  ' Anfang+Ende zusammengesetzt
+            lng_Anfang_colortbl = RTF.IndexOf("{\colortbl")                               ' Anfang des RTF-Farbstrings
+            lng_Ende_colortbl = RTF.IndexOf("}", lng_Anfang_colortbl)                          ' Ende des RTF-Farbstrings
+            str_colortbl = RTF.Substring(lng_Anfang_colortbl, lng_Ende_colortbl - lng_Anfang_colortbl)  ' Anfang+Ende zusammengesetzt
             ' By RTF numbering, split index N is color N. Index 0 also carries the "{\colortbl"
             ' text, so it can never match, and 0 means the color was not found. Option Compare
             ' Text makes the match case-insensitive.
@@ -146,11 +146,11 @@ Module modFormatRTB
         Dim strFarb_Standard() As String
         Dim lngFarbNr As Integer
         Dim lngFarbPos As Integer
-        Dim lng_colortbl As Integer
+        Dim lng_Ende_colortbl As Integer
         Dim str_colortbl As String
         Dim str_colortbls As String
         Dim str_colortbl_Test As String
-        Dim lng_Ende_colortbl As Integer
+        Dim lng_Anfang_colortbl As Integer
         Dim lng_Anfang As Integer
         Dim lng_Ende As Integer
         Dim lng_ParAnfang As Integer
@@ -160,9 +160,9 @@ Module modFormatRTB
         Dim lng_AbsatzEnde As Integer
         Dim lng_PardAnfang As Integer
         Dim str_PardAnfang As String
-        Dim lng_Lackfarbleistung As Integer
-        Dim lng_LeerZ As Integer
-        Dim str_LeerZ As String
+        Dim lng_Pos As Integer
+        Dim lng_FormatPos As Integer
+        Dim str_RTF As String
         Dim lng_SL_Pos As Integer
         Dim str_SL As String
         Dim bol_SL As Boolean
@@ -183,9 +183,9 @@ Module modFormatRTB
         Dim lng_ri_Pos As Integer
         Dim str_ri As String
         Dim bol_ri As Boolean
-        Dim str_H_lng_Vorname As String
-        Dim str_Vorname As String
-        Dim str_H_Vorname As String
+        Dim str_Rot As String
+        Dim str_Blau As String
+        Dim str_Gruen As String
         '
         Dim _selText As String
 
@@ -198,11 +198,11 @@ Module modFormatRTB
         '
         strBackcolorStd = Nothing
         strFarb_Standard = Nothing
-        str_H_lng_Vorname = Nothing
-        str_H_Vorname = Nothing
-        str_Vorname = Nothing
+        str_Rot = Nothing
+        str_Gruen = Nothing
+        str_Blau = Nothing
         str_colortbls = Nothing
-        str_LeerZ = Nothing
+        str_RTF = Nothing
         lngFarbPos = 0
         Try
             '
@@ -211,15 +211,15 @@ Module modFormatRTB
             strBackcolorStd = RTB.BackColor.ToString.Substring(0, RTB.BackColor.ToString.Length - 1)
             With strBackcolorStd
                 strFarb_Standard = .Split(",")
-                str_H_lng_Vorname = "\red" & strFarb_Standard(1).Substring(3)
-                str_H_Vorname = "\green" & strFarb_Standard(2).Substring(3)
-                str_Vorname = "\blue" & strFarb_Standard(3).Substring(3)
-                str_colortbls = str_H_lng_Vorname & str_H_Vorname & str_Vorname
+                str_Rot = "\red" & strFarb_Standard(1).Substring(3)
+                str_Gruen = "\green" & strFarb_Standard(2).Substring(3)
+                str_Blau = "\blue" & strFarb_Standard(3).Substring(3)
+                str_colortbls = str_Rot & str_Gruen & str_Blau
                 '
-                str_LeerZ = RTB.Rtf
-                lng_Ende_colortbl = str_LeerZ.IndexOf("{\colortbl")                               ' Anfang des RTF-Farbstrings
-                lng_colortbl = str_LeerZ.IndexOf("}", lng_Ende_colortbl)                          ' Ende des RTF-Farbstrings
-                str_colortbl = str_LeerZ.Substring(lng_Ende_colortbl, lng_colortbl - lng_Ende_colortbl)  ' Anfang+Ende zusammengesetzt
+                str_RTF = RTB.Rtf
+                lng_Anfang_colortbl = str_RTF.IndexOf("{\colortbl")                               ' Anfang des RTF-Farbstrings
+                lng_Ende_colortbl = str_RTF.IndexOf("}", lng_Anfang_colortbl)                          ' Ende des RTF-Farbstrings
+                str_colortbl = str_RTF.Substring(lng_Anfang_colortbl, lng_Ende_colortbl - lng_Anfang_colortbl)  ' Anfang+Ende zusammengesetzt
                 strFarb = Split(str_colortbl, ";")                              ' Die im RTF-Kopf enthaltenen definierten Farben
                 strFarbNr = 0
                 lngFarbNr = 0
@@ -240,7 +240,7 @@ Module modFormatRTB
                 '
                 ' Den Anfang des Absatzes bestimmen
                 '
-                lngFarbPos = str_LeerZ.IndexOf(strFarbPositionen)
+                lngFarbPos = str_RTF.IndexOf(strFarbPositionen)
             End With
         Catch ex As Exception
             MessageBox.Show("Cursor-Bestimmung nicht möglich!" &
@@ -254,32 +254,32 @@ Module modFormatRTB
         lng_PardAnfang = 0
         str_PardAnfang = Nothing
         Try
-            lng_Lackfarbleistung = lngFarbPos
+            lng_Pos = lngFarbPos
             ' Every "\par" line end passed overwrites the start, so the kept value is the one
             ' nearest the \pard or ";}" where the scan stops, not the one nearest the cursor. If
             ' neither stop marker exists, the index reaches -1 and the Substring below throws into
             ' the Catch.
-            While lng_Lackfarbleistung >= 0
-                If str_LeerZ.Substring(lng_Lackfarbleistung, 5) = "\pard" Then
-                    lng_PardAnfang = lng_Lackfarbleistung
+            While lng_Pos >= 0
+                If str_RTF.Substring(lng_Pos, 5) = "\pard" Then
+                    lng_PardAnfang = lng_Pos
                     str_PardAnfang = "\pard"
                 End If
-                If str_LeerZ.Substring(lng_Lackfarbleistung, 6) = "\par" & vbCrLf Then
-                    lng_AbsatzAnfang = lng_Lackfarbleistung
+                If str_RTF.Substring(lng_Pos, 6) = "\par" & vbCrLf Then
+                    lng_AbsatzAnfang = lng_Pos
                     str_AbsatzAnfang = "\par"
                 End If
-                If str_LeerZ.Substring(lng_Lackfarbleistung, 5) = "\pard" Then
+                If str_RTF.Substring(lng_Pos, 5) = "\pard" Then
                     Exit While
                 End If
-                If str_LeerZ.Substring(lng_Lackfarbleistung, 2) = ";}" Then
+                If str_RTF.Substring(lng_Pos, 2) = ";}" Then
                     Exit While
                 End If
-                lng_Lackfarbleistung = lng_Lackfarbleistung - 1
+                lng_Pos = lng_Pos - 1
             End While
             ' With no line end found before the header's closing ";}", the paragraph is taken to
             ' start right after the header.
-            If lng_AbsatzAnfang = 0 AndAlso str_LeerZ.Substring(lng_Lackfarbleistung, 2) = ";}" Then
-                lng_AbsatzAnfang = lng_Lackfarbleistung
+            If lng_AbsatzAnfang = 0 AndAlso str_RTF.Substring(lng_Pos, 2) = ";}" Then
+                lng_AbsatzAnfang = lng_Pos
                 str_AbsatzAnfang = ";}"
             End If
         Catch ex As Exception
@@ -291,7 +291,7 @@ Module modFormatRTB
         End Try
         '
         lng_AbsatzEnde = 0
-        lng_Lackfarbleistung = 0
+        lng_Pos = 0
         Try
             ' If neither a \par line end nor a \pard was found, the start text is Nothing, and
             ' reading its Length throws into the Catch.
@@ -302,9 +302,9 @@ Module modFormatRTB
             End If
             ' The loop has no normal exit without a match. Near the end, the six-character
             ' Substring runs past the string and throws, which shows "Absatzende nicht gefunden".
-            For lng_Lackfarbleistung = lng_Anfang To str_LeerZ.Length
-                If str_LeerZ.Substring(lng_Lackfarbleistung, 6) = "\par" & vbCrLf Then
-                    lng_AbsatzEnde = lng_Lackfarbleistung
+            For lng_Pos = lng_Anfang To str_RTF.Length
+                If str_RTF.Substring(lng_Pos, 6) = "\par" & vbCrLf Then
+                    lng_AbsatzEnde = lng_Pos
                     Exit For
                 End If
             Next
@@ -340,7 +340,7 @@ Module modFormatRTB
             str_ri = ""
             bol_ri = False
             lng_ParEnde = 999999999
-            lng_LeerZ = 0
+            lng_FormatPos = 0
             ' Codes are read only from after the \pard when the paragraph has one, otherwise from
             ' after the \par start.
             If lng_PardAnfang > 0 Then
@@ -352,52 +352,52 @@ Module modFormatRTB
             ' The scan runs backwards from the paragraph end, and each flag blocks later hits, so
             ' the value kept for each code is its last occurrence in the paragraph. lng_ParEnde is
             ' overwritten on every \line, so it ends as the first \line after the start.
-            For lng_LeerZ = lng_Ende To lng_ParAnfang Step -1
-                If str_LeerZ.Substring(lng_LeerZ, 5) = "\line" Then
-                    lng_ParEnde = lng_LeerZ
+            For lng_FormatPos = lng_Ende To lng_ParAnfang Step -1
+                If str_RTF.Substring(lng_FormatPos, 5) = "\line" Then
+                    lng_ParEnde = lng_FormatPos
                 End If
                 ' The three-character tests also match longer control words that begin the same
                 ' way, such as \line for \li or \slmult1 for \sl. fctReadFormatWert then gets a
                 ' non-numeric tail and returns "", so the flag stays False and the scan goes on.
                 ' Because the \sl test comes first, a \slmult code reaches its own branch only
                 ' once bol_SL is already True.
-                If bol_SL = False AndAlso str_LeerZ.Substring(lng_LeerZ, 3) = "\sl" Then          ' Zeilenabstand ermitteln
-                    lng_SL_Pos = lng_LeerZ
-                    str_SL = fctReadFormatWert(str_LeerZ, lng_LeerZ + 3)                      ' Format-Wert holen
+                If bol_SL = False AndAlso str_RTF.Substring(lng_FormatPos, 3) = "\sl" Then          ' Zeilenabstand ermitteln
+                    lng_SL_Pos = lng_FormatPos
+                    str_SL = fctReadFormatWert(str_RTF, lng_FormatPos + 3)                      ' Format-Wert holen
                     If str_SL.Length > 0 Then
                         bol_SL = True
                     End If
-                ElseIf bol_sb = False AndAlso str_LeerZ.Substring(lng_LeerZ, 3) = "\sb" Then   ' Abstand Davor ermitteln
-                    lng_sb_Pos = lng_LeerZ
-                    str_sb = fctReadFormatWert(str_LeerZ, lng_LeerZ + 3)                      ' Format-Wert holen
+                ElseIf bol_sb = False AndAlso str_RTF.Substring(lng_FormatPos, 3) = "\sb" Then   ' Abstand Davor ermitteln
+                    lng_sb_Pos = lng_FormatPos
+                    str_sb = fctReadFormatWert(str_RTF, lng_FormatPos + 3)                      ' Format-Wert holen
                     If str_sb.Length > 0 Then
                         bol_sb = True
                     End If
-                ElseIf bol_sa = False AndAlso str_LeerZ.Substring(lng_LeerZ, 3) = "\sa" Then   ' Abstand Danach ermitteln
-                    lng_sa_Pos = lng_LeerZ
-                    str_sa = fctReadFormatWert(str_LeerZ, lng_LeerZ + 3)                      ' Format-Wert holen
+                ElseIf bol_sa = False AndAlso str_RTF.Substring(lng_FormatPos, 3) = "\sa" Then   ' Abstand Danach ermitteln
+                    lng_sa_Pos = lng_FormatPos
+                    str_sa = fctReadFormatWert(str_RTF, lng_FormatPos + 3)                      ' Format-Wert holen
                     If str_sa.Length > 0 Then
                         bol_sa = True
                     End If
-                ElseIf str_LeerZ.Substring(lng_LeerZ, 8) = "\slmult1" Then                      ' Zeilenabstand-Multiplikator
-                    lng_slmult1 = lng_LeerZ
-                ElseIf str_LeerZ.Substring(lng_LeerZ, 8) = "\slmult0" Then                      ' Zeilenabstand-Multiplikator
-                    lng_slmult0 = lng_LeerZ
-                ElseIf bol_fi = False AndAlso str_LeerZ.Substring(lng_LeerZ, 3) = "\fi" Then   ' Einzugstart ermitteln
-                    lng_fi_Pos = lng_LeerZ
-                    str_fi = fctReadFormatWert(str_LeerZ, lng_LeerZ + 3)                      ' Format-Wert holen
+                ElseIf str_RTF.Substring(lng_FormatPos, 8) = "\slmult1" Then                      ' Zeilenabstand-Multiplikator
+                    lng_slmult1 = lng_FormatPos
+                ElseIf str_RTF.Substring(lng_FormatPos, 8) = "\slmult0" Then                      ' Zeilenabstand-Multiplikator
+                    lng_slmult0 = lng_FormatPos
+                ElseIf bol_fi = False AndAlso str_RTF.Substring(lng_FormatPos, 3) = "\fi" Then   ' Einzugstart ermitteln
+                    lng_fi_Pos = lng_FormatPos
+                    str_fi = fctReadFormatWert(str_RTF, lng_FormatPos + 3)                      ' Format-Wert holen
                     If str_fi.Length > 0 Then
                         bol_fi = True
                     End If
-                ElseIf bol_li = False AndAlso str_LeerZ.Substring(lng_LeerZ, 3) = "\li" Then   ' Links-Einzug ermitteln
-                    lng_li_Pos = lng_LeerZ
-                    str_li = fctReadFormatWert(str_LeerZ, lng_LeerZ + 3)                      ' Format-Wert holen
+                ElseIf bol_li = False AndAlso str_RTF.Substring(lng_FormatPos, 3) = "\li" Then   ' Links-Einzug ermitteln
+                    lng_li_Pos = lng_FormatPos
+                    str_li = fctReadFormatWert(str_RTF, lng_FormatPos + 3)                      ' Format-Wert holen
                     If str_li.Length > 0 Then
                         bol_li = True
                     End If
-                ElseIf bol_ri = False AndAlso str_LeerZ.Substring(lng_LeerZ, 3) = "\ri" Then   ' Rechts-Einzug ermitteln
-                    lng_ri_Pos = lng_LeerZ
-                    str_ri = fctReadFormatWert(str_LeerZ, lng_LeerZ + 3)                      ' Format-Wert holen
+                ElseIf bol_ri = False AndAlso str_RTF.Substring(lng_FormatPos, 3) = "\ri" Then   ' Rechts-Einzug ermitteln
+                    lng_ri_Pos = lng_FormatPos
+                    str_ri = fctReadFormatWert(str_RTF, lng_FormatPos + 3)                      ' Format-Wert holen
                     If str_ri.Length > 0 Then
                         bol_ri = True
                     End If
@@ -464,7 +464,7 @@ Module modFormatRTB
             End If
             ' Writes back the RTF read after the highlight was set, so the control holds the
             ' string the returned positions index into.
-            RTB.Rtf = str_LeerZ
+            RTB.Rtf = str_RTF
         Catch ex As Exception
             MessageBox.Show("Keine Formatierung gefunden!" &
                             vbCrLf & vbCrLf &
