@@ -33,22 +33,22 @@ Module modDBInfo
         End Try
         Dim ZE As Integer = 0
         Dim row As DataRow
-        Dim txt1 As String
-        Dim sname2 As String
+        Dim strServer As String
+        Dim strInstance As String
 
         For i As Integer = 0 To srvtable.Rows.Count - 1
             ZE += 1
             row = srvtable.Rows(i)
-            txt1 = CStr(row("ServerName"))
-            sname2 = ""
+            strServer = CStr(row("ServerName"))
+            strInstance = ""
             ' Rows without an instance name are left out, but ZE has already counted them, so
             ' listed numbers can skip.
             If row("InstanceName") IsNot System.DBNull.Value Then
                 ' The leading backslash matches the ServerName\InstanceName form of a server
                 ' address.
-                sname2 = CStr("\" & row("InstanceName"))
-                s = s & "Server-Name " & ZE.ToString & ": " & vbTab & txt1.ToString & vbNewLine
-                s = s & "Instanzen-Name " & ZE.ToString & ": " & vbTab & sname2.ToString & vbNewLine
+                strInstance = CStr("\" & row("InstanceName"))
+                s = s & "Server-Name " & ZE.ToString & ": " & vbTab & strServer.ToString & vbNewLine
+                s = s & "Instanzen-Name " & ZE.ToString & ": " & vbTab & strInstance.ToString & vbNewLine
             End If
             row = Nothing
         Next

@@ -35,11 +35,11 @@ Module modFeiertage
                            ByVal Skontozeitraum as Integer) as Date
 
         Dim dtFastnacht as Date
-        Dim dtChristiHimmelf as Date
+        Dim dtOstersonntag as Date
 
-        dtChristiHimmelf = Ostersonntag(BuchungsDatum.Year).Date
+        dtOstersonntag = Ostersonntag(BuchungsDatum.Year).Date
         ' 48 days before Easter Sunday; for 2024, 31 March gives 12 February.
-        dtFastnacht = dtChristiHimmelf.ADDDays(-48)
+        dtFastnacht = dtOstersonntag.ADDDays(-48)
 
         MessageBox.Show("Ostersonntag: " & Ostersonntag(BuchungsDatum.Year).Date.ToString & " " & dtFastnacht.Date.ToString)
 

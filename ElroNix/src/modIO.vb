@@ -108,7 +108,7 @@ Module modIO
             ' yields the label with an empty path.
             Dim appData As String = "ApplicationData:" & vbTab & vbTab & Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)
             Dim commonAppData As String = "CommonApplicationData:" & vbTab & Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData)
-            Dim commonProgramData As String = "CommonProgramFiles:" & vbTab & Environment.GetFolderPath(Environment.SpecialFolder.CommonProgramFiles)
+            Dim commonProgramFiles As String = "CommonProgramFiles:" & vbTab & Environment.GetFolderPath(Environment.SpecialFolder.CommonProgramFiles)
             Dim cookie As String = "Cookies:" & vbTab & vbTab & vbTab & Environment.GetFolderPath(Environment.SpecialFolder.Cookies)
             Dim desktop As String = "Desktop:" & vbTab & vbTab & vbTab & Environment.GetFolderPath(Environment.SpecialFolder.Desktop)
             Dim desktopDir As String = "DesktopDirectory:" & vbTab & vbTab & Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
@@ -139,7 +139,7 @@ Module modIO
             ' is empty.
             Ret = appData &
                 "@" & commonAppData &
-                "@" & commonProgramData &
+                "@" & commonProgramFiles &
                 "@" & cookie &
                 "@" & desktop &
                 "@" & desktopDir &
