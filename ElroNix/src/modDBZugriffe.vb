@@ -3069,7 +3069,6 @@ Module modDBZugriffe
         ' Wert zurückgeben
         Dim intCounter As Integer = 0
         ' Returns @Counter from usp_UDF_AALfdNr, or 0 when it is NULL or after an error.
-        Dim intValue As Integer
 
         Using connection As New SqlClient.SqlConnection
             Using command As New SqlClient.SqlCommand
@@ -3099,9 +3098,7 @@ Module modDBZugriffe
 
                     intCounter = IIf(IsDBNull(command.Parameters("@Counter").Value), 0, command.Parameters("@Counter").Value)
 
-                    intValue = intCounter
-
-                    Return intValue
+                    Return intCounter
 
                 Catch etp As Exception
                     Dim Fehlertext As String

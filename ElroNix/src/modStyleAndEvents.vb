@@ -310,7 +310,7 @@ Module modStyleAndEvents
                     dg.DefaultCellStyle.SelectionForeColor = Color.Black
 
                     Dim f As Font = New Font("Arial", 9, FontStyle.Regular)
-                    CType(ctrl, DataGridView).DefaultCellStyle.Font = f
+                    dg.DefaultCellStyle.Font = f
 
                     dg.DefaultCellStyle.Alignment = DataGridViewContentAlignment.TopLeft
                     ' Create a new font and apply it to all the column headers.
@@ -362,9 +362,8 @@ Module modStyleAndEvents
                     rdb.Enabled = Not bolNoChange
 
                     If bolSetEvent Then
-                        Dim rb As RadioButton = CType(ctrl, RadioButton)
                         ' Check and radio changes are recorded only when bolSetEvent was set.
-                        AddHandler rb.CheckedChanged, AddressOf subModifiedRadioButton
+                        AddHandler rdb.CheckedChanged, AddressOf subModifiedRadioButton
                     End If
 
                 Case "Button"

@@ -61,9 +61,7 @@ Public Class repLagerSng
             cmd.Connection = con
             cmd.CommandType = CommandType.StoredProcedure
 
-            Dim reap As String = "usp_RepLagerSng"
-
-            cmd.CommandText = reap 'Name der Stored Procedure
+            cmd.CommandText = "usp_RepLagerSng" 'Name der Stored Procedure
             With cmd.Parameters
                 .Add("@ArtikelIdent", SqlDbType.Int).Value = ArtikelIdent
             End With
