@@ -896,42 +896,42 @@ Module modFunktionen
 
                 Select Case strGruppe.ToUpper
                     Case "RECHNUNGEN"
-                        BuchungsArt = 2
+                        BuchungsArt = eSysBuchart.Rechnung
                         strFormatText = "StrgNumKreisRechnungenFormat"
                         strStartNummerText = "StrgNumKreisRechnungenStartwert"
                         strFormatLangText = "StrgNumKreisRechnungenFormatLang"
                         strAutoGenerateText = "StrgNumKreisRechnungenAutoGenerate"
                         strMaxNummerBezText = "Rechnung"
                     Case "GUTSCHRIFTEN"
-                        BuchungsArt = 4
+                        BuchungsArt = eSysBuchart.Gutschrift
                         strFormatText = "StrgNumKreisGutschriftenFormat"
                         strStartNummerText = "StrgNumKreisGutschriftenStartwert"
                         strFormatLangText = "StrgNumKreisGutschriftenFormatLang"
                         strAutoGenerateText = "StrgNumKreisGutschriftenAutoGenerate"
                         strMaxNummerBezText = "Gutschrift"
                     Case "ANGEBOTE"
-                        BuchungsArt = 8
+                        BuchungsArt = eSysBuchart.Angebot
                         strFormatText = "StrgNumKreisAngeboteFormat"
                         strStartNummerText = "StrgNumKreisAngeboteStartwert"
                         strFormatLangText = "StrgNumKreisAngeboteFormatLang"
                         strAutoGenerateText = "StrgNumKreisAngeboteAutoGenerate"
                         strMaxNummerBezText = "Angebot"
                     Case "AUFTBEST"
-                        BuchungsArt = 10
+                        BuchungsArt = eSysBuchart.Auftragsbestaetigung
                         strFormatText = "StrgNumKreisAuftBestFormat"
                         strStartNummerText = "StrgNumKreisAuftBestStartwert"
                         strFormatLangText = "StrgNumKreisAuftBestFormatLang"
                         strAutoGenerateText = "StrgNumKreisAuftBestAutoGenerate"
                         strMaxNummerBezText = "Auftragsbestätigung"
                     Case "LSCHEINE"
-                        BuchungsArt = 3
+                        BuchungsArt = eSysBuchart.Lieferschein
                         strFormatText = "StrgNumKreisLScheineFormat"
                         strStartNummerText = "StrgNumKreisLScheineStartwert"
                         strFormatLangText = "StrgNumKreisLScheineFormatLang"
                         strAutoGenerateText = "StrgNumKreisLScheineAutoGenerate"
                         strMaxNummerBezText = "Lieferschein"
                     Case "BESTELLUNGEN"
-                        BuchungsArt = 6
+                        BuchungsArt = eSysBuchart.Bestellung
                         strFormatText = "StrgNumKreisBestellungenFormat"
                         strStartNummerText = "StrgNumKreisBestellungenStartwert"
                         strFormatLangText = "StrgNumKreisBestellungenFormatLang"
@@ -1088,7 +1088,7 @@ Module modFunktionen
             Case "RECHNUNGEN"
 
                 If subReadBoolean("StrgNumKreisRechnungenAutogenerate", "S"c, Nothing) Then
-                    LetzteNummer = fctLastBuchungsNummer(2)
+                    LetzteNummer = fctLastBuchungsNummer(eSysBuchart.Rechnung)
                     varCheckLastNumberWithFormat = fctCheckLastNumberWithFormat(fctReadString("StrgNumKreisRechnungenFormat", "S"c, Nothing), LetzteNummer)
                     objBerechnenFormat = Nothing
 
@@ -1104,7 +1104,7 @@ Module modFunktionen
             Case "GUTSCHRIFTEN"
 
                 If subReadBoolean("StrgNumKreisGutschriftenAutogenerate", "S"c, Nothing) Then
-                    LetzteNummer = fctLastBuchungsNummer(4)
+                    LetzteNummer = fctLastBuchungsNummer(eSysBuchart.Gutschrift)
                     varCheckLastNumberWithFormat = fctCheckLastNumberWithFormat(fctReadString("StrgNumKreisGutschriftenFormat", "S"c, Nothing), LetzteNummer)
                     objBerechnenFormat = Nothing
 
@@ -1120,7 +1120,7 @@ Module modFunktionen
             Case "ANGEBOTE"
 
                 If subReadBoolean("StrgNumKreisAngeboteAutogenerate", "S"c, Nothing) Then
-                    LetzteNummer = fctLastBuchungsNummer(8)
+                    LetzteNummer = fctLastBuchungsNummer(eSysBuchart.Angebot)
                     varCheckLastNumberWithFormat = fctCheckLastNumberWithFormat(fctReadString("StrgNumKreisAngeboteFormat", "S"c, Nothing), LetzteNummer)
                     objBerechnenFormat = Nothing
 
@@ -1137,7 +1137,7 @@ Module modFunktionen
             Case "AUFTBEST"
 
                 If subReadBoolean("StrgNumKreisAuftBestAutoGenerate", "S"c, Nothing) Then
-                    LetzteNummer = fctLastBuchungsNummer(10)
+                    LetzteNummer = fctLastBuchungsNummer(eSysBuchart.Auftragsbestaetigung)
                     varCheckLastNumberWithFormat = fctCheckLastNumberWithFormat(fctReadString("StrgNumKreisAuftBestFormat", "S"c, Nothing), LetzteNummer)
                     objBerechnenFormat = Nothing
 
@@ -1153,7 +1153,7 @@ Module modFunktionen
             Case "LSCHEINE"
 
                 If subReadBoolean("StrgNumKreisLScheineAutoGenerate", "S"c, Nothing) Then
-                    LetzteNummer = fctLastBuchungsNummer(3)
+                    LetzteNummer = fctLastBuchungsNummer(eSysBuchart.Lieferschein)
                     varCheckLastNumberWithFormat = fctCheckLastNumberWithFormat(fctReadString("StrgNumKreisLScheineFormat", "S"c, Nothing), LetzteNummer)
                     objBerechnenFormat = Nothing
 
@@ -1169,7 +1169,7 @@ Module modFunktionen
             Case "BESTELLUNGEN"
 
                 If subReadBoolean("StrgNumKreisBestellungenAutoGenerate", "S"c, Nothing) Then
-                    LetzteNummer = fctLastBuchungsNummer(6)
+                    LetzteNummer = fctLastBuchungsNummer(eSysBuchart.Bestellung)
                     varCheckLastNumberWithFormat = fctCheckLastNumberWithFormat(fctReadString("StrgNumKreisBestellungenFormat", "S"c, Nothing), LetzteNummer)
                     objBerechnenFormat = Nothing
 
@@ -1828,9 +1828,9 @@ Module modFunktionen
             sbTemp = New System.Text.StringBuilder
             Select Case DokumentenArt
 
-                Case 2
+                Case eSysBuchart.Rechnung
                     sbTemp.Append(strRechnungsText)
-                Case 8, 10
+                Case eSysBuchart.Angebot, eSysBuchart.Auftragsbestaetigung
                     sbTemp.Append(strAngebotsText)
                 Case 15
                     sbTemp.Append(strMaskenText)
