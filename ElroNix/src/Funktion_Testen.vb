@@ -12,7 +12,7 @@ Public Class Funktion_Testen
         subControlStyle(Me, False, False)
     End Sub
 
-    Private Sub rtbArtBeschreibung_Enter(sender As Object, e As EventArgs) Handles rtbNeu.Enter
+    Private Sub rtbNeu_Enter(sender As Object, e As EventArgs) Handles rtbNeu.Enter
         Try
             With rtbNeu
                 ' Lets the Tab key insert a tab character instead of moving focus to the next

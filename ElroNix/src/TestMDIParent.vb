@@ -4,11 +4,11 @@ Public Class testMDIParent
     ''' Every click creates and shows another child window; existing ones are not reused.
     ''' </summary>
     Private Sub AufrufChild_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AufrufChild.Click
-        Dim neuirg As testMDIChild
+        Dim MDIChild As testMDIChild
 
-        neuirg = New testMDIChild
-        neuirg.MdiParent = Me
-        neuirg.Show()
+        MDIChild = New testMDIChild
+        MDIChild.MdiParent = Me
+        MDIChild.Show()
     End Sub
 
     Private Sub testMDIParent_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

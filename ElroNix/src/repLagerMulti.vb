@@ -150,7 +150,7 @@ Public Class repLagerMulti
     Private Sub RepShown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
 
         ' CheckedChanged does not fire for the initial unchecked state, so the start state for
-        ' direct choice is set here. It matches the Else branch of chbDW_Click.
+        ' direct choice is set here. It matches the Else branch of chbDW_CheckedChanged.
         If chbDW.Checked = False Then
             dgvDW.Enabled = False
             txbSuchbegriff.Enabled = False
@@ -402,7 +402,7 @@ Public Class repLagerMulti
         Call subSchreibenSettings()
     End Sub
 
-    Private Sub chbDW_Click(sender As Object, e As EventArgs) Handles chbDW.CheckedChanged
+    Private Sub chbDW_CheckedChanged(sender As Object, e As EventArgs) Handles chbDW.CheckedChanged
         If chbDW.Checked = True Then
             dgvDW.Enabled = True
             txbSuchbegriff.Enabled = True
@@ -420,7 +420,7 @@ Public Class repLagerMulti
         End If
     End Sub
 
-    Private Sub chbKombiSelect_Click(sender As Object, e As EventArgs) Handles chbKombiSelect.CheckedChanged
+    Private Sub chbKombiSelect_CheckedChanged(sender As Object, e As EventArgs) Handles chbKombiSelect.CheckedChanged
         ' Unchecking always collapses the classification side, whatever the state of chbDW.
         If chbKombiSelect.Checked = False Then
             scDW__Klasse.Panel2Collapsed = True
@@ -446,8 +446,8 @@ Public Class repLagerMulti
     ''' when nothing is chosen, and a single blank after an error.
     ''' </summary>
     Public Function fctCreateFilter() As String
-        Dim tempText1 As String = Nothing
-        Dim tempText2 As String = Nothing
+        Dim strFilter As String = Nothing
+        Dim strSelectionText As String = Nothing
         Dim strTempLBezId As String = ""
         Dim strTempLPosID As String = ""
 
@@ -610,87 +610,87 @@ Public Class repLagerMulti
 
             ' Suchstring für das Hauptfilter zusammenbauen
             If Not String.IsNullOrEmpty(strDW) = True Then
-                tempText1 = tempText1 & If(String.IsNullOrEmpty(tempText1), strDW, " And " + strDW)
+                strFilter = strFilter & If(String.IsNullOrEmpty(strFilter), strDW, " And " + strDW)
             End If
             If Not String.IsNullOrEmpty(strDWSelectionText) = True Then
-                tempText2 = tempText2 & If(String.IsNullOrEmpty(tempText2), strDWSelectionText, " und " + strDWSelectionText)
+                strSelectionText = strSelectionText & If(String.IsNullOrEmpty(strSelectionText), strDWSelectionText, " und " + strDWSelectionText)
             End If
             If Not String.IsNullOrEmpty(strStatus) = True Then
-                tempText1 = tempText1 & If(String.IsNullOrEmpty(tempText1), strStatus, " And " + strStatus)
+                strFilter = strFilter & If(String.IsNullOrEmpty(strFilter), strStatus, " And " + strStatus)
             End If
             If Not String.IsNullOrEmpty(strStatusText) = True Then
-                tempText2 = tempText2 & If(String.IsNullOrEmpty(tempText2), strStatusText, " und " + strStatusText)
+                strSelectionText = strSelectionText & If(String.IsNullOrEmpty(strSelectionText), strStatusText, " und " + strStatusText)
             End If
             If Not String.IsNullOrEmpty(strWG) = True Then
-                tempText1 = tempText1 & If(String.IsNullOrEmpty(tempText1), strWG, " And " + strWG)
+                strFilter = strFilter & If(String.IsNullOrEmpty(strFilter), strWG, " And " + strWG)
             End If
             If Not String.IsNullOrEmpty(strWGText) = True Then
-                tempText2 = tempText2 & If(String.IsNullOrEmpty(tempText2), strWGText, " und " + strWGText)
+                strSelectionText = strSelectionText & If(String.IsNullOrEmpty(strSelectionText), strWGText, " und " + strWGText)
             End If
             If Not String.IsNullOrEmpty(strFENBETO) = True Then
-                tempText1 = tempText1 & If(String.IsNullOrEmpty(tempText1), strFENBETO, " And " + strFENBETO)
+                strFilter = strFilter & If(String.IsNullOrEmpty(strFilter), strFENBETO, " And " + strFENBETO)
             End If
             If Not String.IsNullOrEmpty(strFENBETOText) = True Then
-                tempText2 = tempText2 & If(String.IsNullOrEmpty(tempText2), strFENBETOText, " und " + strFENBETOText)
+                strSelectionText = strSelectionText & If(String.IsNullOrEmpty(strSelectionText), strFENBETOText, " und " + strFENBETOText)
             End If
             If Not String.IsNullOrEmpty(strLME) = True Then
-                tempText1 = tempText1 & If(String.IsNullOrEmpty(tempText1), strLME, " And " + strLME)
+                strFilter = strFilter & If(String.IsNullOrEmpty(strFilter), strLME, " And " + strLME)
             End If
             If Not String.IsNullOrEmpty(strLMEText) = True Then
-                tempText2 = tempText2 & If(String.IsNullOrEmpty(tempText2), strLMEText, " und " + strLMEText)
+                strSelectionText = strSelectionText & If(String.IsNullOrEmpty(strSelectionText), strLMEText, " und " + strLMEText)
             End If
             If Not String.IsNullOrEmpty(strQID1) = True Then
-                tempText1 = tempText1 & If(String.IsNullOrEmpty(tempText1), strQID1, " And " + strQID1)
+                strFilter = strFilter & If(String.IsNullOrEmpty(strFilter), strQID1, " And " + strQID1)
             End If
             If Not String.IsNullOrEmpty(strQID1Text) = True Then
-                tempText2 = tempText2 & If(String.IsNullOrEmpty(tempText2), strQID1Text, " und " + strQID1Text)
+                strSelectionText = strSelectionText & If(String.IsNullOrEmpty(strSelectionText), strQID1Text, " und " + strQID1Text)
             End If
             If Not String.IsNullOrEmpty(strQID2) = True Then
-                tempText1 = tempText1 & If(String.IsNullOrEmpty(tempText1), strQID2, " And " + strQID2)
+                strFilter = strFilter & If(String.IsNullOrEmpty(strFilter), strQID2, " And " + strQID2)
             End If
             If Not String.IsNullOrEmpty(strQID2Text) = True Then
-                tempText2 = tempText2 & If(String.IsNullOrEmpty(tempText2), strQID2Text, " und " + strQID2Text)
+                strSelectionText = strSelectionText & If(String.IsNullOrEmpty(strSelectionText), strQID2Text, " und " + strQID2Text)
             End If
             If Not String.IsNullOrEmpty(strLID1) = True Then
-                tempText1 = tempText1 & If(String.IsNullOrEmpty(tempText1), strLID1, " And " + strLID1)
+                strFilter = strFilter & If(String.IsNullOrEmpty(strFilter), strLID1, " And " + strLID1)
             End If
             If Not String.IsNullOrEmpty(strLID1Text) = True Then
-                tempText2 = tempText2 & If(String.IsNullOrEmpty(tempText2), strLID1Text, " und " + strLID1Text)
+                strSelectionText = strSelectionText & If(String.IsNullOrEmpty(strSelectionText), strLID1Text, " und " + strLID1Text)
             End If
             If Not String.IsNullOrEmpty(strLID2) = True Then
-                tempText1 = tempText1 & If(String.IsNullOrEmpty(tempText1), strLID2, " And " + strLID2)
+                strFilter = strFilter & If(String.IsNullOrEmpty(strFilter), strLID2, " And " + strLID2)
             End If
             If Not String.IsNullOrEmpty(strLID2Text) = True Then
-                tempText2 = tempText2 & If(String.IsNullOrEmpty(tempText2), strLID2Text, " und " + strLID2Text)
+                strSelectionText = strSelectionText & If(String.IsNullOrEmpty(strSelectionText), strLID2Text, " und " + strLID2Text)
             End If
             If Not String.IsNullOrEmpty(strLID3) = True Then
-                tempText1 = tempText1 & If(String.IsNullOrEmpty(tempText1), strLID3, " And " + strLID3)
+                strFilter = strFilter & If(String.IsNullOrEmpty(strFilter), strLID3, " And " + strLID3)
             End If
             If Not String.IsNullOrEmpty(strLID3Text) = True Then
-                tempText2 = tempText2 & If(String.IsNullOrEmpty(tempText2), strLID3Text, " und " + strLID3Text)
+                strSelectionText = strSelectionText & If(String.IsNullOrEmpty(strSelectionText), strLID3Text, " und " + strLID3Text)
             End If
             If Not String.IsNullOrEmpty(strLID4) = True Then
-                tempText1 = tempText1 & If(String.IsNullOrEmpty(tempText1), strLID4, " And " + strLID4)
+                strFilter = strFilter & If(String.IsNullOrEmpty(strFilter), strLID4, " And " + strLID4)
             End If
             If Not String.IsNullOrEmpty(strLID4Text) = True Then
-                tempText2 = tempText2 & If(String.IsNullOrEmpty(tempText2), strLID4Text, " und " + strLID4Text)
+                strSelectionText = strSelectionText & If(String.IsNullOrEmpty(strSelectionText), strLID4Text, " und " + strLID4Text)
             End If
             If Not String.IsNullOrEmpty(strLID5) = True Then
-                tempText1 = tempText1 & If(String.IsNullOrEmpty(tempText1), strLID5, " And " + strLID5)
+                strFilter = strFilter & If(String.IsNullOrEmpty(strFilter), strLID5, " And " + strLID5)
             End If
             If Not String.IsNullOrEmpty(strLID5Text) = True Then
-                tempText2 = tempText2 & If(String.IsNullOrEmpty(tempText2), strLID5Text, " und " + strLID5Text)
+                strSelectionText = strSelectionText & If(String.IsNullOrEmpty(strSelectionText), strLID5Text, " und " + strLID5Text)
             End If
             If Not String.IsNullOrEmpty(strSperre) = True Then
-                tempText1 = tempText1 & If(String.IsNullOrEmpty(tempText1), strSperre, " And " + strSperre)
+                strFilter = strFilter & If(String.IsNullOrEmpty(strFilter), strSperre, " And " + strSperre)
             End If
             If Not String.IsNullOrEmpty(strSperreText) = True Then
-                tempText2 = tempText2 & If(String.IsNullOrEmpty(tempText2), strSperreText, " und " + strSperreText)
+                strSelectionText = strSelectionText & If(String.IsNullOrEmpty(strSelectionText), strSperreText, " und " + strSperreText)
             End If
             ' A Nothing filter removes the filter, so all rows are shown.
-            bsLager.Filter = tempText1
+            bsLager.Filter = strFilter
 
-            fctCreateFilter = If(String.IsNullOrEmpty(tempText2), "Alle Lagerbestände", tempText2)
+            fctCreateFilter = If(String.IsNullOrEmpty(strSelectionText), "Alle Lagerbestände", strSelectionText)
         Catch ex As Exception
             MessageBox.Show(ex.Message)
             ' A blank text is returned so that the caller still builds the report after the
