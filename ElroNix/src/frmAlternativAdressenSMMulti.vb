@@ -164,20 +164,20 @@ Public Class frmAlternativAdressenSMMulti
                 Me.Size = fctReadSize("frmAlternativAdressenSMMulti_Size", "A"c, Nothing)
                 Me.Location = fctReadPoint("frmAlternativAdressenSMMulti_Location", "A"c, Nothing)
 
-                Dim dgvSortIndexsGrid As String = Nothing
-                dgvSortIndexsGrid = fctReadString("frmAlternativAdressenSMMulti_dgvAAdressen_SI", "A"c, Nothing)
+                Dim strSI As String = Nothing
+                strSI = fctReadString("frmAlternativAdressenSMMulti_dgvAAdressen_SI", "A"c, Nothing)
                 ' The stored layout is "Name:DisplayIndex:Width" entries joined by ";", for
                 ' example "LfdNummer:3:80;Ort:10:120". A missing string, an unknown column name or
                 ' a non-numeric part ends up in the Catch.
-                Dim ColWidthGrid As String() = dgvSortIndexsGrid.Split(Chr(59))
-                Dim ColWidthGridParts As String()
-                For Each element As String In ColWidthGrid
-                    ColWidthGridParts = element.Split(Chr(58))
-                    With dgvAAdressen.Columns(ColWidthGridParts(0))
-                        .DisplayIndex = CInt(ColWidthGridParts(1))
+                Dim arrSI As String() = strSI.Split(Chr(59))
+                Dim arrSITeile As String()
+                For Each element As String In arrSI
+                    arrSITeile = element.Split(Chr(58))
+                    With dgvAAdressen.Columns(arrSITeile(0))
+                        .DisplayIndex = CInt(arrSITeile(1))
                         ' Width is only restored for columns that do not size themselves.
                         If .AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet OrElse .AutoSizeMode = DataGridViewAutoSizeColumnMode.None Then
-                            .Width = CInt(ColWidthGridParts(2))
+                            .Width = CInt(arrSITeile(2))
                         End If
                     End With
                 Next
@@ -203,16 +203,16 @@ Public Class frmAlternativAdressenSMMulti
             Call subWriteSize("frmAlternativAdressenSMMulti_Size", Me.Size, "A"c, Nothing)
             Call subWritePoint("frmAlternativAdressenSMMulti_Location", Me.Location, "A"c, Nothing)
 
-            Dim dgvColIndexGrid As Integer = 0
-            Dim dgvColSortIndexGrid As New System.Text.StringBuilder(2000)
-            dgvColIndexGrid = 0
+            Dim intZaehler As Integer = 0
+            Dim sbSI As New System.Text.StringBuilder(2000)
+            intZaehler = 0
             For Each element As DataGridViewColumn In dgvAAdressen.Columns
-                dgvColIndexGrid += 1
-                If dgvColIndexGrid <> 1 Then dgvColSortIndexGrid.Append(";")
+                intZaehler += 1
+                If intZaehler <> 1 Then sbSI.Append(";")
                 ' This must keep the exact format that subLesenSettings splits on ";" and ":".
-                dgvColSortIndexGrid.Append(element.Name.ToString & ":" & element.DisplayIndex.ToString & ":" & element.Width.ToString)
+                sbSI.Append(element.Name.ToString & ":" & element.DisplayIndex.ToString & ":" & element.Width.ToString)
             Next
-            Call subWriteString("frmAlternativAdressenSMMulti_dgvAAdressen_SI", dgvColSortIndexGrid.ToString, "A"c, Nothing)
+            Call subWriteString("frmAlternativAdressenSMMulti_dgvAAdressen_SI", sbSI.ToString, "A"c, Nothing)
 
         Catch ex As Exception
             Dim msg() As String = {Me.Name, "subSchreibenSettings", Err.Number, Err.Description, "Einstellungen für das Frame lassen sich nicht schreiben"}

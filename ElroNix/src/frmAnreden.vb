@@ -1074,7 +1074,7 @@ Public Class frmAnreden
             modSettings.subWriteInt32("frmAnreden_scDGV__Daten", Me.scDGV__Daten.SplitterDistance, "A"c, Nothing)
             modSettings.subWriteInt32("frmAnreden_scDaten__Steuerung", Me.scDaten__Steuerung.SplitterDistance, "A"c, Nothing)
 
-            Dim t As StringBuilder = New StringBuilder(2000)
+            Dim sbSI As StringBuilder = New StringBuilder(2000)
             Dim j As Integer = 0
             '
             ' DataGridView: Spaltenbreite und Reihenfolge speichern
@@ -1082,12 +1082,12 @@ Public Class frmAnreden
             For Each dc As DataGridViewColumn In Me.dgvDatenAnzeige.Columns
                 j += 1
                 If j <> 1 Then
-                    t.Append(";")
+                    sbSI.Append(";")
                 End If
-                t.Append(([String].Concat(New String() {dc.Name.ToString, ":", dc.DisplayIndex.ToString, ":", dc.Width.ToString})))
+                sbSI.Append(([String].Concat(New String() {dc.Name.ToString, ":", dc.DisplayIndex.ToString, ":", dc.Width.ToString})))
             Next dc
 
-            modSettings.subWriteString("frmAnreden_dgvDatenAnzeige_SI", t.ToString, "A"c, Nothing)
+            modSettings.subWriteString("frmAnreden_dgvDatenAnzeige_SI", sbSI.ToString, "A"c, Nothing)
         Catch ex As Exception
             modDialoge.fctShowMessageError(
                    New String() {Me.Name,                      '[0] Formular Name

@@ -103,21 +103,21 @@ Public Class frmAnsprechpartnerSMMulti
                 ' Each entry has the form Name:DisplayIndex:Width, e.g. "AP_Name:3:218". An
                 ' unknown column name or a malformed entry throws, so the catch block below resets
                 ' the layout.
-                Dim Trenner() As String = strBuild.Split(";"c)
-                Dim TrennerW() As String
+                Dim arrSI() As String = strBuild.Split(";"c)
+                Dim arrSITeile() As String
 
-                For Each wt As String In Trenner
+                For Each strSIEintrag As String In arrSI
 
-                    TrennerW = wt.Split(":"c)
+                    arrSITeile = strSIEintrag.Split(":"c)
 
-                    With dgvAnsprechpartner.Columns.Item(TrennerW(0))
-                        .DisplayIndex = TrennerW(1)
+                    With dgvAnsprechpartner.Columns.Item(arrSITeile(0))
+                        .DisplayIndex = arrSITeile(1)
 
                         ' Only columns without autosizing take the saved width.
                         If .AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet _
                             OrElse .AutoSizeMode = DataGridViewAutoSizeColumnMode.None Then
 
-                            .Width = TrennerW(2)
+                            .Width = arrSITeile(2)
 
                         End If
 

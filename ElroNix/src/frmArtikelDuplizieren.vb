@@ -719,8 +719,8 @@ Public Class frmArtikelDuplizieren
         Try
             ' An empty size means no stored settings. The designer size and default position then
             ' stay, and the location is restored only together with a stored size.
-            Dim intSizeIni As Size = fctReadSize("frmArtikelDuplizieren_Size", "A"c, Nothing)
-            If Not intSizeIni.IsEmpty Then
+            Dim sizIni As Size = fctReadSize("frmArtikelDuplizieren_Size", "A"c, Nothing)
+            If Not sizIni.IsEmpty Then
                 Me.Size = fctReadSize("frmArtikelDuplizieren_Size", "A"c, Nothing)
                 Me.Location = fctReadPoint("frmArtikelDuplizieren_Location", "A"c, Nothing)
             End If

@@ -898,11 +898,11 @@ Public Class frmArtikelRabatteSng
     Public Sub subLesenSettings()
         Dim strExceptionMessage(4) As String
         Try
-            Dim dim0 As Size = fctReadSize("frmArtikelRabatteSng_Size", "A")
+            Dim sizGespeichert As Size = fctReadSize("frmArtikelRabatteSng_Size", "A")
 
             ' An empty stored size means no layout was saved, so the designer layout stays. A
             ' stored splitter distance of 0 likewise keeps the designer value.
-            If dim0.IsEmpty = False Then
+            If sizGespeichert.IsEmpty = False Then
                 Me.Size = fctReadSize("frmArtikelRabatteSng_Size", "A")
                 Me.Location = fctReadPoint("frmArtikelRabatteSng_Location", "A")
 

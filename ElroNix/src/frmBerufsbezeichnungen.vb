@@ -603,8 +603,8 @@ Public Class frmBerufsbezeichnungen
         Try
             ' Mono lays the form out only on Show, where the grid gains the hidden panKopf's height: now, so a saved distance stays
             PerformLayout()
-            Dim AI() As String
-            Dim Saetze() As String
+            Dim arrSI() As String
+            Dim arrSITeile() As String
             If Not fctReadSize("frmBB_Size", "A"c, Nothing).IsEmpty Then
                 Me.Size = fctReadSize("frmBB_Size", "A"c, Nothing)
                 Me.Location = fctReadPoint("frmBB_Location", "A"c, Nothing)
@@ -612,15 +612,15 @@ Public Class frmBerufsbezeichnungen
                 ' distance.
                 scDGV__Daten.SplitterDistance = If(fctReadInt32("frmBB_scDGV__Daten", "A"c, Nothing) = Nothing, scDGV__Daten.SplitterDistance, fctReadInt32("frmBB_scDGV__Daten", "A"c, Nothing))
                 scDaten__Steuerung.SplitterDistance = If(fctReadInt32("frmBB_scDaten__Steuerung", "A"c, Nothing) = Nothing, scDaten__Steuerung.SplitterDistance, fctReadInt32("frmBB_scDaten__Steuerung", "A"c, Nothing))
-                AI = fctReadString("frmBB_dgvDatenAnzeige_SI", "A"c, Nothing).Split(";")
-                For Each sEintrag As String In AI
-                    Saetze = sEintrag.Split(":")
-                    With dgvDatenAnzeige.Columns.Item(Saetze(0))
-                        .DisplayIndex = Saetze(1)
+                arrSI = fctReadString("frmBB_dgvDatenAnzeige_SI", "A"c, Nothing).Split(";")
+                For Each sEintrag As String In arrSI
+                    arrSITeile = sEintrag.Split(":")
+                    With dgvDatenAnzeige.Columns.Item(arrSITeile(0))
+                        .DisplayIndex = arrSITeile(1)
                         ' Fill columns take their width from the grid, so a stored width is
                         ' applied only to the others.
                         If .AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet OrElse .AutoSizeMode = DataGridViewAutoSizeColumnMode.None Then
-                            .Width = Saetze(2)
+                            .Width = arrSITeile(2)
                         End If
                     End With
                 Next

@@ -709,9 +709,9 @@ Public Class frmBriefanreden
             Dim arrColumnInfos() As String
             Dim strColumnInfo As String
             Dim arrColumnDetails() As String
-            Dim strSizeResult As Size = modSettings.fctReadSize("frmBriefanreden_Size", "A"c, Nothing)
+            Dim sizResult As Size = modSettings.fctReadSize("frmBriefanreden_Size", "A"c, Nothing)
             ' On the first run nothing has been stored, so the designer layout stays in place.
-            If Not strSizeResult.IsEmpty Then                                                               'Beim ersten Lauf ist Size leer
+            If Not sizResult.IsEmpty Then                                                               'Beim ersten Lauf ist Size leer
                 'Größe und Position
                 Me.Size = modSettings.fctReadSize("frmBriefanreden_Size", "A"c, Nothing)
                 Me.Location = modSettings.fctReadPoint("frmBriefanreden_Location", "A"c, Nothing)

@@ -1258,10 +1258,10 @@ Public Class frmBuchungenDuplizieren
     ''' stored splitter value of 0 keeps the designer distance.
     ''' </summary>
     Public Sub subLesenSettings()
-        Dim DGVBuchungen As String
-        Dim DGVBuchungCNAS() As String
-        Dim DGVBuchungZei As String
-        Dim DGVBuchungDaten() As String
+        Dim strSI As String
+        Dim arrSI() As String
+        Dim strSIEintrag As String
+        Dim arrSITeile() As String
 
         Try
             Dim G_Size As Drawing.Size = fctReadSize("frmBuchungenDuplizieren_Size", "A"c, Nothing)
@@ -1280,16 +1280,16 @@ Public Class frmBuchungenDuplizieren
             Me.scDetails__Steuerung.SplitterDistance = If(fctReadInt32("frmBuchungenDuplizieren_scDetails__Steuerung_SD", "A"c, Nothing) = 0,
                                                           Me.scDetails__Steuerung.SplitterDistance,
                                                           fctReadInt32("frmBuchungenDuplizieren_scDetails__Steuerung_SD", "A"c, Nothing))
-            DGVBuchungen = Nothing
-            DGVBuchungen = fctReadString("frmBuchungenDuplizieren_dgvBuchungen_SI", "A"c, Nothing)
-            DGVBuchungCNAS = DGVBuchungen.Split(";"c)
-            For Each DGVBuchungZei In DGVBuchungCNAS
-                DGVBuchungDaten = DGVBuchungZei.Split(":"c)
-                With dgvBuchungsDetails.Columns(DGVBuchungDaten(0))
-                    .DisplayIndex = DGVBuchungDaten(1)
+            strSI = Nothing
+            strSI = fctReadString("frmBuchungenDuplizieren_dgvBuchungen_SI", "A"c, Nothing)
+            arrSI = strSI.Split(";"c)
+            For Each strSIEintrag In arrSI
+                arrSITeile = strSIEintrag.Split(":"c)
+                With dgvBuchungsDetails.Columns(arrSITeile(0))
+                    .DisplayIndex = arrSITeile(1)
                     If .AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet _
                    OrElse .AutoSizeMode = DataGridViewAutoSizeColumnMode.None Then
-                        .Width = DGVBuchungDaten(2)
+                        .Width = arrSITeile(2)
                     End If
                 End With
             Next
@@ -1310,7 +1310,7 @@ Public Class frmBuchungenDuplizieren
     End Sub
 
     Public Sub subSchreibenSettings()
-        Dim DGVBuchungen As StringBuilder
+        Dim sbSI As StringBuilder
         Dim DGVBuchung As DataGridViewColumn
         Dim Zaehler As Integer
 
@@ -1321,17 +1321,17 @@ Public Class frmBuchungenDuplizieren
             subWriteInt32("frmBuchungenDuplizieren_scBNAlt__BNNeu_SD", Me.scBNAlt__BNNeu.SplitterDistance, "A"c, Nothing)
             subWriteInt32("frmBuchungenDuplizieren_scDetails__Steuerung_SD", Me.scDetails__Steuerung.SplitterDistance, "A"c, Nothing)
             Zaehler = 0
-            DGVBuchungen = New StringBuilder(2000)
+            sbSI = New StringBuilder(2000)
             Zaehler = 0
             For Each DGVBuchung In dgvBuchungsDetails.Columns
                 Zaehler = Zaehler + 1
                 If Zaehler <> 1 Then
-                    DGVBuchungen.Append(";")
+                    sbSI.Append(";")
                 End If
                 ' Writes the same format subLesenSettings reads back.
-                DGVBuchungen.Append(DGVBuchung.Name.ToString & ":" & DGVBuchung.DisplayIndex.ToString & ":" & DGVBuchung.Width.ToString)
+                sbSI.Append(DGVBuchung.Name.ToString & ":" & DGVBuchung.DisplayIndex.ToString & ":" & DGVBuchung.Width.ToString)
             Next
-            subWriteString("frmBuchungenDuplizieren_dgvBuchungen_SI", DGVBuchungen.ToString, "A"c, Nothing)
+            subWriteString("frmBuchungenDuplizieren_dgvBuchungen_SI", sbSI.ToString, "A"c, Nothing)
         Catch Ex As Exception
             Dim strErrorArray() As String = {Me.Name,
                                              "subSchreibenSettings",

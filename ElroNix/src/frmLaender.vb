@@ -663,38 +663,38 @@ Public Class frmLaender
             ' Mono lays the form out only on Show, where the grid gains the hidden panKopf's height: now, so a saved distance stays
             PerformLayout()
             Dim arrSI() As String
-            Dim strSIGrapeSplit As String
-            Dim arrSIGrapeSplit() As String
+            Dim strSIEintrag As String
+            Dim arrSITeile() As String
             ' Every stored setting of this form uses this key prefix, e.g. "frmLaender_Size".
-            Const strSIGrapeKey As String = "frmLaender_"
+            Const strSettingsPrefix As String = "frmLaender_"
 
             ' gesplittete und gespeicherte Settingswerte abholen 
-            Dim sSize As Size = fctReadSize(strSIGrapeKey + "Size", "A"c, Nothing)
+            Dim sSize As Size = fctReadSize(strSettingsPrefix + "Size", "A"c, Nothing)
 
             ' An empty size means nothing was stored yet or the last read failed; the designer
             ' layout is then kept.
             If Not sSize.IsEmpty Then
-                Size = fctReadSize(strSIGrapeKey + "Size", "A"c, Nothing)
-                Location = fctReadPoint(strSIGrapeKey + "Location", "A"c, Nothing)
+                Size = fctReadSize(strSettingsPrefix + "Size", "A"c, Nothing)
+                Location = fctReadPoint(strSettingsPrefix + "Location", "A"c, Nothing)
                 ' For an Integer, "= Nothing" means 0, so a stored distance of 0 keeps the
                 ' designer value.
-                scDGV__Daten.SplitterDistance = If(fctReadInt32(strSIGrapeKey + "scDGV__Daten", "A"c, Nothing) = Nothing, scDGV__Daten.SplitterDistance, _
-                                                   fctReadInt32(strSIGrapeKey + "scDGV__Daten", "A"c, Nothing))
-                scDaten__Steuerung.SplitterDistance = If(fctReadInt32(strSIGrapeKey + "scDaten__Steuerung", "A"c, Nothing) = Nothing, scDaten__Steuerung.SplitterDistance, _
-                                                         fctReadInt32(strSIGrapeKey + "scDaten__Steuerung", "A"c, Nothing))
+                scDGV__Daten.SplitterDistance = If(fctReadInt32(strSettingsPrefix + "scDGV__Daten", "A"c, Nothing) = Nothing, scDGV__Daten.SplitterDistance, _
+                                                   fctReadInt32(strSettingsPrefix + "scDGV__Daten", "A"c, Nothing))
+                scDaten__Steuerung.SplitterDistance = If(fctReadInt32(strSettingsPrefix + "scDaten__Steuerung", "A"c, Nothing) = Nothing, scDaten__Steuerung.SplitterDistance, _
+                                                         fctReadInt32(strSettingsPrefix + "scDaten__Steuerung", "A"c, Nothing))
 
                 ' Ausgelesene Einstellungswerte 'kommagetrennt' zerstückeln
-                arrSI = fctReadString(strSIGrapeKey + "dgvDatenAnzeige_SI", "A"c, Nothing).Split(CChar(";"))
-                For Each strSIGrapeSplit In arrSI
-                    arrSIGrapeSplit = strSIGrapeSplit.Split(CChar(":"))
+                arrSI = fctReadString(strSettingsPrefix + "dgvDatenAnzeige_SI", "A"c, Nothing).Split(CChar(";"))
+                For Each strSIEintrag In arrSI
+                    arrSITeile = strSIEintrag.Split(CChar(":"))
                     ' An unknown column name or a short entry throws. The Catch then stores an
                     ' empty size, so the next start uses the designer layout.
-                    With dgvDatenAnzeige.Columns(arrSIGrapeSplit(0))
-                        .DisplayIndex = CInt(arrSIGrapeSplit(1))
+                    With dgvDatenAnzeige.Columns(arrSITeile(0))
+                        .DisplayIndex = CInt(arrSITeile(1))
                         ' The Land column uses Fill mode, so its width is set by the grid and not
                         ' restored.
                         If .AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet OrElse .AutoSizeMode = DataGridViewAutoSizeColumnMode.None Then
-                            .Width = CInt(arrSIGrapeSplit(2))
+                            .Width = CInt(arrSITeile(2))
                         End If
                     End With
                 Next
@@ -729,17 +729,17 @@ Public Class frmLaender
             subWriteInt32("frmLaender_scDaten__Steuerung", scDaten__Steuerung.SplitterDistance, "A"c, Nothing)
 
             ' String erstellen
-            Dim sbSIGrapeC As New System.Text.StringBuilder(2000)
-            Dim intSIGrapeC As Integer = 0
+            Dim sbSI As New System.Text.StringBuilder(2000)
+            Dim intZaehler As Integer = 0
 
             For Each dgvc As DataGridViewColumn In dgvDatenAnzeige.Columns
-                intSIGrapeC += 1
+                intZaehler += 1
                 ' Separator before every entry except the first; six columns give six entries and
                 ' five ";".
-                If intSIGrapeC <> 1 Then sbSIGrapeC.Append(";")
-                sbSIGrapeC.Append(dgvc.Name.ToString + ":" + dgvc.DisplayIndex.ToString + ":" + dgvc.Width.ToString)
+                If intZaehler <> 1 Then sbSI.Append(";")
+                sbSI.Append(dgvc.Name.ToString + ":" + dgvc.DisplayIndex.ToString + ":" + dgvc.Width.ToString)
             Next
-            subWriteString("frmLaender_dgvDatenAnzeige_SI", sbSIGrapeC.ToString, "A"c, Nothing)
+            subWriteString("frmLaender_dgvDatenAnzeige_SI", sbSI.ToString, "A"c, Nothing)
         Catch exc As Exception
             Dim strErrorField(4) As String
             Dim strErrorTitle As String = "Schreiben Einstellungen"

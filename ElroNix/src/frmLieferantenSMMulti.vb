@@ -164,10 +164,10 @@ Public Class frmLieferantenSMMulti
 
     Public Sub subLesenSettings()
 
-        Dim key As String
-        Dim keys() As String
+        Dim strSI As String
+        Dim arrSI() As String
 
-        Dim i() As String
+        Dim arrSITeile() As String
         Try
             'Gespeicherte Größe lesen - ist keine vorhanden, wird Size.Empty geliefert
             Dim setSize As Size = fctReadSize("frmLieferantenSMMulti_Size", "A"c, Nothing)
@@ -180,20 +180,20 @@ Public Class frmLieferantenSMMulti
                 Me.Location = fctReadPoint("frmLieferantenSMMulti_Location", "A"c, Nothing)
 
                 'Reihenfolge und Breite der Datagridview-Columns einstellen
-                key = Nothing
+                strSI = Nothing
                 ' The format is "Name:DisplayIndex:Width" entries joined by ";", as written by
                 ' subSchreibenSettings, for example "MatchCode:2:157".
-                key = fctReadString("frmLieferantenSMMulti_dgvLieferanten_SI", "A"c, Nothing)
-                keys = key.Split(";"c)
+                strSI = fctReadString("frmLieferantenSMMulti_dgvLieferanten_SI", "A"c, Nothing)
+                arrSI = strSI.Split(";"c)
 
-                For Each value As String In keys
-                    i = value.Split(":"c)
-                    With dgvLieferanten.Columns.Item(i(0))
-                        .DisplayIndex = CInt(i(1))
+                For Each value As String In arrSI
+                    arrSITeile = value.Split(":"c)
+                    With dgvLieferanten.Columns.Item(arrSITeile(0))
+                        .DisplayIndex = CInt(arrSITeile(1))
                         ' Width is restored only for columns that are not auto-sized.
                         If .AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet OrElse _
                             .AutoSizeMode = DataGridViewAutoSizeColumnMode.None Then
-                            .Width = CInt(i(2))
+                            .Width = CInt(arrSITeile(2))
                         End If
                     End With
                 Next
@@ -216,7 +216,7 @@ Public Class frmLieferantenSMMulti
 
     Public Sub subSchreibenSettings()
         Dim i As Integer
-        Dim key As System.Text.StringBuilder
+        Dim sbSI As System.Text.StringBuilder
         'Frame-Position und -Größe sichern
         Try
             If bolSizeReset Then Exit Sub
@@ -227,16 +227,16 @@ Public Class frmLieferantenSMMulti
 
             i = 0
             Dim objColumn As DataGridViewColumn
-            key = New System.Text.StringBuilder(2000)
+            sbSI = New System.Text.StringBuilder(2000)
             i = 0
             'Reihenfolge und Breite der Datagridview-Columns speichern
             For Each objColumn In dgvLieferanten.Columns
                 i += 1
                 ' The separator goes before every entry except the first.
-                If Not i = 1 Then key.Append(";")
-                key.Append(objColumn.Name.ToString & ":" & objColumn.DisplayIndex.ToString & ":" & objColumn.Width.ToString)
+                If Not i = 1 Then sbSI.Append(";")
+                sbSI.Append(objColumn.Name.ToString & ":" & objColumn.DisplayIndex.ToString & ":" & objColumn.Width.ToString)
             Next
-            subWriteString("frmLieferantenSMMulti_dgvLieferanten_SI", key.ToString, "A"c, Nothing)
+            subWriteString("frmLieferantenSMMulti_dgvLieferanten_SI", sbSI.ToString, "A"c, Nothing)
         Catch ex As Exception
             Dim sCaption As String = "Einstellungen"
             Dim sLines() As String = _

@@ -858,11 +858,11 @@ Public Class frmMe
             Me.PerformLayout()
             ' Prüfen ob bereits ein Eintrag vorhanden ist, Get
             ' Wenn ein Eintag existiert wird das eingelesen
-            Dim strSettings As Drawing.Size
-            strSettings = fctReadSize("frmMe_Size", CChar("A")) ' Größe lesen
+            Dim sizSettings As Drawing.Size
+            sizSettings = fctReadSize("frmMe_Size", CChar("A")) ' Größe lesen
             ' An empty stored size means no layout was saved yet, or it was reset after an error.
             ' Then all the designer values are kept.
-            If Not (strSettings.IsEmpty) Then
+            If Not (sizSettings.IsEmpty) Then
                 Me.Size = fctReadSize("frmMe_Size", CChar("A")) 'Größe setzen
                 Me.Location = fctReadPoint("frmMe_Location", CChar("A")) ' Location setzen
                 ' A stored 0 counts as not stored and keeps the designer distance. This applies to

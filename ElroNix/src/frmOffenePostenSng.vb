@@ -726,22 +726,22 @@ weiterMulti02:
                 ' separated by ';', e.g. "LfdNr:3:100;BuchungsDatum:5:64".
                 Dim strChildList As String = fctReadString("frmOffenePostenSng_dgvJournal_SI", "A"c, Nothing)
                 Dim arrChildlist() As String = strChildList.Split(CChar(";"))
-                Dim subString() As String
+                Dim arrSITeile() As String
 
                 For Each strChild As String In arrChildlist
                     'Sub-strings trennen
-                    subString = strChild.Split(CChar(":"))
+                    arrSITeile = strChild.Split(CChar(":"))
 
                     ' An unknown column name or a malformed entry throws here, and the catch then
                     ' resets the stored size.
-                    With dgvJournal.Columns(subString(0))
-                        .DisplayIndex = CInt(subString(1))
+                    With dgvJournal.Columns(arrSITeile(0))
+                        .DisplayIndex = CInt(arrSITeile(1))
                         ' Die Column muss vor dem folgenden Vergleich erst angesprochen werden, damit die Eigenschaft greift
                         ' Spaltenbreite vergleichen und ggf. aktualisieren
                         If .AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet OrElse _
                                 .AutoSizeMode = DataGridViewAutoSizeColumnMode.None Then
                             ' Einstellen der Spaltenbreite
-                            .Width = CInt(subString(2))
+                            .Width = CInt(arrSITeile(2))
                         End If
                     End With
                 Next
@@ -769,18 +769,18 @@ weiterMulti02:
             subWriteInt32("frmOffenePostenSng_scSoll__Anderen_SD", CInt(scSoll__Anderen.SplitterDistance), "A"c, Nothing)
             subWriteInt32("frmOffenePostenSng_scAnzahl__Haben_SD", CInt(scAnzahl__Haben.SplitterDistance), "A"c, Nothing)
 
-            Dim strDummy As New System.Text.StringBuilder(2000)
+            Dim sbSI As New System.Text.StringBuilder(2000)
             Dim intI As Integer = 0
 
             ' Writes every column, hidden ones included, in the format read by subLesenSettings.
             For Each Column As DataGridViewColumn In dgvJournal.Columns
                 intI += 1
                 If intI <> 1 Then
-                    strDummy.Append(";")
+                    sbSI.Append(";")
                 End If
-                strDummy.Append(Column.Name.ToString & ":" & Column.DisplayIndex.ToString & ":" & Column.Width.ToString)
+                sbSI.Append(Column.Name.ToString & ":" & Column.DisplayIndex.ToString & ":" & Column.Width.ToString)
             Next
-            Call subWriteString("frmOffenePostenSng_dgvJournal_SI", strDummy.ToString, "A"c, Nothing)
+            Call subWriteString("frmOffenePostenSng_dgvJournal_SI", sbSI.ToString, "A"c, Nothing)
         Catch ex As Exception
             Dim strMessage As String = "Einstellungen"
             Dim strTags() As String = {Me.Name, "subSchreibenSettings", Err.Number.ToString, Err.Description, "Einstellungen für das Frame lassen sich nicht schreiben"}
