@@ -1162,38 +1162,38 @@ Public Class frmRTBSng
 
  
     ''' <summary>
-    ''' Only one copy direction is attached at a time. suba pushes rtbGD into RichTextBox1 while
-    ''' rtbGD has focus, and subb pushes back while RichTextBox1 has focus, so the two boxes never
+    ''' Only one copy direction is attached at a time. subRtfInQuelltext pushes rtbGD into RichTextBox1 while
+    ''' rtbGD has focus, and subQuelltextInRtf pushes back while RichTextBox1 has focus, so the two boxes never
     ''' trigger each other in a loop.
     ''' </summary>
     Private Sub rtbGD_GotFocus(sender As Object, e As EventArgs) Handles rtbGD.GotFocus
 
-        AddHandler rtbGD.SelectionChanged, AddressOf suba
-        RemoveHandler RichTextBox1.SelectionChanged, AddressOf subb
+        AddHandler rtbGD.SelectionChanged, AddressOf subRtfInQuelltext
+        RemoveHandler RichTextBox1.SelectionChanged, AddressOf subQuelltextInRtf
     End Sub
 
     Private Sub rtbGD_LostFocus(sender As Object, e As EventArgs) Handles rtbGD.Leave
 
-        RemoveHandler rtbGD.SelectionChanged, AddressOf suba
+        RemoveHandler rtbGD.SelectionChanged, AddressOf subRtfInQuelltext
  
     End Sub
 
-    Sub suba(sender As Object, e As EventArgs)       ' Definieren Sie den Ereignishandler 
+    Sub subRtfInQuelltext(sender As Object, e As EventArgs)       ' Definieren Sie den Ereignishandler 
         Me.RichTextBox1.Text = Me.rtbGD.Rtf
 
     End Sub
     Private Sub RTB_GotFocus(sender As Object, e As EventArgs) Handles RichTextBox1.GotFocus
 
-        AddHandler RichTextBox1.SelectionChanged, AddressOf subb
-        RemoveHandler rtbGD.SelectionChanged, AddressOf suba
+        AddHandler RichTextBox1.SelectionChanged, AddressOf subQuelltextInRtf
+        RemoveHandler rtbGD.SelectionChanged, AddressOf subRtfInQuelltext
     End Sub
 
     Private Sub RTB_LostFocus(sender As Object, e As EventArgs) Handles RichTextBox1.Leave
 
-        RemoveHandler RichTextBox1.SelectionChanged, AddressOf subb
+        RemoveHandler RichTextBox1.SelectionChanged, AddressOf subQuelltextInRtf
     End Sub
 
-    Sub subb(sender As Object, e As EventArgs)       ' Definieren Sie den Ereignishandler 
+    Sub subQuelltextInRtf(sender As Object, e As EventArgs)       ' Definieren Sie den Ereignishandler 
         ' RichTextBox1 holds raw RTF source. The Rtf setter throws ArgumentException when that
         ' text is not valid RTF, and nothing here catches it.
         Me.rtbGD.Rtf = Me.RichTextBox1.Text

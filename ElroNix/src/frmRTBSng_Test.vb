@@ -854,29 +854,29 @@ Public Class frmRTBSng_Test
     ''' other's selection, so if both handlers stayed attached they would keep updating each other.
     ''' </summary>
     Private Sub rtbGD_GotFocus(sender As Object, e As System.EventArgs) Handles rtbGD.GotFocus
-        AddHandler rtbGD.SelectionChanged, AddressOf suba
-        RemoveHandler RichTextBox1.SelectionChanged, AddressOf subb
+        AddHandler rtbGD.SelectionChanged, AddressOf subRtfInQuelltext
+        RemoveHandler RichTextBox1.SelectionChanged, AddressOf subQuelltextInRtf
 
     End Sub
     Private Sub rtbGD_LostFocus(sender As Object, e As System.EventArgs) Handles rtbGD.Leave
-        RemoveHandler rtbGD.SelectionChanged, AddressOf suba
+        RemoveHandler rtbGD.SelectionChanged, AddressOf subRtfInQuelltext
 
     End Sub
     ''' <summary>
     ''' Runs on every caret move in rtbGD and rewrites RichTextBox1 with the full RTF source, so the
     ''' cost grows with the document size.
     ''' </summary>
-    Public Sub suba(sender As Object, e As System.EventArgs)
+    Public Sub subRtfInQuelltext(sender As Object, e As System.EventArgs)
         RichTextBox1.Text = rtbGD.Rtf
     End Sub
     Private Sub RTB_GotFocus(sender As Object, e As System.EventArgs) Handles RichTextBox1.GotFocus
-        AddHandler RichTextBox1.SelectionChanged, AddressOf subb
-        RemoveHandler rtbGD.SelectionChanged, AddressOf suba
+        AddHandler RichTextBox1.SelectionChanged, AddressOf subQuelltextInRtf
+        RemoveHandler rtbGD.SelectionChanged, AddressOf subRtfInQuelltext
     End Sub
     Private Sub RTB_LostFocus(sender As Object, e As System.EventArgs) Handles RichTextBox1.Leave
-        RemoveHandler RichTextBox1.SelectionChanged, AddressOf subb
+        RemoveHandler RichTextBox1.SelectionChanged, AddressOf subQuelltextInRtf
     End Sub
-    Public Sub subb(sender As Object, e As System.EventArgs)
+    Public Sub subQuelltextInRtf(sender As Object, e As System.EventArgs)
         ' Setting Rtf to text that is not valid RTF throws ArgumentException, and nothing catches
         ' it here. Any caret move in RichTextBox1 while its content is incomplete RTF raises it.
         rtbGD.Rtf = RichTextBox1.Text
