@@ -690,14 +690,14 @@ Public Class frmOrte
                 End If
                 ' nur numerisch
                 Dim strPostleitzahlTest As String = txbPostleitzahl.Text.Trim()
-                Dim bolFencing As Boolean = False
+                Dim bolNichtNumerisch As Boolean = False
                 For Each c As Char In strPostleitzahlTest.ToCharArray
                     If (c < "0"c OrElse c > "9"c) Then
-                        bolFencing = True
+                        bolNichtNumerisch = True
                     End If
                 Next
 
-                If bolFencing = True Then
+                If bolNichtNumerisch = True Then
                     MessageBox.Show("Die Postleitzahl besteht" & vbCrLf & "nicht nur aus Ziffern!" & vbCrLf & vbCrLf & "Bitte die Daten anpassen", "Validierung")
                     Return True
                 End If

@@ -878,10 +878,10 @@ Public Class frmUmsatzsteuer
             Dim bolDeleted1 As Boolean
             Dim bolDeleted2 As Boolean
             Dim bolDeleted3 As Boolean
-            Dim bolDeleted4 As Boolean
+            Dim bolDuplikat As Boolean
             Dim isDeleted As Boolean
             Dim saz As Double
-            Dim ndr As Double = 0.0
+            Dim dblSatzVorhanden As Double = 0.0
             Dim bol As Boolean = False
             Dim bolDeleted As Boolean = False
 
@@ -894,7 +894,7 @@ Public Class frmUmsatzsteuer
             bolDeleted1 = False
             bolDeleted2 = False
             bolDeleted3 = False
-            bolDeleted4 = False
+            bolDuplikat = False
             isDeleted = False
 
             'prüfen, ob Datensatz mehrfach vorhanden....
@@ -909,18 +909,18 @@ Public Class frmUmsatzsteuer
             ' or marked deleted.
             For Each drv In dvStandard
                 intSatztarif = drv("UmsatzsteuerIdent")
-                ndr = drv("UmsatzsteuerSatz")
+                dblSatzVorhanden = drv("UmsatzsteuerSatz")
                 bolDeleted = drv("DelFlag")
 
                 'Testen, ob Satz schon vorhanden...
-                If saz = ndr Then
-                    bolDeleted4 = True
+                If saz = dblSatzVorhanden Then
+                    bolDuplikat = True
                     Exit For
                 End If
 
             Next
 
-            If bolDeleted4 = True Then
+            If bolDuplikat = True Then
                 MessageBox.Show("Der Umsatzsteuer-Satz kommt mehrfach vor!" & Chr(13) & Chr(10) & "Duplikat ist gesperrt!" & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "Bitte die Daten anpassen", "Validierung")
                 Return True
             End If
