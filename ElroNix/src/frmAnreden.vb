@@ -930,8 +930,8 @@ Public Class frmAnreden
                 End If
             Next
 
-            If CBool(bolAnredeVorhanden) = True Then
-                If CBool(bolDupSperre) = True Then
+            If bolAnredeVorhanden = True Then
+                If bolDupSperre = True Then
                     MessageBox.Show("Die Anrede ist schon vorhanden!" & vbNewLine & "Duplikat ist gesperrt!" & vbNewLine & vbNewLine & _
                                     "Bitte die Daten anpassen", "Validierung")
 
@@ -945,13 +945,13 @@ Public Class frmAnreden
                     Return True
                 End If
 
-            ElseIf CBool(bolBrfanredeVorhanden) = True Then
+            ElseIf bolBrfanredeVorhanden = True Then
                 MessageBox.Show("Die Briefanrede kommt mehrfach vor!" & vbNewLine & _
                                 "Duplikat ist gesperrt!" & vbNewLine & vbNewLine & _
                                 "Bitte die Daten anpassen", "Validierung")
                 Return True
 
-            ElseIf CBool(bolAnredeKBZVorhanden) = True Then
+            ElseIf bolAnredeKBZVorhanden = True Then
                 MessageBox.Show("Die Kurzbezeichnung für die Anrede kommt mehrfach vor!" & vbNewLine & _
                                 "Duplikat ist gesperrt!" & vbNewLine & vbNewLine & _
                                 "Bitte die Daten anpassen", "Validierung")

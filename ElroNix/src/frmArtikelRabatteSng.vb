@@ -823,7 +823,7 @@ Public Class frmArtikelRabatteSng
         If Me.strAktion <> "DEL" Then
             ' After fctIncludeRecord, intArtikelRabattIdent holds the new identity, so an inserted
             ' row is found as well.
-            Dim intPos As Double = frmArtikelSng.bsArtikelRabatteMulti.Find("ArtikelRabattIdent", CInt(intArtikelRabattIdent))
+            Dim intPos As Double = frmArtikelSng.bsArtikelRabatteMulti.Find("ArtikelRabattIdent", intArtikelRabattIdent)
             frmArtikelSng.bsArtikelRabatteMulti.Sort = "ArtikelIdent Asc, QualID1 Asc, Me Asc, MengeBisString Asc, GueltigVon Asc, GueltigBis Asc"
             frmArtikelSng.bsArtikelRabatteMulti.Position = intPos
         End If

@@ -233,8 +233,8 @@ Public Class frmOffenePostenSng
                 cmd.CommandText = "usp_UpdateJournal"
 
                 With cmd.Parameters
-                    .Add("@JournalIdent", SqlDbType.Int).Value = CInt(intJournalIdent)
-                    .Add("@SollBetrag", SqlDbType.Decimal, 9).Value = CDec(decSollBetrag)
+                    .Add("@JournalIdent", SqlDbType.Int).Value = intJournalIdent
+                    .Add("@SollBetrag", SqlDbType.Decimal, 9).Value = decSollBetrag
                 End With
                 If con.State = ConnectionState.Closed Then
                     con.Open()
@@ -247,7 +247,7 @@ Public Class frmOffenePostenSng
                 dvRechnungJournal = New DataView(dsJournalMulti.Tables("Journal"))
                 With dvRechnungJournal
                     .Sort = "JournalIdent"
-                    Dim IndexFoundJournal As Integer = .Find(CInt(intJournalIdent))
+                    Dim IndexFoundJournal As Integer = .Find(intJournalIdent)
                     If (IndexFoundJournal <> -1) Then
                         .Item(IndexFoundJournal).BeginEdit()
                         .Item(IndexFoundJournal)("Soll") = decSollBetrag
@@ -263,7 +263,7 @@ Public Class frmOffenePostenSng
                 'Datensätze in OffenenPosten anpassen ...
                 With dvOffenePosten
                     .Sort = "BuchungsIdent"
-                    Dim IndexFound As Integer = .Find(CInt(intBuchungsIdent))
+                    Dim IndexFound As Integer = .Find(intBuchungsIdent)
                     If (IndexFound <> -1) Then
                         .Item(IndexFound).BeginEdit()
                         .Item(IndexFound)("OffenerBetrag") = Me.nbOffenerBetrag.Text
@@ -663,7 +663,7 @@ weiterMulti03:
                     'Zuerst den Primärschlüssel aufsuchen
                     Dim dvOffenePosten = New DataView(dsDatenPool.Tables("OffenePosten"))
                     dvOffenePosten.Sort = ("BuchungsIdent")
-                    Dim BsIndex As Integer = dvOffenePosten.Find(CInt(intBuchungsIdent))
+                    Dim BsIndex As Integer = dvOffenePosten.Find(intBuchungsIdent)
 
                     With dvOffenePosten
                         If BsIndex <> -1 Then
@@ -677,7 +677,7 @@ weiterMulti03:
                     Dim dvRechnungdetail As New DataView(dsDatenPool.Tables("Rechnungen"))
                     With dvRechnungdetail
                         .Sort = ("BuchungsIdent")
-                        Dim IndexFound As Integer = .Find(CInt(intBuchungsIdent))
+                        Dim IndexFound As Integer = .Find(intBuchungsIdent)
                         If IndexFound <> -1 Then
                             .Item(IndexFound).BeginEdit()
                             .Item(IndexFound)("BuchungsStatus") = cbStatus.Text
@@ -765,9 +765,9 @@ weiterMulti02:
             subWriteSize("frmOffenePostenSng_Size", Me.Size, "A"c, Nothing)
             subWritePoint("frmOffenePostenSng_Location", Me.Location, "A"c, Nothing)
 
-            subWriteInt32("frmOffenePostenSng_scStatus__Betrag_SD", CInt(scStatus__Betrag.SplitterDistance), "A"c, Nothing)
-            subWriteInt32("frmOffenePostenSng_scSoll__Anderen_SD", CInt(scSoll__Anderen.SplitterDistance), "A"c, Nothing)
-            subWriteInt32("frmOffenePostenSng_scAnzahl__Haben_SD", CInt(scAnzahl__Haben.SplitterDistance), "A"c, Nothing)
+            subWriteInt32("frmOffenePostenSng_scStatus__Betrag_SD", scStatus__Betrag.SplitterDistance, "A"c, Nothing)
+            subWriteInt32("frmOffenePostenSng_scSoll__Anderen_SD", scSoll__Anderen.SplitterDistance, "A"c, Nothing)
+            subWriteInt32("frmOffenePostenSng_scAnzahl__Haben_SD", scAnzahl__Haben.SplitterDistance, "A"c, Nothing)
 
             Dim sbSI As New System.Text.StringBuilder(2000)
             Dim intI As Integer = 0

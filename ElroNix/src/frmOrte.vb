@@ -866,7 +866,7 @@ Public Class frmOrte
                     strSpaltenAttribute.Append(";")
                 End If
                 ' Writes the exact format that subLesenSettings reads back.
-                strSpaltenAttribute.Append(Spalte.Name.ToString & ":" & (CInt(Spalte.DisplayIndex)).ToString & ":" & (Spalte.Width).ToString)
+                strSpaltenAttribute.Append(Spalte.Name.ToString & ":" & Spalte.DisplayIndex.ToString & ":" & (Spalte.Width).ToString)
             Next
 
             subWriteString("frmOrte_dgvDatenAnzeige_SI", strSpaltenAttribute.ToString, "A"c, Nothing)
