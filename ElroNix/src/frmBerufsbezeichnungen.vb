@@ -130,7 +130,6 @@ Public Class frmBerufsbezeichnungen
         subAktuelleDatenbank()
         Dim conStrg As String = strConnectionString
         Dim dc As DataColumn
-        Dim e As String
         MyNr = 0
         Try
             ' Datenbankverbindung 
@@ -158,8 +157,7 @@ Public Class frmBerufsbezeichnungen
             bs.DataMember = strTabelle
             ' Rows with DelFlag set are hidden, so a deleted entry leaves the grid at once but
             ' stays in the table.
-            e = "DelFlag = 0"
-            bs.Filter = e
+            bs.Filter = "DelFlag = 0"
 
             'die aktuellen Spalten der Tabelle werden abgefragt, um 
             'durch die Eigenschaft ReadOnly = False eine Editierung zu ermöglichen
