@@ -57,7 +57,7 @@ Public Class frmAlternativAdressenSMMulti
             ' SelectedValueChanged already fires while subDatenbindung binds the combo. Until this
             ' flag is set, those changes do not run subFiltern.
             bolStart = True
-            If AASMMulti_BuchungsArt = 6 Then
+            If AASMMulti_BuchungsArt = eSysBuchart.Bestellung Then
                 dvAAdressen.RowFilter = "AlternativadressenIdent > 0 And LieferantenIdent > 0"
             Else
                 dvAAdressen.RowFilter = "AlternativadressenIdent > 0 And AdressenIdent > 0"
@@ -65,7 +65,7 @@ Public Class frmAlternativAdressenSMMulti
 
             dgvAAdressen.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.DisplayedCellsExceptHeaders
 
-            If Not AASMMulti_BuchungsArt = 6 Then
+            If Not AASMMulti_BuchungsArt = eSysBuchart.Bestellung Then
                 gbHauptadresse.Text = "Haupt- / Stammadresse der Kunden"
             Else
                 gbHauptadresse.Text = "Haupt- / Stammadresse der Lieferanten"
@@ -89,7 +89,7 @@ Public Class frmAlternativAdressenSMMulti
                 .SelectionMode = DataGridViewSelectionMode.FullRowSelect
             End With
 
-            If AASMMulti_BuchungsArt <> 6 Then
+            If AASMMulti_BuchungsArt <> eSysBuchart.Bestellung Then
                 Dim dvAdressen = New DataView(dsDatenPool.Tables("Adressen"))
                 With cbStammadresse
                     .BeginUpdate()
@@ -248,7 +248,7 @@ Public Class frmAlternativAdressenSMMulti
             dvfilterler = Nothing
 
             ' This base condition is part of every filter this method builds.
-            If AASMMulti_BuchungsArt = 6 Then
+            If AASMMulti_BuchungsArt = eSysBuchart.Bestellung Then
                 dvfilterler = "LieferantenIdent > 0"
             Else
                 dvfilterler = "AdressenIdent > 0"
@@ -273,7 +273,7 @@ Public Class frmAlternativAdressenSMMulti
             ' An empty selection or the value 0 fails this test, so no main-address condition is
             ' added.
             If cbStammadresse.SelectedValue > 0 Then
-                If AASMMulti_BuchungsArt = 6 Then
+                If AASMMulti_BuchungsArt = eSysBuchart.Bestellung Then
                     dvFilter = "LieferantenIdent = " & cbStammadresse.SelectedValue.ToString
                 Else
                     dvFilter = "AdressenIdent = " & cbStammadresse.SelectedValue.ToString
@@ -334,7 +334,7 @@ Public Class frmAlternativAdressenSMMulti
         Try
             If e.Button = Windows.Forms.MouseButtons.Right Then
                 Try
-                    If AASMMulti_BuchungsArt = 6 Then
+                    If AASMMulti_BuchungsArt = eSysBuchart.Bestellung Then
                         Using frmLieferantenSMMulti As New frmLieferantenSMMulti
                             If frmLieferantenSMMulti.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                                 cbStammadresse.SelectedValue = frmLieferantenSMMulti.LieferantenSMMulti_LieferantenIdent

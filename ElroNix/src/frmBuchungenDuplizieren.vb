@@ -86,13 +86,13 @@ Public Class frmBuchungenDuplizieren
         chbUnterbuchungZulassen.Checked = False
         chbUnterbuchungZulassen.Enabled = False
         Select Case BuchungsartIdent
-            Case 8
+            Case eSysBuchart.Angebot
                 dsDatenPool_Von = "Angebote"
                 rbAuftBest.Checked = True
-            Case 2
+            Case eSysBuchart.Rechnung
                 dsDatenPool_Von = "Rechnungen"
                 rbLieferschein.Checked = True
-            Case 3
+            Case eSysBuchart.Lieferschein
                 dsDatenPool_Von = "Lieferscheine"
                 rbBestellung.Checked = True
                 rbRechnung.Checked = False
@@ -103,7 +103,7 @@ Public Class frmBuchungenDuplizieren
                 rbAngebot.Enabled = False
                 rbAuftBest.Checked = False
                 rbAuftBest.Enabled = False
-            Case 6
+            Case eSysBuchart.Bestellung
                 dsDatenPool_Von = "Bestellungen"
                 rbLieferschein.Checked = True
                 rbRechnung.Checked = False
@@ -114,10 +114,10 @@ Public Class frmBuchungenDuplizieren
                 rbAngebot.Enabled = False
                 rbAuftBest.Checked = False
                 rbAuftBest.Enabled = False
-            Case 10
+            Case eSysBuchart.Auftragsbestaetigung
                 dsDatenPool_Von = "AuftBest"
                 rbRechnung.Checked = True
-            Case 4
+            Case eSysBuchart.Gutschrift
                 dsDatenPool_Von = "Gutschriften"
                 rbRechnung.Checked = True
         End Select
@@ -245,32 +245,32 @@ Public Class frmBuchungenDuplizieren
         Dim NummerNEU() As String = Nothing
 
         If rbRechnung.Checked Then
-            NewBuchungsartIdent = 2
+            NewBuchungsartIdent = eSysBuchart.Rechnung
             strBezeichnung = "Rechnungen"
             strNummer = "Rechnungen"
             dsDatenPool_In = "Rechnungen"
         ElseIf rbGutschrift.Checked Then
-            NewBuchungsartIdent = 4
+            NewBuchungsartIdent = eSysBuchart.Gutschrift
             strBezeichnung = "Gutschriften"
             dsDatenPool_In = "Gutschriften"
             strNummer = "Gutschriften"
         ElseIf rbAngebot.Checked Then
-            NewBuchungsartIdent = 8
+            NewBuchungsartIdent = eSysBuchart.Angebot
             strBezeichnung = "Angebote"
             dsDatenPool_In = "Angebote"
             strNummer = "Angebote"
         ElseIf rbAuftBest.Checked Then
-            NewBuchungsartIdent = 10
+            NewBuchungsartIdent = eSysBuchart.Auftragsbestaetigung
             strBezeichnung = "Auftragsbestaetigungen"
             dsDatenPool_In = "AuftBest"
             strNummer = "AuftBest"
         ElseIf rbLieferschein.Checked Then
-            NewBuchungsartIdent = 3
+            NewBuchungsartIdent = eSysBuchart.Lieferschein
             strBezeichnung = "Lieferscheine"
             dsDatenPool_In = "Lieferscheine"
             strNummer = "LScheine"
         ElseIf rbBestellung.Checked Then
-            NewBuchungsartIdent = 6
+            NewBuchungsartIdent = eSysBuchart.Bestellung
             dsDatenPool_In = "Bestellungen"
             strNummer = "Bestellungen"
         End If
@@ -399,7 +399,7 @@ Public Class frmBuchungenDuplizieren
                             rowBDataCopy(colD.ColumnName) = NewBuchungsartIdent
                         Case "BuchungsstatusIdent"
                             'Die Duplizierung aus einer Sofortrechnung = OP in eine neue OP = OP
-                            If NewBuchungsartIdent = 2 And BuchungsartIdent = 2 Then
+                            If NewBuchungsartIdent = eSysBuchart.Rechnung And BuchungsartIdent = eSysBuchart.Rechnung Then
                                 rowBDataCopy(colD.ColumnName) = 1
                             Else
                                 rowBDataCopy(colD.ColumnName) = 255
@@ -410,8 +410,8 @@ Public Class frmBuchungenDuplizieren
                             rowBDataCopy(colD.ColumnName) = BN
                         Case "AdressenIdent" 'Wird als Dummy zurückgestellt
                             'Adresse nicht übertragen, wenn Dupl. aus einer Bestellung oder wenn Dupl. in eine Bestellung erfolgt.
-                            If (BuchungsartIdent = 6 And NewBuchungsartIdent <> 6) Or
-                               (BuchungsartIdent <> 6 And NewBuchungsartIdent = 6) Then
+                            If (BuchungsartIdent = eSysBuchart.Bestellung And NewBuchungsartIdent <> eSysBuchart.Bestellung) Or
+                               (BuchungsartIdent <> eSysBuchart.Bestellung And NewBuchungsartIdent = eSysBuchart.Bestellung) Then
                                 ' An order (6) holds a supplier address and the other types a
                                 ' customer address. Crossing between them stores 0, and the user
                                 ' is told after the commit.
@@ -421,38 +421,38 @@ Public Class frmBuchungenDuplizieren
                             End If
                         Case "AlternativadressenIdent" 'Wird als Dummy zurückgestellt
                             'siehe "AdressenIdent"
-                            If (BuchungsartIdent = 6 And NewBuchungsartIdent <> 6) Or
-                               (BuchungsartIdent <> 6 And NewBuchungsartIdent = 6) Then
+                            If (BuchungsartIdent = eSysBuchart.Bestellung And NewBuchungsartIdent <> eSysBuchart.Bestellung) Or
+                               (BuchungsartIdent <> eSysBuchart.Bestellung And NewBuchungsartIdent = eSysBuchart.Bestellung) Then
                                 rowBDataCopy(colD.ColumnName) = 0
                             Else
                                 rowBDataCopy(colD.ColumnName) = rowBDataOriginal(colD.ColumnName)
                             End If
                         Case "UmsatzsteuerBefreit"
-                            If NewBuchungsartIdent = 6 Or NewBuchungsartIdent = 3 Then
+                            If NewBuchungsartIdent = eSysBuchart.Bestellung Or NewBuchungsartIdent = eSysBuchart.Lieferschein Then
                                 rowBDataCopy(colD.ColumnName) = False
                             Else
                                 rowBDataCopy(colD.ColumnName) = rowBDataOriginal(colD.ColumnName)
                             End If
                         Case "SummenBild"
-                            If NewBuchungsartIdent = 6 Or NewBuchungsartIdent = 3 Then
+                            If NewBuchungsartIdent = eSysBuchart.Bestellung Or NewBuchungsartIdent = eSysBuchart.Lieferschein Then
                                 rowBDataCopy(colD.ColumnName) = False
                             Else
                                 rowBDataCopy(colD.ColumnName) = rowBDataOriginal(colD.ColumnName)
                             End If
                         Case "BuchungsBasisIdent"
-                            If NewBuchungsartIdent = 3 Or NewBuchungsartIdent = 6 Then
+                            If NewBuchungsartIdent = eSysBuchart.Lieferschein Or NewBuchungsartIdent = eSysBuchart.Bestellung Then
                                 rowBDataCopy(colD.ColumnName) = 255
                             Else
                                 rowBDataCopy(colD.ColumnName) = rowBDataOriginal(colD.ColumnName)
                             End If
                         Case "SkontobasisIdent"
-                            If NewBuchungsartIdent = 3 Or NewBuchungsartIdent = 4 Or NewBuchungsartIdent = 6 Then
+                            If NewBuchungsartIdent = eSysBuchart.Lieferschein Or NewBuchungsartIdent = eSysBuchart.Gutschrift Or NewBuchungsartIdent = eSysBuchart.Bestellung Then
                                 rowBDataCopy(colD.ColumnName) = 255
                             Else
                                 rowBDataCopy(colD.ColumnName) = rowBDataOriginal(colD.ColumnName)
                             End If
                         Case "SkontoIdent"
-                            If NewBuchungsartIdent = 3 Or NewBuchungsartIdent = 4 Or NewBuchungsartIdent = 6 Then
+                            If NewBuchungsartIdent = eSysBuchart.Lieferschein Or NewBuchungsartIdent = eSysBuchart.Gutschrift Or NewBuchungsartIdent = eSysBuchart.Bestellung Then
                                 rowBDataCopy(colD.ColumnName) = 255
                             Else
                                 rowBDataCopy(colD.ColumnName) = rowBDataOriginal(colD.ColumnName)
@@ -460,16 +460,16 @@ Public Class frmBuchungenDuplizieren
                         ' Orders and delivery notes carry no discount. For credit notes the sign
                         ' flips to match the negated positions.
                         Case "SummenRabatt"
-                            If NewBuchungsartIdent = 6 Or NewBuchungsartIdent = 3 Then
+                            If NewBuchungsartIdent = eSysBuchart.Bestellung Or NewBuchungsartIdent = eSysBuchart.Lieferschein Then
                                 rowBDataCopy(colD.ColumnName) = 0.0
-                            ElseIf NewBuchungsartIdent = 4 Then
+                            ElseIf NewBuchungsartIdent = eSysBuchart.Gutschrift Then
                                 'Vorzeichen des Rabattes umkehren!
                                 rowBDataCopy(colD.ColumnName) = rowBDataOriginal(colD.ColumnName) * -1
                             Else
                                 rowBDataCopy(colD.ColumnName) = rowBDataOriginal(colD.ColumnName)
                             End If
                         Case "RabattartIdent"
-                            If NewBuchungsartIdent = 6 Or NewBuchungsartIdent = 3 Then
+                            If NewBuchungsartIdent = eSysBuchart.Bestellung Or NewBuchungsartIdent = eSysBuchart.Lieferschein Then
                                 rowBDataCopy(colD.ColumnName) = 2
                             Else
                                 rowBDataCopy(colD.ColumnName) = rowBDataOriginal(colD.ColumnName)
@@ -671,7 +671,7 @@ Public Class frmBuchungenDuplizieren
                             .Parameters("@Bemerkung").Value = rowBDD("Bemerkung")
 
                             'Positionen, welche markiert aber als Alternativprodukt der Ursprungsbuchung gekennzeichnet wird, überspringen
-                            If BuchungsartIdent = 8 And NewBuchungsartIdent <> 8 Then      'Aus Angebot zu einer Buchung ungleich Angebot
+                            If BuchungsartIdent = eSysBuchart.Angebot And NewBuchungsartIdent <> eSysBuchart.Angebot Then      'Aus Angebot zu einer Buchung ungleich Angebot
                                 If rowBDD("AlternativProdukt") = True Then
                                     Continue For
                                 End If
@@ -682,7 +682,7 @@ Public Class frmBuchungenDuplizieren
                             .Parameters("@BestandAngepasst").Value = False
 
                             'Zur Vorbereitung löschen ###################################################
-                            If NewBuchungsartIdent = 6 Or NewBuchungsartIdent = 3 Then
+                            If NewBuchungsartIdent = eSysBuchart.Bestellung Or NewBuchungsartIdent = eSysBuchart.Lieferschein Then
                                 .Parameters("@UmsatzsteuerSatz").Value = 0
                                 .Parameters("@PreisSTD").Value = 0
                                 .Parameters("@Preis").Value = 0
@@ -716,7 +716,7 @@ Public Class frmBuchungenDuplizieren
                             '2. Ausnahme: Bei Bestellung notwendig: Umrechnungsfaktor, da der Verkaufs-Preis in den EK-Preis umzurechnen ist!
                             '#############################################################################
 
-                            If NewBuchungsartIdent = 6 Then  'Umrechnung zwingend notwendig!
+                            If NewBuchungsartIdent = eSysBuchart.Bestellung Then  'Umrechnung zwingend notwendig!
                                 'Neue MengeneinheitenIdent beim Kopieren einer Verkaufsbuchung ermitteln.
                                 .Parameters("@MeIdent").Value = fctDBMeDirekt(rowBDD("ArtikelIdent"), "EK")
 
@@ -748,19 +748,19 @@ Public Class frmBuchungenDuplizieren
                             ' credit note, the quantity becomes positive and the total zero. All
                             ' other pairs, including credit note to credit note, use absolute
                             ' values.
-                            If BuchungsartIdent = 4 And NewBuchungsartIdent <> 4 Then
+                            If BuchungsartIdent = eSysBuchart.Gutschrift And NewBuchungsartIdent <> eSysBuchart.Gutschrift Then
                                 'Bei von Gutschrift in andere Buchungsart Vorzeichen der Positionen ändern.
                                 .Parameters("@Menge").Value = Math.Abs(rowBDD("Menge"))
                                 .Parameters("@PreisGesamt").Value = Math.Abs(rowBDD("PreisGesamt"))
                                 decPreisGesamtKopiert = Math.Abs(rowBDD("Menge"))
                                 decPreisGesamt2 = Math.Abs(rowBDD("PreisGesamt"))
-                            ElseIf BuchungsartIdent <> 4 And NewBuchungsartIdent = 4 Then
+                            ElseIf BuchungsartIdent <> eSysBuchart.Gutschrift And NewBuchungsartIdent = eSysBuchart.Gutschrift Then
                                 'Bei von anderer Buchungsart in Gutschrift Vorzeichen der Positionen ändern.
                                 .Parameters("@Menge").Value = rowBDD("Menge") * (-1)
                                 .Parameters("@PreisGesamt").Value = rowBDD("PreisGesamt") * (-1)
                                 decPreisGesamtKopiert = rowBDD("Menge") * (-1)
                                 decPreisGesamt2 = rowBDD("PreisGesamt") * (-1)
-                            ElseIf NewBuchungsartIdent = 3 Or NewBuchungsartIdent = 6 Then
+                            ElseIf NewBuchungsartIdent = eSysBuchart.Lieferschein Or NewBuchungsartIdent = eSysBuchart.Bestellung Then
                                 .Parameters("@Menge").Value = Math.Abs(rowBDD("Menge"))
                                 .Parameters("@PreisGesamt").Value = 0
                                 decPreisGesamtKopiert = Math.Abs(rowBDD("Menge"))
@@ -774,7 +774,7 @@ Public Class frmBuchungenDuplizieren
 
                             'Darf hier nichts gesetzt werden, da die AP-Positionen auch addiert werden.
                             'Summe 2 wird bei Lieferscheinen, Bestellungen = 0
-                            If NewBuchungsartIdent <> 6 And NewBuchungsartIdent <> 3 Then
+                            If NewBuchungsartIdent <> eSysBuchart.Bestellung And NewBuchungsartIdent <> eSysBuchart.Lieferschein Then
                                 decSummeUmsatz = decSummeUmsatz + decPreisGesamt2
 
                                 ' A line whose rate equals the header's UstSatzNS adds to the NS
@@ -837,7 +837,7 @@ Public Class frmBuchungenDuplizieren
                             'Wenn 0 dann Fehlermeldung setzen
                             If btsVarianten.Count > 0 Then
                                 'Mengeneinheit bei der Duplizierung von Verkauf auf Einkauf ändern.
-                                If NewBuchungsartIdent = 6 Then
+                                If NewBuchungsartIdent = eSysBuchart.Bestellung Then
                                     'Neue MengeneinheitenIdent beim Kopieren einer Verkaufsbuchung ermitteln.
                                     cmdDD.Parameters("@MeIdent").Value = fctDBMeDirekt(rowBDD("ArtikelIdent"), "EK")
 
@@ -881,7 +881,7 @@ Public Class frmBuchungenDuplizieren
                             ' or credit note, the source position is flagged Lagerhaltig, and
                             ' automatic adjustment is checked. Every other path stores
                             ' BestandAngepasst as False.
-                            If NewBuchungsartIdent = 2 Or NewBuchungsartIdent = 4 Then
+                            If NewBuchungsartIdent = eSysBuchart.Rechnung Or NewBuchungsartIdent = eSysBuchart.Gutschrift Then
                                 'Der Lagerbestand wird nur angepasst, wenn die Artikelposition lagerhaltig ist.
                                 If rowBDD("Lagerhaltig") = True Then
                                     If chbAutoBestandsanpassung.Checked = True Then
@@ -907,7 +907,7 @@ Public Class frmBuchungenDuplizieren
 
                                         'Mengeneinheit der Bewegung auf Lager ändern.
                                         If anzElementeLager > 0 Then
-                                            If NewBuchungsartIdent = 2 Then
+                                            If NewBuchungsartIdent = eSysBuchart.Rechnung Then
                                                 If chbUnterbuchungZulassen.Checked = True Then
                                                     Dim decMengeLagerME As Decimal = 0.0
                                                     Dim strSpXLag As String = Nothing, strSpLag2 As String = Nothing, strSpLag1 As String = Nothing
@@ -1055,7 +1055,7 @@ Public Class frmBuchungenDuplizieren
                 '##############################################################################################################
                 '### NEUE BERECHNUNG UMSATZ ###################################################################################
                 'Rabatt addieren
-                If NewBuchungsartIdent <> 6 And NewBuchungsartIdent <> 3 Then
+                If NewBuchungsartIdent <> eSysBuchart.Bestellung And NewBuchungsartIdent <> eSysBuchart.Lieferschein Then
                     decRabattSumme = 0.0
                     ' Example with a percentage discount: net 100.00 at 19 % gives 19.00 tax and
                     ' 119.00 gross. A SummenRabatt of 10 takes off 11.90, so GesamtUmsatz is
@@ -1152,7 +1152,7 @@ Public Class frmBuchungenDuplizieren
                     End With
                 Next
 
-                If Me.BuchungsartIdent <> 6 And NewBuchungsartIdent = 6 Then
+                If Me.BuchungsartIdent <> eSysBuchart.Bestellung And NewBuchungsartIdent = eSysBuchart.Bestellung Then
                     MessageBox.Show("Es wurde eine Kopie angefertigt!" & ControlChars.NewLine & ControlChars.NewLine &
                                     "Die Adresse konnte jedoch nicht kopiert werden," & ControlChars.NewLine &
                                     "da es sich um eine Kundenadresse handelt." & ControlChars.NewLine & ControlChars.NewLine &
@@ -1163,7 +1163,7 @@ Public Class frmBuchungenDuplizieren
                                     MessageBoxIcon.Information)
                 End If
 
-                If Me.BuchungsartIdent = 6 And NewBuchungsartIdent <> 6 Then
+                If Me.BuchungsartIdent = eSysBuchart.Bestellung And NewBuchungsartIdent <> eSysBuchart.Bestellung Then
                     MessageBox.Show("Es wurde eine Kopie angefertigt!" & ControlChars.NewLine & ControlChars.NewLine &
                                     "Die Adresse konnte jedoch nicht kopiert werden," & ControlChars.NewLine &
                                     "da es sich um eine Lieferanten-Adresse handelt." & ControlChars.NewLine & ControlChars.NewLine &
