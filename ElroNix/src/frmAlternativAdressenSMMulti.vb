@@ -241,17 +241,17 @@ Public Class frmAlternativAdressenSMMulti
     Sub subFiltern()
         Dim dvFilter As String = Nothing
         Dim dvFilterSuch As String = Nothing
-        Dim dvfilterler As String = Nothing
+        Dim dvFilterBasis As String = Nothing
         Try
             dvFilter = Nothing
             dvFilterSuch = Nothing
-            dvfilterler = Nothing
+            dvFilterBasis = Nothing
 
             ' This base condition is part of every filter this method builds.
             If AASMMulti_BuchungsArt = eSysBuchart.Bestellung Then
-                dvfilterler = "LieferantenIdent > 0"
+                dvFilterBasis = "LieferantenIdent > 0"
             Else
-                dvfilterler = "AdressenIdent > 0"
+                dvFilterBasis = "AdressenIdent > 0"
             End If
 
             If txbSuchbegriff.Text.Trim.Length > 0 Then
@@ -285,13 +285,13 @@ Public Class frmAlternativAdressenSMMulti
             ' For example, search "Ma" with main address 17 gives "(LfdNummer LIKE '%Ma%' OR ...)
             ' And AdressenIdent = 17 And AdressenIdent > 0".
             If String.IsNullOrEmpty(dvFilterSuch) And String.IsNullOrEmpty(dvFilter) Then
-                dvAAdressen.RowFilter = dvfilterler
+                dvAAdressen.RowFilter = dvFilterBasis
             ElseIf String.IsNullOrEmpty(dvFilterSuch) Then
-                dvAAdressen.RowFilter = dvFilter & " And " & dvfilterler
+                dvAAdressen.RowFilter = dvFilter & " And " & dvFilterBasis
             ElseIf String.IsNullOrEmpty(dvFilter) Then
-                dvAAdressen.RowFilter = dvFilterSuch & " And " & dvfilterler
+                dvAAdressen.RowFilter = dvFilterSuch & " And " & dvFilterBasis
             Else
-                dvAAdressen.RowFilter = dvFilterSuch & " And " & dvFilter & " And " & dvfilterler
+                dvAAdressen.RowFilter = dvFilterSuch & " And " & dvFilter & " And " & dvFilterBasis
             End If
 
         Catch ex As Exception
