@@ -57,7 +57,7 @@ Public Class frmAlternativAdressenSMMulti
             ' SelectedValueChanged already fires while subDatenbindung binds the combo. Until this
             ' flag is set, those changes do not run subFiltern.
             bolStart = True
-            If AASMMulti_BuchungsArt = 6 Then
+            If AASMMulti_BuchungsArt = eSysBuchart.Bestellung Then
                 dvAAdressen.RowFilter = "AlternativadressenIdent > 0 And LieferantenIdent > 0"
             Else
                 dvAAdressen.RowFilter = "AlternativadressenIdent > 0 And AdressenIdent > 0"
@@ -65,7 +65,7 @@ Public Class frmAlternativAdressenSMMulti
 
             dgvAAdressen.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.DisplayedCellsExceptHeaders
 
-            If Not AASMMulti_BuchungsArt = 6 Then
+            If Not AASMMulti_BuchungsArt = eSysBuchart.Bestellung Then
                 gbHauptadresse.Text = "Haupt- / Stammadresse der Kunden"
             Else
                 gbHauptadresse.Text = "Haupt- / Stammadresse der Lieferanten"
@@ -89,7 +89,7 @@ Public Class frmAlternativAdressenSMMulti
                 .SelectionMode = DataGridViewSelectionMode.FullRowSelect
             End With
 
-            If AASMMulti_BuchungsArt <> 6 Then
+            If AASMMulti_BuchungsArt <> eSysBuchart.Bestellung Then
                 Dim dvAdressen = New DataView(dsDatenPool.Tables("Adressen"))
                 With cbStammadresse
                     .BeginUpdate()
@@ -164,20 +164,20 @@ Public Class frmAlternativAdressenSMMulti
                 Me.Size = fctReadSize("frmAlternativAdressenSMMulti_Size", "A"c, Nothing)
                 Me.Location = fctReadPoint("frmAlternativAdressenSMMulti_Location", "A"c, Nothing)
 
-                Dim dgvSortIndexsGrid As String = Nothing
-                dgvSortIndexsGrid = fctReadString("frmAlternativAdressenSMMulti_dgvAAdressen_SI", "A"c, Nothing)
+                Dim strSI As String = Nothing
+                strSI = fctReadString("frmAlternativAdressenSMMulti_dgvAAdressen_SI", "A"c, Nothing)
                 ' The stored layout is "Name:DisplayIndex:Width" entries joined by ";", for
                 ' example "LfdNummer:3:80;Ort:10:120". A missing string, an unknown column name or
                 ' a non-numeric part ends up in the Catch.
-                Dim ColWidthGrid As String() = dgvSortIndexsGrid.Split(Chr(59))
-                Dim ColWidthGridParts As String()
-                For Each element As String In ColWidthGrid
-                    ColWidthGridParts = element.Split(Chr(58))
-                    With dgvAAdressen.Columns(ColWidthGridParts(0))
-                        .DisplayIndex = CInt(ColWidthGridParts(1))
+                Dim arrSI As String() = strSI.Split(Chr(59))
+                Dim arrSITeile As String()
+                For Each element As String In arrSI
+                    arrSITeile = element.Split(Chr(58))
+                    With dgvAAdressen.Columns(arrSITeile(0))
+                        .DisplayIndex = CInt(arrSITeile(1))
                         ' Width is only restored for columns that do not size themselves.
                         If .AutoSizeMode = DataGridViewAutoSizeColumnMode.NotSet OrElse .AutoSizeMode = DataGridViewAutoSizeColumnMode.None Then
-                            .Width = CInt(ColWidthGridParts(2))
+                            .Width = CInt(arrSITeile(2))
                         End If
                     End With
                 Next
@@ -203,16 +203,16 @@ Public Class frmAlternativAdressenSMMulti
             Call subWriteSize("frmAlternativAdressenSMMulti_Size", Me.Size, "A"c, Nothing)
             Call subWritePoint("frmAlternativAdressenSMMulti_Location", Me.Location, "A"c, Nothing)
 
-            Dim dgvColIndexGrid As Integer = 0
-            Dim dgvColSortIndexGrid As New System.Text.StringBuilder(2000)
-            dgvColIndexGrid = 0
+            Dim intZaehler As Integer = 0
+            Dim sbSI As New System.Text.StringBuilder(2000)
+            intZaehler = 0
             For Each element As DataGridViewColumn In dgvAAdressen.Columns
-                dgvColIndexGrid += 1
-                If dgvColIndexGrid <> 1 Then dgvColSortIndexGrid.Append(";")
+                intZaehler += 1
+                If intZaehler <> 1 Then sbSI.Append(";")
                 ' This must keep the exact format that subLesenSettings splits on ";" and ":".
-                dgvColSortIndexGrid.Append(element.Name.ToString & ":" & element.DisplayIndex.ToString & ":" & element.Width.ToString)
+                sbSI.Append(element.Name.ToString & ":" & element.DisplayIndex.ToString & ":" & element.Width.ToString)
             Next
-            Call subWriteString("frmAlternativAdressenSMMulti_dgvAAdressen_SI", dgvColSortIndexGrid.ToString, "A"c, Nothing)
+            Call subWriteString("frmAlternativAdressenSMMulti_dgvAAdressen_SI", sbSI.ToString, "A"c, Nothing)
 
         Catch ex As Exception
             Dim msg() As String = {Me.Name, "subSchreibenSettings", Err.Number, Err.Description, "Einstellungen für das Frame lassen sich nicht schreiben"}
@@ -241,17 +241,17 @@ Public Class frmAlternativAdressenSMMulti
     Sub subFiltern()
         Dim dvFilter As String = Nothing
         Dim dvFilterSuch As String = Nothing
-        Dim dvfilterler As String = Nothing
+        Dim dvFilterBasis As String = Nothing
         Try
             dvFilter = Nothing
             dvFilterSuch = Nothing
-            dvfilterler = Nothing
+            dvFilterBasis = Nothing
 
             ' This base condition is part of every filter this method builds.
-            If AASMMulti_BuchungsArt = 6 Then
-                dvfilterler = "LieferantenIdent > 0"
+            If AASMMulti_BuchungsArt = eSysBuchart.Bestellung Then
+                dvFilterBasis = "LieferantenIdent > 0"
             Else
-                dvfilterler = "AdressenIdent > 0"
+                dvFilterBasis = "AdressenIdent > 0"
             End If
 
             If txbSuchbegriff.Text.Trim.Length > 0 Then
@@ -273,7 +273,7 @@ Public Class frmAlternativAdressenSMMulti
             ' An empty selection or the value 0 fails this test, so no main-address condition is
             ' added.
             If cbStammadresse.SelectedValue > 0 Then
-                If AASMMulti_BuchungsArt = 6 Then
+                If AASMMulti_BuchungsArt = eSysBuchart.Bestellung Then
                     dvFilter = "LieferantenIdent = " & cbStammadresse.SelectedValue.ToString
                 Else
                     dvFilter = "AdressenIdent = " & cbStammadresse.SelectedValue.ToString
@@ -285,13 +285,13 @@ Public Class frmAlternativAdressenSMMulti
             ' For example, search "Ma" with main address 17 gives "(LfdNummer LIKE '%Ma%' OR ...)
             ' And AdressenIdent = 17 And AdressenIdent > 0".
             If String.IsNullOrEmpty(dvFilterSuch) And String.IsNullOrEmpty(dvFilter) Then
-                dvAAdressen.RowFilter = dvfilterler
+                dvAAdressen.RowFilter = dvFilterBasis
             ElseIf String.IsNullOrEmpty(dvFilterSuch) Then
-                dvAAdressen.RowFilter = dvFilter & " And " & dvfilterler
+                dvAAdressen.RowFilter = dvFilter & " And " & dvFilterBasis
             ElseIf String.IsNullOrEmpty(dvFilter) Then
-                dvAAdressen.RowFilter = dvFilterSuch & " And " & dvfilterler
+                dvAAdressen.RowFilter = dvFilterSuch & " And " & dvFilterBasis
             Else
-                dvAAdressen.RowFilter = dvFilterSuch & " And " & dvFilter & " And " & dvfilterler
+                dvAAdressen.RowFilter = dvFilterSuch & " And " & dvFilter & " And " & dvFilterBasis
             End If
 
         Catch ex As Exception
@@ -334,7 +334,7 @@ Public Class frmAlternativAdressenSMMulti
         Try
             If e.Button = Windows.Forms.MouseButtons.Right Then
                 Try
-                    If AASMMulti_BuchungsArt = 6 Then
+                    If AASMMulti_BuchungsArt = eSysBuchart.Bestellung Then
                         Using frmLieferantenSMMulti As New frmLieferantenSMMulti
                             If frmLieferantenSMMulti.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                                 cbStammadresse.SelectedValue = frmLieferantenSMMulti.LieferantenSMMulti_LieferantenIdent
