@@ -145,13 +145,13 @@ ZuLaden__SkontoBasis:
             End With
             If cbSachbearbeiter.SelectedIndex = -1 Then cbSachbearbeiter.SelectedIndex = 0
 
-            Dim dvZustellungsvermerk2 As New DataView(dsCrossRefAdressen.Tables("Zustellungsvermerke"))
+            Dim dvZustellungsvermerk1 As New DataView(dsCrossRefAdressen.Tables("Zustellungsvermerke"))
             ' Ident 0 is added to every group filter so that entry can be chosen in all three
             ' delivery-note boxes.
-            dvZustellungsvermerk2.RowFilter = "Gruppe = 'VF' OR ZustellungsvermerkIdent = 0"
+            dvZustellungsvermerk1.RowFilter = "Gruppe = 'VF' OR ZustellungsvermerkIdent = 0"
             With cbZustellungsvermerk1
                 .BeginUpdate()
-                .DataSource = dvZustellungsvermerk2
+                .DataSource = dvZustellungsvermerk1
                 .DisplayMember = "Zustellungsvermerk"
                 .ValueMember = "ZustellungsvermerkIdent"
                 .EndUpdate()
@@ -159,11 +159,11 @@ ZuLaden__SkontoBasis:
             End With
             If cbZustellungsvermerk1.SelectedIndex = -1 Then cbZustellungsvermerk1.SelectedIndex = 0
 
-            Dim dvZustellungsvermerk1 As New DataView(dsCrossRefAdressen.Tables("Zustellungsvermerke"))
-            dvZustellungsvermerk1.RowFilter = "Gruppe = 'SA' OR ZustellungsvermerkIdent = 0"
+            Dim dvZustellungsvermerk2 As New DataView(dsCrossRefAdressen.Tables("Zustellungsvermerke"))
+            dvZustellungsvermerk2.RowFilter = "Gruppe = 'SA' OR ZustellungsvermerkIdent = 0"
             With cbZustellungsvermerk2
                 .BeginUpdate()
-                .DataSource = dvZustellungsvermerk1
+                .DataSource = dvZustellungsvermerk2
                 .DisplayMember = "Zustellungsvermerk"
                 .ValueMember = "ZustellungsvermerkIdent"
                 .EndUpdate()

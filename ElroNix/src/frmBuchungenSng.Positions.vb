@@ -33,7 +33,7 @@ Partial Public Class frmBuchungenSng
     End Sub
 
 #Region "Validierungen"
-    Private Sub _01nbGesamtUmsatz_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles _04nbGesamtUmsatz.KeyPress
+    Private Sub _04nbGesamtUmsatz_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles _04nbGesamtUmsatz.KeyPress
         ' 44 is the comma and 45 the minus sign. A second comma or a second minus is rejected. A
         ' first minus moves the caret to the start so the sign lands in front of the number.
         Select Case Asc(e.KeyChar)
@@ -47,7 +47,7 @@ Partial Public Class frmBuchungenSng
         End Select
     End Sub
 
-    Private Sub _01nbSummenRabatt_KeyPress(sender As Object, e As KeyPressEventArgs) Handles _03nbSummenRabatt.KeyPress
+    Private Sub _03nbSummenRabatt_KeyPress(sender As Object, e As KeyPressEventArgs) Handles _03nbSummenRabatt.KeyPress
         Try
             ' Same rule as for the total field: one comma, one leading minus.
             Select Case Asc(e.KeyChar)

@@ -82,7 +82,7 @@ Partial Public Class frmBuchungenSng
         End If
     End Sub
 
-    Private Sub dtpErstellungsdatum_TextChanged(sender As Object, e As EventArgs) Handles dtpErstellungsdatum.ValueChanged
+    Private Sub dtpErstellungsdatum_ValueChanged(sender As Object, e As EventArgs) Handles dtpErstellungsdatum.ValueChanged
         'Wert der Datetimepicker in die Textbox kopieren
         dtxbBuchungsDatum.Text = dtpErstellungsdatum.Text
         ' Every change of the picker also writes the booking date into the record and recomputes
