@@ -416,7 +416,7 @@ Partial Public Class frmBuchungenSng
 
                 frmAA.AAQuickSng_Aktion = "NEW"
                 'if no AA available, this new ProjektAdresse will be linked to StammAdresse:
-                frmAA.AAQuickSng_Gruppe = CBool(IIf(Me.bsBuchungenSng.Current("AlternativadressenIdent") = 0, True, False))
+                frmAA.AAQuickSng_Gruppe = (Me.bsBuchungenSng.Current("AlternativadressenIdent") = 0)
                 'the urgent method to get a Projekt-Neuanlage opened !!!
                 frmAA.AAQuickSng_Projekt = True
 

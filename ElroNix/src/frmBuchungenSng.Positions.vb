@@ -38,10 +38,10 @@ Partial Public Class frmBuchungenSng
         ' first minus moves the caret to the start so the sign lands in front of the number.
         Select Case Asc(e.KeyChar)
             Case 44, 45
-                If CType(_04nbGesamtUmsatz, TextBox).Text.IndexOf(e.KeyChar) >= 0 Then
+                If _04nbGesamtUmsatz.Text.IndexOf(e.KeyChar) >= 0 Then
                     e.Handled = True
                 ElseIf CStr(e.KeyChar) = "-" Then
-                    CType(_04nbGesamtUmsatz, TextBoxBase).SelectionStart = 0
+                    _04nbGesamtUmsatz.SelectionStart = 0
                 End If
             Case Else
         End Select
@@ -52,10 +52,10 @@ Partial Public Class frmBuchungenSng
             ' Same rule as for the total field: one comma, one leading minus.
             Select Case Asc(e.KeyChar)
                 Case 44, 45
-                    If CType(_03nbSummenRabatt, TextBox).Text.IndexOf(e.KeyChar) >= 0 Then
+                    If _03nbSummenRabatt.Text.IndexOf(e.KeyChar) >= 0 Then
                         e.Handled = True
                     ElseIf CStr(e.KeyChar) = "-" Then
-                        CType(_03nbSummenRabatt, TextBoxBase).SelectionStart = 0
+                        _03nbSummenRabatt.SelectionStart = 0
                     End If
                 Case Else
             End Select
@@ -72,10 +72,10 @@ Partial Public Class frmBuchungenSng
         Try
             If intStart = 1 Then ' nur bei laufendem Start
                 ' Empty text does not trigger a recalculation.
-                If Not CType(_03nbSummenRabatt, TextBox).Text.Length = 0 Then
+                If Not _03nbSummenRabatt.Text.Length = 0 Then
                     ' Text that does not convert throws here, before the recalculation. The catch
                     ' below then shows it as a format error.
-                    Dim decTextbox As Decimal = CDbl(CType(_03nbSummenRabatt, TextBox).Text)
+                    Dim decTextbox As Decimal = CDbl(_03nbSummenRabatt.Text)
                     subComputePositionen()
                 End If
             End If
