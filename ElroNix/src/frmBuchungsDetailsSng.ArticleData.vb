@@ -8,7 +8,7 @@ Partial Public Class frmBuchungsDetailsSng
  ''' the copy at that step without a message, and fields set before it keep their new values.
  ''' </summary>
  Private Sub subSetArtikelDaten()
-  Dim deNettoPreis As Decimal, strFmt As String, deMwst As Decimal
+  Dim strFmt As String, deMwst As Decimal
   Try
    ' InfoBasis is copied first because it decides which radio button is checked and which set of
    ' texts is copied below.
@@ -27,17 +27,17 @@ Partial Public Class frmBuchungsDetailsSng
    End If
    bsDetailsSng.Current("UmsatzsteuerSatz") = bsArtikelSng.Current("UmsatzsteuerSatz")
    '''''''''Preise werte aus
-   deNettoPreis = 0
+   deMwst = 0
    ' For booking kinds 6 and 3 the rate box shows 0, while the detail row still gets the article's
    ' rate from the line above.
    If byteBuchungsArtIdent = 6 Or byteBuchungsArtIdent = 3 Then 'kein ekbereich
-    deNettoPreis = 0
+    deMwst = 0
    Else
-    deNettoPreis = bsArtikelSng.Current("UmsatzsteuerSatz")
+    deMwst = bsArtikelSng.Current("UmsatzsteuerSatz")
    End If
    ' Decimal places come from ADSUStProz. If it is 2, a rate of 19 shows as "19.00", with
    ' separators from the current culture.
-   nbMwstSatz.Text = deNettoPreis.ToString("N" & ADSUStProz.ToString)
+   nbMwstSatz.Text = deMwst.ToString("N" & ADSUStProz.ToString)
    cbLagerMe.SelectedValue = bsArtikelSng.Current("LagerMeIdent")
    bsDetailsSng.Current("Skonto") = bsArtikelSng.Current("Skonto")
    chbSkonto.Checked = bsArtikelSng.Current("Skonto")

@@ -89,7 +89,7 @@ Handles cmstArtikelnummer_miNeu.Click, cmstArtikelnummer_miUebersicht.Click, cms
         End Select
     End Sub
 
-    Private Sub cbQualID1_MouseDown(sender As Object, e As MouseEventArgs) Handles txbQualID1.MouseDown
+    Private Sub txbQualID1_MouseDown(sender As Object, e As MouseEventArgs) Handles txbQualID1.MouseDown
         ' Any error while showing other warehouse stock is swallowed, so a right-click never
         ' interrupts booking.
         Try

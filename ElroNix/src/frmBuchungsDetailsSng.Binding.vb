@@ -504,14 +504,14 @@ Partial Public Class frmBuchungsDetailsSng
 
 
         Catch myException As Exception
-            Dim strMessage As String = "Datenbindung"
-            Dim strTitle(4) As String
-            strTitle(0) = Me.Name
-            strTitle(1) = "subDatenbindung_HG"
-            strTitle(2) = CStr(Err.Number)
-            strTitle(3) = Err.Description
-            strTitle(4) = "Datenbindung nicht möglich"
-            fctShowMessageError(strTitle, strMessage, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            Dim strMessageTitle As String = "Datenbindung"
+            Dim strMessage(4) As String
+            strMessage(0) = Me.Name
+            strMessage(1) = "subDatenbindung_HG"
+            strMessage(2) = CStr(Err.Number)
+            strMessage(3) = Err.Description
+            strMessage(4) = "Datenbindung nicht möglich"
+            fctShowMessageError(strMessage, strMessageTitle, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         End Try
     End Sub 'subDatenbindung_HG
 

@@ -49,7 +49,7 @@ Partial Public Class frmBuchungsDetailsSng
                                 ' it. 119 at 19 % gives 119 / 1.19 = 100.
                                 dblPreisNetto = Math.Round(CDec(_02nbPreisGesamt.Text) / (1 + ((CDbl(nbMwstSatz.Text) / 100))), ADSPreisNetto)
                                 bsDetailsSng.Current("PreisGesamt") = dblPreisNetto
-                                _nbVerkaufsPreis.Text = (CDbl(dblPreisNetto) / CDbl(nbBuchMenge.Text)).ToString("N" & ADSPreisNetto)
+                                nbVerkaufsPreis.Text = (CDbl(dblPreisNetto) / CDbl(nbBuchMenge.Text)).ToString("N" & ADSPreisNetto)
                             Else
                                 ' A quantity of 0 throws DivideByZeroException, which ends in the
                                 ' general message box.

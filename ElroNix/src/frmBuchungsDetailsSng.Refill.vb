@@ -12,7 +12,7 @@ Partial Public Class frmBuchungsDetailsSng
     ''' <summary>Holt die Artikelliste für die Preisberechnung</summary>
     ''' <returns>Anzahl der geladenen Datensätze</returns>
     ''' <remarks>nicht normalisierter Datensatz für bessere übersichtlichkeit</remarks>
-    Public Function fctdsArtikelVariantenSngFill() As Integer
+    Public Function fctdsDetailsSngFill() As Integer
         ' The DataSet is shared by all instances; clearing it stops Fill from merging into old
         ' rows.
         dsDetailsSng.Clear()

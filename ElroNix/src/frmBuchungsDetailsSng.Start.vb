@@ -81,7 +81,7 @@ Partial Public Class frmBuchungsDetailsSng
         End Set
     End Property
 
-    Private Sub frmBuchungenDetailsSng_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmBuchungsDetailsSng_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim decTemp As Decimal
 
         modDB.MakeDatenPool(False)
@@ -280,7 +280,7 @@ Partial Public Class frmBuchungsDetailsSng
         Me._01btnPreisermittlung.Enabled = False
     End Sub
 
-    Private Sub frmBuchungenSng_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub frmBuchungsDetailsSng_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         ' Every numeric box gets focus once, in this order, before the final focus is set. The
         ' three boxes locked here are disabled only after their turn, because Focus has no effect
         ' on a disabled control.
