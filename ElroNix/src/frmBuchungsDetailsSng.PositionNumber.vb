@@ -139,8 +139,8 @@ Partial Public Class frmBuchungsDetailsSng
             Case 1
                 ' A saved distance of 0 means none was stored, so the current splitter distance is
                 ' kept.
-                scPreisgestaltung__Buchung.SplitterDistance = If(CInt(fctReadInt32("frmBuchungsDetailsSng_scPreisgestaltung__Buchung_SD", "A", Nothing)) = 0, scPreisgestaltung__Buchung.SplitterDistance, CInt(fctReadInt32("frmBuchungsDetailsSng_scPreisgestaltung__Buchung_SD", "A", Nothing)))
-                scDruck__Preisgestaltung.SplitterDistance = If(CInt(fctReadInt32("frmBuchungsDetailsSng_scDruck__Preisgestaltung_SD", "A", Nothing)) = 0, scDruck__Preisgestaltung.SplitterDistance, CInt(fctReadInt32("frmBuchungsDetailsSng_scDruck__Preisgestaltung_SD", "A", Nothing)))
+                scPreisgestaltung__Buchung.SplitterDistance = If(fctReadInt32("frmBuchungsDetailsSng_scPreisgestaltung__Buchung_SD", "A", Nothing) = 0, scPreisgestaltung__Buchung.SplitterDistance, fctReadInt32("frmBuchungsDetailsSng_scPreisgestaltung__Buchung_SD", "A", Nothing))
+                scDruck__Preisgestaltung.SplitterDistance = If(fctReadInt32("frmBuchungsDetailsSng_scDruck__Preisgestaltung_SD", "A", Nothing) = 0, scDruck__Preisgestaltung.SplitterDistance, fctReadInt32("frmBuchungsDetailsSng_scDruck__Preisgestaltung_SD", "A", Nothing))
         End Select
     End Sub
 

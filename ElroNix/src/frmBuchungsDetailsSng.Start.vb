@@ -90,7 +90,7 @@ Partial Public Class frmBuchungsDetailsSng
         subLesenStartwerte()
         ' Everything is styled read-only for DEL or when bolOnlyRead is set. The explicit locks
         ' further down run afterwards, so they override this styling.
-        modStyleAndEvents.subControlStyle(Me, False, IIf(strAktion = "DEL" Or bolOnlyRead, True, False))
+        modStyleAndEvents.subControlStyle(Me, False, strAktion = "DEL" Or bolOnlyRead)
 
         subDBZugriff_Details()
         subDatenBindung_Details()
