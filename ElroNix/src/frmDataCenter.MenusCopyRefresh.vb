@@ -144,7 +144,7 @@ Partial Public Class frmDataCenter
         End Try
     End Sub
 
-    Private Sub frmAdressenMulti_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmDataCenter_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
     End Sub
 
     Private Sub mstDataCenter_miBeenden_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mstDataCenter_miBeenden.Click
@@ -235,13 +235,13 @@ Partial Public Class frmDataCenter
             If frmNew.DialogResult = DialogResult.Yes Then
                 'Adresse wurde kopiert
                 If frmNew.DirektAufruf Then
-                    Dim FormArtikel As frmAdressenSng = New frmAdressenSng
-                    FormArtikel.AdressenIdent = frmNew.DirektaufrufAdressenIdent
-                    FormArtikel.AdressenNummer = " "
-                    FormArtikel.Aktion = "EDIT"
-                    FormArtikel.OnlyRead = False
-                    FormArtikel.TP = Nothing
-                    FormArtikel.ShowDialog()
+                    Dim FormAdressen As frmAdressenSng = New frmAdressenSng
+                    FormAdressen.AdressenIdent = frmNew.DirektaufrufAdressenIdent
+                    FormAdressen.AdressenNummer = " "
+                    FormAdressen.Aktion = "EDIT"
+                    FormAdressen.OnlyRead = False
+                    FormAdressen.TP = Nothing
+                    FormAdressen.ShowDialog()
                 End If
             End If
 
@@ -264,13 +264,13 @@ Partial Public Class frmDataCenter
             If frmNew.DialogResult = DialogResult.Yes Then
                 'Lieferant wurde kopiert
                 If frmNew.DirektAufruf Then
-                    Dim FormArtikel As frmLieferantenSng = New frmLieferantenSng
-                    FormArtikel.AdressenIdent = frmNew.DirektaufrufLieferantenIdent
-                    FormArtikel.AdressenNummer = " "
-                    FormArtikel.Aktion = "EDIT"
-                    FormArtikel.OnlyRead = False
-                    FormArtikel.TP = Nothing
-                    FormArtikel.ShowDialog()
+                    Dim FormLieferanten As frmLieferantenSng = New frmLieferantenSng
+                    FormLieferanten.AdressenIdent = frmNew.DirektaufrufLieferantenIdent
+                    FormLieferanten.AdressenNummer = " "
+                    FormLieferanten.Aktion = "EDIT"
+                    FormLieferanten.OnlyRead = False
+                    FormLieferanten.TP = Nothing
+                    FormLieferanten.ShowDialog()
                 End If
             End If
 

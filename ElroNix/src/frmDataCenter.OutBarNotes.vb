@@ -136,7 +136,7 @@ Partial Public Class frmDataCenter
     ''' </summary>
     Private Sub OutBar_ItemClick(ByVal sender As Object, ByVal e As sevSoft.OutBar.ItemClickEventArgs) Handles OutBar.ItemClick
         Dim foundAnzahl As Integer
-        Dim foundArtikelIdent2 As Integer
+        Dim foundHauptgruppenIdent As Integer
         Try
             ' Select Case on strings follows Option Compare Text, so group and item keys match
             ' regardless of case.
@@ -152,7 +152,7 @@ Partial Public Class frmDataCenter
                     Dim dvFENBETO As DataView
 
                     foundAnzahl = 0
-                    foundArtikelIdent2 = 0
+                    foundHauptgruppenIdent = 0
                     ' Find works only on the Sort column, so the view is sorted by FENBETOIdent first.
                     ' Find returns -1 when no row matches, and the zeros set above then lead to
                     ' the "FENBETO ist leer" message.
@@ -164,11 +164,11 @@ Partial Public Class frmDataCenter
                         ' A DBNull in Anzahl or HauptgruppenIdent fails the conversion to Integer
                         ' and also reaches the error dialog.
                         foundAnzahl = dvFENBETO(found)("Anzahl")
-                        foundArtikelIdent2 = dvFENBETO(found)("HauptgruppenIdent")
+                        foundHauptgruppenIdent = dvFENBETO(found)("HauptgruppenIdent")
                     End If
 
                     If foundAnzahl > 0 Then
-                        Call subOverviewFENBETO_Show(CInt(e.Key), foundArtikelIdent2)
+                        Call subOverviewFENBETO_Show(CInt(e.Key), foundHauptgruppenIdent)
 
                     Else
                         MessageBox.Show("Die FENBETO hat keine Merkmale" & vbNewLine & "Anzeige nicht möglich!", "FENBETO ist leer")

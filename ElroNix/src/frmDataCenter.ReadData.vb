@@ -259,11 +259,11 @@ Partial Public Class frmDataCenter
             ' Daten für Meta dSelect aufbereiten
             cmd.CommandText = strSQLScript
 
-            Me.daAdressenMulti = New SqlDataAdapter(cmd)
-            Me.daAdressenMulti.MissingSchemaAction = MissingSchemaAction.AddWithKey
+            Me.daFENBETOData = New SqlDataAdapter(cmd)
+            Me.daFENBETOData.MissingSchemaAction = MissingSchemaAction.AddWithKey
 
             Me.dsFENBETOData.EnforceConstraints = False
-            iNumberOfRecords = Me.daAdressenMulti.Fill(Me.dsFENBETOData, "FENBETOData")
+            iNumberOfRecords = Me.daFENBETOData.Fill(Me.dsFENBETOData, "FENBETOData")
             Me.dsFENBETOData.EnforceConstraints = True
 
             '----------------------------------------------------------------------------------------------------

@@ -44,7 +44,7 @@ Partial Public Class frmDataCenter
     Friend WithEvents cmstDCWV_miOVNotizenGlobal As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents cmstDCWV_miDirektanzeigeNotizGlobal As System.Windows.Forms.ToolStripMenuItem
 
-    Private daAdressenMulti As SqlDataAdapter
+    Private daFENBETOData As SqlDataAdapter
     ''' <summary>
     ''' Public, so other forms can read and change its tables. Row changes made there reach
     ''' every BindingSource bound to the same tables.
