@@ -285,7 +285,7 @@ Partial Public Class frmDataCenter
                     .ToolTipTitle = "FENBETO-Nr: " & rowFENBETOOutbar("FENBETONummer")
                     .ToolTipIcon = ToolTipIcon.Info
                     ' Lists with an Anzahl of 0 stay visible but can't be chosen.
-                    .Enabled = IIf(rowFENBETOOutbar("Anzahl") > 0, True, False)
+                    .Enabled = rowFENBETOOutbar("Anzahl") > 0
                 End With
 
                 miGroup.MenuItems.Add(miGruppe)
