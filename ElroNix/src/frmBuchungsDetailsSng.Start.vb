@@ -81,7 +81,7 @@ Partial Public Class frmBuchungsDetailsSng
         End Set
     End Property
 
-    Private Sub frmBuchungenDetailsSng_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmBuchungsDetailsSng_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim decTemp As Decimal
 
         modDB.MakeDatenPool(False)
@@ -90,7 +90,7 @@ Partial Public Class frmBuchungsDetailsSng
         subLesenStartwerte()
         ' Everything is styled read-only for DEL or when bolOnlyRead is set. The explicit locks
         ' further down run afterwards, so they override this styling.
-        modStyleAndEvents.subControlStyle(Me, False, IIf(strAktion = "DEL" Or bolOnlyRead, True, False))
+        modStyleAndEvents.subControlStyle(Me, False, strAktion = "DEL" Or bolOnlyRead)
 
         subDBZugriff_Details()
         subDatenBindung_Details()
@@ -280,7 +280,7 @@ Partial Public Class frmBuchungsDetailsSng
         Me._01btnPreisermittlung.Enabled = False
     End Sub
 
-    Private Sub frmBuchungenSng_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub frmBuchungsDetailsSng_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         ' Every numeric box gets focus once, in this order, before the final focus is set. The
         ' three boxes locked here are disabled only after their turn, because Focus has no effect
         ' on a disabled control.
