@@ -1,4 +1,0 @@
-Partial Public Class frmArtikelSng
-  Inherits Form
-
-End Class
