@@ -85,16 +85,16 @@ Partial Public Class frmArtikelQuickSng
         cmd.ExecuteNonQuery()
 
         'Dataset
-        Dim strFirstTable As DataTable = dsArtikel.Tables("ArtikelQuick")
+        Dim dtArtikelQuick As DataTable = dsArtikel.Tables("ArtikelQuick")
         'neuen Key aktualisieren
-        strFirstTable.Columns("ArtikelIdent").ReadOnly = False
+        dtArtikelQuick.Columns("ArtikelIdent").ReadOnly = False
         ' ArtikelIdent is a read-only column in ArtikelQuick. It is unlocked only to write the
         ' generated key and then locked again.
         bsArtikel.Current("ArtikelIdent") = cmd.Parameters("@identityArtikel").Value
         'Für Programm: Ist wichtig, erzeugt einen bearbeiteten Record
         intArtikelIdent = cmd.Parameters("@identityArtikel").Value
         'KeyFeld wieder grauen
-        strFirstTable.Columns("ArtikelIdent").ReadOnly = True
+        dtArtikelQuick.Columns("ArtikelIdent").ReadOnly = True
 
         'Multilagerhaltung, Lieferantenverknüpfung und Bestand aktualisieren
         subUpdateMulti("")

@@ -51,13 +51,13 @@ Partial Public Class frmArtikelSng
                     Dim chekbox As CheckBox = Nothing
                     Dim datBox As DateTextbox = Nothing
 
-                    Dim intResu As Integer = (-1)
+                    Dim intMerkmalIdent As Integer = (-1)
                     Dim strName As String
                     Dim strType() As String
                     Dim i As Integer
                     ' The last segment of the sender's type name decides Art, and the first two
                     ' characters of its name decide the column. Tag carries the FENBETOMerkmalIdent;
-                    ' for a sender of any other type intResu stays -1.
+                    ' for a sender of any other type intMerkmalIdent stays -1.
                     strName = sender.name.ToString.Substring(0, 2)
                     strType = sender.GetType.ToString.Split(".")
                     Dim Art As Integer
@@ -66,7 +66,7 @@ Partial Public Class frmArtikelSng
                         Case "TextBox"
                             Art = 1
                             txtbox = CType(sender, System.Windows.Forms.TextBox)
-                            intResu = txtbox.Tag
+                            intMerkmalIdent = txtbox.Tag
                             ' Text boxes whose name starts with "_10" read column 6, like the
                             ' rich-text case.
                             If sender.name.ToString.StartsWith("_10") Then
@@ -75,23 +75,23 @@ Partial Public Class frmArtikelSng
                         Case "ComboBox"
                             Art = 2
                             cmb = CType(sender, System.Windows.Forms.ComboBox)
-                            intResu = cmb.Tag
+                            intMerkmalIdent = cmb.Tag
                         Case "NumericBox"
                             Art = 3
                             numbox = CType(sender, NumericBox.NumericBox)
-                            intResu = numbox.Tag
+                            intMerkmalIdent = numbox.Tag
                         Case "RichTextBox"
                             Art = 5
                             richtext = CType(sender, System.Windows.Forms.RichTextBox)
-                            intResu = richtext.Tag
+                            intMerkmalIdent = richtext.Tag
                         Case "DateTextbox"
                             Art = 8
                             datBox = CType(sender, DateTextbox)
-                            intResu = datBox.Tag
+                            intMerkmalIdent = datBox.Tag
                         Case "CheckBox"
                             Art = 9
                             chekbox = CType(sender, System.Windows.Forms.CheckBox)
-                            intResu = chekbox.Tag
+                            intMerkmalIdent = chekbox.Tag
                     End Select
 
                     cmd = New SqlCommand()
@@ -101,7 +101,7 @@ Partial Public Class frmArtikelSng
                     With cmd.Parameters
                         .Add("@FENBETODataIdent", SqlDbType.Int).Value = intArtikelIdent
                         .Add("@FENBETOIdent", SqlDbType.SmallInt).Value = cbFENBETO.SelectedValue
-                        .Add("@FENBETOMerkmalIdent", SqlDbType.SmallInt).Value = intResu
+                        .Add("@FENBETOMerkmalIdent", SqlDbType.SmallInt).Value = intMerkmalIdent
                     End With
 
                     ' The new adapter reads only the conflicting feature (product, feature set,
@@ -124,7 +124,7 @@ Partial Public Class frmArtikelSng
                     ' Columns are read by position (4, 5 or 6), depending on control kind and name
                     ' prefix, so the column order returned by usp_SelectFENBETODataSng must stay as it
                     ' is.
-                    Dim iRowFENBETO As Integer = bsFENBETOData.Find("FENBETOMerkmalIdent", intResu)
+                    Dim iRowFENBETO As Integer = bsFENBETOData.Find("FENBETOMerkmalIdent", intMerkmalIdent)
                     If iRowFENBETO >= 0 Then
                         Select Case Art
                             Case 1

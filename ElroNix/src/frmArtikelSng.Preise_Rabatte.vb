@@ -184,8 +184,8 @@ Partial Public Class frmArtikelSng
 				'Verkaufs-Mengeneinheit ist vorhanden
 
 				Dim blnVariantenSperre As Boolean = False
-				Dim intArtikelVariantenLastActive As Integer = 0	'Zähler
-				Dim intArtikelVariantenLastIdle As Integer = 0	'Zähler
+				Dim intVariantenInaktiv As Integer = 0	'Zähler
+				Dim intVariantenAktiv As Integer = 0	'Zähler
 				' Counts unlocked variants and checks whether the variant of the selected row is
 				' locked. For NEW the variant ident is 0, so the lock flag is set only if a locked
 				' variant has ident 0.
@@ -194,9 +194,9 @@ Partial Public Class frmArtikelSng
 
 					'Prüfen, ob alle Varianten gesperrt sind:
 					If drv("Sperre") = True Then
-						intArtikelVariantenLastActive += 1
+						intVariantenInaktiv += 1
 					Else
-						intArtikelVariantenLastIdle += 1
+						intVariantenAktiv += 1
 					End If
 
 					If drv("Sperre") = True And drv("ArtikelvariantenIdent") = intArtikelvariantenIdent Then
@@ -209,7 +209,7 @@ Partial Public Class frmArtikelSng
 				' without any variants. Example: three variants with two locked leaves one
 				' unlocked, so NEW opens the dialog. Edit, copy and delete still open it, with the
 				' lock flag passed along.
-				If intArtikelVariantenLastIdle = 0 And strAktion = "NEW" Then
+				If intVariantenAktiv = 0 And strAktion = "NEW" Then
 					MessageBox.Show("Bevor Sie Veränderungen an den Standardpreisen vornehmen," & vbCrLf &
 									"muss eine Variante aufgenommen werden!", "Variante fehlt",
 									MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -339,16 +339,16 @@ Partial Public Class frmArtikelSng
 			'Verkaufs-Mengeneinheit ist vorhanden
 
 			Dim blnVariantenSperre As Boolean = False
-			Dim intArtikelVariantenLastActive As Integer = 0  'Zähler
-			Dim intArtikelVariantenLastIdle As Integer = 0  'Zähler
+			Dim intVariantenInaktiv As Integer = 0  'Zähler
+			Dim intVariantenAktiv As Integer = 0  'Zähler
 			Dim dvArtikelVariantePreise As New DataView(dsZusatzArtikelVarianten.Tables("ArtikelVarianten"))
 			For Each drv As DataRowView In dvArtikelVariantePreise
 
 				'Prüfen, ob alle Varianten gesperrt sind:
 				If drv("Sperre") = True Then
-					intArtikelVariantenLastActive += 1
+					intVariantenInaktiv += 1
 				Else
-					intArtikelVariantenLastIdle += 1
+					intVariantenAktiv += 1
 				End If
 
 				If drv("Sperre") = True And drv("ArtikelvariantenIdent") = intArtikelvariantenIdent Then
@@ -358,7 +358,7 @@ Partial Public Class frmArtikelSng
 			f.VariantenSperre = blnVariantenSperre
 
 			' As for standard prices, only NEW is blocked when no unlocked variant exists.
-			If intArtikelVariantenLastIdle = 0 And strAktion = "NEW" Then
+			If intVariantenAktiv = 0 And strAktion = "NEW" Then
 				MessageBox.Show("Bevor Sie Veränderungen an den Sonderpreisen vornehmen," & vbCrLf &
 								"muss eine Variante aufgenommen werden!", "Variante fehlt",
 								MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -487,16 +487,16 @@ Partial Public Class frmArtikelSng
 				'Verkaufs-Mengeneinheit ist vorhanden
 
 				Dim blnVariantenSperre As Boolean = False
-				Dim intArtikelVariantenLastActive As Integer = 0	'Zähler
-				Dim intArtikelVariantenLastIdle As Integer = 0	'Zähler
+				Dim intVariantenInaktiv As Integer = 0	'Zähler
+				Dim intVariantenAktiv As Integer = 0	'Zähler
 				Dim dvArtikelVariantePreise As New DataView(dsZusatzArtikelVarianten.Tables("ArtikelVarianten"))
 				For Each drv As DataRowView In dvArtikelVariantePreise
 
 					'Prüfen, ob alle Varianten gesperrt sind:
 					If drv("Sperre") = True Then
-						intArtikelVariantenLastActive += 1
+						intVariantenInaktiv += 1
 					Else
-						intArtikelVariantenLastIdle += 1
+						intVariantenAktiv += 1
 					End If
 
 					If drv("Sperre") = True And drv("ArtikelvariantenIdent") = intArtikelvariantenIdent Then
@@ -506,7 +506,7 @@ Partial Public Class frmArtikelSng
 				f.VariantenSperre = blnVariantenSperre
 
 				' As for the price dialogs, only NEW is blocked when no unlocked variant exists.
-				If intArtikelVariantenLastIdle = 0 And strAktion = "NEW" Then
+				If intVariantenAktiv = 0 And strAktion = "NEW" Then
 					MessageBox.Show("Bevor Sie Veränderungen an den Artikelrabatten vornehmen," & vbCrLf &
 									"muss eine Variante aufgenommen werden!", "Variante fehlt",
 									MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -72,15 +72,15 @@ Partial Public Class frmArtikelVariantenSng
             ' A non-empty argument overrides the form's action for the list update only. The sort
             ' check at the end still reads the form field.
             Dim strAktion As String = IIf(strWert.Length > 0, strWert, Me.strAktion)
-            Dim bsCustomer, bsArtikel As New BindingSource
+            Dim bsLieferanten, bsArtikel As New BindingSource
 
             Select Case strAktion
                 Case "NEW", "COPY", "EDIT"
-                    bsCustomer.DataSource = dsDatenPool
-                    bsCustomer.DataMember = "Lieferanten"
-                    ' bsCustomer must point at the variant's supplier, because a new overview row
-                    ' takes its AdressenKurzKennung from bsCustomer.Current.
-                    bsCustomer.Position = bsCustomer.Find("LieferantenIdent", bsArtikelVariantenSng.Current("LieferantenIdent"))
+                    bsLieferanten.DataSource = dsDatenPool
+                    bsLieferanten.DataMember = "Lieferanten"
+                    ' bsLieferanten must point at the variant's supplier, because a new overview row
+                    ' takes its AdressenKurzKennung from bsLieferanten.Current.
+                    bsLieferanten.Position = bsLieferanten.Find("LieferantenIdent", bsArtikelVariantenSng.Current("LieferantenIdent"))
                     bsArtikel.DataSource = dsCrossRefArtikel
                     bsArtikel.DataMember = "ArtikelCross"
                     bsArtikel.Position = bsArtikel.Find("ArtikelIdent", bsArtikelVariantenSng.Current("ArtikelIdent"))
@@ -99,7 +99,7 @@ Partial Public Class frmArtikelVariantenSng
                         .Item("ArtikelVariantenIdent") = bsArtikelVariantenSng.Current("ArtikelVariantenIdent")
                         .Item("ArtikelIdent") = bsArtikelVariantenSng.Current("ArtikelIdent")
                         .Item("LieferantenIdent") = bsArtikelVariantenSng.Current("LieferantenIdent")
-                        .Item("AdressenKurzKennung") = bsCustomer.Current("AdressenKurzKennung")
+                        .Item("AdressenKurzKennung") = bsLieferanten.Current("AdressenKurzKennung")
                         .Item("QualID1") = bsArtikelVariantenSng.Current("QualID1")
                         .Item("Mwst") = ArtikelVariantenSng_MwstSatz
                         .Item("PreisEKNetto") = IIf(IsDBNull(bsArtikelVariantenSng.Current("PreisEKNetto")) OrElse bsArtikelVariantenSng.Current("PreisEKNetto") = 0, 0, bsArtikelVariantenSng.Current("PreisEKNetto"))
