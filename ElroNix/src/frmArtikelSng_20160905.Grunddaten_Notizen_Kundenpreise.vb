@@ -468,8 +468,8 @@ cbLagerMe.Resize
                 frmKundenpreiseSNG.KundenpreiseSng_ArtikelBezeichnung2 = txbArtikelbezeichnung2.Text
 
 
-                Dim x = fctMeAlle(dsArtikelSng, dsMeStaffel)
-                frmKundenpreiseSNG.KundenpreiseSng_VKMe = x(0)
+                Dim objMe = fctMeAlle(dsArtikelSng, dsMeStaffel)
+                frmKundenpreiseSNG.KundenpreiseSng_VKMe = objMe(0)
 
                 ' Without a sales unit the dialog is not opened at all, whatever the action.
                 If fctVKMeVorhanden() Then

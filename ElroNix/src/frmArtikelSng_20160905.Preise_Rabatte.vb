@@ -25,13 +25,13 @@ Partial Public Class frmArtikelSng_20160905
     ''' </summary>
     Private Sub subShowArtikelPreiseStd(ByVal strAktion As String)
         Try
-            Dim intMeStaffel As Integer
+            Dim intArtikelvariantenIdent As Integer
             Dim oShowArtikelPreiseStd As frmArtikelPreiseStdSng
             Dim XMeStaffel As Object
             Dim intArtikelIdentStd As String = Nothing
             Dim strArtikelPreisStdIdentStd As String = Nothing
 
-            ' NEW takes the article from this form and leaves intMeStaffel at 0. All other actions
+            ' NEW takes the article from this form and leaves intArtikelvariantenIdent at 0. All other actions
             ' read the current grid row, which must exist.
             If strAktion = "NEW" Then
                 intArtikelIdentStd = intArtikelIdent
@@ -40,7 +40,7 @@ Partial Public Class frmArtikelSng_20160905
                 strArtikelPreisStdIdentStd = dgvArtikelPreiseStd.CurrentRow.Cells("APS_ArtikelPreisStdIdent").Value.ToString
                 ' This row's variant is checked against the locked variants below. If it is
                 ' locked, the dialog is flagged with VariantenSperre.
-                intMeStaffel = dgvArtikelPreiseStd.CurrentRow.Cells("APS_ArtikelvariantenIdent").Value
+                intArtikelvariantenIdent = dgvArtikelPreiseStd.CurrentRow.Cells("APS_ArtikelvariantenIdent").Value
             End If
 
 
@@ -83,7 +83,7 @@ Partial Public Class frmArtikelSng_20160905
                         intAnzNotSperre += 1
                     End If
                     If drvZusatzStd("Sperre") = True And
-                        drvZusatzStd("ArtikelvariantenIdent") = intMeStaffel Then
+                        drvZusatzStd("ArtikelvariantenIdent") = intArtikelvariantenIdent Then
                         ZusatzsperreEmpfaengerStd = True
                     End If
                 Next
@@ -201,18 +201,18 @@ Partial Public Class frmArtikelSng_20160905
     Private Sub subShowSonderPreise(ByVal strAktion As String)
         Dim oShowArtikelPreise As frmArtikelPreiseSng
         Dim XMeStaffel As Object
-        Dim intMeStaffel As Integer = 0
+        Dim intArtikelvariantenIdent As Integer = 0
         Dim intArtikelIdentSonder As String = Nothing
         Dim strArtikelPreisSonderIdentSonder As String = Nothing
 
-        ' On NEW intMeStaffel stays 0, so the lock flag is only set if a locked variant has ident
+        ' On NEW intArtikelvariantenIdent stays 0, so the lock flag is only set if a locked variant has ident
         ' 0.
         If strAktion = "NEW" Then
             intArtikelIdentSonder = intArtikelIdent
         Else
             intArtikelIdentSonder = dgvSonderPreise.CurrentRow.Cells("SP_ArtikelIdent").Value.ToString
             strArtikelPreisSonderIdentSonder = dgvSonderPreise.CurrentRow.Cells("SP_ArtikelPreisIdent").Value.ToString
-            intMeStaffel = dgvSonderPreise.CurrentRow.Cells("SP_ArtikelvariantenIdent").Value
+            intArtikelvariantenIdent = dgvSonderPreise.CurrentRow.Cells("SP_ArtikelvariantenIdent").Value
         End If
 
         oShowArtikelPreise = New frmArtikelPreiseSng
@@ -243,7 +243,7 @@ Partial Public Class frmArtikelSng_20160905
                     intAnzNotSperre += 1
                 End If
                 If drvZusatzStd("Sperre") = True And
-                    drvZusatzStd("ArtikelvariantenIdent") = intMeStaffel Then
+                    drvZusatzStd("ArtikelvariantenIdent") = intArtikelvariantenIdent Then
                     ZusatzsperreEmpfaengerStd = True
                 End If
             Next
@@ -350,18 +350,18 @@ Partial Public Class frmArtikelSng_20160905
             cbRabattArt.SelectedValue > 0 Then
             Dim oShowArtikelRabatte As frmArtikelRabatteSng
             Dim XMeRabatt As Object
-            Dim intMeRabatt As Integer
+            Dim intArtikelvariantenIdent As Integer
             Dim intArtikelIdentRabatt As String = Nothing
             Dim strArtikelRabattIdentRabatt As String = Nothing
 
-            ' On NEW intMeRabatt keeps its default 0. Other actions take the variant of the
+            ' On NEW intArtikelvariantenIdent keeps its default 0. Other actions take the variant of the
             ' selected discount row.
             If strAktion = "NEW" Then
                 intArtikelIdentRabatt = intArtikelIdent
             Else
                 intArtikelIdentRabatt = dgvArtikelRabatte.CurrentRow.Cells("AR_ArtikelIdent").Value.ToString
                 strArtikelRabattIdentRabatt = dgvArtikelRabatte.CurrentRow.Cells("AR_ArtikelRabattIdent").Value.ToString
-                intMeRabatt = dgvArtikelRabatte.CurrentRow.Cells("AR_ArtikelvariantenIdent").Value
+                intArtikelvariantenIdent = dgvArtikelRabatte.CurrentRow.Cells("AR_ArtikelvariantenIdent").Value
             End If
 
             oShowArtikelRabatte = New frmArtikelRabatteSng
@@ -398,7 +398,7 @@ Partial Public Class frmArtikelSng_20160905
                         intAnzNotSperre += 1
                     End If
                     If drvZusatzStd("Sperre") = True And
-                        drvZusatzStd("ArtikelvariantenIdent") = intMeRabatt Then
+                        drvZusatzStd("ArtikelvariantenIdent") = intArtikelvariantenIdent Then
                         ZusatzsperreEmpfaengerStd = True
                     End If
                 Next
