@@ -90,22 +90,22 @@ Partial Public Class frmArtikelQuickSng
 
                     ' In NEW, cbLieferant is bound to LieferantenIdent of the variant row, so this
                     ' presets the supplier of the new variant through the binding.
-                    cbLieferant.SelectedValue = CInt(0)
+                    cbLieferant.SelectedValue = 0
 
                     bsArtikel.Current("UmsatzsteuerNummer") = fctReadByte("DefUmsatzsteuerNummer", "A")
                     ' cbMwstEK and cbMwstVK are both bound to the same UmsatzsteuerNummer column
                     ' of the article row, so purchase and sales tax always show the same entry,
                     ' and changing one changes the other.
-                    cbMwstEK.SelectedValue = CByte(fctReadByte("DefUmsatzsteuerNummer", "A"))
-                    cbMwstVK.SelectedValue = CByte(fctReadByte("DefUmsatzsteuerNummer", "A"))
+                    cbMwstEK.SelectedValue = fctReadByte("DefUmsatzsteuerNummer", "A")
+                    cbMwstVK.SelectedValue = fctReadByte("DefUmsatzsteuerNummer", "A")
                     ' Each default is written both to the column and to its bound combo, so the
                     ' field and the row start with the same value.
-                    bsArtikel.Current("VKMeIdent") = CInt(fctReadInt32("DefArtikelVKMEIdent", "A"))
-                    cbVKMe.SelectedValue = CInt(fctReadInt32("DefArtikelVKMEIdent", "A"))
-                    bsArtikel.Current("EKMeIdent") = CInt(fctReadInt32("DefArtikelEKMEIdent", "A"))
-                    bsArtikel.Current("LagerMeIdent") = CInt(fctReadInt32("DefArtikelLagerMEIdent", "A"))
-                    bsArtikel.Current("WarengruppenIdent") = CInt(fctReadInt32("DefArtikelWarengruppenIdent", "A"))
-                    cbWarenGruppe.SelectedValue = CInt(fctReadInt32("DefArtikelWarengruppenIdent", "A"))
+                    bsArtikel.Current("VKMeIdent") = fctReadInt32("DefArtikelVKMEIdent", "A")
+                    cbVKMe.SelectedValue = fctReadInt32("DefArtikelVKMEIdent", "A")
+                    bsArtikel.Current("EKMeIdent") = fctReadInt32("DefArtikelEKMEIdent", "A")
+                    bsArtikel.Current("LagerMeIdent") = fctReadInt32("DefArtikelLagerMEIdent", "A")
+                    bsArtikel.Current("WarengruppenIdent") = fctReadInt32("DefArtikelWarengruppenIdent", "A")
+                    cbWarenGruppe.SelectedValue = fctReadInt32("DefArtikelWarengruppenIdent", "A")
 
                     ''*** Defaultwerte für Qualifier ID1 und QualifierID2
 
@@ -142,8 +142,8 @@ Partial Public Class frmArtikelQuickSng
                     bsLager.Current("LagerBestand") = 0
 
                     '' *** Mit 0 initialisieren
-                    bsPreise.Current("VKPreisNetto") = CInt(0)
-                    bsVarianten.Current("PreisEKNetto") = CInt(0)
+                    bsPreise.Current("VKPreisNetto") = 0
+                    bsVarianten.Current("PreisEKNetto") = 0
 
                 ' DEL only marks the article: the row stays in dsArtikel, and EndEdit commits
                 ' DelFlag = True to that row in the DataSet.

@@ -230,7 +230,7 @@ Partial Public Class frmArtikelSng
                 ' ### HauptMerkmale ###
                 For Each c As Control In scHMM_MeMM.Panel1.Controls
 
-                    sId = c.Name.ToString
+                    sId = c.Name
                     ' Names without "_" or starting with "_" are skipped. "txb_012" gives type
                     ' "txb" and number "012". Fewer than three characters after "_" throws, which
                     ' aborts all remaining defaults.
@@ -281,7 +281,7 @@ Partial Public Class frmArtikelSng
 
                 ' ### MeMerkmale ###
                 For Each c As Control In scHMM_MeMM.Panel2.Controls
-                    sId = c.Name.ToString
+                    sId = c.Name
                     iTag = sId.IndexOf("_")                                                  'Verweise auf den HauptMerkmalcontrol vor "_" 
                     If iTag > 0 Then
                         sTyp = sId.Substring(0, iTag)
@@ -351,7 +351,7 @@ Partial Public Class frmArtikelSng
         ' For example, "dtp_012" is mapped to the field "dtxb_012". Only Panel1 is searched.
         Dim strSplit As String = DtpName.Replace("dtp_", "dtxb_")
         For Each ct As System.Windows.Forms.Control In scHMM_MeMM.Panel1.Controls
-            If TypeOf (ct) Is DateTextbox AndAlso ct.Name.ToString = strSplit Then
+            If TypeOf (ct) Is DateTextbox AndAlso ct.Name = strSplit Then
                 ct.Focus()
                 ' The picker text must convert with CDate, because this method has no error
                 ' handler. The Date is written back as text in the current culture's format.

@@ -237,8 +237,8 @@ Partial Public Class frmArtikelSng
         ' Each optional part is appended with " // " only when it is not empty. "A", "" and "C"
         ' give "A // C".
         lblGrossschrift.Text = txbArtikelbezeichnung1.Text &
-                                IIf(CStr(txbArtikelbezeichnung2.Text).Length = 0, "", " // " & txbArtikelbezeichnung2.Text) &
-                                IIf(CStr(txbSerienbezeichnung.Text).Length = 0, "", " // " & txbSerienbezeichnung.Text)
+                                IIf(txbArtikelbezeichnung2.Text.Length = 0, "", " // " & txbArtikelbezeichnung2.Text) &
+                                IIf(txbSerienbezeichnung.Text.Length = 0, "", " // " & txbSerienbezeichnung.Text)
     End Sub
 
     ''' <summary>
@@ -276,7 +276,7 @@ Partial Public Class frmArtikelSng
                     ' Removes TCReiter whenever a page named FENBETODaten is present, so the feature
                     ' page is only shown again for a valid selection below.
                     For intLoop = 0 To tcStammdaten.TabCount - 1
-                        If tcStammdaten.TabPages(intLoop).Name.ToString = "FENBETODaten" Then
+                        If tcStammdaten.TabPages(intLoop).Name = "FENBETODaten" Then
                             tcStammdaten.TabPages.Remove(TCReiter)
                         End If
                     Next

@@ -516,7 +516,7 @@ Partial Public Class frmArtikelSng
             ' Remove drops only the first matching entry and ignores names not present. This pass
             ' therefore removes a further copy of any name already taken out above.
             For Each strData In lbxZu.Items
-                lbxVon.Items.Remove(strData.ToString)
+                lbxVon.Items.Remove(strData)
             Next
 
             subMeFelderAktiv()

@@ -20,7 +20,7 @@ Partial Public Class frmArtikelSng_20160905
         Try
             If cbFENBETO.SelectedValue > 0 Then
                 For Each ctlWert As Control In scHMM_MeMM.Panel1.Controls
-                    Dim strName As String = ctlWert.Name.ToString
+                    Dim strName As String = ctlWert.Name
                     ' Control names follow "<boxtype>_<feature number>". A name without "_", or
                     ' with it at position 0, is skipped.
                     Dim intPos As Integer = strName.IndexOf("_")
@@ -73,7 +73,7 @@ Partial Public Class frmArtikelSng_20160905
                     End If
                 Next
                 For Each ctlWert As Control In scHMM_MeMM.Panel2.Controls
-                    Dim strName As String = ctlWert.Name.ToString
+                    Dim strName As String = ctlWert.Name
                     Dim intPos As Integer = strName.IndexOf("_")
                     If intPos > 0 Then
                         Dim strBoxTyp As String = strName.Substring(0, intPos)

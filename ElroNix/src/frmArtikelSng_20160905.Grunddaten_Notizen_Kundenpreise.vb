@@ -196,7 +196,7 @@ cbLagerMe.Resize
                 ' The page named FENBETODaten is checked for, and TCReiter is removed, before the FENBETO
                 ' data is built again.
                 For i As Integer = 0 To tcStammdaten.TabCount - 1
-                    If tcStammdaten.TabPages(i).Name.ToString = "FENBETODaten" Then
+                    If tcStammdaten.TabPages(i).Name = "FENBETODaten" Then
                         tcStammdaten.TabPages.Remove(TCReiter)
                     End If
                 Next

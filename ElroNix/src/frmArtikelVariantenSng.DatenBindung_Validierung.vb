@@ -214,7 +214,7 @@ Partial Public Class frmArtikelVariantenSng
             '-----------------------------------------
             With cmd.Parameters
                 ' Only the single variant with this ident is loaded.
-                .Add("@ArtikelVariantenIdent", SqlDbType.Int).Value = CInt(Me.ArtikelVariantenSng_ArtikelVariantenIdent)
+                .Add("@ArtikelVariantenIdent", SqlDbType.Int).Value = Me.ArtikelVariantenSng_ArtikelVariantenIdent
             End With
 
             ' DatenAdapter erzeugen und CommandBuilder erzeugen
