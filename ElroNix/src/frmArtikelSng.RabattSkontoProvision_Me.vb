@@ -138,7 +138,7 @@ Partial Public Class frmArtikelSng
                 ' Index 5 of the rights array gates opening the dialog. Exit Sub inside Using
                 ' still disposes the form.
                 Dim _ZR() As Boolean = ZRRef("WAG")
-                If _ZR(5) = False Then
+                If _ZR(GetZR.Suchen) = False Then
                     subZRMeldungNoAccessRef()
                     Exit Sub
                 End If
@@ -235,7 +235,7 @@ Partial Public Class frmArtikelSng
         Try
             Using frm As New frmMe
                 Dim _ZR() As Boolean = ZRRef("ME")
-                If _ZR(5) = False Then
+                If _ZR(GetZR.Suchen) = False Then
                     subZRMeldungNoAccessRef()
                     Exit Sub
                 End If

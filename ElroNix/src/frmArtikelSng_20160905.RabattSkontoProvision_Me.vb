@@ -56,7 +56,7 @@ Partial Public Class frmArtikelSng_20160905
 
             Dim ZR() As Boolean = ZRRef("WAG")
             ' Without this right the dialog is not opened.
-            If ZR(5) = False Then
+            If ZR(GetZR.Suchen) = False Then
                 subZRMeldungNoAccessRef()
                 Exit Sub
             End If
