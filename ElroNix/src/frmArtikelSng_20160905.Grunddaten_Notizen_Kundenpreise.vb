@@ -196,7 +196,7 @@ cbLagerMe.Resize
                 ' The page named FENBETODaten is checked for, and TCReiter is removed, before the FENBETO
                 ' data is built again.
                 For i As Integer = 0 To tcStammdaten.TabCount - 1
-                    If tcStammdaten.TabPages(i).Name.ToString = "FENBETODaten" Then
+                    If tcStammdaten.TabPages(i).Name = "FENBETODaten" Then
                         tcStammdaten.TabPages.Remove(TCReiter)
                     End If
                 Next
@@ -468,8 +468,8 @@ cbLagerMe.Resize
                 frmKundenpreiseSNG.KundenpreiseSng_ArtikelBezeichnung2 = txbArtikelbezeichnung2.Text
 
 
-                Dim x = fctMeAlle(dsArtikelSng, dsMeStaffel)
-                frmKundenpreiseSNG.KundenpreiseSng_VKMe = x(0)
+                Dim objMe = fctMeAlle(dsArtikelSng, dsMeStaffel)
+                frmKundenpreiseSNG.KundenpreiseSng_VKMe = objMe(0)
 
                 ' Without a sales unit the dialog is not opened at all, whatever the action.
                 If fctVKMeVorhanden() Then
