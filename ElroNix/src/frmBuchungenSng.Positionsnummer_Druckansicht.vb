@@ -157,8 +157,8 @@ Partial Public Class frmBuchungenSng
                 With frm
 
                     Dim ZR() As Boolean = ZRRef("SKT")
-                    ' Without right 5 the discount dialog is never shown.
-                    If Not ZR(5) Then
+                    ' Without the Suchen right the discount dialog is never shown.
+                    If Not ZR(GetZR.Suchen) Then
                         Call subZRMeldungNoAccessRef()
                         Return
                     End If

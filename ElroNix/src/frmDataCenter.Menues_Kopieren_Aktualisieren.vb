@@ -21,9 +21,9 @@ Partial Public Class frmDataCenter
             Using frmNew As frmMe = New frmMe
                 Dim arrZR As Boolean() = ZRRef("ME")
 
-                ' Access is refused when element 5 of the rights array is False. Exit Sub inside
+                ' Access is refused when the Suchen element of the rights array is False. Exit Sub inside
                 ' Using still disposes the form.
-                If arrZR(5) = False Then
+                If arrZR(GetZR.Suchen) = False Then
                     subZRMeldungNoAccessRef()
                     Exit Sub
                 End If
@@ -46,7 +46,7 @@ Partial Public Class frmDataCenter
             Using frmNew As frmWarenGruppen = New frmWarenGruppen
                 Dim arrZR As Boolean() = ZRRef("WAG")
 
-                If arrZR(5) = False Then
+                If arrZR(GetZR.Suchen) = False Then
                     subZRMeldungNoAccessRef()
                     Exit Sub
                 End If
@@ -68,7 +68,7 @@ Partial Public Class frmDataCenter
             Using frmNew As frmZustellungsvermerke = New frmZustellungsvermerke
                 Dim arrZR As Boolean() = ZRRef("ZSVM")
 
-                If arrZR(5) = False Then
+                If arrZR(GetZR.Suchen) = False Then
                     subZRMeldungNoAccessRef()
                     Exit Sub
                 End If
