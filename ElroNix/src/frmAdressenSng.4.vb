@@ -1,7 +1,0 @@
-Partial Public Class frmAdressenSng
-    Inherits System.Windows.Forms.Form
-#Region "Designer"
-
-#End Region
-
-End Class
