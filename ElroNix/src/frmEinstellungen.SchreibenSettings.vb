@@ -233,29 +233,29 @@ Partial Public Class frmEinstellungen
 
             '*** Anzahl Stellen für Preise, Mengen
             subWriteByte("DefAnzDezPreisNetto", nupPreisNetto.Text, "S", Nothing)
-            subWriteDecimal("DefAnzDezPreisNettoWert", CType(nbPreisNetto, TextBox).Text, "S", Nothing)
+            subWriteDecimal("DefAnzDezPreisNettoWert", nbPreisNetto.Text, "S", Nothing)
             subWriteByte("DefAnzDezPreisBrutto", nupPreisBrutto.Text, "S", Nothing)
-            subWriteDecimal("DefAnzDezPreisBruttoWert", CType(nbPreisBrutto, TextBox).Text, "S", Nothing)
+            subWriteDecimal("DefAnzDezPreisBruttoWert", nbPreisBrutto.Text, "S", Nothing)
 
             subWriteByte("DefAnzDezSumPreisNetto", nupSumPreisNetto.Text, "S", Nothing)
-            subWriteDecimal("DefAnzDezSumPreisNettoWert", CType(nbSumPreisNetto, TextBox).Text, "S", Nothing)
+            subWriteDecimal("DefAnzDezSumPreisNettoWert", nbSumPreisNetto.Text, "S", Nothing)
             subWriteByte("DefAnzDezSumPreisBrutto", nupSumPreisBrutto.Text, "S", Nothing)
-            subWriteDecimal("DefAnzDezSumPreisBruttoWert", CType(nbSumPreisBrutto, TextBox).Text, "S", Nothing)
+            subWriteDecimal("DefAnzDezSumPreisBruttoWert", nbSumPreisBrutto.Text, "S", Nothing)
 
             subWriteByte("DefAnzDezRabattProzent", nupRabattProzent.Text, "S", Nothing)
             subWriteByte("DefAnzDezRabattEuro", nupRabattEuro.Text, "S", Nothing)
-            subWriteDecimal("DefAnzDezRabattProzentWert", CType(nbRabattProzent, TextBox).Text, "S", Nothing)
-            subWriteDecimal("DefAnzDezRabattEuroWert", CType(nbRabattEuro, TextBox).Text, "S", Nothing)
+            subWriteDecimal("DefAnzDezRabattProzentWert", nbRabattProzent.Text, "S", Nothing)
+            subWriteDecimal("DefAnzDezRabattEuroWert", nbRabattEuro.Text, "S", Nothing)
 
             subWriteString("DefPreiseOhneMengeText", txbPreisOhneMengeText.Text, "S", Nothing)
             subWriteString("DefRabatteOhneMengeText", txbRabattOhneMengeText.Text, "S", Nothing)
 
             subWriteByte("DefAnzDezMwst", nupUStProzent.Text, "S", Nothing)
-            subWriteDecimal("DefAnzDezMwstWert", CType(nbUStProzent, TextBox).Text, "S", Nothing)
+            subWriteDecimal("DefAnzDezMwstWert", nbUStProzent.Text, "S", Nothing)
             subWriteByte("DefAnzDezBestandMenge", nupMenge.Text, "S", Nothing)
-            subWriteDecimal("DefAnzDezBestandMengeWert", CType(nbMenge, TextBox).Text, "S", Nothing)
+            subWriteDecimal("DefAnzDezBestandMengeWert", nbMenge.Text, "S", Nothing)
             subWriteByte("DefAnzDezSkontoSatz", nupSkontoProzent.Text, "S", Nothing)
-            subWriteDecimal("DefAnzDezSkontoSatzWert", CType(nbSkontoProzent, TextBox).Text, "S", Nothing)
+            subWriteDecimal("DefAnzDezSkontoSatzWert", nbSkontoProzent.Text, "S", Nothing)
 
             '**** Strg-Me Variabel aktivieren bzw. deaktivieren
             subWriteBoolean("StrgMeVariabel", chbStrgMeVariabel.Checked, "A", Nothing)

@@ -403,37 +403,36 @@ Partial Public Class frmEinstellungen_Kopie
 
             ' --- decimals ---
             nupPreisNetto.Text = fctReadByte("DefAnzDezPreisNetto", "S")
-            ' CType requires nbPreisNetto to be a TextBox or derived from one, otherwise an
-            ' InvalidCastException ends the loading here. The decimal is turned into text with the
-            ' current culture, e.g. 0.05 shows as "0,05" under a German culture.
-            CType(nbPreisNetto, TextBox).Text = fctReadDecimal("DefAnzDezPreisNettoWert", "S")
+            ' The decimal is turned into text with the current culture, e.g. 0.05 shows as "0,05"
+            ' under a German culture.
+            nbPreisNetto.Text = fctReadDecimal("DefAnzDezPreisNettoWert", "S")
 
             nupPreisBrutto.Text = fctReadByte("DefAnzDezPreisBrutto", "S")
-            CType(nbPreisBrutto, TextBox).Text = fctReadDecimal("DefAnzDezPreisBruttoWert", "S")
+            nbPreisBrutto.Text = fctReadDecimal("DefAnzDezPreisBruttoWert", "S")
 
             nupSumPreisNetto.Text = fctReadByte("DefAnzDezSumPreisNetto", "S")
-            CType(nbSumPreisNetto, TextBox).Text = fctReadDecimal("DefAnzDezSumPreisNettoWert", "S")
+            nbSumPreisNetto.Text = fctReadDecimal("DefAnzDezSumPreisNettoWert", "S")
 
             nupSumPreisBrutto.Text = fctReadByte("DefAnzDezSumPreisBrutto", "S")
-            CType(nbSumPreisBrutto, TextBox).Text = fctReadDecimal("DefAnzDezSumPreisBruttoWert", "S")
+            nbSumPreisBrutto.Text = fctReadDecimal("DefAnzDezSumPreisBruttoWert", "S")
 
             nupRabattProzent.Text = fctReadByte("DefAnzDezRabattProzent", "S")
             nupRabattEuro.Text = fctReadByte("DefAnzDezRabattEuro", "S")
 
-            CType(nbRabattProzent, TextBox).Text = fctReadDecimal("DefAnzDezRabattProzentWert", "S")
-            CType(nbRabattEuro, TextBox).Text = fctReadDecimal("DefAnzDezRabattEuroWert", "S")
+            nbRabattProzent.Text = fctReadDecimal("DefAnzDezRabattProzentWert", "S")
+            nbRabattEuro.Text = fctReadDecimal("DefAnzDezRabattEuroWert", "S")
 
             txbPreisOhneMengeText.Text = fctReadstring("DefPreiseOhneMengeText", "S")
             txbRabattOhneMengeText.Text = fctReadstring("DefRabatteOhneMengeText", "S")
 
             nupUStProzent.Text = fctReadByte("DefAnzDezMwst", "S")
-            CType(nbUSTProzent, TextBox).Text = fctReadDecimal("DefAnzDezMwstWert", "S")
+            nbUSTProzent.Text = fctReadDecimal("DefAnzDezMwstWert", "S")
 
             nupMenge.Text = fctReadByte("DefAnzDezBestandMenge", "S")
-            CType(nbMenge, TextBox).Text = fctReadDecimal("DefAnzDezBestandMengeWert", "S")
+            nbMenge.Text = fctReadDecimal("DefAnzDezBestandMengeWert", "S")
 
             nupSkontoProzent.Text = fctReadByte("DefAnzDezSkontoSatz", "S")
-            CType(nbSkontoProzent, TextBox).Text = fctReadDecimal("DefAnzDezSkontoSatzWert", "S")
+            nbSkontoProzent.Text = fctReadDecimal("DefAnzDezSkontoSatzWert", "S")
 
             chbStrgMeVariabel.Checked = subReadBoolean("StrgMeVariabel")
 

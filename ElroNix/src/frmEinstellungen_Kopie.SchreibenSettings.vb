@@ -170,33 +170,32 @@ Partial Public Class frmEinstellungen_Kopie
 
             '* Kaufmännische Default-Festlegung
             subWriteByte("DefAnzDezPreisNetto", CByte(Me.nupPreisNetto.Text), "S", Nothing)
-            ' DirectCast requires nbPreisNetto to be a TextBox or to derive from one, otherwise it
-            ' throws InvalidCastException. CDec parses with the current culture, so the decimal
-            ' separator in the box must match it.
-            subWriteDecimal("DefAnzDezPreisNettoWert", CDec(DirectCast(Me.nbPreisNetto, TextBox).Text), "S", Nothing)
+            ' CDec parses with the current culture, so the decimal separator in the box must match
+            ' it.
+            subWriteDecimal("DefAnzDezPreisNettoWert", CDec(Me.nbPreisNetto.Text), "S", Nothing)
 
             subWriteByte("DefAnzDezPreisBrutto", CByte(Me.nupPreisBrutto.Text), "S", Nothing)
-            subWriteDecimal("DefAnzDezPreisBruttoWert", CDec(DirectCast(Me.nbPreisBrutto, TextBox).Text), "S", Nothing)
+            subWriteDecimal("DefAnzDezPreisBruttoWert", CDec(Me.nbPreisBrutto.Text), "S", Nothing)
 
             subWriteByte("DefAnzDezSumPreisNetto", CByte(Me.nupSumPreisNetto.Text), "S", Nothing)
-            subWriteDecimal("DefAnzDezSumPreisNettoWert", CDec(DirectCast(Me.nbSumPreisNetto, TextBox).Text), "S", Nothing)
+            subWriteDecimal("DefAnzDezSumPreisNettoWert", CDec(Me.nbSumPreisNetto.Text), "S", Nothing)
 
             subWriteByte("DefAnzDezSumPreisBrutto", CByte(Me.nupSumPreisBrutto.Text), "S", Nothing)
-            subWriteDecimal("DefAnzDezSumPreisBruttoWert", CDec(DirectCast(Me.nbSumPreisBrutto, TextBox).Text), "S", Nothing)
+            subWriteDecimal("DefAnzDezSumPreisBruttoWert", CDec(Me.nbSumPreisBrutto.Text), "S", Nothing)
 
             subWriteByte("DefAnzDezRabattProzent", CByte(Me.nupRabattProzent.Text), "S", Nothing)
             subWriteByte("DefAnzDezRabattEuro", CByte(Me.nupRabattEuro.Text), "S", Nothing)
-            subWriteDecimal("DefAnzDezRabattProzentWert", CDec(DirectCast(Me.nbRabattProzent, TextBox).Text), "S", Nothing)
-            subWriteDecimal("DefAnzDezRabattEuroWert", CDec(DirectCast(Me.nbRabattEuro, TextBox).Text), "S", Nothing)
+            subWriteDecimal("DefAnzDezRabattProzentWert", CDec(Me.nbRabattProzent.Text), "S", Nothing)
+            subWriteDecimal("DefAnzDezRabattEuroWert", CDec(Me.nbRabattEuro.Text), "S", Nothing)
             subWriteString("DefPreiseOhneMengeText", Me.txbPreisOhneMengeText.Text, "S", Nothing)
             subWriteString("DefRabatteOhneMengeText", Me.txbRabattOhneMengeText.Text, "S", Nothing)
 
             subWriteByte("DefAnzDezMwst", CByte(Me.nupUStProzent.Text), "S", Nothing)
-            subWriteDecimal("DefAnzDezMwstWert", CDec(DirectCast(Me.nbUStProzent, TextBox).Text), "S", Nothing)
+            subWriteDecimal("DefAnzDezMwstWert", CDec(Me.nbUStProzent.Text), "S", Nothing)
             subWriteByte("DefAnzDezBestandMenge", CByte(Me.nupMenge.Text), "S", Nothing)
-            subWriteDecimal("DefAnzDezBestandMengeWert", CDec(DirectCast(Me.nbMenge, TextBox).Text), "S", Nothing)
+            subWriteDecimal("DefAnzDezBestandMengeWert", CDec(Me.nbMenge.Text), "S", Nothing)
             subWriteByte("DefAnzDezSkontoSatz", CByte(Me.nupSkontoProzent.Text), "S", Nothing)
-            subWriteDecimal("DefAnzDezSkontoSatzWert", CDec(DirectCast(Me.nbSkontoProzent, TextBox).Text), "S", Nothing)
+            subWriteDecimal("DefAnzDezSkontoSatzWert", CDec(Me.nbSkontoProzent.Text), "S", Nothing)
 
             '* Artikel Eigenschaften
             subWriteBoolean("StrgMeVariabel", Me.chbStrgMeVariabel.Checked, "A", Nothing)
