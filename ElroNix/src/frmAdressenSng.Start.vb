@@ -421,7 +421,7 @@ Partial Public Class frmAdressenSng
         Catch ex As Exception
             ' The error array is ordered as form name, event, error number, description and
             ' message text.
-            Dim cErrorMessage() As String = {Name, "Shown", CStr(Err.Number), Err.Description, CStr("Fehler beim Ermitteln der Adressennummer !!")}
+            Dim cErrorMessage() As String = {Name, "Shown", CStr(Err.Number), Err.Description, "Fehler beim Ermitteln der Adressennummer !!"}
             fctShowMessageError(cErrorMessage, "Adressennummer ermitteln", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1)
         End Try
 

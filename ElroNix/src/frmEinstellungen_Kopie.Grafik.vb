@@ -128,7 +128,7 @@ Partial Public Class frmEinstellungen_Kopie
         ' PadRight yields as many nines as cbDefPosStellen gives, e.g. 3 gives "999"; a value of 1
         ' or less leaves "9". From 10 digits on the number exceeds the Integer range and CInt
         ' throws an OverflowException.
-        strNine = strNine.PadRight(CInt(cbDefPosStellen.Text), CChar("9"))
+        strNine = strNine.PadRight(CInt(cbDefPosStellen.Text), "9"c)
 
         ' Counts how many steps fit between the start value and the largest number with that many
         ' digits, e.g. (999 - 10) / 10 = 98.9, which passes; start 600 gives 39.9, which is below
