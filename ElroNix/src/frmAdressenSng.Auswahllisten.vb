@@ -246,7 +246,7 @@ Partial Public Class frmAdressenSng
                 Dim ZR() As Boolean = modZugriffsrechte.ZRRef("ORT")
                 ' Only entry 5 of the rights array is checked before opening; the whole array is
                 ' passed on to the dialog.
-                If ZR(5) = False Then
+                If ZR(GetZR.Suchen) = False Then
                     subZRMeldungNoAccessRef()
                     Return
                 Else
@@ -287,7 +287,7 @@ Partial Public Class frmAdressenSng
         Try
             Using frmTitel As New frmTitel
                 Dim ZR() As Boolean = modZugriffsrechte.ZRRef("TIT")
-                If ZR(5) = False Then
+                If ZR(GetZR.Suchen) = False Then
                     subZRMeldungNoAccessRef()
                     Return
                 End If
@@ -314,7 +314,7 @@ Partial Public Class frmAdressenSng
         Try
             Using frmBB As New frmBerufsbezeichnungen
                 Dim ZR() As Boolean = modZugriffsrechte.ZRRef("BB")
-                If ZR(5) = False Then
+                If ZR(GetZR.Suchen) = False Then
                     subZRMeldungNoAccessRef()
                     Return
                 End If
@@ -340,7 +340,7 @@ Partial Public Class frmAdressenSng
         Try
             Using frmBA As New frmBriefanreden()
                 Dim ZR() As Boolean = modZugriffsrechte.ZRRef("BAR")
-                If ZR(5) = False Then
+                If ZR(GetZR.Suchen) = False Then
                     subZRMeldungNoAccessRef()
                     Return
                 End If
@@ -366,7 +366,7 @@ Partial Public Class frmAdressenSng
         Try
             Using frmbriefgruesse As New frmBriefgruesse()
                 Dim ZR() As Boolean = modZugriffsrechte.ZRRef("BGR")
-                If ZR(5) = False Then
+                If ZR(GetZR.Suchen) = False Then
                     subZRMeldungNoAccessRef()
                     Return
                 End If
@@ -392,7 +392,7 @@ Partial Public Class frmAdressenSng
         Try
             Using frmAdressGruppen As New frmAdressGruppen()
                 Dim ZR() As Boolean = modZugriffsrechte.ZRRef("ADG")
-                If ZR(5) = False Then
+                If ZR(GetZR.Suchen) = False Then
                     subZRMeldungNoAccessRef()
                     Return
                 End If
@@ -418,7 +418,7 @@ Partial Public Class frmAdressenSng
         Try
             Using frmAnreden As New frmAnreden()
                 Dim ZR() As Boolean = modZugriffsrechte.ZRRef("AR")
-                If ZR(5) = False Then
+                If ZR(GetZR.Suchen) = False Then
                     subZRMeldungNoAccessRef()
                     Return
                 End If
@@ -444,7 +444,7 @@ Partial Public Class frmAdressenSng
         Try
             Using frmskonto As New frmSkontos()
                 Dim ZR() As Boolean = modZugriffsrechte.ZRRef("SKT")
-                If ZR(5) = False Then
+                If ZR(GetZR.Suchen) = False Then
                     subZRMeldungNoAccessRef()
                     Return
                 End If

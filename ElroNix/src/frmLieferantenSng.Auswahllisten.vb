@@ -37,7 +37,7 @@ Partial Public Class frmLieferantenSng
                 ' Element 5 of the access settings must be True to open the editor. Otherwise a
                 ' message is shown and the editor is not opened; Exit Sub still disposes frm
                 ' through the Using block.
-                If Not ZReinstellungen(5) Then
+                If Not ZReinstellungen(GetZR.Suchen) Then
                     subZRMeldungNoAccessRef()
                     Exit Sub
                 End If
@@ -76,7 +76,7 @@ Partial Public Class frmLieferantenSng
             Using frm As New frmTitel
                 Dim ZReinstellungen() As Boolean
                 ZReinstellungen = ZRRef("TIT")
-                If Not ZReinstellungen(5) Then
+                If Not ZReinstellungen(GetZR.Suchen) Then
                     subZRMeldungNoAccessRef()
                     Exit Sub
                 End If
@@ -100,7 +100,7 @@ Partial Public Class frmLieferantenSng
             Using frm As New frmBerufsbezeichnungen
                 Dim ZReinstellungen() As Boolean
                 ZReinstellungen = ZRRef("BB")
-                If Not ZReinstellungen(5) Then
+                If Not ZReinstellungen(GetZR.Suchen) Then
                     subZRMeldungNoAccessRef()
                     Exit Sub
                 End If
@@ -124,7 +124,7 @@ Partial Public Class frmLieferantenSng
             Using frm As New frmBriefanreden
                 Dim ZReinstellungen() As Boolean
                 ZReinstellungen = ZRRef("BAR")
-                If Not ZReinstellungen(5) Then
+                If Not ZReinstellungen(GetZR.Suchen) Then
                     subZRMeldungNoAccessRef()
                     Exit Sub
                 End If
@@ -148,7 +148,7 @@ Partial Public Class frmLieferantenSng
             Using frm As New frmBriefgruesse
                 Dim ZReinstellungen() As Boolean
                 ZReinstellungen = ZRRef("BGR")
-                If Not ZReinstellungen(5) Then
+                If Not ZReinstellungen(GetZR.Suchen) Then
                     subZRMeldungNoAccessRef()
                     Exit Sub
                 End If
@@ -172,7 +172,7 @@ Partial Public Class frmLieferantenSng
             Using frm As New frmAdressGruppen
                 Dim ZReinstellungen() As Boolean
                 ZReinstellungen = ZRRef("ADG")
-                If Not ZReinstellungen(5) Then
+                If Not ZReinstellungen(GetZR.Suchen) Then
                     subZRMeldungNoAccessRef()
                     Exit Sub
                 End If
@@ -196,7 +196,7 @@ Partial Public Class frmLieferantenSng
             Using frm As New frmAnreden
                 Dim ZReinstellungen() As Boolean
                 ZReinstellungen = ZRRef("AR")
-                If Not ZReinstellungen(5) Then
+                If Not ZReinstellungen(GetZR.Suchen) Then
                     subZRMeldungNoAccessRef()
                     Exit Sub
                 End If
