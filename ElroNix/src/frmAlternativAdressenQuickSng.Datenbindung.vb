@@ -17,7 +17,7 @@ Partial Public Class frmAlternativAdressenQuickSng
             ' An intBuchungsArt of 6 takes the master record from Lieferanten, keyed by
             ' LieferantenIdent. Every other value uses Adressen, keyed by AdressenIdent. The
             ' table, the ValueMember and the bound column below must stay in step.
-            If intBuchungsArt <> 6 Then
+            If intBuchungsArt <> eSysBuchart.Bestellung Then
                 dtAdressen = dsDatenPool.Tables("Adressen")
             Else
                 dtAdressen = dsDatenPool.Tables("Lieferanten")
@@ -42,7 +42,7 @@ Partial Public Class frmAlternativAdressenQuickSng
                         .DataType = Type.GetType("System.String")
                         .ColumnName = "FullName"
                         'Expression auf die neue Spalte
-                        If intBuchungsArt <> 6 Then
+                        If intBuchungsArt <> eSysBuchart.Bestellung Then
                             ' Row 0 shows the placeholder text. ISNULL keeps one missing part from
                             ' turning the whole text into null. Example: Adresse "A", Adresse2
                             ' null, Strasse "B 1", Postleitzahl "1000", Ort "C" gives "A , B 1,
@@ -58,7 +58,7 @@ Partial Public Class frmAlternativAdressenQuickSng
             End If
 
             dvAdressenProjekt = Nothing
-            If intBuchungsArt <> 6 Then
+            If intBuchungsArt <> eSysBuchart.Bestellung Then
                 dvAdressenProjekt = New DataView(dsDatenPool.Tables("Adressen"))
             Else
                 dvAdressenProjekt = New DataView(dsDatenPool.Tables("Lieferanten"))
@@ -67,14 +67,14 @@ Partial Public Class frmAlternativAdressenQuickSng
             With cbStammadresse
                 .BeginUpdate()
                 .DisplayMember = "FullName"
-                .ValueMember = If(intBuchungsArt <> 6, "AdressenIdent", "LieferantenIdent")
+                .ValueMember = If(intBuchungsArt <> eSysBuchart.Bestellung, "AdressenIdent", "LieferantenIdent")
                 ' The list source is set before the binding is added, so SelectedValue resolves
                 ' against filled items. BeginUpdate/EndUpdate avoid a redraw per item.
                 .DataSource = dvAdressenProjekt
                 .EndUpdate()
 
                 'DatenBindung                
-                If intBuchungsArt <> 6 Then
+                If intBuchungsArt <> eSysBuchart.Bestellung Then
                     .DataBindings.Add("SelectedValue", bsAlternativAdressenSng, "AdressenIdent")
                 Else
                     .DataBindings.Add("SelectedValue", bsAlternativAdressenSng, "LieferantenIdent")
@@ -108,7 +108,7 @@ Partial Public Class frmAlternativAdressenQuickSng
             End Select
             'Adressarten DataView
             Dim dvAdressart As New DataView(dsCrossRefAdressen.Tables("Adressarten"))
-            If intBuchungsArt <> 6 Then
+            If intBuchungsArt <> eSysBuchart.Bestellung Then
                 ' Blocked address types are hidden, and the block column depends on the same
                 ' intBuchungsArt switch.
                 dvAdressart.RowFilter = "AdressenSperre = False"

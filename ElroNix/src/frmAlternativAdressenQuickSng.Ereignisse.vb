@@ -241,7 +241,7 @@ Partial Public Class frmAlternativAdressenQuickSng
                 Try
                     ' Booking type 6 picks from the supplier list. Every other type picks from the
                     ' address list.
-                    If intBuchungsArt = 6 Then
+                    If intBuchungsArt = eSysBuchart.Bestellung Then
                         Using frmAuswahl As New frmLieferantenSMMulti
                             If frmAuswahl.ShowDialog() = Windows.Forms.DialogResult.OK Then
                                 cbStammadresse.SelectedValue = frmAuswahl.LieferantenSMMulti_LieferantenIdent

@@ -79,7 +79,7 @@ Partial Public Class frmAlternativAdressenQuickSng
         End If
 
         'Bei Lieferanten die Stammdaten der Lieferanten
-        If intBuchungsArt = 6 Then
+        If intBuchungsArt = eSysBuchart.Bestellung Then
             gbStammadresse.Text = "Haupt- / Stamm-Adresse der Lieferanten"
         Else     'sonst Stammdaten der Kunden
             gbStammadresse.Text = "Haupt- / Stamm-Adresse der Kunden"
@@ -153,7 +153,7 @@ Partial Public Class frmAlternativAdressenQuickSng
 
                     ' Exactly one parent ident is set. Customers use AdressenIdent and suppliers
                     ' (intBuchungsArt 6) use LieferantenIdent, and the other one is 0.
-                    If intBuchungsArt <> 6 Then   'Wenn nicht als Lieferant, sondern als  Kunde
+                    If intBuchungsArt <> eSysBuchart.Bestellung Then   'Wenn nicht als Lieferant, sondern als  Kunde
                         'Hierarchie füllen
                         bsAlternativAdressenSng.Current("AdressenIdent") = AAQuickSng_AdressenIdent
                         bsAlternativAdressenSng.Current("LieferantenIdent") = 0
@@ -237,7 +237,7 @@ Partial Public Class frmAlternativAdressenQuickSng
         If intAdressenIdent > 0 Then
             Dim intLfdNummer As Integer = 0
 
-            If intBuchungsArt <> 6 Then
+            If intBuchungsArt <> eSysBuchart.Bestellung Then
                 ' The next number is the last one plus 1. For example, if the last number is 4,
                 ' the new one is 5. "A" selects customer numbering and "L" selects supplier
                 ' numbering.

@@ -18,7 +18,7 @@ Partial Public Class frmAlternativAdressenQuickSng
                     Dim drv As DataRowView = dv.AddNew
                     drv.Item("AlternativAdressenIdent") = bsAlternativAdressenSng.Current("AlternativAdressenIdent")
                     ' Setzen der AdressenIdent
-                    If intBuchungsArt <> 6 Then
+                    If intBuchungsArt <> eSysBuchart.Bestellung Then
                         drv.Item("AdressenIdent") = cbStammadresse.SelectedValue
                         drv.Item("LieferantenIdent") = 0
                         drv.Item("Nummer") = fctSearchAdressenIdent(cbStammadresse.SelectedValue)
@@ -118,7 +118,7 @@ Partial Public Class frmAlternativAdressenQuickSng
             With cmd.Parameters
                 ' This follows the same split as subUpdateMulti, so the stored row and the cached
                 ' row agree on which ident is set.
-                If intBuchungsArt <> 6 Then
+                If intBuchungsArt <> eSysBuchart.Bestellung Then
                     .Add("@AdressenIdent", SqlDbType.Int).Value = cbStammadresse.SelectedValue
                     .Add("@LieferantenIdent", SqlDbType.Int).Value = 0
                 Else
