@@ -41,11 +41,11 @@ Partial Public Class frmAlternativAdressenQuickSng
             If IsNumeric(cbPostleitzahl.SelectedValue) Then
                 ' The same ident is written to the postal code, city and country lists, so all
                 ' three lists must be keyed by the same ident.
-                Dim local As Integer = CType(cbPostleitzahl.SelectedValue, Integer)
-                cbOrt.SelectedValue = local
-                _05cbLand.SelectedValue = local
+                Dim intPostleitzahlIdent As Integer = CType(cbPostleitzahl.SelectedValue, Integer)
+                cbOrt.SelectedValue = intPostleitzahlIdent
+                _05cbLand.SelectedValue = intPostleitzahlIdent
             End If
-        Catch exception1 As Exception
+        Catch ex As Exception
         End Try
     End Sub
 
@@ -87,7 +87,7 @@ Partial Public Class frmAlternativAdressenQuickSng
         Try
             If IsNumeric(cbPFPostleitzahl.SelectedValue) Then
             End If
-        Catch exception1 As Exception
+        Catch ex As Exception
         End Try
     End Sub
 
@@ -256,14 +256,14 @@ Partial Public Class frmAlternativAdressenQuickSng
                     End If
 
                 Catch ex As Exception
-                    Dim what As String = "Adressen-Auswahl"
+                    Dim strCaption As String = "Adressen-Auswahl"
                     Dim strErrorText(4) As String
                     strErrorText(0) = Me.Name
                     strErrorText(1) = "subFiltern"
                     strErrorText(2) = Err.Number
                     strErrorText(3) = Err.Description
                     strErrorText(4) = "Fehler beim Selektieren der Stammadresse"
-                    fctShowMessageError(strErrorText, what, MessageBoxButtons.OK, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1)
+                    fctShowMessageError(strErrorText, strCaption, MessageBoxButtons.OK, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1)
                 End Try
             End If
         Catch ex As Exception
