@@ -35,11 +35,11 @@ Partial Public Class frmAlternativAdressenSng
 
             ' #### Neue Einstellungen
 
-            Dim Size As Drawing.Size = fctReadSize("frmAlternativAdressenSng_Size", "A"c, Nothing)
+            Dim sizeForm As Drawing.Size = fctReadSize("frmAlternativAdressenSng_Size", "A"c, Nothing)
 
             ' An empty size (never saved, or reset to 0,0 after a failed read) keeps the designer
             ' layout and skips location and splitter distances too.
-            If Size.IsEmpty = False Then
+            If sizeForm.IsEmpty = False Then
 
                 Me.Size = fctReadSize("frmAlternativAdressenSng_Size", "A"c, Nothing)
                 Me.Location = fctReadPoint("frmAlternativAdressenSng_Location", "A"c, Nothing)

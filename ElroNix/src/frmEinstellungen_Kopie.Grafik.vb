@@ -294,10 +294,10 @@ Partial Public Class frmEinstellungen_Kopie
     Sub subLesenDesignSettings()
 
         Try
-            Dim sngSize As Size = fctReadSize("frmEinstellungen_Size", "A"c, Nothing)
+            Dim sizeForm As Size = fctReadSize("frmEinstellungen_Size", "A"c, Nothing)
             ' An empty size stands for no saved layout; then position, column order and widths all
             ' stay as designed.
-            If Not sngSize.IsEmpty Then
+            If Not sizeForm.IsEmpty Then
                 Me.Size = fctReadSize("frmEinstellungen_Size", "A"c, Nothing)
                 Me.Location = fctReadPoint("frmEinstellungen_Location", "A"c, Nothing)
 

@@ -85,9 +85,9 @@ Partial Public Class frmFENBETOEinstellungenDetailsSng
     Sub subLesenSettings()
 
         Try
-            Dim screen As Drawing.Size = fctReadSize("frmFENBETOEinstellungenDetailsSng_Size", "A"c, Nothing)
+            Dim sizeForm As Drawing.Size = fctReadSize("frmFENBETOEinstellungenDetailsSng_Size", "A"c, Nothing)
 
-            If screen.IsEmpty = False Then
+            If sizeForm.IsEmpty = False Then
 
                 ' The size is applied before the splitter distances. A distance that does not fit
                 ' the container can throw, which ends in the Catch below.
