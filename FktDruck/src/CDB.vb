@@ -330,16 +330,18 @@ Public Class CDB
         Dim SQL As String = ""
 
         Open()
-        SQL = "SELECT name FROM master.dbo.sysdatabases WHERE name = " & MakeSQLString(DatenbankName)
-        rsTest = GetRecordset(SQL)
-        If rsTest.EOR Then
-            DatenbankExistiert = False
-        Else
-            DatenbankExistiert = True
-        End If
-        rsTest.Close()
-
-        Close()
+        Try
+            SQL = "SELECT name FROM master.dbo.sysdatabases WHERE name = " & MakeSQLString(DatenbankName)
+            rsTest = GetRecordset(SQL)
+            If rsTest.EOR Then
+                DatenbankExistiert = False
+            Else
+                DatenbankExistiert = True
+            End If
+            rsTest.Close()
+        Finally
+            Close()
+        End Try
     End Function
 
     ''' <summary>
@@ -447,14 +449,17 @@ Public Class CDB
             SQL = SQL & " WHERE  " & WherePart
         End If
         Open()
-        rsDaten = GetRecordset(SQL)
-        If Not rsDaten.EOR Then
-            Returnwert = rsDaten.GInt("Anzahl")
-        Else
-            Returnwert = 0
-        End If
-        rsDaten.Close()
-        Close()
+        Try
+            rsDaten = GetRecordset(SQL)
+            If Not rsDaten.EOR Then
+                Returnwert = rsDaten.GInt("Anzahl")
+            Else
+                Returnwert = 0
+            End If
+            rsDaten.Close()
+        Finally
+            Close()
+        End Try
         Return Returnwert
     End Function
 
@@ -469,10 +474,11 @@ Public Class CDB
         Dim Returnwert As String
         Dim Status As String = ""
         Dim rsEinstellungen As CRecordset
-        Dim SQL As String = "sp_helpdb [" & DBName & "]"
+        Dim SQL As String
         Dim Teile() As String
 
         Open()
+        SQL = "sp_helpdb [" & If(HatInhalt(DBName), DBName, fDBConnection.Database) & "]"
         rsEinstellungen = GetRecordset(SQL)
         If Not rsEinstellungen.EOR Then
             Returnwert = rsEinstellungen.GString("Status")
@@ -578,6 +584,7 @@ Public Class CDB
 
         If parDB Is Nothing Then
             Datenbank = Me
+            Datenbank.Open()
         Else
             Datenbank = parDB
         End If
@@ -616,8 +623,8 @@ Public Class CDB
             MinNr = MinNr + 1
             rsTest.Close()
         Loop
-        ' Without parDB this Close has no matching Open here, so it uses up one Open of the
-        ' caller. A passed parDB is left open.
+        ' Without parDB this Close matches the Open above, so the caller's count stays as it
+        ' was. A passed parDB is left open.
         If parDB Is Nothing Then
             Datenbank.Close()
         End If
@@ -775,8 +782,10 @@ Public Class CDB
                         ConStr = ConStr & ";Integrated Security = SSPI"
                     Else
                         'DB mit Authentifizierung verbinden
-                        ConStr = ConStr & ";User ID=" & fUserName
-                        ConStr = ConStr & ";Password=" & fPassword
+                        Dim Anmeldung As New SqlClient.SqlConnectionStringBuilder()
+                        Anmeldung.UserID = fUserName
+                        Anmeldung.Password = fPassword
+                        ConStr = ConStr & ";" & Anmeldung.ConnectionString
                     End If
                     ConStr = ConStr & ";Connect Timeout=" & fConnectionTimeoutInSek.ToString()
                     .ConnectionString = ConStr
@@ -857,7 +866,7 @@ Public Class CDB
                         Feldliste = Feldliste & ","
                         Werteliste = Werteliste & ","
                     End If
-                    Feldliste = Feldliste & Feld.Feldname
+                    Feldliste = Feldliste & "[" & Feld.Feldname & "]"
                     Werteliste = Werteliste & Feld.SQLFormattedValue
                 Next
                 SQL = "INSERT INTO " & Datensatz.Tabellenname
@@ -910,10 +919,13 @@ Public Class CDB
         Open()
         SQL = "select * from dbo.sysobjects where id = object_id(N'[dbo].[" & TabellenName & "]')"
         SQL = SQL & " and OBJECTPROPERTY(id, N'IsTable') = 1"
-        rsTest = GetRecordset(SQL)
-        Returnwert = Not rsTest.EOR
-        rsTest.Close()
-        Close()
+        Try
+            rsTest = GetRecordset(SQL)
+            Returnwert = Not rsTest.EOR
+            rsTest.Close()
+        Finally
+            Close()
+        End Try
         Return Returnwert
     End Function
 
@@ -926,10 +938,13 @@ Public Class CDB
         Open()
         SQL = "select * from dbo.sysobjects where id = object_id(N'[dbo].[" & ViewName & "]')"
         SQL = SQL & " and OBJECTPROPERTY(id, N'IsView') = 1"
-        rsTest = GetRecordset(SQL)
-        Returnwert = Not rsTest.EOR
-        rsTest.Close()
-        Close()
+        Try
+            rsTest = GetRecordset(SQL)
+            Returnwert = Not rsTest.EOR
+            rsTest.Close()
+        Finally
+            Close()
+        End Try
         Return Returnwert
     End Function
 End Class
