@@ -350,7 +350,7 @@ Public Class CFakturaDruckObjekt : Inherits CDruckObjekt
 
           'Zwichensumme davor
           If Detail.StrgZS AndAlso Not Detail.StrgSWPosition Then
-            DruckList.Add(New C_DruckPosition With {.Bezeichnung = Detail.StrgZSText, .Gesamtpreis = GesamtPreis, .ZeilenTyp = cZT_Zwischensumme})
+            DruckList.Add(New C_DruckPosition With {.Bezeichnung = Detail.StrgZSText, .Zwischensumme = GesamtPreis, .ZeilenTyp = cZT_Zwischensumme})
             ' Resetting the running total makes each subtotal cover only the lines since the
             ' previous subtotal.
             GesamtPreis = 0
