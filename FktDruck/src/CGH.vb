@@ -65,6 +65,8 @@ Class CGH
             If pi.CanWrite Then pi.SetValue(Dest, pi.GetValue(Src, Nothing), Nothing)
         Next
 
+        result = True
+
         Return result
 
     End Function
@@ -322,11 +324,14 @@ Class CGH
 
         Try
             '*** Button für eine Instanz der DPI/Grafikabfrage
-            Dim MyButton As New System.Windows.Forms.Button
+            Using MyButton As New System.Windows.Forms.Button
 
-            '*** DPI feststellen und Funktion erfolgreich "durchlaufen"
-            SystemDPIX = CInt(MyButton.CreateGraphics().DpiX)
-            SystemDPIY = CInt(MyButton.CreateGraphics().DpiY)
+                '*** DPI feststellen und Funktion erfolgreich "durchlaufen"
+                Using g As System.Drawing.Graphics = MyButton.CreateGraphics()
+                    SystemDPIX = CInt(g.DpiX)
+                    SystemDPIY = CInt(g.DpiY)
+                End Using
+            End Using
             result = True
         Catch ex As Exception
 
@@ -579,7 +584,7 @@ Class CGH
 
             '*** Sind Nachkommastellen vorhanden
             '*** Formatstring mit bis zu 4 Nachkommastellen, um Exporte nicht vermeintlich zu "runden"
-            If Fix(Zahl) <> Zahl Then h = "###,###,###,###,###,##0.####"
+            If Fix(Zahl) <> Zahl Then h = h & ".####"
 
             result = Zahl.ToString(h)
 
