@@ -129,9 +129,7 @@ Friend Class CListLabel
                 mLL.Print()
             End If
 
-            mLL.Dispose()
-
-            ' Reached only after printing and Dispose succeeded.
+            ' Reached only after printing succeeded.
             Drucken = True
 
         Catch ex As combit.ListLabel17.LL_User_Aborted_Exception
@@ -139,6 +137,11 @@ Friend Class CListLabel
 
         Catch ex As Exception
             Throw
+        Finally
+            If mLL IsNot Nothing Then
+                mLL.Dispose()
+                mLL = Nothing
+            End If
         End Try
     End Function
 
