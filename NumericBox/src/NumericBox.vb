@@ -202,13 +202,14 @@ Public Class NumericBox
             If Math.Sign(CDbl(Text)) = -1 Then
                 ForeColor = varValueNegativColor
             Else
+                ForeColor = DefaultForeColor
             End If
 
             Return True
         Else
             ' varTemp is True only when a negative number was rejected, so that case gets
             ' ErrorNegativMsg. Yes resets the box to zero.
-            If MsgBox(IIf(varTemp = True, ErrorNegativMsg, ErrorMsg) & Chr(10) & Chr(13) & ErrorMsgPart, MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question, ErrorMsgTitle) = MsgBoxResult.Yes Then
+            If MsgBox(IIf(varTemp = True, ErrorNegativMsg, ErrorMsg) & Chr(10) & Chr(13) & ErrorMsgPart, MsgBoxStyle.Critical + MsgBoxStyle.YesNo, ErrorMsgTitle) = MsgBoxResult.Yes Then
 
                 Text = "0"
                 NumValue = CDbl(Text)
@@ -305,7 +306,10 @@ Public Class NumericBox
                 ' Shell returns the process id that AppActivate uses to bring the calculator to
                 ' the front.
                 x = Shell("CALC.EXE", AppWinStyle.NormalFocus)
-                AppActivate(x)
+                Try
+                    AppActivate(x)
+                Catch ex As ArgumentException
+                End Try
         End Select
 
         MyBase.OnKeyPress(e)
