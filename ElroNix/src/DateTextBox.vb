@@ -175,6 +175,7 @@ Public Class DateTextbox
         End Get
         Set(ByVal Value As String)
             m_NullText = Value
+            If m_IsNull = True Then Me.Text = m_NullText
         End Set
     End Property
 
