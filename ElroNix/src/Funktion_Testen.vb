@@ -48,7 +48,12 @@ Public Class Funktion_Testen
             SmtpMail.Port = 587  '587 oder 465
             SmtpMail.Credentials = New System.Net.NetworkCredential("kontakt.firma@example.com", "<PASSWORD>")
             SmtpMail.EnableSsl = True 'dank Google muss man hier auf True stellen oder aber es muss eine Einstellung bei Google gemacht werden.Bei gmail sign in weak access aktivieren.. also erlauben
-            SmtpMail.Send(eMail)
+            Try
+                SmtpMail.Send(eMail)
+            Finally
+                SmtpMail.Dispose()
+                eMail.Dispose()
+            End Try
             MessageBox.Show("gesendet")
         Catch ex As Exception
             MessageBox.Show(ex.Message)
@@ -66,19 +71,22 @@ Public Class Funktion_Testen
                 .Subject = "Versuch Bcc"
                 .Body = "Hallo Freunde"
             End With
-            Dim smtp As New SmtpClient("mail.arcor.de")
-            ' The same MailMessage is sent 20 times with subjects "Mail 1" to "Mail 20", and the
-            ' Bcc recipient gets every copy.
-            For i As Integer = 1 To 20
-                eMail.Subject = "Mail " & i.ToString
-                With smtp
-                    .EnableSsl = True
-                    .Credentials = New System.Net.NetworkCredential("max.mustermann@example.com", "<PASSWORD>")
-                    .Send(eMail)
-                End With
-            Next
+            Using smtp As New SmtpClient("mail.arcor.de")
+                ' The same MailMessage is sent 20 times with subjects "Mail 1" to "Mail 20", and the
+                ' Bcc recipient gets every copy.
+                For i As Integer = 1 To 20
+                    eMail.Subject = "Mail " & i.ToString
+                    With smtp
+                        .EnableSsl = True
+                        .Credentials = New System.Net.NetworkCredential("max.mustermann@example.com", "<PASSWORD>")
+                        .Send(eMail)
+                    End With
+                Next
+            End Using
         Catch ex As Exception
             MsgBox(ErrorToString)
+        Finally
+            eMail.Dispose()
         End Try
     End Sub
     ''' <summary>
@@ -94,9 +102,12 @@ Public Class Funktion_Testen
             smtp.Port = 587
             smtp.Credentials = New System.Net.NetworkCredential("kontakt.firma@example.com", "<PASSWORD>")
             smtp.EnableSsl = True
-            smtp.Send(nachricht)
-            smtp.Dispose()
-            nachricht.Dispose()
+            Try
+                smtp.Send(nachricht)
+            Finally
+                smtp.Dispose()
+                nachricht.Dispose()
+            End Try
             MsgBox("E-Mail gesendet...")
         Catch ex As Exception
             MsgBox(ex.Message)
