@@ -22,7 +22,7 @@ Module modDialoge
                      "Fehlertext:" & vbTab & Err(3) & vbNewLine &
                      "Zusatztext:" & vbTab & Err(4)
 
-        MessageBox.Show(strMeldung, Caption, Buttons, Icon, DefaultButton)
+        Return MessageBox.Show(strMeldung, Caption, Buttons, Icon, DefaultButton)
         
     End Function
 
