@@ -163,7 +163,7 @@ Public Class NullableDateTimePicker1
 
     Private Structure NMHDR
         Public HwndFrom As IntPtr
-        Public IdFrom As Integer
+        Public IdFrom As IntPtr
         Public Code As Integer
     End Structure
 #End Region
