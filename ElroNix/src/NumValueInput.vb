@@ -271,11 +271,13 @@ Partial Public Class NumValueInput
             'If Text Negativ --> Negativ Color
             If Math.Sign(CDbl(Me.Text)) = -1 Then
                 Me.ForeColor = Me.varValueNegativColor
+            Else
+                Me.ForeColor = DefaultForeColor
             End If
             mCheckValue = True
         Else
             'Error - Msg
-            If MsgBox(IIf(mErrorNegativ, Me.ErrorNegativMsg, Me.ErrorMsg) & Chr(10) & Chr(13) & Me.ErrorMsgPart, CType(MsgBoxStyle.Critical Or MsgBoxStyle.YesNo Or MsgBoxStyle.Question, Microsoft.VisualBasic.MsgBoxStyle), Me.ErrorMsgTitle) = MsgBoxResult.Yes Then
+            If MsgBox(IIf(mErrorNegativ, Me.ErrorNegativMsg, Me.ErrorMsg) & Chr(10) & Chr(13) & Me.ErrorMsgPart, CType(MsgBoxStyle.Critical Or MsgBoxStyle.YesNo, Microsoft.VisualBasic.MsgBoxStyle), Me.ErrorMsgTitle) = MsgBoxResult.Yes Then
                 'Value 0
                 Me.Text = "0"
                 ' NumValue is set to 0 before formatting, so it does not depend on CalculateExact.
@@ -361,6 +363,7 @@ Partial Public Class NumValueInput
         Select Case e.KeyChar
             Case "?"c
                 Me.Info()
+                e.Handled = True
             ' Enter moves focus like Tab, which triggers validation of this box.
             Case Chr(13)
                 SendKeys.Send("{TAB}")
@@ -368,9 +371,13 @@ Partial Public Class NumValueInput
                 Dim intTaskId As Integer = Shell("CALC.EXE", AppWinStyle.NormalFocus)
                 ' This brings the calculator window to the front using the task id returned by
                 ' Shell.
-                AppActivate(intTaskId)
+                Try
+                    AppActivate(intTaskId)
+                Catch ex As ArgumentException
+                End Try
+                e.Handled = True
         End Select
-        ' e.Handled is not set, so "?", "=" and Enter still reach the base TextBox.
+        ' e.Handled is not set for Enter, so it still reaches the base TextBox.
         MyBase.OnKeyPress(e)
     End Sub
 
