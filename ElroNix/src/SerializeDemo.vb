@@ -46,7 +46,7 @@ Public Class SerializeDemo
         End If
 
         Try
-            Using fs As New FileStream(filename, FileMode.OpenOrCreate, FileAccess.Write, FileShare.None)
+            Using fs As New FileStream(filename, FileMode.Create, FileAccess.Write, FileShare.None)
                 Dim Formatter As New BinaryFormatter
                 Formatter.Serialize(fs, MySettings)
             End Using
