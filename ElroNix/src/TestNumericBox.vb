@@ -26,7 +26,12 @@ Public Class TestNumericBox
                 End If
             Case 46
                 ' A typed period becomes a comma, the decimal separator used here.
-                e.KeyChar = ","
+                testbox = sender
+                If testbox.Text.IndexOf(",") > -1 Then
+                    e.Handled = True
+                Else
+                    e.KeyChar = ","
+                End If
             Case Else
                 e.Handled = True
         End Select
