@@ -579,6 +579,7 @@ Public Class frmAdressGruppen
         Try
             strCloseWoher = "ABBRECHEN"
             Me.Close()
+            strCloseWoher = "KREUZ"
         Catch ex As Exception
             fctShowMessageError({Me.Name, "btnAbbrechen_Click", Err.Number, Err.Description _
 , "Probleme beim Abbrechen (Änderungsrücksetzung oder Verlassen der Form)"}, _
@@ -703,6 +704,10 @@ Public Class frmAdressGruppen
                             ' through the stored procedure and AcceptChanges then marks them
                             ' Unchanged. e.Cancel keeps the dialog open in EDIT mode after saving.
                             Call subNewRecord()
+                            If bs.Current("AdressGruppenIdent") = 0 Then
+                                e.Cancel = True
+                                Exit Sub
+                            End If
                             bs.EndEdit()
                             ds.AcceptChanges()
                             bolChanges = True
@@ -777,6 +782,10 @@ Public Class frmAdressGruppen
                                 Exit Sub
                             End If
                             Call subNewRecord()
+                            If bs.Current("AdressGruppenIdent") = 0 Then
+                                e.Cancel = True
+                                Exit Sub
+                            End If
                             bs.EndEdit()
                             ds.AcceptChanges()
                             bolChanges = True
