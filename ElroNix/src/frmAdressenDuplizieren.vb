@@ -682,6 +682,9 @@ Public Class frmAdressenDuplizieren
                                      MessageBoxIcon.Hand,
                                      MessageBoxDefaultButton.Button1)
         Finally
+            If con IsNot Nothing Then
+                con.Close()
+            End If
         End Try
     End Sub
 
@@ -721,6 +724,7 @@ Public Class frmAdressenDuplizieren
                                      MessageBoxButtons.OK,
                                      MessageBoxIcon.Asterisk,
                                      MessageBoxDefaultButton.Button1)
+            Return True
         End Try
     End Function
     Sub subLesenSettings()
