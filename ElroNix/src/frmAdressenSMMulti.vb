@@ -212,8 +212,9 @@ Public Class frmAdressenSMMulti
         Try
             If txbSuchbegriff.Text.Trim.Length > 0 Then
                 ' Substring match on any of these columns; one hit is enough.
-                Dim strFilter As String = "Adressennummer LIKE '%" & txbSuchbegriff.Text & "%' OR Matchcode LIKE '%" & txbSuchbegriff.Text & "%' OR Adresse LIKE '%" & txbSuchbegriff.Text & "%' OR Adresse2 LIKE '%" & txbSuchbegriff.Text & "%' OR Strasse LIKE '%" & txbSuchbegriff.Text & "%' OR Postleitzahl LIKE '%" & txbSuchbegriff.Text & "%' OR Telefon LIKE '%" & txbSuchbegriff.Text & "%' OR Fax LIKE '%" & txbSuchbegriff.Text & "%' OR Status LIKE '%" & txbSuchbegriff.Text & "%' OR Ort LIKE'%" & txbSuchbegriff.Text & "%'"
-                bsAdressenSMMulti.Filter = "AdressenIdent > 0 And " & strFilter
+                Dim strSuch As String = frmAlternativAdressenSMMulti.fctLikeText(txbSuchbegriff.Text)
+                Dim strFilter As String = "Adressennummer LIKE '%" & strSuch & "%' OR Matchcode LIKE '%" & strSuch & "%' OR Adresse LIKE '%" & strSuch & "%' OR Adresse2 LIKE '%" & strSuch & "%' OR Strasse LIKE '%" & strSuch & "%' OR Postleitzahl LIKE '%" & strSuch & "%' OR Telefon LIKE '%" & strSuch & "%' OR Fax LIKE '%" & strSuch & "%' OR Status LIKE '%" & strSuch & "%' OR Ort LIKE'%" & strSuch & "%'"
+                bsAdressenSMMulti.Filter = "AdressenIdent > 0 And (" & strFilter & ")"
 
             Else
                 Windows.Forms.MessageBox.Show("Der Suchtext darf nicht leer sein!" & vbCrLf & vbCrLf & "Bitte den Eintrag kontrollieren!", "Kontrolle Suchtext", MessageBoxButtons.OK, MessageBoxIcon.Information)

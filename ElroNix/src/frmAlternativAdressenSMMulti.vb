@@ -305,7 +305,7 @@ Public Class frmAlternativAdressenSMMulti
     ''' characters are wrapped in brackets, and single quotes are doubled so the text cannot close
     ''' the string literal. Example: "50% O'Neil" becomes "50[%] O''Neil".
     ''' </summary>
-    Private Function fctLikeText(ByVal strText As String) As String
+    Friend Shared Function fctLikeText(ByVal strText As String) As String
         Dim sbText As New System.Text.StringBuilder()
         For Each c As Char In strText
             Select Case c
