@@ -144,8 +144,8 @@ Partial Public Class frmAdressenSng
     End Sub
 
     Private Sub lbxGroupedArtikel_SelectedValueChanged(sender As Object, e As System.EventArgs) Handles lbxGrouped.SelectedValueChanged
-        ' Index 0 is taken as the show-all entry added by subLoadGroup.
-        If lbxGrouped.SelectedIndex = 0 Then
+        ' The show-all entry added by subLoadGroup is recognised by its text.
+        If lbxGrouped.Text = "-- Alle anzeigen --" Then
             bsKundenPreiseMultiAdressen.RemoveFilter()
         Else
             ' The filter tests both columns, so it works whether the list currently holds names or
@@ -159,8 +159,7 @@ Partial Public Class frmAdressenSng
 
         lbxGrouped.Items.Clear()
         ' With Sorted on, the show-all entry is sorted in among the group texts. The selection
-        ' handler takes index 0 as show all, which only holds while no group text sorts ahead of
-        ' it.
+        ' handler recognises show all by its text, so its position does not matter.
         lbxGrouped.Sorted = True
 
         lbxGrouped.BeginUpdate()
@@ -552,6 +551,9 @@ Partial Public Class frmAdressenSng
 
         If IsDate(dtxbKundenpreisVon.Text) Then Me.dtpKundenpreisVon.Value = CDate(Me.dtxbKundenpreisVon.DBValue)
         If IsDate(dtxbKundenpreisBis.Text) Then Me.dtpKundenpreisBis.Value = CDate(Me.dtxbKundenpreisBis.DBValue)
+
+        If IsDate(dtxbMahnsperreVon.Text) Then Me.dtpMahnsperreVon.Value = CDate(Me.dtxbMahnsperreVon.DBValue)
+        If IsDate(dtxbMahnsperreBis.Text) Then Me.dtpMahnsperreBis.Value = CDate(Me.dtxbMahnsperreBis.DBValue)
     End Sub
 
     ''' <summary>
