@@ -485,6 +485,7 @@ Partial Public Class frmAdressenSng
             strTitle = "Validierung"
             strText = {Me.Name, "subValidierung", Err.Number, Err.Description, "Fehler bei der Validierung"}
             fctShowMessageError(strText, strTitle, MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
+            Return True
 
         End Try
 
