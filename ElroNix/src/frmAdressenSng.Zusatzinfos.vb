@@ -144,6 +144,15 @@ Partial Public Class frmAdressenSng
             Call subSchreibenSettings()
 
         Catch ex As Exception
+            Dim strMeldung(4) As String
+            strMeldung(0) = Me.Name()
+            strMeldung(1) = "frmAdressenSng_FormClosing"
+            strMeldung(2) = Err.Number
+            strMeldung(3) = Err.Description
+            strMeldung(4) = "Probleme beim Schließen des Formulars"
+
+            fctShowMessageError(strMeldung, "Formular schließen", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1)
+            e.Cancel = True
         End Try
     End Sub
 
@@ -301,7 +310,7 @@ Partial Public Class frmAdressenSng
 
     Private Sub cbPFPostleitzahl_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbPFPostleitzahl.LostFocus
         cbPFPostleitzahl.DisplayMember = "Postleitzahl"
-        cbPFPostleitzahl.DropDownWidth = cbPostleitzahl.Size.Width
+        cbPFPostleitzahl.DropDownWidth = cbPFPostleitzahl.Size.Width
         bolPingPongPFPlz = False
     End Sub
 
@@ -380,9 +389,11 @@ Partial Public Class frmAdressenSng
             ' Marking the key as handled keeps the grid from also running its own Enter or Delete
             ' behaviour on the row.
             e.Handled = True
+            If dgvNotizen.CurrentRow Is Nothing Then Exit Sub
             Call subShowNotizen("EDIT")
         ElseIf e.KeyCode = Keys.Delete Then
             e.Handled = True
+            If dgvNotizen.CurrentRow Is Nothing Then Exit Sub
             Call subShowNotizen("DEL")
         ElseIf e.KeyCode = Keys.Insert Then
             e.Handled = True
