@@ -470,7 +470,7 @@ line9:
                                 e.Cancel = True
                                 Exit Sub
                             End If
-                            fctIncludeRecord()
+                            If Not fctIncludeRecord() Then e.Cancel = True : Exit Sub
                         End If
                     ElseIf strClose = "OK" Then
                         If fctOKMonitoring(strAktion, False, False) = Windows.Forms.DialogResult.Yes Then
@@ -478,7 +478,7 @@ line9:
                                 e.Cancel = True
                                 Exit Sub
                             End If
-                            fctIncludeRecord()
+                            If Not fctIncludeRecord() Then e.Cancel = True : Exit Sub
                         End If
                     End If
             End Select
@@ -487,8 +487,8 @@ line9:
         Call subSchreibenSettings()
     End Sub
     ''' <summary>
-    ''' Returns True only after an update conflict where the user answered Yes. The caller then
-    ''' keeps the dialog open. A normal save returns False.
+    ''' Returns True after an update conflict where the user answered Yes, or after any other
+    ''' update error. The caller then keeps the dialog open. A normal save returns False.
     ''' </summary>
     Public Function fctDatenaktualisierung() As Boolean
         Try
@@ -541,6 +541,7 @@ line9:
             Dim strMethode As String = "Datenaktualisierung"
             Dim strError() As String = {"frmAlternativAdressen", "subDatenaktualisierung", Err.Number, Err.Description, "Probleme beim Aktualisieren der Daten"}
             fctShowMessageError(strError, strMethode, MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1)
+            Return True
         End Try
     End Function
 
