@@ -70,6 +70,7 @@ Partial Public Class frmAlternativAdressenQuickSng
                 Else
                     cbPFPostleitzahl.DisplayMember = "Postleitzahl"
                     cbPFPostleitzahl.DropDownWidth = cbPFPostleitzahl.Size.Width
+                    cbPFPostleitzahl.SelectedValue = intSelectedValue
                 End If
             End If
         Catch ex As Exception
@@ -94,7 +95,7 @@ Partial Public Class frmAlternativAdressenQuickSng
     Private Sub cbPFPostleitzahl_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbPFPostleitzahl.LostFocus
         Try
             cbPFPostleitzahl.DisplayMember = "Postleitzahl"
-            cbPFPostleitzahl.DropDownWidth = cbPostleitzahl.Size.Width
+            cbPFPostleitzahl.DropDownWidth = cbPFPostleitzahl.Size.Width
         Catch ex As Exception
         End Try
     End Sub
