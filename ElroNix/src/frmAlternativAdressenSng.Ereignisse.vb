@@ -465,6 +465,10 @@ Partial Public Class frmAlternativAdressenSng
     ''' <param name="ProjektleiterIdent">ProjektleiterIdent</param>
     Public Sub RCAnsprechpartner(ByVal ProjektleiterIdent As Integer, ByVal Strg As Integer)
 
+        ' Opened from a supplier card with no customer card opened before, the customer's contact
+        ' list does not exist yet and the label keeps its text.
+        If frmAdressenSng.bsAnsprechpartnerMulti Is Nothing Then Return
+
         ' The position from the BindingSource is used as a row index into Tables(0), which only
         ' matches while that BindingSource is neither sorted nor filtered.
         Dim intPos As Integer = frmAdressenSng.bsAnsprechpartnerMulti.Find("AnsprechpartnerIdent", ProjektleiterIdent)

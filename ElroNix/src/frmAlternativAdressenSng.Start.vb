@@ -74,6 +74,11 @@ Partial Public Class frmAlternativAdressenSng
                 intStart = 1
             End If
         Catch ex As Exception
+            Dim strHeader As String = "Maske laden"
+            Dim arrMessage() As String
+            arrMessage = {Me.Name, "frmAlternativAdressen_Load", Err.Number, Err.Description, "Fehler beim Laden der Maske"}
+            fctShowMessageError(arrMessage, strHeader, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            Me.Close()
         End Try
     End Sub
 
@@ -204,7 +209,7 @@ Partial Public Class frmAlternativAdressenSng
 
     Sub subDBZugriff()
         ' This call sits outside the Try. Its errors go to the Load handler's Catch, which shows
-        ' no message.
+        ' the message and closes the form.
         subAktuelleDatenbank()
         Try
             Dim strCon As String = strConnectionString
