@@ -131,7 +131,7 @@ T:          dvTitel = New DataView(dsCrossRefAdressen.Tables("Titel"))
                 If bsAlternativAdressenSng.Current("Adresstyp") = True Then
                     dvTitel.RowFilter = "TitelIdent < 255"
                 Else
-                    dvBB.RowFilter = Nothing
+                    dvTitel.RowFilter = Nothing
                 End If
             End If
             With cbTitel
@@ -403,6 +403,9 @@ BG:         With cbBriefgruss
             Call subSchreibenSettings()
 
         Catch ex As Exception
+            Dim strProcedure As String = "FormClosing"
+            Dim strError() As String = {"frmAlternativAdressen", "FormClosing", Err.Number, Err.Description, "Fehler beim Schliessen"}
+            fctShowMessageError(strError, strProcedure, MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1)
         End Try
 
     End Sub
@@ -441,7 +444,6 @@ BG:         With cbBriefgruss
                             Call subUpdateMulti("EDIT")
                             Return True
                         Else
-                            MessageBox.Show("Hier bin ich")
                             Call subUpdateMulti("EDIT")
                         End If
                     End If
@@ -470,8 +472,8 @@ BG:         With cbBriefgruss
 
     ''' <summary>
     ''' Reloads the adapter's rows and stores the count in intAnzahlAlternativAdressen, which
-    ''' FormClosing checks. If an exception occurs, nothing is returned explicitly, so the result is
-    ''' 0 and callers treat the record as missing.
+    ''' FormClosing checks. If an exception occurs, constraints are switched back on and the
+    ''' exception passes to the caller.
     ''' </summary>
     Public Function fctdsArtikelSngFill() As Integer
         Dim intReturn As Integer = 0
@@ -480,7 +482,7 @@ BG:         With cbBriefgruss
             ' loaded.
             dsAlternativAdressenSng.Clear()
             ' Constraints are off while filling and checked again when switched back on. A
-            ' violation then throws ConstraintException and ends in the 0 result.
+            ' violation then throws ConstraintException, which passes to the caller.
             dsAlternativAdressenSng.EnforceConstraints = False
             intAnzahlAlternativAdressen = daAlternativAdressenSng.Fill(dsAlternativAdressenSng, "AlternativAdressen")
             dsAlternativAdressenSng.EnforceConstraints = True
@@ -489,6 +491,8 @@ BG:         With cbBriefgruss
             Return intReturn
 
         Catch ex As Exception
+            dsAlternativAdressenSng.EnforceConstraints = True
+            Throw
         End Try
     End Function
 End Class
