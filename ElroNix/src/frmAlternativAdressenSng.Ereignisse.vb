@@ -296,7 +296,7 @@ Partial Public Class frmAlternativAdressenSng
     Private Sub cbPFPostleitzahl_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles cbPFPostleitzahl.LostFocus
 
         cbPFPostleitzahl.DisplayMember = "Postleitzahl"
-        cbPFPostleitzahl.DropDownWidth = cbPostleitzahl.Size.Width
+        cbPFPostleitzahl.DropDownWidth = cbPFPostleitzahl.Size.Width
 
     End Sub
 
