@@ -595,11 +595,15 @@ Public Class frmAnmeldung
             Exit Sub
 
 
-        Catch exec As Exception
+        Catch exec As SqlException When conTest.State <> ConnectionState.Open
             MessageBox.Show("Der Anwender ---> " & projAnwenderLogInName & " <--- ist auf" & Chr(13) & Chr(10) & _
                             "der Datenbank unbekannt. Der Zugriff wurde verweigert" & Chr(13) & Chr(10) & Chr(13) & Chr(10) & _
                             "Bitte wenden Sie sich an den Systemadministrator!", "Zugriff verweigert", MessageBoxButtons.OK, _
                             MessageBoxIcon.Exclamation)
+            Exit Sub
+        Catch exec As Exception
+            Dim strMethode As String() = {Me.Name, "subStart", CStr(Err.Number), exec.Message, "Probleme beim Programmstart"}
+            fctShowMessageError(strMethode, "Anmeldung", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
             Exit Sub
         Finally
             conTest.Close()
