@@ -153,7 +153,7 @@ Public Class frmAnmeldungResetPW
     End Try
   End Sub
 
-  Private Sub subResetPW(sender As Object, e As MouseEventArgs) Handles btnOK.MouseClick
+  Private Sub subResetPW(sender As Object, e As EventArgs) Handles btnOK.Click
     Try
       If (txbPasswort.Text.Trim = txbPasswort2.Text.Trim) And (txbPasswort.Text.Trim.Length > 0) Then
         Dim NewPWAfterResetOK As Boolean = False
@@ -231,7 +231,10 @@ Public Class frmAnmeldungResetPW
         txbPasswort.Focus()
       End If
     Catch ex As Exception
-
+      MessageBox.Show("Das Passwort konnte nicht gespeichert werden!" &
+                      vbNewLine &
+                      vbNewLine &
+                      ex.Message)
     End Try
   End Sub
 
