@@ -442,12 +442,12 @@ gb_ende:
                         ' adapter. On Cancel, saving happens unless the user confirms discarding.
                         If fctCancelMonitoring(strAktion, False, False) <> DialogResult.Yes Then
                             If fctValidierung() = True Then e.Cancel = True : Exit Sub
-                            fctIncludeRecord()
+                            If fctIncludeRecord() = False Then e.Cancel = True : Exit Sub
                         End If
                     ElseIf strClose = "OK" Then
                         If fctOKMonitoring(strAktion, False, False) = DialogResult.Yes Then
                             If fctValidierung() = True Then e.Cancel = True : Exit Sub
-                            fctIncludeRecord()
+                            If fctIncludeRecord() = False Then e.Cancel = True : Exit Sub
                         End If
                     End If
 
@@ -504,7 +504,7 @@ gb_ende:
                 Case "EDIT"
                     If fctDatasetFill() = 0 Then
                         fctEditNoRecordMonitoring()
-                        subUpdateMulti("")
+                        subUpdateMulti("DEL")
                     Else
                         If fctEditChangeRecordMonitoring() = DialogResult.Yes Then
                             Return True
