@@ -313,6 +313,7 @@ Partial Public Class frmAnwender
                 .Visible = False
             End With
 
+            If Not dgvDatenAnzeige.Columns.Contains("AnwenderdetailsIdent") Then
             With dgvDatenAnzeige
                 .Columns.Add(dgtbcAnwenderID)
                 .Columns.Add(dgchbcDelFlag)
@@ -357,6 +358,7 @@ Partial Public Class frmAnwender
                 .Columns.Add(dgtbcUnterschrift)
                 .Columns.Add(dgtbcBemerkung)
             End With
+            End If
 
             ' DataSource is set after the columns exist. With AutoGenerateColumns at its default,
             ' any result column not named in a DataPropertyName above still appears as an extra
@@ -423,6 +425,7 @@ lblAnrede:
                 .ValueMember = "AnredeIdent"
                 .DataSource = dsCrossRefAdressen.Tables("AnredenAPP")
                 .EndUpdate()
+                .DataBindings.Clear()
                 .DataBindings.Add("SelectedValue", bs, "AnredeIdent")
             End With
             If cbAnrede.SelectedIndex = -1 Then cbAnrede.SelectedIndex = 0
@@ -435,6 +438,7 @@ lblBB:
                 .ValueMember = "BerufsbezeichnungsIdent"
                 .DataSource = dsCrossRefAdressen.Tables("Berufsbezeichnungen")
                 .EndUpdate()
+                .DataBindings.Clear()
                 .DataBindings.Add("SelectedValue", bs, "BerufsbezeichnungsIdent")
             End With
             If cbBB.SelectedIndex = -1 Then cbBB.SelectedIndex = 0
@@ -447,6 +451,7 @@ lblTitel:
                 .ValueMember = "TitelIdent"
                 .DataSource = dsCrossRefAdressen.Tables("Titel")
                 .EndUpdate()
+                .DataBindings.Clear()
                 .DataBindings.Add("SelectedValue", bs, "TitelIdent")
             End With
             If cbTitel.SelectedIndex = -1 Then cbTitel.SelectedIndex = 0
@@ -489,6 +494,7 @@ lblBriefanrede:
                 .ValueMember = "BriefanredeIdent"
                 .DataSource = dsCrossRefAdressen.Tables("CopyOfBriefanredenAPP")
                 .EndUpdate()
+                .DataBindings.Clear()
                 .DataBindings.Add("SelectedValue", bs, "BriefanredeIdent")
             End With
             If cbBriefanrede.SelectedIndex = -1 Then cbBriefanrede.SelectedIndex = 0
@@ -501,6 +507,7 @@ lblBriefgruss:
                 .ValueMember = "BriefgrussIdent"
                 .DataSource = dsCrossRefAdressen.Tables("CopyOfBriefgruesseAPP")
                 .EndUpdate()
+                .DataBindings.Clear()
                 .DataBindings.Add("SelectedValue", bs, "BriefgrussIdent")
             End With
 
