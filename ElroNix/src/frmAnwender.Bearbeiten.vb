@@ -245,8 +245,9 @@ Partial Public Class frmAnwender
                         End If
                     Case "DEL"
                         If fctCrossDeleteMonitoring() = Windows.Forms.DialogResult.Yes Then
-                            fctUpdate()
-                            If fctDB_AnwenderDelete(Del_LogInName) <> 0 Then
+                            ' The flagged row has left bs (filter DelFlag = 0); a rejected update resets its flag.
+                            Dim drDel() As DataRow = ds.Tables(strTabelle).Select("DelFlag = True", "", DataViewRowState.ModifiedCurrent)
+                            If fctUpdate() AndAlso drDel(0)("DelFlag") = True AndAlso fctDB_AnwenderDelete(Del_LogInName) <> 0 Then
                                 MessageBox.Show("Der Anwender konnte nicht" & vbCrLf & "von der Datenbank entfernt werden!" & vbCrLf & vbCrLf & _
                                                 "Bitte wenden Sie sich an den Systemadministrator")
                             End If
