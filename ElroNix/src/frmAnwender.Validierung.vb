@@ -393,7 +393,12 @@ Partial Public Class frmAnwender
                     ' Open innerhalb der Form ging es den gewünschten Neuer Datensatz anzulegen
                     If strAktion = "NEW" Then
                         If fctCrossIncludeMonitoring("Einfügen fortsetzen?") = DialogResult.Yes Then
-                            If fctValidierung() Then e.Cancel = True : Exit Sub
+                            If fctValidierung() Then
+                                e.Cancel = True
+                                Me.txbLogInName.Enabled = True
+                                Me.txbPasswort.Enabled = True
+                                Exit Sub
+                            End If
                             subNewRecord()
                             bs.EndEdit()
                             ds.AcceptChanges()
@@ -455,7 +460,12 @@ Partial Public Class frmAnwender
                             If dgvDatenAnzeige.CurrentRow IsNot Nothing Then dgvDatenAnzeige.CurrentRow.Selected = True
                             Exit Sub
                         Else
-                            If fctValidierung() Then e.Cancel = True : Exit Sub
+                            If fctValidierung() Then
+                                e.Cancel = True
+                                Me.txbLogInName.Enabled = True
+                                Me.txbPasswort.Enabled = True
+                                Exit Sub
+                            End If
                             subNewRecord()
                             bs.EndEdit()
                             ds.AcceptChanges()
