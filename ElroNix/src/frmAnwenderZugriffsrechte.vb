@@ -274,7 +274,7 @@ Partial Public Class frmAnwenderZugriffsrechte
         'Prüfung der zentralen Einstellung, ob Verbundrechte nich genutzt werden
         'Verbundrechte ausblenden bzw. disabled setzen
         'Dies entspricht einem veränderten Verhalten (Generalisierung)
-        If modSettings.subReadBoolean("SysZROhneVerbundRechte", "A", Nothing) Then
+        If Not modSettings.subReadBoolean("SysZROhneVerbundRechte", "A", Nothing) Then
 
             'Feststellung der Quelle
             strGruppe = sender.name.ToString
@@ -677,7 +677,7 @@ Partial Public Class frmAnwenderZugriffsrechte
 
     End Sub
 
-    Public Sub subNewRecord()
+    Public Function subNewRecord() As Boolean
         Dim insertCmdZR As SqlCommand
 
         Try
@@ -711,6 +711,7 @@ Partial Public Class frmAnwenderZugriffsrechte
             bsZR.Current("AnwenderZRIdent") = insertCmdZR.Parameters("@identity").Value
             bsZR.EndEdit()
             dsAlleTabellen.AcceptChanges()
+            Return True
         Catch ex As Exception
             Dim arrMessage(4) As String
             arrMessage(0) = Me.Name
@@ -723,10 +724,11 @@ Partial Public Class frmAnwenderZugriffsrechte
                                  MessageBoxButtons.OK, _
                                  MessageBoxIcon.Exclamation, _
                                  MessageBoxDefaultButton.Button1)
+            Return False
         Finally
             con.Close()
         End Try
-    End Sub
+    End Function
 
     Private Sub btnInsert_Click(sender As Object, e As EventArgs) Handles btnInsert.Click
 
@@ -1333,7 +1335,7 @@ Partial Public Class frmAnwenderZugriffsrechte
                                 Exit Sub
                             End If
                             'Verursacht Fehlermeldung und Rücksetzung der Daten
-                            subNewRecord()
+                            If Not subNewRecord() Then e.Cancel = True : Exit Sub
                             bsZR.EndEdit()
                             bolChanges = True
                             'Designformierung
@@ -1422,7 +1424,7 @@ Partial Public Class frmAnwenderZugriffsrechte
                                 e.Cancel = True
                                 Exit Sub
                             End If
-                            subNewRecord()
+                            If Not subNewRecord() Then e.Cancel = True : Exit Sub
                             bsZR.EndEdit()
                             dsAlleTabellen.AcceptChanges()
                             bolChanges = True
