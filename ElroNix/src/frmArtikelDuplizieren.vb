@@ -676,7 +676,7 @@ Public Class frmArtikelDuplizieren
                 Err.Number.ToString, Err.Description, "Fehler beim Datenbankzugriff"}
             fctShowMessageError(strMSGText, strMSGTitle, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         Finally
-
+            If Not con Is Nothing Then con.Close()
         End Try
     End Sub
 
