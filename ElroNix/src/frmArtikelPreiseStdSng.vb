@@ -48,7 +48,7 @@ Public Class frmArtikelPreiseStdSng
         subDatenBindung()
         ' MeOrig keeps the unit stored with the record. Shown compares it with the article's
         ' current sales unit.
-        If strAktion <> "NEW" Then MeOrig = bsArtikelPreiseStdSng.Current("MeIdent")
+        If strAktion <> "NEW" AndAlso bsArtikelPreiseStdSng.Current IsNot Nothing Then MeOrig = bsArtikelPreiseStdSng.Current("MeIdent")
         subLesenStartwerte()
         subDoAction()
         'Gültigkeitsdatum richtig anzeigen
@@ -504,7 +504,7 @@ Public Class frmArtikelPreiseStdSng
                                 e.Cancel = True
                                 Exit Sub
                             Else
-                                fctIncludeRecord()
+                                If Not fctIncludeRecord() Then e.Cancel = True : Exit Sub
                             End If
                         End If
                     ElseIf strClose = "OK" Then
@@ -513,7 +513,7 @@ Public Class frmArtikelPreiseStdSng
                                 e.Cancel = True
                                 Exit Sub
                             Else
-                                fctIncludeRecord()
+                                If Not fctIncludeRecord() Then e.Cancel = True : Exit Sub
                             End If
                         End If
                     End If
@@ -570,7 +570,6 @@ Public Class frmArtikelPreiseStdSng
                             subUpdateMulti("EDIT")
                             Return True
                         Else
-                            MessageBox.Show("Hier bin ich")
                             subUpdateMulti("EDIT")
                         End If
                     End If
@@ -619,7 +618,7 @@ Public Class frmArtikelPreiseStdSng
             bsMe.DataMember = "MeAlle"
             ' The unit's short name comes from MeAlle, because the overview stores the unit as
             ' text in column ME.
-            bsMe.Position = bsMe.Find("MeIdent", bsArtikelPreiseStdSng.Current("MeIdent"))
+            If bsArtikelPreiseStdSng.Current IsNot Nothing Then bsMe.Position = bsMe.Find("MeIdent", bsArtikelPreiseStdSng.Current("MeIdent"))
 
             Select Case strLocalAktion
                 Case "NEW", "COPY"
