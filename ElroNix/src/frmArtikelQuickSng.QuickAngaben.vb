@@ -477,7 +477,7 @@ Partial Public Class frmArtikelQuickSng
             With scDynQualID2__Bestand
                 .Name = "scDynQualID2__Bestand"
                 .AutoScroll = True
-                BackColor = Color.Beige
+                .BackColor = Color.Beige
                 .Anchor = CType(AnchorStyles.Top _
                     Or AnchorStyles.Left _
                     Or AnchorStyles.Right _
