@@ -123,6 +123,7 @@ Partial Public Class frmArtikelQuickSng
             strMsg(3) = Err.Description
             strMsg(4) = "Fehler bei der Validierung"
             fctShowMessageError(strMsg, "Validierung", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
+            Return True
         End Try
 
     End Function
@@ -240,8 +241,8 @@ Partial Public Class frmArtikelQuickSng
 
     End Sub
     ''' <summary>
-    ''' Returns True only when the user chose "Yes" in a conflict dialog, which keeps the form open.
-    ''' Every other outcome returns False, including a general error.
+    ''' Returns True when the user chose "Yes" in a conflict dialog or a general error occurred,
+    ''' which keeps the form open. Every other outcome returns False.
     ''' </summary>
     Function fctDatenaktualisierung() As Boolean
 
@@ -256,7 +257,7 @@ Partial Public Class frmArtikelQuickSng
             If fctHatGeaendert(Me.dsArtikel, "ArtikelQuick", Me.strAktion, "") = True Then
                 ' Written before Update so the flag goes out with the row. This is also the value
                 ' the DEL branch of subUpdateMulti copies into the overview.
-                Me.bsArtikel.Current("DelFlag") = False ''--> Wird gebraucht für DEL-Record
+                Me.bsArtikel.Current("DelFlag") = (Me.strAktion = "DEL") ''--> Wird gebraucht für DEL-Record
                 Me.daArtikel.Update(Me.dsArtikel, "ArtikelQuick")
                 Select Case strAktion
                     Case "EDIT", "NEW"
@@ -311,6 +312,7 @@ Partial Public Class frmArtikelQuickSng
             strMsg(3) = Err.Description
             strMsg(4) = "Probleme beim Aktualisieren der Daten"
             fctShowMessageError(strMsg, strTitle, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            fctDatenaktualisierung = True
 
         End Try
 
