@@ -216,9 +216,9 @@ Partial Public Class frmArtikelQuickSng
             strMessages(3) = Err.Description
             strMessages(4) = "Einstellungen für das Frame lassen sich nicht lesen"
             fctShowMessageError(strMessages, msg, MessageBoxButtons.OK, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1)
-            ' Writing an empty size makes the next call skip the restore entirely. Only the key
-            ' without the NEW suffix is cleared, in either mode.
-            subWriteSize("frmArtikelQuickSng_Size", New Size(0, 0), "A"c, Nothing)
+            ' Writing an empty size makes the next call skip the restore entirely. The size key
+            ' of the current mode is cleared.
+            subWriteSize(If(strAktion = "NEW", "frmArtikelQuickSngNEW_Size", "frmArtikelQuickSng_Size"), New Size(0, 0), "A"c, Nothing)
             ' Records that the saved layout was discarded during this read.
             bolSizeReset = True
         End Try
