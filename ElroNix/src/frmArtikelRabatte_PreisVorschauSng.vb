@@ -231,7 +231,9 @@ Public Class frmArtikelRabatte_PreisVorschauSng
                 If Woher = "nbMenge" Then
                     If nbMenge.Text.Length = 0 Then
                         MessageBox.Show("Feld Menge ist leer", "Feld leer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        bolStart = False
                         nbMenge.Text = "0,000"
+                        bolStart = True
                         nbMenge.Focus()
                         Exit Sub
                     End If
@@ -244,7 +246,9 @@ Public Class frmArtikelRabatte_PreisVorschauSng
                 If Woher = "nbStandardpreisNetto" Then
                     If nbStandardpreisNetto.Text.Length = 0 Then
                         MessageBox.Show("Feld Standardpreis Netto ist leer", "Feld leer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        bolStart = False
                         nbStandardpreisNetto.Text = "0,000"
+                        bolStart = True
                         nbStandardpreisNetto.Focus()
                         Exit Sub
                     End If
