@@ -96,6 +96,10 @@ Public Class frmArtikelSMMulti
     Public Sub subUebertragen()
         ' The value is read from the hidden ArtikelIdent column. The caller reads the property
         ' after the dialog returns OK.
+        If dgvArtikel.CurrentRow Is Nothing Then
+            Call fctLeeresDGV("Artikel")
+            Exit Sub
+        End If
         ArtikelSMMulti_ArtikelIdent = dgvArtikel.CurrentRow.Cells("ArtikelIdent").Value
         DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
