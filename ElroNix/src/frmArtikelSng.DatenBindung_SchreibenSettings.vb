@@ -26,10 +26,11 @@ Partial Public Class frmArtikelSng
 
     Public Sub subDatenBindung(ByVal strFeldname As String)
         Try
-            ' Every call creates a new BindingSource, so bindings added here refer to this
-            ' instance and not to one from an earlier call. A control property that is already
-            ' bound throws on a second Add, which ends up in the Catch below.
-            Me.bsArtikel = New BindingSource()
+            ' The full binding (empty name, from Load) creates a new BindingSource for this form; a
+            ' rebind of one list reuses it, so the list refers to the same instance as the other
+            ' controls. A control property that is already bound throws on a second Add, which ends
+            ' up in the Catch below.
+            If Me.bsArtikel Is Nothing OrElse strFeldname.Length = 0 Then Me.bsArtikel = New BindingSource()
             Me.bsArtikel.DataMember = "Artikel"
             Me.bsArtikel.DataSource = dsArtikelSng
             ' Option Compare Text makes the later equality checks against upper-case names
@@ -39,9 +40,7 @@ Partial Public Class frmArtikelSng
             Select Case strFeldname.ToUpper()
                 Case "ARTIKELSTATUS"
                 Case "WARENGRUPPE"
-                    ' Each jump rebinds one lookup list and exits right after it. "FLAECHEME" and
-                    ' the later names have no jump, so they take Case Else and bind the article
-                    ' fields and every list before their own exit check.
+                    ' Each jump rebinds one lookup list and exits right after it.
                     GoTo lblWarengruppe
                 Case "SMLARTIKEL"
                     GoTo lblFENBETOArtikel
@@ -51,6 +50,18 @@ Partial Public Class frmArtikelSng
                     GoTo lblEKMe
                 Case "LAGERME"
                     GoTo lblLagerMe
+                Case "FLAECHEME"
+                    GoTo lblFlaecheMe
+                Case "GEWICHTME"
+                    GoTo lblGewichtMe
+                Case "VOLUMENME"
+                    GoTo lblVolumenMe
+                Case "ANZAHLME"
+                    GoTo lblAnzahlMe
+                Case "ANZAHLMEPRO"
+                    GoTo lblAnzahlMePro
+                Case "UMSATZSTEUER"
+                    GoTo lblUmsatzsteuer
                 ' Runs for any name not listed above, including an empty one. It binds the header
                 ' fields and then every section down to the end of the method.
                 Case Else
@@ -205,6 +216,7 @@ lblLagerMe:
             End If
             If strFeldname = "LAGERME" Then Exit Sub
 
+lblFlaecheMe:
             'Flaeche ME
             With Me.cbFlaecheMeIdent
                 .BeginUpdate()
@@ -221,6 +233,7 @@ lblLagerMe:
             End If
             If strFeldname = "FLAECHEME" Then Exit Sub
 
+lblGewichtMe:
             'Gewicht ME
             With Me.cbGewichtMeIdent
                 .BeginUpdate()
@@ -235,6 +248,7 @@ lblLagerMe:
             End If
             If strFeldname = "GEWICHTME" Then Exit Sub
 
+lblVolumenMe:
             'Volumen ME
             With Me.cbVolumenMeIdent
                 .BeginUpdate()
@@ -249,6 +263,7 @@ lblLagerMe:
             End If
             If strFeldname = "VOLUMENME" Then Exit Sub
 
+lblAnzahlMe:
             'Anzahl ME
             Me.dvAnzMeIdent = New DataView(modDB.dsCrossRefArtikel.Tables("MeAlle"))
             With Me.cbAnzahlMeIdent
@@ -264,6 +279,7 @@ lblLagerMe:
             End If
             If strFeldname = "ANZAHLME" Then Exit Sub
 
+lblAnzahlMePro:
             'Anzahl ME pro
             With Me.cbAnzahlMeIdentPro
                 .BeginUpdate()
@@ -278,6 +294,7 @@ lblLagerMe:
             End If
             If strFeldname = "ANZAHLMEPRO" Then Exit Sub
 
+lblUmsatzsteuer:
             'Umsatzsteuer
             With Me.cbUmsatzsteuer
                 .BeginUpdate()
