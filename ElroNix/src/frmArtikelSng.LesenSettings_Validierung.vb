@@ -141,11 +141,11 @@ Partial Public Class frmArtikelSng
     ''' </summary>
     ''' <remarks></remarks>
     Public Sub subLesenSettingsSplitContainer()
-        ' Saved splitter distances are applied only when the "frmArtikelVariantenSng_Size" key
+        ' Saved splitter distances are applied only when the "frmArtikelSng_Size" key
         ' holds a non-empty size.
         Try
             'Splitter-Höhe einlesen
-            If Not fctReadSize("frmArtikelVariantenSng_Size", "A").IsEmpty Then
+            If Not fctReadSize("frmArtikelSng_Size", "A").IsEmpty Then
                 ' A stored 0 means no value was saved, so the current distance is kept. A distance
                 ' outside the splitter's allowed range throws, and the Catch then resets the
                 ' window size.
@@ -357,10 +357,11 @@ Partial Public Class frmArtikelSng
             End If
             Return False
         Catch ex As Exception
-            ' After the message the function returns the default False, so an exception counts as
-            ' passed validation.
+            ' After the message the function returns True, so an exception counts as failed
+            ' validation.
             Dim strErrInfo() As String = {Me.Name, "subValidierung", Err.Number, Err.Description, "Fehler bei der Validierung"}
             fctShowMessageError(strErrInfo, "Validierung", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
+            Return True
 
 
         End Try
