@@ -121,6 +121,8 @@ Partial Public Class frmArtikelSng
             ' first.
             subSchreibenSettings()
         Catch ex As Exception
+            Windows.Forms.MessageBox.Show(ex.Message, Me.Text, Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
+            e.Cancel = True
 
         End Try
     End Sub
