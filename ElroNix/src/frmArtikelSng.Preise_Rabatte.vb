@@ -159,7 +159,7 @@ Partial Public Class frmArtikelSng
 			End If
 
 
-			Dim f As New frmArtikelPreiseStdSng    'Form definieren
+			Using f As New frmArtikelPreiseStdSng    'Form definieren
 
 			'Prüfen, ob Zugriff erlaubt ist:
 			If Not modZugriffsrechte.ZRAlle("ART_STDP", strAktion, False) Then
@@ -224,6 +224,7 @@ Partial Public Class frmArtikelSng
 								MessageBoxButtons.OK, MessageBoxIcon.Information)
 			End If
 
+			End Using
 		Catch ex As Exception
 			MessageBox.Show(ex.Message)
 		End Try
@@ -277,7 +278,7 @@ Partial Public Class frmArtikelSng
 		End If
 	End Sub
 
-	Private Sub cmstArtikelPreiseStd_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles cmstSonderPreise.Opening
+	Private Sub cmstArtikelPreiseStd_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles cmstArtikelPreiseStd.Opening
 
 		' Items that need a selected row are turned off on an empty list.
 		If bsArtikelPreiseStd.Count = 0 Then
@@ -314,6 +315,10 @@ Partial Public Class frmArtikelSng
 		If strAktion = "NEW" Then
 			intArtikelIdent = Me.intArtikelIdent
 		Else
+			If dgvSonderPreise.CurrentRow Is Nothing Then
+				modDialoge.fctLeeresDGV("Sonderpreise")
+				Exit Sub
+			End If
 			intArtikelIdent = dgvSonderPreise.CurrentRow.Cells("SP_ArtikelIdent").Value.ToString
 			intArtikelPreisIdent = dgvSonderPreise.CurrentRow.Cells("SP_ArtikelPreisIdent").Value.ToString
 			intArtikelvariantenIdent = CInt(dgvSonderPreise.CurrentRow.Cells("SP_ArtikelvariantenIdent").Value)
