@@ -76,6 +76,7 @@ Partial Public Class frmArtikelSng
             frm.Standardpreis = decPreis
 
             frm.ShowDialog(Me)
+            frm.Dispose()
 
         Catch ex As Exception
             Dim strMessage(4) As String
