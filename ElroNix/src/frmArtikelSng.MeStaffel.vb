@@ -24,9 +24,9 @@ Partial Public Class frmArtikelSng
 					With dtr
 						.Item("ArtikelIdent") = intArtikelIdent
 						.Item("MeIdent") = dvLookUp(intIndexLookUp)("MeIdent")
-						' Position is the row count times ten, with 10 for an empty table. For
-						' example, 3 existing rows give 30.
-						.Item("Position") = IIf(intMeStaffel = 0, 10, intMeStaffel * 10)
+						' Position is the row count plus one, times ten, with 10 for an empty table. For
+						' example, 3 existing rows give 40.
+						.Item("Position") = (intMeStaffel + 1) * 10
 						.Item("SRFGruppe") = dvLookUp(intIndexLookUp)("SRFGruppe")
 						.Item("SRF") = dvLookUp(intIndexLookUp)("SRF")
 						' The new unit starts with zero conversion values and every flag off. A
@@ -51,7 +51,7 @@ Partial Public Class frmArtikelSng
 					dtr.EndEdit()
 					lbxZu.Items.Add(lbxVon.SelectedItem.ToString)
 					Dim strIndex = lbxVon.SelectedItem.ToString
-					Dim intIndex = lbxZu.FindString(strIndex)
+					Dim intIndex = lbxZu.FindStringExact(strIndex)
 					lbxZu.SetSelected(intIndex, True)
 					lbxVon.Items.Remove(lbxVon.SelectedItem.ToString)
 					bsMeStaffel.MoveLast()
@@ -246,7 +246,7 @@ Partial Public Class frmArtikelSng
 				' current, so the list and the bound fields stay in step.
 				If lbxZu.Items.Count > 0 Then
 					Dim strMeBezeichnung As String = fctLookupMeBezeichnung(dt, bsMeStaffel.Current("MeIdent"))
-					Dim intIndexLookUp = lbxZu.FindString(strMeBezeichnung)
+					Dim intIndexLookUp = lbxZu.FindStringExact(strMeBezeichnung)
 					lbxZu.SetSelected(intIndexLookUp, True)
 				End If
 			End If
