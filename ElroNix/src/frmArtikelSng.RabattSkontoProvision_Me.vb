@@ -160,9 +160,10 @@ Partial Public Class frmArtikelSng
     End Sub
 
     Private Sub btnFENBETO_Click(sender As Object, e As EventArgs) Handles btnFENBETO.Click
-        Dim frm As New frmEinstellungen
-        frm.TabNameLevel1 = "FENBETO"
-        frm.ShowDialog()
+        Using frm As New frmEinstellungen
+            frm.TabNameLevel1 = "FENBETO"
+            frm.ShowDialog()
+        End Using
         ' The bars may have changed: the pool and the card's list of bars are read again.
         subCrossRefArtikel()
         cbFENBETO.DataBindings.Clear()
