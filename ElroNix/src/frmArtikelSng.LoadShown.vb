@@ -239,9 +239,11 @@ Partial Public Class frmArtikelSng
                         End If
 
                     Case "Lager"
-                        tcAlleZusatzdaten.SelectedIndex = 0
-                        tcStammdaten.SelectedIndex = 0
-                        subControlStyle(Me.tcStammdaten.TabPages(0), False, TP_OnlyRead)
+                        If tcStammdaten.TabPages.Contains(tpLager) Then
+                            tcAlleZusatzdaten.SelectedIndex = 0
+                            tcStammdaten.SelectedTab = tpLager
+                            subControlStyle(tpLager, False, TP_OnlyRead)
+                        End If
                 End Select
             End If
 
@@ -261,6 +263,7 @@ Partial Public Class frmArtikelSng
             intStart = 1
 
         Catch ex As InvalidOperationException
+            cLockUpdate.LockWindow(Handle, False)
             ' This catches an InvalidOperationException from anywhere in Shown, including the
             ' splitter assignments above. The reset below runs only when an FENBETO value is selected.
             MessageBox.Show("Der Trenner wurde zu weit nach links geschoben" & vbCrLf _
@@ -278,8 +281,10 @@ Partial Public Class frmArtikelSng
                 scHMM_MeMM.Panel2Collapsed = False
             End If
         Catch ex As ArgumentOutOfRangeException
+            cLockUpdate.LockWindow(Handle, False)
             MessageBox.Show(ex.Message)
         Catch ex As Exception
+            cLockUpdate.LockWindow(Handle, False)
             fctShowMessageError(New String() {Me.Name, "Shown", Err.Number, Err.Description, "Fehler beim Anzeigen der Form"}, "Anzeige", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1)
             ' On any other error the stored form size is overwritten with 0×0, and bolSizeReset
             ' records that this happened.
