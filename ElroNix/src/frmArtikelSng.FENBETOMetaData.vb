@@ -427,7 +427,7 @@ Partial Public Class frmArtikelSng
                                     .Text = "0"
                                 Else
                                     Dim strZero As String = "0" & "."
-                                    For i As Integer = 0 To .Decimale Step 1
+                                    For i As Integer = 1 To .Decimale Step 1
                                         strZero &= "0"
                                     Next
                                     .Text = strZero
@@ -747,8 +747,8 @@ Partial Public Class frmArtikelSng
                                 scHMM_MeMM.Panel2.Controls.Add(cbMe)
                                 blnMe = True
                         End Select
-                        intY = IIf(drFENBETOMeta.Item("BoxTypHeight") > 0, intY + drFENBETOMeta.Item("BoxTypHeight"), intY)
                     End If
+                    intY = IIf(drFENBETOMeta.Item("BoxTypHeight") > 0, intY + drFENBETOMeta.Item("BoxTypHeight"), intY)
                 Next
 
                 ' Without any unit field the unit column is collapsed.
