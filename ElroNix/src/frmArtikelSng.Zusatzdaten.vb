@@ -154,7 +154,7 @@ Partial Public Class frmArtikelSng
         daZusatzLagerAusnahmen.MissingSchemaAction = MissingSchemaAction.AddWithKey
         dsZusatzLagerAusnahmen.EnforceConstraints = False
         intReturnValue = daZusatzLagerAusnahmen.Fill(dsZusatzLagerAusnahmen, "LagerAusnahmen")
-        dsZusatzLager.EnforceConstraints = True
+        dsZusatzLagerAusnahmen.EnforceConstraints = True
 
         bsZusatzLagerAusnahmen = New BindingSource
         bsZusatzLagerAusnahmen.DataMember = "LagerAusnahmen"
@@ -315,7 +315,7 @@ Partial Public Class frmArtikelSng
         daArtikelRabatteMulti.MissingSchemaAction = MissingSchemaAction.AddWithKey
         dsArtikelRabatteMulti.EnforceConstraints = False
         intReturnValue = daArtikelRabatteMulti.Fill(dsArtikelRabatteMulti, "ArtikelRabatte")
-        dsSonderPreiseMulti.EnforceConstraints = True
+        dsArtikelRabatteMulti.EnforceConstraints = True
 
         For Each column As DataColumn In dsArtikelRabatteMulti.Tables("ArtikelRabatte").Columns
             column.ReadOnly = False
