@@ -311,8 +311,8 @@ Partial Public Class frmArtikelSng_20160905
     Public Sub subLesenSettingsSplitContainer()
         Try
             ' Splitters are restored only when a non-empty size is stored under
-            ' frmArtikelVariantenSng_Size.
-            If Not modSettings.fctReadSize("frmArtikelVariantenSng_Size").IsEmpty Then
+            ' frmArtikelSng_Size.
+            If Not modSettings.fctReadSize("frmArtikelSng_Size").IsEmpty Then
                 ' A stored 0 is treated as "no value" and keeps the current distance. A stored
                 ' distance that does not fit the container's current size raises an error and
                 ' lands in the catch block.
@@ -323,7 +323,7 @@ Partial Public Class frmArtikelSng_20160905
                 scBasisdaten.SplitterDistance = If(modSettings.fctReadInt32("frmArtikelSng_scBasisDaten_SD") = 0, scBasisdaten.SplitterDistance, modSettings.fctReadInt32("frmArtikelSng_scBasisDaten_SD"))
                 scMeStaffel.SplitterDistance = If(modSettings.fctReadInt32("frmArtikelSng_scMeStaffel_SD") = 0, scMeStaffel.SplitterDistance, modSettings.fctReadInt32("frmArtikelSng_scMeStaffel_SD"))
 
-                scMeStaffelRechts.SplitterDistance = If(modSettings.fctReadInt32("frmArtikelSng_scMeStaffelRechts_SD") = 0, scMeStaffel.SplitterDistance, modSettings.fctReadInt32("frmArtikelSng_scMeStaffelRechts_SD"))
+                scMeStaffelRechts.SplitterDistance = If(modSettings.fctReadInt32("frmArtikelSng_scMeStaffelRechts_SD") = 0, scMeStaffelRechts.SplitterDistance, modSettings.fctReadInt32("frmArtikelSng_scMeStaffelRechts_SD"))
                 scMeStaffelLinks.SplitterDistance = If(modSettings.fctReadInt32("frmArtikelSng_scMeStaffelLinks_SD") = 0, scMeStaffelLinks.SplitterDistance, modSettings.fctReadInt32("frmArtikelSng_scMeStaffelLinks_SD"))
 
                 scLager.SplitterDistance = If(modSettings.fctReadInt32("frmArtikelSng_scLager_SD") = 0, scLager.SplitterDistance, modSettings.fctReadInt32("frmArtikelSng_scLager_SD"))
