@@ -532,7 +532,12 @@ Partial Public Class frmArtikelSng_20160905
             subSchreibenSettings()
 
         Catch ex As Exception
+            Dim strModul As String = "Speichern"
+            Dim strError() As String = {Name, "frmArtikelSng_FormClosing", Err.Number, Err.Description, _
+                                        "Fehler beim Speichern des Datensatzes"}
 
+            fctShowMessageError(strError, strModul, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            e.Cancel = True
         End Try
     End Sub
 #End Region
