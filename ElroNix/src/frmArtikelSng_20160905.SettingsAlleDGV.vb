@@ -170,6 +170,7 @@ Partial Public Class frmArtikelSng_20160905
                 .DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft : .HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleLeft
                 .HeaderText = fctReadString("StrgLagerQualID1Name", "S"c, Nothing)
                 .Visible = subReadBoolean("StrgLagerQualID1Aktiv", "S"c, Nothing)
+                .DefaultCellStyle.NullValue = fctReadString("DefQualitaetOhneAngabeText", "S"c, Nothing)
             End With
             With .Columns("APS_ME") : .DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft : .HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleLeft : End With
             ' Standard sales prices use net decimals only. No gross column is formatted in this
