@@ -217,6 +217,7 @@ cbLagerMe.Resize
                 cLockUpdate.LockWindow(Me.Handle, False)
             End If
         Catch ex As Exception
+            cLockUpdate.LockWindow(Me.Handle, False)
             Const strNameSubFunction As String = "cbFENBETO_TextChanged"
             Const cMessageText As String = "Fehler beim Ändern der Sachmerkmale"
             Dim strReturnMessageError() As String = {Me.Name, strNameSubFunction, CStr(Err.Number), Err.Description, cMessageText}
@@ -330,14 +331,14 @@ cbLagerMe.Resize
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
 
     Private Sub subShowNotizen(strAktion As String)
 
-        Dim frmNeueNotizSNG As New frmNotizenSng
+        Using frmNeueNotizSNG As New frmNotizenSng
 
         ' Access rights are checked per action under "ART_NOT". When access is denied, only the
         ' message is shown and no dialog opens.
@@ -352,6 +353,10 @@ cbLagerMe.Resize
             If strAktion = "NEW" Then
                 strAllgemeinIdent = intArtikelIdent
             Else
+                If dgvNotizen.CurrentRow Is Nothing Then
+                    fctLeeresDGV("Notizen")
+                    Exit Sub
+                End If
                 strAllgemeinIdent = dgvNotizen.CurrentRow.Cells("AllgemeinIdent").Value.ToString
                 strNotizenIdent = dgvNotizen.CurrentRow.Cells("NotizenIdent").Value.ToString
             End If
@@ -365,6 +370,7 @@ cbLagerMe.Resize
 
             frmNeueNotizSNG.ShowDialog(Me)
         End If
+        End Using
     End Sub
 
     Private Sub cmstNotizen_miBearbeiten_Click(sender As Object, e As EventArgs) Handles cmstNotizen_miBearbeiten.Click
@@ -436,7 +442,7 @@ cbLagerMe.Resize
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -456,6 +462,10 @@ cbLagerMe.Resize
                     frmKundenpreiseSNG.KundenpreiseSng_AllgemeinIdent = intArtikelIdent
 
                 Else
+                    If dgvKundenPreise.CurrentRow Is Nothing Then
+                        fctLeeresDGV("Kundenpreise")
+                        Exit Sub
+                    End If
                     frmKundenpreiseSNG.KundenpreiseSng_KundenpreisIdent = dgvKundenPreise.CurrentRow.Cells("KP_KundenPreisIdent").Value
                     frmKundenpreiseSNG.KundenpreiseSng_AllgemeinIdent = dgvKundenPreise.CurrentRow.Cells("KP_ArtikelIdent").Value
                     intArtVarianIdent = dgvKundenPreise.CurrentRow.Cells("KP_ArtikelvariantenIdent").Value
