@@ -172,7 +172,7 @@ Partial Public Class frmArtikelSng_20160905
     ''' Items are first enabled by row count and then only disabled for missing rights. Rights can
     ''' never turn an item back on that the row count turned off, so this order must stay.
     ''' </summary>
-    Private Sub cmstArtikelPreiseStd_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles cmstSonderPreise.Opening
+    Private Sub cmstArtikelPreiseStd_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles cmstArtikelPreiseStd.Opening
         If bsArtikelPreiseStd.Count = 0 Then
             cmstArtikelPreiseStd_miBearbeiten.Enabled = False
             cmstArtikelPreiseStd_miKopieren.Enabled = False
@@ -210,6 +210,10 @@ Partial Public Class frmArtikelSng_20160905
         If strAktion = "NEW" Then
             intArtikelIdentSonder = intArtikelIdent
         Else
+            If dgvSonderPreise.CurrentRow Is Nothing Then
+                fctLeeresDGV("Sonderpreise")
+                Exit Sub
+            End If
             intArtikelIdentSonder = dgvSonderPreise.CurrentRow.Cells("SP_ArtikelIdent").Value.ToString
             strArtikelPreisSonderIdentSonder = dgvSonderPreise.CurrentRow.Cells("SP_ArtikelPreisIdent").Value.ToString
             intArtikelvariantenIdent = dgvSonderPreise.CurrentRow.Cells("SP_ArtikelvariantenIdent").Value
