@@ -470,9 +470,9 @@ Partial Public Class frmArtikelSng_20160905
                     With myDtrNeu
                         .Item("ArtikelIdent") = intArtikelIdent
                         .Item("MeIdent") = dv1(intRowFind).Item("MeIdent")
-                        ' With no rows yet the position is 10, otherwise ten times the row count,
-                        ' e.g. 3 existing rows give 30.
-                        .Item("Position") = IIf(intRows = 0, 10, intRows * 10)
+                        ' With no rows yet the position is 10, otherwise ten times the row count
+                        ' plus one, e.g. 3 existing rows give 40.
+                        .Item("Position") = IIf(intRows = 0, 10, (intRows + 1) * 10)
                         .Item("SRFGruppe") = dv1(intRowFind).Item("SRFGruppe")
                         .Item("SRF") = dv1(intRowFind).Item("SRF")
                         ' A new unit starts with zero amounts and no linked MeIdent, and it is not
