@@ -138,6 +138,12 @@ Partial Public Class frmArtikelSng_20160905
                 End If
 
             Catch ex As Exception
+                ' fctShowMessageError(part, title, buttons, icon, defaultButton)
+
+                Dim title As String = "Speichern MeStaffel"
+                Dim part() As String = {Me.Name, "subMeStaffelUpdate", CStr(Err.Number), Err.Description,
+                "Fehler beim Speichern der Staffel-Daten"}
+                fctShowMessageError(part, title, MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
 
             End Try
         End If
@@ -152,7 +158,7 @@ Partial Public Class frmArtikelSng_20160905
             Dim strMengeneinheit As String
             Dim intItemNr As Integer
 
-            If lbxZu.Items.Count > 0 Then
+            If lbxZu.Items.Count > 0 AndAlso lbxZu.SelectedItem IsNot Nothing Then
 
                 dt = dsCrossRefArtikel.Tables("MeAlleLBox")
                 ' RemoveCurrent deletes the row the binding source points to, which is taken to be
@@ -172,13 +178,13 @@ Partial Public Class frmArtikelSng_20160905
                 subMeStaffelUpdate()
 
                 ' After the removal another row is current; its name is looked up so that lbxZu
-                ' shows the same unit. FindString matches by prefix, so the first entry starting
-                ' with that name is selected.
+                ' shows the same unit. FindStringExact matches the whole name, so the entry with
+                ' exactly that name is selected.
                 If lbxZu.Items.Count > 0 Then
                     ' set again the current row
                     strMengeneinheit = fctLookupMeBezeichnung(dt, bsMeStaffel.Current("MeIdent"))
                     ' get Item number
-                    intItemNr = lbxZu.FindString(strMengeneinheit)
+                    intItemNr = lbxZu.FindStringExact(strMengeneinheit)
                     ' select Item in listbox
                     lbxZu.SetSelected(intItemNr, True)
                 End If
