@@ -76,9 +76,10 @@ Partial Public Class frmArtikelSng_20160905
     End Sub
 
     Private Sub btnFENBETO_Click(sender As Object, e As EventArgs) Handles btnFENBETO.Click
-        Dim dlgFenbeto As New frmEinstellungen
-        dlgFenbeto.TabNameLevel1 = "FENBETO"
-        dlgFenbeto.ShowDialog()
+        Using dlgFenbeto As New frmEinstellungen
+            dlgFenbeto.TabNameLevel1 = "FENBETO"
+            dlgFenbeto.ShowDialog()
+        End Using
     End Sub
 
     Public Sub subEKLager_MeGruppe(Setzen As Boolean)
