@@ -109,10 +109,11 @@ Partial Public Class frmArtikelSng_20160905
         'Dient der Verständlichkeit für den Anwender im Klartext und der Programmierung
 
         Try
-            ' The matching unlock is the LockWindow call with False before intStart = 1.
+            ' The matching unlock is the LockWindow call with False in the Finally block.
             cLockUpdate.LockWindow(Me.Handle, True)  'Fenster für Aktualisierungen sperren
+            Dim intLagerVersatz As Integer = If(tcStammdaten.TabPages.Contains(tpLager), 0, 1)
             '--------------------------------------------------------------------------------------------
-            Me.tcStammdaten.SelectedTab = tcStammdaten.TabPages(2)
+            Me.tcStammdaten.SelectedTab = tcStammdaten.TabPages(2 - intLagerVersatz)
             ' A stored 0 means nothing was saved, so the designer distance stays. For example, a
             ' stored 0 keeps the current value and a stored 240 sets 240. An unusable value throws
             ' and is handled by the Catch blocks below.
@@ -228,16 +229,18 @@ Partial Public Class frmArtikelSng_20160905
                         If cbFENBETO.SelectedValue > 0 Then
                             ' With TP_OnlyRead set, the FENBETO page keeps the style applied in Load.
                             If Not TP_OnlyRead Then
-                                subControlStyle(tcStammdaten.TabPages(4), False, TP_OnlyRead)
+                                subControlStyle(tcStammdaten.TabPages(4 - intLagerVersatz), False, TP_OnlyRead)
                             End If
 
                             tcAlleZusatzdaten.SelectedIndex = 0
-                            tcStammdaten.SelectedIndex = 4
+                            tcStammdaten.SelectedIndex = 4 - intLagerVersatz
                         End If
                     Case "Lager"
-                        tcAlleZusatzdaten.SelectedIndex = 0
-                        tcStammdaten.SelectedIndex = 0
-                        subControlStyle(tcStammdaten.TabPages(0), False, TP_OnlyRead)
+                        If intLagerVersatz = 0 Then
+                            tcAlleZusatzdaten.SelectedIndex = 0
+                            tcStammdaten.SelectedIndex = 0
+                            subControlStyle(tcStammdaten.TabPages(0), False, TP_OnlyRead)
+                        End If
 
                 End Select
             End If
@@ -250,7 +253,6 @@ Partial Public Class frmArtikelSng_20160905
                 dgvArtikelRabatte.Columns("AR_ME").HeaderText = ""
             End If
 
-            cLockUpdate.LockWindow(Me.Handle, False)
             intStart = 1
         Catch ex As InvalidOperationException
             ' Control does not return into the Try, so the steps after the failing splitter
@@ -279,6 +281,8 @@ Partial Public Class frmArtikelSng_20160905
             ' The saved size is overwritten with 0,0 and bolSizeReset is set.
             subWriteSize("frmArtikelSng_Size", New System.Drawing.Size(0, 0), "A"c, Nothing)
             bolSizeReset = True
+        Finally
+            cLockUpdate.LockWindow(Me.Handle, False)
         End Try
     End Sub
 
