@@ -7,6 +7,7 @@ Partial Public Class frmArtikelSng_20160905
     Inherits System.Windows.Forms.Form
 
     Public Sub subFENBETOMeta_Data(ByVal strFENBETOAktion As String)
+        Dim blnTrenner As Boolean = False
         Try
             If cbFENBETO.SelectedValue > 0 Then
                 If strFENBETOAktion.ToUpper = "DATA" Then
@@ -304,7 +305,7 @@ Partial Public Class frmArtikelSng_20160905
                                     .Text = "0"
                                 Else
                                     Dim strDigits As String = "0."
-                                    For intD As Integer = 0 To .Decimale
+                                    For intD As Integer = 1 To .Decimale
                                         strDigits = strDigits & "0"
                                     Next
                                     .Text = strDigits
@@ -426,7 +427,9 @@ Partial Public Class frmArtikelSng_20160905
                     scHMM_MeMM.Panel2MinSize = 10
                 End If
                 Dim strMen As String = "frmArtikelSng_" & "FENBETO_" & cbFENBETO.SelectedValue.ToString & "_" & "scHMM_MeMM" & "_" & "Panel2MinSize"
+                blnTrenner = True
                 scHMM_MeMM.Panel2MinSize = If(fctReadInt32(strMen, "A"c, Nothing) = 0, scHMM_MeMM.Panel2MinSize, fctReadInt32(strMen, "A"c, Nothing))
+                blnTrenner = False
                 AddHandler scHMM_MeMM.Enter, AddressOf subscHMM_MeMM_Enter
                 For Each ctrl As Control In scHMM_MeMM.Panel1.Controls
                     If TypeOf ctrl Is ComboBox Then
@@ -439,7 +442,7 @@ Partial Public Class frmArtikelSng_20160905
                     subSetDefaultWerte()
                 End If
             End If
-        Catch sex As InvalidOperationException
+        Catch sex As InvalidOperationException When blnTrenner
             MessageBox.Show("Der Trenner wurde zu weit nach links geschoben" & ControlChars.CrLf & "Eine Darstellung ist nicht mehr möglich" & ControlChars.CrLf & ControlChars.CrLf & _
                             "Der Trenner wird auf einen Standardwert zurückgeschoben", "Darstellungsproblem bei den FENBETO-Daten", MessageBoxButtons.OK, MessageBoxIcon.Information)
             If cbFENBETO.SelectedValue > 0 Then
