@@ -296,13 +296,13 @@ Partial Public Class frmArtikelSng_20160905
                     End With
                     ' AddWithKey loads the primary key, so Fill merges the fetched row into the
                     ' existing row with the same key instead of appending a duplicate.
-                    daFENBETOData = New SqlClient.SqlDataAdapter(cmd)
-                    daFENBETOData.MissingSchemaAction = MissingSchemaAction.AddWithKey
+                    Dim daFENBETODataReload As New SqlClient.SqlDataAdapter(cmd)
+                    daFENBETODataReload.MissingSchemaAction = MissingSchemaAction.AddWithKey
 
                     ' Constraints are suspended during the merge. Re-enabling them checks the
-                    ' whole set, and a violation is swallowed by the empty Catch below.
+                    ' whole set, and a violation is not handled inside this Catch block.
                     dsFENBETOData.EnforceConstraints = False
-                    Dim intRowsAffected As Integer = daFENBETOData.Fill(dsFENBETOData, "FENBETOData")
+                    Dim intRowsAffected As Integer = daFENBETODataReload.Fill(dsFENBETOData, "FENBETOData")
                     dsFENBETOData.EnforceConstraints = True
 
                     Dim dtbFENBETOData As DataTable
@@ -313,21 +313,24 @@ Partial Public Class frmArtikelSng_20160905
                     If intPos >= 0 Then
                         If intTyp = 1 Then
                             If strBoxTyp = ":t" Then
-                                txb.Text = dsFENBETOData.Tables(0).Rows(intPos)(5)
+                                txb.Text = dsFENBETOData.Tables(0).Rows(intPos)(5).ToString
                             Else
-                                txb.Text = dsFENBETOData.Tables(0).Rows(intPos)(4)
+                                txb.Text = dsFENBETOData.Tables(0).Rows(intPos)(4).ToString
                             End If
                         ElseIf intTyp = 2 Then
                             If strBoxTyp = ":c" Then
-                                cb.Text = dsFENBETOData.Tables(0).Rows(intPos)(5)
+                                cb.Text = dsFENBETOData.Tables(0).Rows(intPos)(5).ToString
                             Else
-                                cb.Text = dsFENBETOData.Tables(0).Rows(intPos)(4)
+                                cb.Text = dsFENBETOData.Tables(0).Rows(intPos)(4).ToString
                             End If
                         Else
-                            nup.Text = dsFENBETOData.Tables(0).Rows(intPos)(4)
+                            nup.Text = dsFENBETOData.Tables(0).Rows(intPos)(4).ToString
                         End If
                     End If
                 Catch ex As Exception
+                    Dim strMessage As String = "FENBETO"
+                    Dim strmsg As String() = {Me.Name, "subFENBETOUpdate", CStr(Err.Number), Err.Description, "Fehler beim Speichern der FENBETO-Daten"}
+                    fctShowMessageError(strmsg, strMessage, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
                 End Try
             End If
         End If
