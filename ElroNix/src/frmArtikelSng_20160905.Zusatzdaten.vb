@@ -161,7 +161,7 @@ Partial Public Class frmArtikelSng_20160905
         daZusatzLagerAusnahmen.MissingSchemaAction = MissingSchemaAction.AddWithKey
         dsZusatzLagerAusnahmen.EnforceConstraints = False
         intAnzahlDatensaetze = daZusatzLagerAusnahmen.Fill(dsZusatzLagerAusnahmen, "LagerAusnahmen")
-        dsZusatzLager.EnforceConstraints = True
+        dsZusatzLagerAusnahmen.EnforceConstraints = True
 
         bsZusatzLagerAusnahmen = New BindingSource
         bsZusatzLagerAusnahmen.DataMember = "LagerAusnahmen"
@@ -311,7 +311,7 @@ Partial Public Class frmArtikelSng_20160905
         daArtikelRabatteMulti.MissingSchemaAction = MissingSchemaAction.AddWithKey
         dsArtikelRabatteMulti.EnforceConstraints = False
         intAnzahlDatensaetze = daArtikelRabatteMulti.Fill(dsArtikelRabatteMulti, "ArtikelRabatte")
-        dsSonderPreiseMulti.EnforceConstraints = True
+        dsArtikelRabatteMulti.EnforceConstraints = True
 
         For Each clmColumn As DataColumn In dsArtikelRabatteMulti.Tables("ArtikelRabatte").Columns
             clmColumn.ReadOnly = False
