@@ -498,6 +498,7 @@ Partial Public Class frmArtikelVariantenSng
 
             Call modDialoge.fctShowMessageError(strMeldungen, "Validierung",
                                     MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
+            Return (True)
 
 
         End Try
