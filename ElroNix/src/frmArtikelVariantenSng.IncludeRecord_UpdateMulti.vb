@@ -105,7 +105,7 @@ Partial Public Class frmArtikelVariantenSng
                         .Item("PreisEKNetto") = IIf(IsDBNull(bsArtikelVariantenSng.Current("PreisEKNetto")) OrElse bsArtikelVariantenSng.Current("PreisEKNetto") = 0, 0, bsArtikelVariantenSng.Current("PreisEKNetto"))
                         ' The gross purchase price comes from the control text, not from the bound
                         ' row. Empty or zero becomes 0.
-                        .Item("PreisEKBrutto") = IIf(IsDBNull(nbEKPreisBrutto.Text) OrElse nbEKPreisBrutto.Text = 0, 0, nbEKPreisBrutto.Text)
+                        .Item("PreisEKBrutto") = IIf(String.IsNullOrWhiteSpace(nbEKPreisBrutto.Text) OrElse nbEKPreisBrutto.Text = 0, 0, nbEKPreisBrutto.Text)
                         .Item("MindestBestand") = IIf(IsDBNull(bsArtikelVariantenSng.Current("MindestBestand")) OrElse bsArtikelVariantenSng.Current("MindestBestand") = 0, 0, bsArtikelVariantenSng.Current("MindestBestand"))
                         .Item("Sperre") = bsArtikelVariantenSng.Current("Sperre")
                         .Item("Favorit") = bsArtikelVariantenSng.Current("Favorit")
@@ -122,7 +122,7 @@ Partial Public Class frmArtikelVariantenSng
                         .Item("LieferantenIdent") = bsArtikelVariantenSng.Current("LieferantenIdent")
                         .Item("QualID1") = bsArtikelVariantenSng.Current("QualID1")
                         .Item("PreisEKNetto") = IIf(IsDBNull(bsArtikelVariantenSng.Current("PreisEKNetto")) OrElse bsArtikelVariantenSng.Current("PreisEKNetto") = 0, 0, bsArtikelVariantenSng.Current("PreisEKNetto"))
-                        .Item("PreisEKBrutto") = IIf(IsDBNull(nbEKPreisBrutto.Text) OrElse nbEKPreisBrutto.Text = 0, 0, nbEKPreisBrutto.Text)
+                        .Item("PreisEKBrutto") = IIf(String.IsNullOrWhiteSpace(nbEKPreisBrutto.Text) OrElse nbEKPreisBrutto.Text = 0, 0, nbEKPreisBrutto.Text)
                         .Item("MindestBestand") = IIf(IsDBNull(bsArtikelVariantenSng.Current("MindestBestand")) OrElse bsArtikelVariantenSng.Current("MindestBestand") = 0, 0, bsArtikelVariantenSng.Current("MindestBestand"))
                         .Item("Favorit") = bsArtikelVariantenSng.Current("Favorit")
                         .Item("Sperre") = bsArtikelVariantenSng.Current("Sperre")
