@@ -225,8 +225,6 @@ Public Class frmBackupRestore
                                 ' The single-user switch ended every other session of this program
                                 ' on ElroNix, so the user is told to restart.
                                 MessageBox.Show(strMessage, strTitel, MessageBoxButtons.OK)
-                            Catch ex As Exception
-
                             Finally
                                 sConn.Close()
                             End Try
