@@ -476,7 +476,7 @@ Public Class frmBuchungenDuplizieren
                             End If
                         ' Totals are zeroed here and recomputed from the copied positions after
                         ' the loop. If the source has no positions at all, that step is skipped
-                        ' and these values, including 400 for GesamtUmsatz, are what is stored.
+                        ' and these zero values are what is stored.
                         Case "Umsatz"
                             rowBDataCopy(colD.ColumnName) = 0
                         Case "UmsatzsteuerNS"
@@ -484,7 +484,7 @@ Public Class frmBuchungenDuplizieren
                         Case "UmsatzsteuerES"
                             rowBDataCopy(colD.ColumnName) = 0
                         Case "GesamtUmsatz"
-                            rowBDataCopy(colD.ColumnName) = 400
+                            rowBDataCopy(colD.ColumnName) = 0
                         ' Every column not named above is copied as is. The ADS digit settings and
                         ' both tax rates are read on each pass; they supply the rounding digits
                         ' and the NS/ES split for the totals.
@@ -732,7 +732,7 @@ Public Class frmBuchungenDuplizieren
                                 'Neue Menge bereitstellen!
                                 decMengeLager = decMengeME
                                 If intPreisStaffelEK <> 0 Then
-                                    bsBuchDetDup.Current("Fehler") = True
+                                    rowBDMD("Fehler") = True
                                     subSetTooltip(rowBDMD("BuchDetailIdent"), "Umrechnung der Verkaufs-Mengeneinheit" & ControlChars.NewLine &
                                                                               "auf die Einkaufs-Mengeneinheit nicht möglich!")
                                 Else
@@ -810,7 +810,7 @@ Public Class frmBuchungenDuplizieren
 
                         'Wenn 0 dann Fehlermeldung setzen
                         If anzElementeArtikel <= 0 Then
-                            bsBuchDetDup.Current("Fehler") = True
+                            rowBDMD("Fehler") = True
                             subSetTooltip(rowBDMD("BuchDetailIdent"), "Der zu duplizierende Artikel" & ControlChars.NewLine &
                                               "ist nicht mehr aktiv!")
                         Else
@@ -828,6 +828,7 @@ Public Class frmBuchungenDuplizieren
 
                             daVarianten = New SqlDataAdapter(cmdVarianten)
                             daVarianten.MissingSchemaAction = MissingSchemaAction.AddWithKey
+                            If dsOriginalTabellen.Tables.Contains("Varianten") Then dsOriginalTabellen.Tables("Varianten").Clear()
                             anzElementeVarianten = daVarianten.Fill(dsOriginalTabellen, "Varianten")
 
                             btsVarianten = New BindingSource
@@ -849,7 +850,7 @@ Public Class frmBuchungenDuplizieren
 
                                     'Neue Menge bereitstellen!
                                     If intPreisStaffelEK <> 0 Then
-                                        bsBuchDetDup.Current("Fehler") = True
+                                        rowBDMD("Fehler") = True
                                         subSetTooltip(rowBDMD("BuchDetailIdent"), "Umrechnung der Verkaufs-Mengeneinheit" & ControlChars.NewLine &
                                                                                   "auf die Einkaufs-Mengeneinheit nicht möglich!")
                                     Else
@@ -872,7 +873,7 @@ Public Class frmBuchungenDuplizieren
                                     End If
                                 End If
                             Else
-                                bsBuchDetDup.Current("Fehler") = True
+                                rowBDMD("Fehler") = True
                                 subSetTooltip(rowBDMD("BuchDetailIdent"), "Es konnte keine passende" & ControlChars.NewLine &
                                                                           "Variante gefunden werden!")
                             End If
@@ -899,6 +900,7 @@ Public Class frmBuchungenDuplizieren
                                         da.MissingSchemaAction = MissingSchemaAction.AddWithKey
 
                                         cbLager = New SqlCommandBuilder(da)
+                                        If dsOriginalTabellen.Tables.Contains("Lager") Then dsOriginalTabellen.Tables("Lager").Clear()
                                         anzElementeLager = da.Fill(dsOriginalTabellen, "Lager")
 
                                         btsLager = New BindingSource
@@ -916,7 +918,7 @@ Public Class frmBuchungenDuplizieren
 
                                                     'Neue Menge bereitstellen!
                                                     If intPreisStaffelLag <> 0 Then
-                                                        bsBuchDetDup.Current("Fehler") = True
+                                                        rowBDMD("Fehler") = True
                                                         subSetTooltip(rowBDMD("BuchDetailIdent"), "Umrechnung der Verkaufs-Mengeneinheit" & ControlChars.NewLine &
                                                                                                   "auf die Lager-Mengeneinheit nicht möglich!")
                                                     Else
@@ -935,7 +937,7 @@ Public Class frmBuchungenDuplizieren
 
                                                         'Neue Menge bereitstellen!
                                                         If intPreisStaffelLag <> 0 Then
-                                                            bsBuchDetDup.Current("Fehler") = True
+                                                            rowBDMD("Fehler") = True
                                                             subSetTooltip(rowBDMD("BuchDetailIdent"), "Umrechnung der Verkaufs-Mengeneinheit" & ControlChars.NewLine &
                                                                                                       "auf die Lager-Mengeneinheit nicht möglich!")
                                                         Else
@@ -945,7 +947,7 @@ Public Class frmBuchungenDuplizieren
                                                             ' minimum of 5 and 8 units, only 4 would remain, so
                                                             ' the position fails and stock is unchanged.
                                                             If btsLager.Current("LagerBestand") - decMengeLagerME < btsVarianten.Current("MindestBestand") Then
-                                                                bsBuchDetDup.Current("Fehler") = True
+                                                                rowBDMD("Fehler") = True
                                                                 subSetTooltip(rowBDMD("BuchDetailIdent"), "Unterdeckung eingetreten!" & ControlChars.NewLine &
                                                                                                           "Für eine erneute Verarbeitung bitte das Feld" & ControlChars.NewLine &
                                                                                                           "AW aktivieren und die Unterdeckung zulassen!")
@@ -955,7 +957,7 @@ Public Class frmBuchungenDuplizieren
                                                             End If
                                                         End If
                                                     Else
-                                                        bsBuchDetDup.Current("Fehler") = True
+                                                        rowBDMD("Fehler") = True
                                                         subSetTooltip(rowBDMD("BuchDetailIdent"), "Es konnte keine passende Variante " & ControlChars.NewLine &
                                                                                                   "ermittelt werden!")
                                                     End If
@@ -968,7 +970,7 @@ Public Class frmBuchungenDuplizieren
 
                                                 'Neue Menge bereitstellen!
                                                 If intPreisStaffelLag <> 0 Then
-                                                    bsBuchDetDup.Current("Fehler") = True
+                                                    rowBDMD("Fehler") = True
                                                     subSetTooltip(rowBDMD("BuchDetailIdent"), "Umrechnung der Verkaufs-Mengeneinheit" & ControlChars.NewLine &
                                                                                               "auf die Lager-Mengeneinheit nicht möglich!")
                                                 Else
@@ -990,7 +992,7 @@ Public Class frmBuchungenDuplizieren
                                         Else
                                             ' Without a stock row for the position's LagerIdent,
                                             ' the position fails.
-                                            bsBuchDetDup.Current("Fehler") = True
+                                            rowBDMD("Fehler") = True
                                             subSetTooltip(rowBDMD("BuchDetailIdent"), "Für die Verbuchung der Menge ist eine " & ControlChars.NewLine &
                                                                                       "entsprechende Lagerposition notwendig!")
                                             cmdDD.Parameters("@BestandAngepasst").Value = False
@@ -1116,6 +1118,7 @@ Public Class frmBuchungenDuplizieren
                 trans.Rollback()
             Else
                 trans.Commit()
+                trans = Nothing
 
                 ' From here on the database copy is committed, so nothing below can undo it. The
                 ' source document must be present in the in-memory pool table for its own type,
@@ -1176,7 +1179,7 @@ Public Class frmBuchungenDuplizieren
 
                 Me.DirektAufruf = chbDirektAufruf.Checked
                 Me.DirektaufrufBuchungsIdent = NewBuchungsIdent
-                Me.DirektaufrufGruppe = "Gutschriften"
+                Me.DirektaufrufGruppe = dsDatenPool_In
 
                 Me.DialogResult = Windows.Forms.DialogResult.Yes
                 Me.Close()
