@@ -332,10 +332,10 @@ Exitsub:
                             Dim datSuchDatum As Date
                             If Date.TryParse(txbSuchbegriff.Text, datSuchDatum) = True Then
                                 If intZaehler = 1 Then
-                                    strScript = strScript & col.Name & " = '#" & datSuchDatum & "#'"
+                                    strScript = strScript & col.Name & " = #" & datSuchDatum.ToString("MM/dd/yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "#"
                                     intZaehler = intZaehler + 1
                                 Else
-                                    strScript = strScript & " OR " & col.Name & " = '#" & datSuchDatum & "#'"
+                                    strScript = strScript & " OR " & col.Name & " = #" & datSuchDatum.ToString("MM/dd/yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "#"
                                     intZaehler = intZaehler + 1
                                 End If
                             End If
@@ -343,10 +343,10 @@ Exitsub:
                             If intZaehler = 1 Then
                                 ' Doubling quotes keeps an apostrophe in the search text inside
                                 ' the string literal, e.g. O'Neil becomes 'O''Neil'.
-                                strScript = strScript & col.Name & " Like " & "'%" & txbSuchbegriff.Text.Replace("'", "''") & "%'"
+                                strScript = strScript & col.Name & " Like " & "'%" & frmAlternativAdressenSMMulti.fctLikeText(txbSuchbegriff.Text) & "%'"
                                 intZaehler = intZaehler + 1
                             Else
-                                strScript = strScript & " OR " & col.Name & " Like " & "'%" & txbSuchbegriff.Text.Replace("'", "''") & "%'"
+                                strScript = strScript & " OR " & col.Name & " Like " & "'%" & frmAlternativAdressenSMMulti.fctLikeText(txbSuchbegriff.Text) & "%'"
                                 intZaehler = intZaehler + 1
                             End If
                     End Select
