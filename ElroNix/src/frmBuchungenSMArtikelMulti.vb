@@ -435,10 +435,10 @@ Public Class frmBuchungenSMArtikelMulti
                             Dim d As Date
                             If Date.TryParse(txbSuchbegriff.Text, d) Then
                                 If intZähler = 1 Then
-                                    strSuchen = strSuchen & objSpalte.Name & " = " & "'#" & d & "#'"
+                                    strSuchen = strSuchen & objSpalte.Name & " = " & "#" & d.ToString("MM/dd/yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "#"
                                     intZähler = intZähler + 1
                                 Else
-                                    strSuchen = strSuchen & " OR " & objSpalte.Name & " = " & "'#" & d & "#'"
+                                    strSuchen = strSuchen & " OR " & objSpalte.Name & " = " & "#" & d.ToString("MM/dd/yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "#"
                                     intZähler = intZähler + 1
                                 End If
                             End If
@@ -447,10 +447,10 @@ Public Class frmBuchungenSMArtikelMulti
                             If intZähler = 1 Then
                                 ' Single quotes are doubled so the term cannot end the string
                                 ' literal, e.g. O'Neil becomes 'O''Neil'.
-                                strSuchen = strSuchen & objSpalte.Name & " Like '%" & txbSuchbegriff.Text.Replace("'", "''") & "%'"
+                                strSuchen = strSuchen & objSpalte.Name & " Like '%" & frmAlternativAdressenSMMulti.fctLikeText(txbSuchbegriff.Text) & "%'"
                                 intZähler = intZähler + 1
                             Else
-                                strSuchen = strSuchen & " OR " & objSpalte.Name & " Like '%" & txbSuchbegriff.Text.Replace("'", "''") & "%'"
+                                strSuchen = strSuchen & " OR " & objSpalte.Name & " Like '%" & frmAlternativAdressenSMMulti.fctLikeText(txbSuchbegriff.Text) & "%'"
                                 intZähler = intZähler + 1
                             End If
 
@@ -462,7 +462,7 @@ Public Class frmBuchungenSMArtikelMulti
 
             strMessage = "Die komplette Übersicht wurde gefiltert nach dem Begriff -- " & txbSuchbegriff.Text
 
-            bsArtikel.Filter = strSuchen
+            CType(dgvArtikel.DataSource, BindingSource).Filter = strSuchen
 
         Catch ex As Exception
             Dim strErrorMessage(4) As String
@@ -479,6 +479,7 @@ Public Class frmBuchungenSMArtikelMulti
         End Try
 
     End Sub
+
 
 #End Region
 
@@ -498,7 +499,7 @@ Public Class frmBuchungenSMArtikelMulti
                 Case "cmstSMArtikel_miArtikel"
                     ' The article is only opened when Inaktiv is "N". Any other value does nothing
                     ' and shows no message.
-                    If bsArtikel.Current("Inaktiv") = "N" Then
+                    If CType(dgvArtikel.DataSource, BindingSource).Current("Inaktiv") = "N" Then
                         Dim msf As New frmArtikelSng
                         msf.ArtikelIdent = dgvArtikel.CurrentRow.Cells("ArtikelIdent").Value
                         msf.ArtikelNummer = dgvArtikel.CurrentRow.Cells("Artikelnummer").Value.ToString
@@ -535,7 +536,7 @@ Public Class frmBuchungenSMArtikelMulti
         ' on that row. RowIndex is -1 on the header, so header clicks are ignored. Grid rows match
         ' binding positions because the grid is bound to bsArtikel.
         If ((e.Button = Windows.Forms.MouseButtons.Right) And (e.RowIndex >= 0)) Then
-            bsArtikel.Position = e.RowIndex
+            CType(dgvArtikel.DataSource, BindingSource).Position = e.RowIndex
         End If
     End Sub
 
