@@ -11,7 +11,7 @@ Public Class frmBuchungenSMMulti
     Dim cb As SqlCommandBuilder
     ''' <summary>
     ''' Both fields are Shared, so opening a second instance replaces them for every open instance,
-    ''' and filtering then acts on the newest source.
+    ''' while filtering acts on the source bound to this instance's grid.
     ''' </summary>
     Friend Shared dsDokumente As DataSet
     Dim daDokumente As SqlDataAdapter
@@ -296,7 +296,7 @@ Public Class frmBuchungenSMMulti
 
     Public Sub subOpenBuchungen()
         Try
-            Dim frm As New frmBuchungenSng
+            Using frm As New frmBuchungenSng
             With frm
                 ' CurrentRow is Nothing when the list is empty or fully filtered out. The error is
                 ' then shown by the catch below.
@@ -309,6 +309,7 @@ Public Class frmBuchungenSMMulti
                 .byteBuchungsArt = CByte(dgvDokumente.CurrentRow.Cells("BuchungsArtIdent").Value)
                 .ShowDialog()
             End With
+            End Using
         Catch ex As Exception
             Dim strTitel As String = "Anzeige Dokument"
             Dim strText() As String = {Me.Name, "subOpenBuchungen", Err.Number, Err.Description, "Fehler beim Aufruf des Dokumentes"}
@@ -413,10 +414,10 @@ Public Class frmBuchungenSMMulti
                         Dim dt As DateTime
                         If DateTime.TryParse(txbSuchbegriff.Text, dt) Then
                             If intCounter = 1 Then
-                                strText = strText & Spalte.Name & " = '" & "#" & dt & "#" & "'"
+                                strText = strText & Spalte.Name & " = #" & dt.ToString("MM/dd/yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "#"
                                 intCounter += 1
                             Else
-                                strText = strText & " OR " & Spalte.Name & " = '" & "#" & dt & "#" & "'"
+                                strText = strText & " OR " & Spalte.Name & " = #" & dt.ToString("MM/dd/yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "#"
                                 intCounter += 1
                             End If
                         End If
@@ -426,10 +427,10 @@ Public Class frmBuchungenSMMulti
                             ' Doubling the apostrophe keeps it from ending the literal, so O'Neil
                             ' becomes 'O''Neil'. A string column is always added, even for empty
                             ' text, while numeric columns are added only when the text parses.
-                            strText = strText & Spalte.Name & " Like '%" & txbSuchbegriff.Text.Replace("'", "''") & "%'"
+                            strText = strText & Spalte.Name & " Like '%" & frmAlternativAdressenSMMulti.fctLikeText(txbSuchbegriff.Text) & "%'"
                             intCounter += 1
                         Else
-                            strText = strText & " OR " & Spalte.Name & " Like '%" & txbSuchbegriff.Text.Replace("'", "''") & "%'"
+                            strText = strText & " OR " & Spalte.Name & " Like '%" & frmAlternativAdressenSMMulti.fctLikeText(txbSuchbegriff.Text) & "%'"
                             intCounter += 1
                         End If
                 End Select
@@ -439,7 +440,7 @@ Public Class frmBuchungenSMMulti
             strBegriff = "Die komplette Übersicht wurde gefiltert nach dem Begriff -- " & txbSuchbegriff.Text
 
             ' Filtert anhand welcher Art von der Qualität her wollen
-            bsDokumente.Filter = strText
+            CType(dgvDokumente.DataSource, BindingSource).Filter = strText
 
         Catch ex As Exception
             Dim strTitel As String = "Suche Komfortleiste"
@@ -460,4 +461,5 @@ Public Class frmBuchungenSMMulti
         Catch ex As Exception
         End Try
     End Sub
+
 End Class
