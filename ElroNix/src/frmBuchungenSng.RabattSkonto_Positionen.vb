@@ -131,7 +131,8 @@ Partial Public Class frmBuchungenSng
                 subComputePositionen()
             End If
         Catch ex As Exception
-
+            fctShowMessageError({Name, "cbSkonto_TextChanged", Err.Number, Err.Description, "Fehler bei der Übernahme des Skontos oder der Neuberechnung!"},
+                                "Berechnungsfehler", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         End Try
     End Sub
 
@@ -183,7 +184,8 @@ Partial Public Class frmBuchungenSng
                 subSettingsNumFields()
             End If
         Catch ex As Exception
-
+            fctShowMessageError({Name, "cbBuchungsBasis_textChanged", Err.Number, Err.Description, "Fehler bei der Übernahme der Buchungsbasis oder der Neuberechnung!"},
+                                "Berechnungsfehler", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         End Try
     End Sub
 
@@ -269,6 +271,8 @@ Partial Public Class frmBuchungenSng
                 ' Totals are recalculated only after an OK. Cancel leaves them as they were.
                 subComputePositionen()
                 frmSelPosDetails.Close()
+                frmSelPosDetails.Dispose()
+            Else
                 frmSelPosDetails.Dispose()
             End If
 
