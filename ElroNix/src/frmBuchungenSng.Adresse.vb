@@ -81,14 +81,14 @@ Partial Public Class frmBuchungenSng
                 bsBuchungenSng.Current("PFPrivileg") = arrKDStammdatenAlternativadressenNeu(14)
                 bsBuchungenSng.Current("Land") = arrKDStammdatenAlternativadressenNeu(15)
                 arrKDStammdatenAlternativadressen = modDBZugriffe.fctSelectBuchungen_KD_Adresse_AA("AA", CInt(arrKDStammdatenAlternativadressenNeu(0)), False)
-                bsBuchungenSng.Current("SkontobasisIdent") = arrKDStammdatenAlternativadressenNeu(14)
-                cbSkontoBasis.SelectedValue = arrKDStammdatenAlternativadressenNeu(14)
-                bsBuchungenSng.Current("SkontoIdent") = arrKDStammdatenAlternativadressenNeu(15)
-                cbSkonto.SelectedValue = arrKDStammdatenAlternativadressenNeu(15)
-                bsBuchungenSng.Current("UmsatzsteuerBefreit") = arrKDStammdatenAlternativadressenNeu(16)
-                chbUmsatzsteuerBefreit.Checked = CBool(arrKDStammdatenAlternativadressenNeu(16))
-                bsBuchungenSng.Current("BuchungsbasisIdent") = arrKDStammdatenAlternativadressenNeu(17)
-                cbBuchungsBasis.SelectedValue = arrKDStammdatenAlternativadressenNeu(17)
+                bsBuchungenSng.Current("SkontobasisIdent") = arrKDStammdatenAlternativadressen(18)
+                cbSkontoBasis.SelectedValue = arrKDStammdatenAlternativadressen(18)
+                bsBuchungenSng.Current("SkontoIdent") = arrKDStammdatenAlternativadressen(19)
+                cbSkonto.SelectedValue = arrKDStammdatenAlternativadressen(19)
+                bsBuchungenSng.Current("UmsatzsteuerBefreit") = arrKDStammdatenAlternativadressen(20)
+                chbUmsatzsteuerBefreit.Checked = CBool(arrKDStammdatenAlternativadressen(20))
+                bsBuchungenSng.Current("BuchungsbasisIdent") = arrKDStammdatenAlternativadressen(21)
+                cbBuchungsBasis.SelectedValue = arrKDStammdatenAlternativadressen(21)
                 gbAdresse.Text = "Adresse (Alternative Adresse)"
             End If
 
