@@ -257,8 +257,12 @@ Partial Public Class frmBuchungenSng
 
             ' Reached only when closing is not cancelled.
             subSchreibenSettings()
-        Catch
+        Catch ex As Exception
+            Dim strErrorLocation() As String = {Me.Name, "frmBuchungenSng_FormClosing", Err.Number, Err.Description, "Fehler beim Schließen des Formulars"}
 
+            ElroNix.modDialoge.fctShowMessageError(strErrorLocation, "Formular schließen", MessageBoxButtons.OK,
+                                                  MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            e.Cancel = True
         End Try
 
     End Sub
@@ -319,7 +323,10 @@ Partial Public Class frmBuchungenSng
 
                         Else
                             'löschen
-                            subUpdateMulti("EDIT")  'alle Einträge im Pool aktualisieren
+                            bsBuchungenSng.Current("DelFlag") = True
+                            bsBuchungenSng.EndEdit()
+                            daBuchungenSng.Update(dsBuchungenSng, "Buchungen")
+                            subUpdateMulti("DEL")  'alle Einträge im Pool aktualisieren
                         End If
                     End If
 
@@ -365,10 +372,13 @@ Partial Public Class frmBuchungenSng
             intAnzahlBuchungen = daBuchungenSng.Fill(dsBuchungenSng, "Buchungen")
             dsBuchungenSng.EnforceConstraints = True
 
-            ' The count is also kept in intAnzahlBuchungen, which FormClosing checks. After an
-            ' exception the function returns 0, which callers treat as a missing record.
+            ' The count is also kept in intAnzahlBuchungen, which FormClosing checks. An
+            ' exception is passed on to the caller with constraints switched back on.
             Return intAnzahlBuchungen
         Catch ex As Exception
+            dsBuchungenSng.Clear()
+            dsBuchungenSng.EnforceConstraints = True
+            Throw
         End Try
     End Function
 
