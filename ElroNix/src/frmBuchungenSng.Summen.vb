@@ -61,14 +61,14 @@ Partial Public Class frmBuchungenSng
 
                 End Select
 
-                ' Runs for every row, alternative products included. It sums the values per rate
+                ' Runs for every row except alternative products. It sums the values per rate
                 ' for the discount split further down. A rate matching neither UStSatzES nor
                 ' UStSatzNS adds nothing here.
-                If bsBuchungenSng.Current.Item("UStSatzES") = roPos("UmsatzsteuerSatz") Then
+                If Not (roPos("AlternativProdukt") = True) AndAlso bsBuchungenSng.Current.Item("UStSatzES") = roPos("UmsatzsteuerSatz") Then
                     decPreisBruttoWerte = Math.Round(fctBrutto(roPos("PreisCopy"), roPos("UmsatzsteuerSatz")), 2)
                     decSumUSte_ES += CDec(Math.Round(decPreisBruttoWerte * roPos("Menge"), 2))
                 Else
-                    If bsBuchungenSng.Current.Item("UStSatzNS") = roPos("UmsatzsteuerSatz") Then
+                    If Not (roPos("AlternativProdukt") = True) AndAlso bsBuchungenSng.Current.Item("UStSatzNS") = roPos("UmsatzsteuerSatz") Then
                         decPreisBruttoWerte = Math.Round(fctBrutto(roPos("PreisCopy"), roPos("UmsatzsteuerSatz")), 2)
                         decSumUSte_NS_Brutto += CDec(Math.Round(decPreisBruttoWerte * roPos("Menge"), 2))
                     End If
@@ -203,10 +203,11 @@ Partial Public Class frmBuchungenSng
                 End If
             End If
 
-            ' With an overall discount, the VAT boxes are recomputed from the discounted grand
+            ' With an overall discount and no VAT exemption, the VAT boxes are recomputed from the discounted grand
             ' total as total × rate / (100 + rate), e.g. 119 at 19 gives 19.00. Only the text
             ' boxes change; UmsatzsteuerES/NS keep the undiscounted values.
-            If bsBuchungenSng.Current.Item("UStSatzES") <> 0 And bsBuchungenSng.Current.Item("UStSatzNS") <> 0 Then
+            If chbUmsatzsteuerBefreit.Checked = True Then
+            ElseIf bsBuchungenSng.Current.Item("UStSatzES") <> 0 And bsBuchungenSng.Current.Item("UStSatzNS") <> 0 Then
                 If CDec(_03nbSummenRabatt.Text) <> 0 Then
                     Dim decESSatzAnteil As Decimal = 0
                     Dim decNSSatzAnteil As Decimal = 0
