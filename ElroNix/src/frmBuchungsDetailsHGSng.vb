@@ -50,9 +50,9 @@ Public Class frmBuchungsDetailsHGSng
         subDBZugriff()
 
         'Abbruch beim ersten Neuanlegen
-        If intAnzahlBuchungDetailsHG = 0 And strAktion <> "NEW" Then
-            ' Closing here runs FormClosing, which sees the same zero count and removes the entry
-            ' from the parent list.
+        If intAnzahlBuchungDetailsHG <= 0 And strAktion <> "NEW" Then
+            ' Closing here runs FormClosing, which removes the entry from the parent list for a
+            ' zero count and leaves it for a failed read (-1).
             Me.Close()
             Exit Sub
         End If
@@ -176,14 +176,15 @@ Public Class frmBuchungsDetailsHGSng
             ' break a constraint, and that lands in the Catch below.
             dsBuchungsDetailsHGSng.EnforceConstraints = False
             ' Fill returns the number of rows read. 0 outside NEW means the record no longer
-            ' exists, and Load then closes the dialog. If the query fails, the count stays 0 as
-            ' well.
+            ' exists, and Load then closes the dialog. If the query fails, the Catch sets the
+            ' count to -1.
             intAnzahlBuchungDetailsHG = daBuchungsDetailsHGSng.Fill(dsBuchungsDetailsHGSng, "Hauptgruppen")
             dsBuchungsDetailsHGSng.EnforceConstraints = True
 
 
         Catch ex As Exception
             Dim strMethode() As String = {Me.Name, "subDBZugriff", Err.Number, Err.Description, "Fehler beim Datenbankzugriff"}
+            If intAnzahlBuchungDetailsHG = 0 Then intAnzahlBuchungDetailsHG = -1
             fctShowMessageError(strMethode, "Datenbankzugriff", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         End Try
     End Sub
@@ -256,12 +257,12 @@ Public Class frmBuchungsDetailsHGSng
                         dvGruppe.RowFilter = "BuchungsIdent = " & BuchungsDetailsHGSng_BuchungsIdent
 
                         ' Option Compare Text makes the string comparison case-insensitive. Both
-                        ' sides are trimmed, so trailing blanks don't hide a duplicate. The row
-                        ' being edited is skipped by its BuchDetailHGIdent.
+                        ' sides are trimmed, so trailing blanks don't hide a duplicate. Outside
+                        ' COPY, the row being edited is skipped by its BuchDetailHGIdent.
                         For Each drvGruppe In dvGruppe
                             'Kontrolle Hauptgruppe
 
-                            If Trim(drvGruppe.Item("HGKennung")) = Trim(txbHGKennung.Text) And drvGruppe.Item("BuchDetailHGIdent") <> BuchungsDetailsHGSng_BuchDetailHGIdent Then
+                            If Trim(drvGruppe.Item("HGKennung")) = Trim(txbHGKennung.Text) And (strAktion = "COPY" OrElse drvGruppe.Item("BuchDetailHGIdent") <> BuchungsDetailsHGSng_BuchDetailHGIdent) Then
                                 blnFoundHGKennung = True
                                 Exit For
                             End If
@@ -286,7 +287,7 @@ Public Class frmBuchungsDetailsHGSng
                         dvGruppe2 = New DataView(frmBuchungsDetailsSng.dsBuchungsDetailsHGMulti.Tables("Hauptgruppen"))
                         For Each drvGruppe2 In dvGruppe2
                             'Kontrolle Hauptgruppe
-                            If Trim(drvGruppe2.Item("HGText")) = Trim(txbHGText.Text) And drvGruppe2.Item("BuchDetailHGIdent") <> BuchungsDetailsHGSng_BuchDetailHGIdent Then
+                            If Trim(drvGruppe2.Item("HGText")) = Trim(txbHGText.Text) And (strAktion = "COPY" OrElse drvGruppe2.Item("BuchDetailHGIdent") <> BuchungsDetailsHGSng_BuchDetailHGIdent) Then
                                 blnFoundHGText = True
                                 Exit For
                             End If
@@ -315,6 +316,8 @@ Public Class frmBuchungsDetailsHGSng
 
   
     Private Sub frmArtikelSng_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+
+        If intAnzahlBuchungDetailsHG < 0 And strAktion <> "NEW" Then Exit Sub
 
         'Monitoring NewEmptyForm
         If intAnzahlBuchungDetailsHG = 0 And strAktion <> "NEW" Then
@@ -581,7 +584,11 @@ Public Class frmBuchungsDetailsHGSng
         If con.State = ConnectionState.Closed Then
             con.Open()
         End If
-        cmd.ExecuteNonQuery()
+        Try
+            cmd.ExecuteNonQuery()
+        Finally
+            con.Close()
+        End Try
 
         ' The new identity goes into the bound row and into intBuchDetailHGIdent before
         ' subUpdateMulti, which copies it into the parent list.
