@@ -69,16 +69,6 @@ Partial Public Class frmBuchungsDetailsSng
                                 decPreisGesamtMwSt = Math.Round(bsDetailsSng.Current("PreisGesamt") * bsDetailsSng.Current("UmsatzsteuerSatz") / 100, 2)
                             End If
                         End If
-                        ' Header changes stay in the dataset until daHauptSng.Update writes them
-                        ' inside the transaction below.
-                        bsBuchungsDetailsHauptSng.Current("Umsatz") += decSum
-                        bsBuchungsDetailsHauptSng.Current("UmsatzsteuerES") += decMwst
-                        bsBuchungsDetailsHauptSng.Current("UmsatzsteuerNS") += decPreisGesamtMwSt
-                        ' Gross is net plus both VAT parts. For example, 120.00 net at a rate of
-                        ' 19 equal to UStSatzES adds 120.00 to Umsatz, 22.80 to UmsatzsteuerES and
-                        ' 142.80 to GesamtUmsatz.
-                        bsBuchungsDetailsHauptSng.Current("GesamtUmsatz") += (decSum + decMwst + decPreisGesamtMwSt)
-
                         ' Stock moves only for stocked articles with AutoBestandsanpassung,
                         ' booking type 2 or 4, and not an alternative product. All other lines
                         ' change only the totals.
@@ -179,6 +169,15 @@ Partial Public Class frmBuchungsDetailsSng
                                 End If
                             End If
                         End If
+                        ' Header changes stay in the dataset until daHauptSng.Update writes them
+                        ' inside the transaction below.
+                        bsBuchungsDetailsHauptSng.Current("Umsatz") += decSum
+                        bsBuchungsDetailsHauptSng.Current("UmsatzsteuerES") += decMwst
+                        bsBuchungsDetailsHauptSng.Current("UmsatzsteuerNS") += decPreisGesamtMwSt
+                        ' Gross is net plus both VAT parts. For example, 120.00 net at a rate of
+                        ' 19 equal to UStSatzES adds 120.00 to Umsatz, 22.80 to UmsatzsteuerES and
+                        ' 142.80 to GesamtUmsatz.
+                        bsBuchungsDetailsHauptSng.Current("GesamtUmsatz") += (decSum + decMwst + decPreisGesamtMwSt)
 
                     ' DEL reverses NEW. The totals are reduced by the same net and VAT amounts,
                     ' and stock is given back only when BestandAngepasst shows it was taken.
@@ -620,6 +619,7 @@ Partial Public Class frmBuchungsDetailsSng
                 ' adapter and supplies the insert, update and delete commands when Update runs, so
                 ' the variable is never read. This requires the select to return the table's key.
                 Dim cbHauptSng As New SqlClient.SqlCommandBuilder(daHauptSng)
+                daHauptSng.AcceptChangesDuringUpdate = False
 
                 daDetailsSng = Nothing
                 Dim cmdNewDetailsSng As SqlClient.SqlCommand = Nothing
@@ -732,6 +732,7 @@ Partial Public Class frmBuchungsDetailsSng
                         daLagerSng = New SqlClient.SqlDataAdapter(cmdSelectLagerSng)
                         daLagerSng.SelectCommand.Transaction = trans
                         Dim cbLagerSng As New SqlClient.SqlCommandBuilder(daLagerSng)
+                        daLagerSng.AcceptChangesDuringUpdate = False
 
                     Else
 
@@ -818,6 +819,10 @@ Partial Public Class frmBuchungsDetailsSng
                 trans.Commit()
                 ' Set only after the commit, so closing with OK is allowed once the data is saved.
                 Me.CloseOnlyWithOK = True
+                dsBuchungsStammSng.Tables("Buchungen").AcceptChanges()
+                If daLagerSng IsNot Nothing AndAlso intAnzahlLagerSng > 0 Then
+                    dsLagerSng.Tables("Lager").AcceptChanges()
+                End If
 
                 Select Case strAktion
                     Case "EDIT", "NEW"
@@ -838,6 +843,10 @@ Partial Public Class frmBuchungsDetailsSng
             ' Rolls back all three writes. The idents handed out in this attempt are reset to 0
             ' because their rows no longer exist after the rollback.
             trans.Rollback()
+            ' The header and stock adapters left their rows unaccepted, so rejecting them brings
+            ' the dataset back to what the database holds.
+            dsBuchungsStammSng.Tables("Buchungen").RejectChanges()
+            If intAnzahlLagerSng > 0 Then dsLagerSng.Tables("Lager").RejectChanges()
             If strAktion = "NEW" Then
                 bsDetailsSng.Current("BuchDetailIdent") = 0
             End If
@@ -858,9 +867,16 @@ Partial Public Class frmBuchungsDetailsSng
             ' only tried when a transaction exists.
             If trans IsNot Nothing Then
                 trans.Rollback()
+                dsBuchungsStammSng.Tables("Buchungen").RejectChanges()
+                If intAnzahlLagerSng > 0 Then dsLagerSng.Tables("Lager").RejectChanges()
             End If
             Exit Function
         Catch expError As Exception
+            Dim strMsgBoxText As String
+            strMsgBoxText = "Datenaktualisierung"
+            Dim strErrorInfo As String() = {Me.Name, "fctDatenaktualisierung", Err.Number, Err.Description, _
+                "Wegen technischer Probleme wurde die Aktualisierung abgebrochen"}
+            fctShowMessageError(strErrorInfo, strMsgBoxText, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
             Exit Function
 
         Finally
