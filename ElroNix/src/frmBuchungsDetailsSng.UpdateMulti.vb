@@ -52,9 +52,9 @@ Partial Public Class frmBuchungsDetailsSng
                         ' keeps numeric order: "7" becomes "00007" and "123" becomes "00123".
                         ' Longer numbers keep only their last five digits. Non-numeric positions
                         ' are kept unchanged.
-                        .Item("HG_POS_SORT") = IIf(bsDetailsSng.Current("BuchungsDetailHGIdent") = 0, _
-                            IIf(IsNumeric(bsDetailsSng.Current("Positionsnummer")), ("0000" & bsDetailsSng.Current("Positionsnummer")).substring(("0000" & bsDetailsSng.Current("Positionsnummer")).length - 5), bsDetailsSng.Current("Positionsnummer")), _
-                            IIf(IsNumeric(bsDetailsSng.Current("Positionsnummer")), Trim(cbHGKennung.Text) & modSettings.fctReadString("DefPosTZ", "S"c, Nothing) & ("0000" & bsDetailsSng.Current("Positionsnummer")).substring(("0000" & bsDetailsSng.Current("Positionsnummer")).length - 5), _
+                        .Item("HG_POS_SORT") = If(bsDetailsSng.Current("BuchungsDetailHGIdent") = 0, _
+                            If(IsNumeric(bsDetailsSng.Current("Positionsnummer")), ("0000" & bsDetailsSng.Current("Positionsnummer")).substring(("0000" & bsDetailsSng.Current("Positionsnummer")).length - 5), bsDetailsSng.Current("Positionsnummer")), _
+                            If(IsNumeric(bsDetailsSng.Current("Positionsnummer")), Trim(cbHGKennung.Text) & modSettings.fctReadString("DefPosTZ", "S"c, Nothing) & ("0000" & bsDetailsSng.Current("Positionsnummer")).substring(("0000" & bsDetailsSng.Current("Positionsnummer")).length - 5), _
                                 Trim(cbHGKennung.Text) & modSettings.fctReadString("DefPosTZ", "S"c, Nothing) & bsDetailsSng.Current("Positionsnummer")))
                         .Item("QualID1") = bsDetailsSng.Current("QualID1")
                         .Item("QualID2") = bsDetailsSng.Current("QualID2")
@@ -101,9 +101,9 @@ Partial Public Class frmBuchungsDetailsSng
                         .Item("ArtikelNummer") = bsDetailsSng.Current("ArtikelNummer")
                         .Item("HGKennung") = IIf(IsDBNull(cbHGKennung.Text), "", Trim(cbHGKennung.Text))
                         .Item("HG_POS") = IIf((bsDetailsSng.Current("BuchungsDetailHGIdent") = 0), bsDetailsSng.Current("Positionsnummer"), Trim(cbHGKennung.Text) & modSettings.fctReadString("DefPosTZ", "S"c, Nothing) & bsDetailsSng.Current("Positionsnummer"))
-                        .Item("HG_POS_SORT") = IIf(bsDetailsSng.Current("BuchungsDetailHGIdent") = 0, _
-                            IIf(IsNumeric(bsDetailsSng.Current("Positionsnummer")), ("0000" & bsDetailsSng.Current("Positionsnummer")).substring(("0000" & bsDetailsSng.Current("Positionsnummer")).length - 5), bsDetailsSng.Current("Positionsnummer")), _
-                            IIf(IsNumeric(bsDetailsSng.Current("Positionsnummer")), Trim(cbHGKennung.Text) & modSettings.fctReadString("DefPosTZ", "S"c, Nothing) & ("0000" & bsDetailsSng.Current("Positionsnummer")).substring(("0000" & bsDetailsSng.Current("Positionsnummer")).length - 5), _
+                        .Item("HG_POS_SORT") = If(bsDetailsSng.Current("BuchungsDetailHGIdent") = 0, _
+                            If(IsNumeric(bsDetailsSng.Current("Positionsnummer")), ("0000" & bsDetailsSng.Current("Positionsnummer")).substring(("0000" & bsDetailsSng.Current("Positionsnummer")).length - 5), bsDetailsSng.Current("Positionsnummer")), _
+                            If(IsNumeric(bsDetailsSng.Current("Positionsnummer")), Trim(cbHGKennung.Text) & modSettings.fctReadString("DefPosTZ", "S"c, Nothing) & ("0000" & bsDetailsSng.Current("Positionsnummer")).substring(("0000" & bsDetailsSng.Current("Positionsnummer")).length - 5), _
                                 Trim(cbHGKennung.Text) & modSettings.fctReadString("DefPosTZ", "S"c, Nothing) & bsDetailsSng.Current("Positionsnummer")))
                         .Item("QualID1") = bsDetailsSng.Current("QualID1")
                         .Item("QualID2") = bsDetailsSng.Current("QualID2")
@@ -142,12 +142,12 @@ Partial Public Class frmBuchungsDetailsSng
             End Select
 
             'getIndex des Records in bsBUCHDETAILSMULTI DataRowView suchen
-            If strAktion <> "DEL" Then
-                ' Find returns -1 when no row has this ident. The index is taken before the sort
-                ' on the next line is applied.
-                Dim RowNr As Double = frmBuchungenSng.bsBuchDetailsMulti.Find("BuchDetailIdent", intBuchDetailIdent)
+            If strAktionAktuell <> "DEL" Then
                 ' The sort is textual, which is why HG_POS_SORT pads numeric positions.
                 frmBuchungenSng.bsBuchDetailsMulti.Sort = "HG_POS_SORT Asc"
+                ' Find returns -1 when no row has this ident. The index is taken after the sort
+                ' is applied.
+                Dim RowNr As Double = frmBuchungenSng.bsBuchDetailsMulti.Find("BuchDetailIdent", intBuchDetailIdent)
                 frmBuchungenSng.bsBuchDetailsMulti.Position = RowNr
             End If
             ' This is reached only without an exception, so an error leaves the dialog open.
