@@ -151,7 +151,7 @@ Partial Public Class frmBuchungsDetailsSng
                     chbProvision.Checked = False
                     bsDetailsSng.Current("Provision") = False
                     chbArtikelRabatt.Checked = True
-                    bsDetailsSng.Current("ArtikelRabatt") = False
+                    bsDetailsSng.Current("ArtikelRabatt") = True
                     chbKundenRabatt.Checked = False
                     bsDetailsSng.Current("KundenRabatt") = False
                     chbKategorieRabatt.Checked = False
