@@ -113,7 +113,7 @@ Partial Public Class frmBuchungsDetailsSng
                 Next
 
                 'Mitgeben als Templatestrings für die Unterposition
-                If strRawFENBETO.Length > 0 Then
+                If strRawFENBETO IsNot Nothing AndAlso strRawFENBETO.Length > 0 Then
 
                     ' The template is copied, and every feature row then replaces its own
                     ' placeholders in that copy.
@@ -153,6 +153,8 @@ Partial Public Class frmBuchungsDetailsSng
 
                     'Füllen der RTB-Felder in Abhängigkeit vom Aufruf
                     rtbMerkmale.Rtf = strFENBETOMerkmaleDaten
+                ElseIf strRawFENBETO Is Nothing Then
+                    rtbMerkmale.Rtf = ""
                 End If
             Else
                 rtbMerkmale.Rtf = ""
@@ -204,11 +206,14 @@ Partial Public Class frmBuchungsDetailsSng
         End With
 
         If con.State = ConnectionState.Closed Then
-            ' The connection is opened only when closed. It stays open after this call, so a later
-            ' call reuses it.
+            ' The connection is opened only when closed. It is closed again after the call.
             con.Open()
         End If
-        cmdVKPreis.ExecuteNonQuery()
+        Try
+            cmdVKPreis.ExecuteNonQuery()
+        Finally
+            con.Close()
+        End Try
 
         Return True
 
@@ -344,7 +349,7 @@ Partial Public Class frmBuchungsDetailsSng
             End With
             'Auswahl über Index, wenn Suchnummer nicht hinterlegt
             If cbLagerMe.SelectedIndex = -1 Then
-                cbVKMe.SelectedIndex = 0
+                cbLagerMe.SelectedIndex = 0
             End If
 
             nbPreisSTD.DataBindings.Add("Text", bsDetailsSng, "PreisSTD", True, DataSourceUpdateMode.OnPropertyChanged)
