@@ -31,21 +31,21 @@ Partial Public Class frmBuchungsDetailsSng
             If subReadBoolean("StrgLagerLID3Aktiv", "S"c, Nothing) = False And subReadBoolean("StrgLagerLID4Aktiv", "S"c, Nothing) = False Then
                 Me.scLID2__LID3.Panel2Collapsed = True
             Else
-                ' This Else writes scLID3__LID4.Panel2Collapsed again, this time from LID4 alone,
+                ' This Else writes scLID3__LID4.Panel2Collapsed again, this time from LID4 or LID5,
                 ' replacing what the LID4/LID5 block set above. The blocks run from the right end
                 ' leftwards and the later write wins, so their order decides what stays visible.
                 Me.scLID3__LID4.Panel1Collapsed = Not subReadBoolean("StrgLagerLID3Aktiv", "S"c, Nothing)
-                Me.scLID3__LID4.Panel2Collapsed = Not subReadBoolean("StrgLagerLID4Aktiv", "S"c, Nothing)
+                Me.scLID3__LID4.Panel2Collapsed = Not (subReadBoolean("StrgLagerLID4Aktiv", "S"c, Nothing) OrElse subReadBoolean("StrgLagerLID5Aktiv", "S"c, Nothing))
             End If
 
             '---------------------------------------anpassen LID2, LID3---------------------------------------
             If subReadBoolean("StrgLagerLID2Aktiv", "S"c, Nothing) = False And subReadBoolean("StrgLagerLID3Aktiv", "S"c, Nothing) = False Then
                 Me.scLID1__LID2.Panel2Collapsed = True
             Else
-                ' As above, this Else writes scLID2__LID3.Panel2Collapsed again from LID3 alone,
+                ' As above, this Else writes scLID2__LID3.Panel2Collapsed again from LID3, LID4 or LID5,
                 ' replacing the value from the LID3/LID4 block.
                 Me.scLID2__LID3.Panel1Collapsed = Not subReadBoolean("StrgLagerLID2Aktiv", "S"c, Nothing)
-                Me.scLID2__LID3.Panel2Collapsed = Not subReadBoolean("StrgLagerLID3Aktiv", "S"c, Nothing)
+                Me.scLID2__LID3.Panel2Collapsed = Not (subReadBoolean("StrgLagerLID3Aktiv", "S"c, Nothing) OrElse subReadBoolean("StrgLagerLID4Aktiv", "S"c, Nothing) OrElse subReadBoolean("StrgLagerLID5Aktiv", "S"c, Nothing))
             End If
 
             '---------------------------------------anpassen LID1---------------------------------------
