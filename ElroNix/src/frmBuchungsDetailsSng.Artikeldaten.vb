@@ -5,7 +5,7 @@ Partial Public Class frmBuchungsDetailsSng
 
  ''' <summary>
  ''' Copies the current article row into the current detail row and its controls. An exception stops
- ''' the copy at that step without a message, and fields set before it keep their new values.
+ ''' the copy at that step and is shown in a message, and fields set before it keep their new values.
  ''' </summary>
  Private Sub subSetArtikelDaten()
   Dim strFmt As String, deMwst As Decimal
@@ -80,7 +80,7 @@ Partial Public Class frmBuchungsDetailsSng
    End If
 
   Catch exc As Exception
-
+   System.Windows.Forms.MessageBox.Show(exc.Message, Me.Text, System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
   End Try
  End Sub
  Private Sub tpKopfFussinfo_Enter(sender As Object, e As EventArgs) Handles tpKopfFussinfo.Enter
