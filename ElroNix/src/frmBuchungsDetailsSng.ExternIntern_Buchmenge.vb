@@ -136,12 +136,15 @@ Handles cmstArtikelnummer_miNeu.Click, cmstArtikelnummer_miUebersicht.Click, cms
     Private Sub nbBuchMenge_TextChanged(sender As Object, e As EventArgs) Handles nbBuchMenge.TextChanged
         Try
             If intStart = 1 Then
-                ' decBuchmengeOld is not updated here, so every keystroke that differs from the
-                ' value saved on Leave runs pricing again. Example: old 5, typing "12" prices at 1
-                ' and again at 12; Leave then stores 12.
+                ' decBuchmengeOld is set here to the quantity being priced, so every keystroke that
+                ' differs from the last priced value runs pricing again. Example: old 5, typing "12"
+                ' prices at 1 and again at 12; Leave then finds 12 already stored.
                 If Not decBuchmengeOld = CDec(nbBuchMenge.Text) Then
                     If Not (byteBuchungsArtIdent = 6 Or byteBuchungsArtIdent = 3) Then
                         _01btnPreisermittlung.Enabled = True
+                        decBuchmengeOld = CDec(nbBuchMenge.Text)
+                        ' While the user types, each new quantity starts a new pricing round.
+                        If nbBuchMenge.Focused Then PECountLoop = 0
                         '---> Preisermittlung durchführen und auszeichnen, sobald eine Ziffer oder der Startknopf der Preisermittlung betätigt wird
                         subPreisermittlung()
                     End If
