@@ -358,6 +358,7 @@ Partial Public Class frmBuchungsDetailsSng
 
             ' Using disposes the dialog at End Using, so all of its values are read inside the
             ' block.
+            Dim blnVarianteGewaehlt As Boolean = False
             Using dlgBuchungsDetailsAVLagerSMMulti As New frmBuchungsDetails_AVLagerSMMulti
                 dlgBuchungsDetailsAVLagerSMMulti.dsAVLager = dsAVLagerMulti
                 dlgBuchungsDetailsAVLagerSMMulti.ArtikelIdent = cbArtikelIdent.SelectedValue
@@ -385,15 +386,18 @@ Partial Public Class frmBuchungsDetailsSng
                     decMindestBestand = dlgBuchungsDetailsAVLagerSMMulti.MindestBestand
                     decMindestBestellMenge = dlgBuchungsDetailsAVLagerSMMulti.MindestBestellMenge
                     decMaximalBestellMenge = dlgBuchungsDetailsAVLagerSMMulti.MaximalBestellMenge
+                    blnVarianteGewaehlt = True
 
                 End If
 
             End Using
 
-			' This runs after the dialog whether it ended with OK or Cancel. After Cancel it uses
-			' whatever LagerIdent the detail row already held.
-			If bsDetailsSng.Current("LagerIdent") > 0 Then
-				subDBZugriff_Lager(bsDetailsSng.Current("LagerIdent"))
+			' This runs after the dialog only when it ended with OK, so the stock always belongs
+			' to the chosen variant.
+			If blnVarianteGewaehlt Then
+				If bsDetailsSng.Current("LagerIdent") > 0 Then
+					subDBZugriff_Lager(bsDetailsSng.Current("LagerIdent"))
+				End If
 			End If
 
         Catch ex As System.Exception
