@@ -162,7 +162,7 @@ Partial Public Class frmDataCenter
                 ' The header takes its alignment from the same source as its text:
                 ' GridLabelAusrichtung when GridLabelText is filled, otherwise LabelAusrichtung. A
                 ' value of 1 means left, 2 means right, and anything else means centre.
-                objHeadAusrichtung = IIf(IsDBNull(rowMeta("GridLabelText")) OrElse rowMeta("GridLabelText").trim.length = 0, IIf(rowMeta("LabelAusrichtung") = 1, DataGridViewContentAlignment.MiddleLeft, IIf(rowMeta("LabelAusrichtung") = 2, DataGridViewContentAlignment.MiddleRight, DataGridViewContentAlignment.MiddleCenter)), IIf(rowMeta("GridLabelAusrichtung") = 1, DataGridViewContentAlignment.MiddleLeft, IIf(rowMeta("GridLabelAusrichtung") = 2, DataGridViewContentAlignment.MiddleRight, DataGridViewContentAlignment.MiddleCenter)))
+                objHeadAusrichtung = If(IsDBNull(rowMeta("GridLabelText")) OrElse rowMeta("GridLabelText").trim.length = 0, IIf(rowMeta("LabelAusrichtung") = 1, DataGridViewContentAlignment.MiddleLeft, IIf(rowMeta("LabelAusrichtung") = 2, DataGridViewContentAlignment.MiddleRight, DataGridViewContentAlignment.MiddleCenter)), IIf(rowMeta("GridLabelAusrichtung") = 1, DataGridViewContentAlignment.MiddleLeft, IIf(rowMeta("GridLabelAusrichtung") = 2, DataGridViewContentAlignment.MiddleRight, DataGridViewContentAlignment.MiddleCenter)))
                 Me.dgvDaten.Columns(Trim(rowMeta("FENBETOMerkmalNummer"))).HeaderCell.Style.Alignment = objHeadAusrichtung
 
                 ' jetzt die Spaltenausrichtung einstellen
