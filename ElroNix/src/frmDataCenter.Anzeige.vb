@@ -123,7 +123,8 @@ Partial Public Class frmDataCenter
 
             ' With DeleteControl False the grid is kept and only the position is saved.
             If DeleteControl = True Then
-                For Each CTRL As Control In Me.panDaten.Controls
+                For i As Integer = Me.panDaten.Controls.Count - 1 To 0 Step -1
+                    Dim CTRL As Control = Me.panDaten.Controls(i)
                     Me.panDaten.Controls.Remove(CTRL)
                     CTRL.Dispose()
                 Next
