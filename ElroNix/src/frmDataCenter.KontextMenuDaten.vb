@@ -84,6 +84,7 @@ Partial Public Class frmDataCenter
 
                                     'Buchung anzeigen...
                                     .ShowDialog()
+                                    .Dispose()
                                 End With
                             Else
                                 ' Any count other than 0 or 1 lands here, and the multi dialog
@@ -131,6 +132,7 @@ Partial Public Class frmDataCenter
 
                                     'Buchung anzeigen...
                                     .ShowDialog()
+                                    .Dispose()
                                 End With
                             Else
                                 Dim frmBestandSMArtikel As New frmBuchungenSMMulti     'Neuer Dialog
@@ -172,6 +174,7 @@ Partial Public Class frmDataCenter
 
                                     'Buchung anzeigen...
                                     .ShowDialog()
+                                    .Dispose()
                                 End With
                             Else
                                 Dim frmBestandSMArtikel As New frmBuchungenSMMulti     'Neuer Dialog
