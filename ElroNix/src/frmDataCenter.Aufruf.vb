@@ -67,6 +67,7 @@ Partial Public Class frmDataCenter
                             frmArtikelSng.TP = Nothing
 
                             frmArtikelSng.ShowDialog()
+                            frmArtikelSng.Dispose()
 
                         ' Every action other than NEW, EDIT and DEL ends up here as a copy, after
                         ' ZRAlle has checked that same action. The copy reads the current grid
@@ -114,6 +115,7 @@ Partial Public Class frmDataCenter
                             frmAdressSng.AAGruppe = "Adressen"
 
                             frmAdressSng.ShowDialog()
+                            frmAdressSng.Dispose()
 
                         Case Else
                             'der Copiermodus soll in den EDIT Modus wechseln
@@ -158,6 +160,7 @@ Partial Public Class frmDataCenter
                             frmLiefSng.AAGruppe = "Lieferanten"
 
                             frmLiefSng.ShowDialog()
+                            frmLiefSng.Dispose()
 
                         Case Else
                             'der Copiermodus soll in den EDIT Modus wechseln
@@ -188,6 +191,7 @@ Partial Public Class frmDataCenter
                             frmNotizG.DirektAnzeige = True
 
                             frmNotizG.ShowDialog(Me)
+                            frmNotizG.Dispose()
                         Else
                             MessageBox.Show("Anzeige nicht möglich!" & vbNewLine & _
                                 "Die globale Notiz kann nicht angezeigt werden" & vbNewLine & _
@@ -210,6 +214,7 @@ Partial Public Class frmDataCenter
                             frmNotiz.NotizenSng_DirektAnzeige = True
 
                             frmNotiz.ShowDialog(Me)
+                            frmNotiz.Dispose()
 
                         Else
                             MessageBox.Show("Anzeige nicht möglich!" & vbNewLine & _
@@ -268,6 +273,7 @@ Partial Public Class frmDataCenter
 
                         frmAP.DirektAnzeige = True
                         frmAP.ShowDialog(Me)
+                        frmAP.Dispose()
 
                     Else
                         MessageBox.Show("Es konnte keine Identifizierungsnummer für Adressen bzw. " & vbNewLine & _
@@ -322,6 +328,7 @@ Partial Public Class frmDataCenter
 
                         frmAA.DirektAnzeige = True
                         frmAA.ShowDialog(Me)
+                        frmAA.Dispose()
 
                     Else
                         MessageBox.Show("Es konnte keine Identifizierungsnummer für Adressen bzw. " & vbNewLine & _
@@ -351,6 +358,7 @@ Partial Public Class frmDataCenter
                     frmArtikelSng.TP = "FENBETO-Daten"
                     frmArtikelSng.TP_OnlyRead = True
                     frmArtikelSng.ShowDialog()
+                    frmArtikelSng.Dispose()
                     Exit Sub
 
                 Case "Lager"
@@ -397,6 +405,7 @@ Partial Public Class frmDataCenter
                         ' method leaves without showing it.
                         If Not modZugriffsrechte.ZRAlle("WVAlle", "EDIT", False) Then
                             modZugriffsrechte.subZRMeldundNoAccessAlle("EDIT")
+                            frmWVSng.Dispose()
                             Exit Sub
                         End If
 
@@ -408,6 +417,7 @@ Partial Public Class frmDataCenter
                         frmWVSng.strAktion = "EDIT"
 
                         frmWVSng.ShowDialog()
+                        frmWVSng.Dispose()
 
                     Else
                         MessageBox.Show("Es konnte keine Identifizierungsnummer " & vbNewLine & _
@@ -450,6 +460,7 @@ Partial Public Class frmDataCenter
                             frmBuchSng.byteBuchungsArt = 2
 
                             frmBuchSng.ShowDialog()
+                            frmBuchSng.Dispose()
 
                         Case Else
                             ' The value passed to subCopyBuchungen must stay equal to the
@@ -487,6 +498,7 @@ Partial Public Class frmDataCenter
                             frmBuchSng.byteBuchungsArt = 4
 
                             frmBuchSng.ShowDialog()
+                            frmBuchSng.Dispose()
                         Case Else
 
                             Call subCopyBuchungen(CInt(dgvDaten.CurrentRow.Cells("BuchungsIdent").Value), CStr(dgvDaten.CurrentRow.Cells("BuchungsNummer").Value), 4)
@@ -520,6 +532,7 @@ Partial Public Class frmDataCenter
                             frmBuchSng.byteBuchungsArt = 8
 
                             frmBuchSng.ShowDialog()
+                            frmBuchSng.Dispose()
                         Case Else
                             Call subCopyBuchungen(CInt(dgvDaten.CurrentRow.Cells("BuchungsIdent").Value), CStr(dgvDaten.CurrentRow.Cells("BuchungsNummer").Value), 8)
 
@@ -551,6 +564,7 @@ Partial Public Class frmDataCenter
                             frmBuchSng.byteBuchungsArt = 3
 
                             frmBuchSng.ShowDialog()
+                            frmBuchSng.Dispose()
                         Case Else
                             Call subCopyBuchungen(CInt(dgvDaten.CurrentRow.Cells("BuchungsIdent").Value), CStr(dgvDaten.CurrentRow.Cells("BuchungsNummer").Value), 3)
 
@@ -583,6 +597,7 @@ Partial Public Class frmDataCenter
                             frmBuchSng.byteBuchungsArt = 10
 
                             frmBuchSng.ShowDialog()
+                            frmBuchSng.Dispose()
                         Case Else
                             Call subCopyBuchungen(CInt(dgvDaten.CurrentRow.Cells("BuchungsIdent").Value), CStr(dgvDaten.CurrentRow.Cells("BuchungsNummer").Value), 10)
 
@@ -615,6 +630,7 @@ Partial Public Class frmDataCenter
                             ' group's copy branch.
                             frmEinkauf.byteBuchungsArt = 6
                             frmEinkauf.ShowDialog()
+                            frmEinkauf.Dispose()
 
                         Case Else
                             Call subCopyBuchungen(CInt(dgvDaten.CurrentRow.Cells("BuchungsIdent").Value), CStr(dgvDaten.CurrentRow.Cells("BuchungsNummer").Value), 6)
@@ -644,6 +660,7 @@ Partial Public Class frmDataCenter
                     frmOffPosten.decSkontoBetrag = If(Not IsDBNull(bsDaten.Current("SkontoBetrag")), bsDaten.Current("SkontoBetrag"), 0)
                     frmOffPosten.decGesamtUmsatz = If(Not IsDBNull(bsDaten.Current("GesamtUmsatz")), bsDaten.Current("GesamtUmsatz"), 0)
                     frmOffPosten.ShowDialog()
+                    frmOffPosten.Dispose()
 
                 Case "Mahnungen"
                     If Not modZugriffsrechte.ZRAlle("FI_MN", "EDIT", False) Then
@@ -659,6 +676,7 @@ Partial Public Class frmDataCenter
                     frmMahnungen.BuchungsIdent = bsDaten.Current("BuchungsIdent")
                     frmMahnungen.Aktion = "EDIT"
                     frmMahnungen.ShowDialog()
+                    frmMahnungen.Dispose()
 
                 ' A group that is not listed gets a message and no dialog.
                 Case Else
