@@ -254,7 +254,7 @@ Partial Public Class frmDataCenter
         Next
 
         'Jetzt nur die Spalte färben, auf der der Filterscript vorgenommen wird
-        dgvDaten.Columns(e.ColumnIndex).HeaderCell.Style.BackColor = Color.LightSteelBlue
+        If e.ColumnIndex >= 0 Then dgvDaten.Columns(e.ColumnIndex).HeaderCell.Style.BackColor = Color.LightSteelBlue
     End Sub
 #End Region
 
@@ -282,7 +282,7 @@ Partial Public Class frmDataCenter
                 'Filter ausführen
                 subFilternDoAction(True, "", "")
                 'Springe zur gemerkten Aktuellen Zelle
-                dgvDaten.CurrentCell = dgvDaten(AktPosSpalte, AktPosZeile)
+                If AktPosGemerkt Then dgvDaten.CurrentCell = dgvDaten(AktPosSpalte, AktPosZeile)
                 'die zwischengespeicherten Zellenkoordinaten löschen
                 AktPosGemerkt = False
                 ' Clearing the flag makes the next letter tab record a fresh position.
@@ -293,9 +293,9 @@ Partial Public Class frmDataCenter
                 ' letters keeps that cell, so "Alle" returns to where the user was before any
                 ' quick filtering.
                 If AktPosGemerkt = False Then
-                    AktPosGemerkt = True
                     AktPosSpalte = dgvDaten.CurrentCell.ColumnIndex
                     AktPosZeile = dgvDaten.CurrentCell.RowIndex
+                    AktPosGemerkt = True
                 End If
 
                 'die aktuelle Spalte bekommen
@@ -319,10 +319,9 @@ Partial Public Class frmDataCenter
                 'WHERE-Text für QuickFilter erstellen
                 Select Case tcFilter.SelectedTab.Text
                     Case "0-9"
-                        ' In a filter expression only Like treats % as a wildcard. Here it is a
-                        ' literal bound of a string range, so for example "5ABC" lies between '0%'
-                        ' and '9%'.
-                        strQuickFilterScript = strSpaltenname & " >= '0%' AND " & strSpaltenname & " <= '9%'"
+                        ' In a filter expression only Like treats % as a wildcard, so each
+                        ' leading digit gets its own Like.
+                        strQuickFilterScript = strSpaltenname & " Like '0%' OR " & strSpaltenname & " Like '1%' OR " & strSpaltenname & " Like '2%' OR " & strSpaltenname & " Like '3%' OR " & strSpaltenname & " Like '4%' OR " & strSpaltenname & " Like '5%' OR " & strSpaltenname & " Like '6%' OR " & strSpaltenname & " Like '7%' OR " & strSpaltenname & " Like '8%' OR " & strSpaltenname & " Like '9%'"
                         strQuickFilterAnzeige = strSpaltenbeschriftung & " beginnt mit den Zahlen von 0 - 9"
                     Case "Ä"
                         'Für Umlaute Filterscript etwas anders vorbereiten
@@ -365,6 +364,8 @@ Partial Public Class frmDataCenter
     End Sub
 
     Public Sub subFilternDoAction(ByVal bolQuickFilter As Boolean, ByVal strFilterScript As String, ByVal strFilterAnzeige As String)
+        Dim strMessage(), strTitel As String
+
         Try
             ' A blank or whitespace-only script means "quick filter off": only the base filter
             ' stays, and the label shows no criteria.
@@ -380,7 +381,7 @@ Partial Public Class frmDataCenter
             Else
                 'Quickfilter ausführen
                 If strGrundfilterScript.Length > 0 And strFilterScript.Length > 0 And (strDatenGruppe = "Artikel" Or strDatenGruppe = "Adressen" Or strDatenGruppe = "Lieferanten") Then
-                    bsDaten.Filter = strGrundfilterScript & " AND " & strFilterScript
+                    bsDaten.Filter = "(" & strGrundfilterScript & ") AND (" & strFilterScript & ")"
                 Else
                     bsDaten.Filter = strFilterScript
                 End If
@@ -405,8 +406,19 @@ Partial Public Class frmDataCenter
                 End If
             End If
         Catch ex As Exception
-            ' Any error here, including a Nothing script or base filter, ends the method silently.
-            ' The previous filter and label then stay as they were.
+            ' Any error here, including a Nothing script or base filter, is reported and the
+            ' first tab is selected again.
+            strTitel = "Filter"
+
+            ReDim strMessage(4)
+            strMessage(0) = Me.Name
+            strMessage(1) = "subFilternDoAction"
+            strMessage(2) = Err.Number
+            strMessage(3) = Err.Description
+            strMessage(4) = "Fehler beim Ausführen des Filters"
+
+            Call fctShowMessageError(strMessage, strTitel, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            tcFilter.SelectedIndex = 0
             Exit Sub
         End Try
     End Sub
