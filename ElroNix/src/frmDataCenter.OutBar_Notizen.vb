@@ -125,7 +125,7 @@ Partial Public Class frmDataCenter
                     cbOption.Items.Add("hat kein Häkchen")
                     cbOption.SelectedItem = " -- Bitte auswählen -- "
             End Select
-            cbOption.SelectedValue = 0
+            cbOption.SelectedIndex = 0
         Catch ex As Exception
 
         End Try
