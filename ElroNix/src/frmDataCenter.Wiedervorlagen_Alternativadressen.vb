@@ -71,19 +71,19 @@ Partial Public Class frmDataCenter
             If Not modZugriffsrechte.ZRAlle("SD_ADR", "READ", False) And Not modZugriffsrechte.ZRAlle("ADR_NOT", "OV", False) Then
                 cmstDCWV_miNotizOverAdr.Enabled = False
             End If
-            If Not modZugriffsrechte.ZRAlle("SD_ADR", "EDIT", False) Then
+            If bsDaten.Count > 0 AndAlso bsDaten.Current("VerweisbasisIdent") = 2 AndAlso Not modZugriffsrechte.ZRAlle("SD_ADR", "EDIT", False) Then
                 cmstDCWV_miDirektanzeigeNotiz.Enabled = False
             End If
             If Not modZugriffsrechte.ZRAlle("SD_ART", "READ", False) And Not modZugriffsrechte.ZRAlle("ART_NOT", "OV", False) Then
                 cmstDCWV_miNotizOverArt.Enabled = False
             End If
-            If Not modZugriffsrechte.ZRAlle("SD_ART", "EDIT", False) Then
+            If bsDaten.Count > 0 AndAlso bsDaten.Current("VerweisbasisIdent") = 1 AndAlso Not modZugriffsrechte.ZRAlle("SD_ART", "EDIT", False) Then
                 cmstDCWV_miDirektanzeigeNotiz.Enabled = False
             End If
             If Not modZugriffsrechte.ZRAlle("SD_LIEF", "READ", False) And Not modZugriffsrechte.ZRAlle("LIEF_NOT", "OV", False) Then
                 cmstDCWV_miNotizOverLief.Enabled = False
             End If
-            If Not modZugriffsrechte.ZRAlle("SD_LIEF", "EDIT", False) Then
+            If bsDaten.Count > 0 AndAlso bsDaten.Current("VerweisbasisIdent") = 3 AndAlso Not modZugriffsrechte.ZRAlle("SD_LIEF", "EDIT", False) Then
                 cmstDCWV_miDirektanzeigeNotiz.Enabled = False
             End If
             If Not modZugriffsrechte.ZRAlle("NOT", "OV", False) Then
@@ -297,7 +297,7 @@ Partial Public Class frmDataCenter
 
     ''' <summary>
     ''' Sets the alternative-address menu before it opens. Einzelansicht, ZA_AdressenNr and
-    ''' AlleBuchungen are set to False here when the list is empty and are never set to True.
+    ''' AlleBuchungen are set to False here when the list is empty and to True otherwise.
     ''' </summary>
     Private Sub cmstDataCenterAA_Aktiv(sender As Object, e As CancelEventArgs) Handles cmstDataCenterAA.Opening
         Try
@@ -308,6 +308,7 @@ Partial Public Class frmDataCenter
                 cmstDataCenterAA_miZA_AdressenNr.Enabled = False
                 cmstDataCenterAA_miZA_WahlFeld.Enabled = False
                 cmstDataCenterAA_miAlleBuchungen.Enabled = False
+                Exit Sub
             Else
                 ' A Gruppe other than "Kunde", compared case-insensitively, offers the supplier
                 ' overview instead of the customer one.
@@ -320,6 +321,9 @@ Partial Public Class frmDataCenter
                         cmstDataCenterAA_miOVLieferantenAA.Enabled = True
                 End Select
                 cmstDataCenterAA_miZA_WahlFeld.Enabled = True
+                cmstDataCenterAA_miEinzelansicht.Enabled = True
+                cmstDataCenterAA_miZA_AdressenNr.Enabled = True
+                cmstDataCenterAA_miAlleBuchungen.Enabled = True
             End If
 
             ' Same rule as the click handler: either the master-data read right or the
