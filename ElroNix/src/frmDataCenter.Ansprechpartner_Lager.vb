@@ -40,6 +40,8 @@ Partial Public Class frmDataCenter
 
                 ' Copying the selected cell is possible on any row.
                 cmstDataCenterAP_miZA_WahlFeld.Enabled = True
+                cmstDataCenterAP_miZA_AdressenNr.Enabled = True
+                cmstDataCenterAP_miEinzelansicht.Enabled = True
             End If
 
             ' Rights are checked after the row-based settings, so they can only switch items off,
@@ -179,6 +181,7 @@ Partial Public Class frmDataCenter
                         frm.OnlyRead = True
                         frm.TP = "Ansprechpartner" ' hier gibt es keine Assoziation auf einzelne Aktionen
                         frm.ShowDialog()
+                        frm.Dispose()
                     Else
                         MessageBox.Show("Es konnte keine Identifikationsnummer" & vbNewLine & _
                                         "für den Kunden gefunden werden!" & vbNewLine & vbNewLine & _
