@@ -120,6 +120,7 @@ Partial Public Class frmDataCenter
                     cmstDataCenterFENBETO_miZA_ArtikelNr.Enabled = True
                 Else
                     cmstDataCenterFENBETO_miAnzeigen.Enabled = False
+                    cmstDataCenterFENBETO_miBearbeiten.Enabled = False
                     cmstDataCenterFENBETO_miZA_ArtikelNr.Enabled = False
                 End If
 
@@ -258,9 +259,9 @@ Partial Public Class frmDataCenter
                 cmstDatenCenterOP_miAnzeigeJournal.Enabled = False
                 cmstDatenCenterOP_miZA_RechNr.Enabled = False
                 cmstDatenCenterOP_miZA_KundenNr.Enabled = False
-                cmstDataCenterAP_miZA_WahlFeld.Enabled = False
+                cmstDatenCenterOP_miZA_Wahlfeld.Enabled = False
             Else
-                cmstDataCenterAP_miZA_WahlFeld.Enabled = True
+                cmstDatenCenterOP_miZA_Wahlfeld.Enabled = True
                 ' All four record-related entries depend on a positive BuchungsIdent. A DBNull
                 ' ident makes CInt throw and lands in the Catch.
                 If CInt(dgvDaten.CurrentRow.Cells("BuchungsIdent").Value) > 0 Then
