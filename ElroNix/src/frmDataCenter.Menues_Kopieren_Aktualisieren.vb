@@ -86,9 +86,10 @@ Partial Public Class frmDataCenter
     End Sub
 
     Private Sub mstDC_RefTab_miFENBETO_Click(sender As System.Object, e As System.EventArgs) Handles mstDC_RefTab_miFENBETO.Click
-        Dim Form As New frmEinstellungen
-        Form.TabNameLevel1 = "FENBETO"
-        Form.ShowDialog()
+        Using Form As New frmEinstellungen
+            Form.TabNameLevel1 = "FENBETO"
+            Form.ShowDialog()
+        End Using
         subFENBETONeuLesen()
     End Sub
 
@@ -195,28 +196,31 @@ Partial Public Class frmDataCenter
     Private Sub subCopyArtikel(ArtikelIdent As Integer, ArtikelNummer As String)
 
         Try
-            Dim frmNew As frmArtikelDuplizieren = New frmArtikelDuplizieren
-            frmNew.ArtikelIdent = ArtikelIdent
-            frmNew.ArtikelNummer = ArtikelNummer
-            frmNew.DirektAufruf = False
-            frmNew.DirektaufrufArtikelIdent = 0
+            Using frmNew As frmArtikelDuplizieren = New frmArtikelDuplizieren
+                frmNew.ArtikelIdent = ArtikelIdent
+                frmNew.ArtikelNummer = ArtikelNummer
+                frmNew.DirektAufruf = False
+                frmNew.DirektaufrufArtikelIdent = 0
 
-            frmNew.ShowDialog()
+                frmNew.ShowDialog()
 
-            If frmNew.DialogResult = DialogResult.Yes Then
-                'Artikel wurde kopiert
-                If frmNew.DirektAufruf Then
-                    Dim FormArtikel As frmArtikelSng = New frmArtikelSng
-                    FormArtikel.ArtikelIdent = frmNew.DirektaufrufArtikelIdent
-                    FormArtikel.ArtikelNummer = " "
-                    FormArtikel.Aktion = "EDIT"
-                    FormArtikel.OnlyRead = False
-                    FormArtikel.TP = Nothing
-                    FormArtikel.ShowDialog()
+                If frmNew.DialogResult = DialogResult.Yes Then
+                    'Artikel wurde kopiert
+                    If frmNew.DirektAufruf Then
+                        Using FormArtikel As frmArtikelSng = New frmArtikelSng
+                            FormArtikel.ArtikelIdent = frmNew.DirektaufrufArtikelIdent
+                            FormArtikel.ArtikelNummer = " "
+                            FormArtikel.Aktion = "EDIT"
+                            FormArtikel.OnlyRead = False
+                            FormArtikel.TP = Nothing
+                            FormArtikel.ShowDialog()
+                        End Using
+                    End If
                 End If
-            End If
+            End Using
 
         Catch ex As Exception
+            MessageBox.Show("Probleme beim Kopieren des Artikels")
         End Try
 
     End Sub
@@ -537,6 +541,7 @@ Partial Public Class frmDataCenter
             htGruppenRefreshUPD(Gruppe.ToUpper) = DateTime.Now.AddSeconds(RefreshZyklus)
 
         Catch ex As Exception
+            htGruppenRefreshUPD(Gruppe.ToUpper) = DateTime.Now.AddSeconds(RefreshZyklus)
             MessageBox.Show(ex.Message)
         End Try
 
