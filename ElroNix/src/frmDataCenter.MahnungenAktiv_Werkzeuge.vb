@@ -145,11 +145,15 @@ Partial Public Class frmDataCenter
         End With
 
         ' Opening an already open connection throws, so Open is only called from the closed state.
-        If (con.State = ConnectionState.Closed) Then
-            con.Open()
-        End If
-        cmd.ExecuteNonQuery()
-        con.Close()
+        Try
+            If (con.State = ConnectionState.Closed) Then
+                con.Open()
+            End If
+            cmd.ExecuteNonQuery()
+        Finally
+            con.Close()
+            cmd.Dispose()
+        End Try
     End Sub
 
     Public Sub subDruckenMNG(ByVal MahnungIdent As Integer)
@@ -194,14 +198,16 @@ Partial Public Class frmDataCenter
 #Region "Hauptmenü Zusatzinfo"
     Private Sub mstDC_Zusatzinfo_miNotizenGlobal_Click(sender As Object, e As EventArgs) Handles mstDC_Zusatzinfo_miNotizenGlobal.Click
         ' Modal, so the data center stays blocked until the notes dialog is closed.
-        Dim objNotizen As New frmNotizenSMMulti
-        objNotizen.ShowDialog()
+        Using objNotizen As New frmNotizenSMMulti
+            objNotizen.ShowDialog()
+        End Using
     End Sub
 
     Private Sub mstDC_Zusatzinfo_miWiedervorlagen_Click(sender As Object, e As EventArgs) Handles mstDC_Zusatzinfo_miWiedervorlagen.Click
         ' Modal as well, so the data center is blocked until the follow-up dialog closes.
-        Dim objWiedervorlagen As New frmWiedervorlagenSMMulti
-        objWiedervorlagen.ShowDialog()
+        Using objWiedervorlagen As New frmWiedervorlagenSMMulti
+            objWiedervorlagen.ShowDialog()
+        End Using
     End Sub
 #End Region
 End Class
