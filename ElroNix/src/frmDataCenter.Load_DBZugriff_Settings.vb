@@ -180,7 +180,7 @@ Partial Public Class frmDataCenter
             If Not ZRAlle("RV_AA", "NOZR", False) Then OutBar.GroupItems("Referenzen").MenuItems("AlternativAdressen").Enabled = False
             If Not ZRAlle("RV_AP", "NOZR", False) Then OutBar.GroupItems("Referenzen").MenuItems("Ansprechpartner").Enabled = False
             If Not ZRAlle("RV_LAVAR", "NOZR", False) Then OutBar.GroupItems("Referenzen").MenuItems("Lager").Enabled = False
-            If Not ZRAlle("WVAlle", "NOZR", False) Then OutBar.GroupItems("Referenzen").MenuItems("Wiedervorlagen").Enabled = False
+            If Not ZRAlle("RV_WV", "NOZR", False) Then OutBar.GroupItems("Referenzen").MenuItems("Wiedervorlagen").Enabled = False
 
             If Not ZRAlle("VK_RG", "NOZR", False) Then OutBar.GroupItems("Verkauf").MenuItems("Rechnungen").Enabled = False
             If Not ZRAlle("VK_GS", "NOZR", False) Then OutBar.GroupItems("Verkauf").MenuItems("Gutschriften").Enabled = False
@@ -202,11 +202,11 @@ Partial Public Class frmDataCenter
                 subInitMU()
                 RefreshAktiv = subReadBoolean("StrgRefreshAktiv", "S"c, Nothing)
                 RefreshZyklus = fctReadInt16("StrgRefreshZyklus", "S"c, Nothing)
-                ' The stored cycle is in seconds, so 30 gives 30000 ms. A cycle of 0 or less makes
-                ' the Windows Forms Timer reject the interval with an exception, which ends Load
-                ' in the Catch below.
-                timRefreshTimer.Interval = RefreshZyklus * 1000
-                timRefreshTimer.Enabled = RefreshAktiv
+                ' The stored cycle is in seconds, so 30 gives 30000 ms. The Windows Forms Timer
+                ' rejects a cycle of 0 or less, so the interval is then left unset and the timer
+                ' stays off.
+                If RefreshZyklus > 0 Then timRefreshTimer.Interval = RefreshZyklus * 1000
+                timRefreshTimer.Enabled = RefreshAktiv AndAlso RefreshZyklus > 0
             Else
                 btnRefresh.Visible = False
                 RefreshAktiv = False
@@ -297,6 +297,7 @@ Partial Public Class frmDataCenter
             OutBar.EndUpdate()
 
         Catch ex As Exception
+            OutBar.EndUpdate()
             Const ERRMSG_METH_TITLE As String = "OutBar erstellen"
             Dim strITMsg() As String = {Me.Name, "subMakeOutBar", Err.Number, Err.Description, "Fehler beim Erstellen der OutBar"}
             fctShowMessageError(strITMsg, ERRMSG_METH_TITLE, MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1)
