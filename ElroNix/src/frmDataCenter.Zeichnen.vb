@@ -12,6 +12,8 @@ Partial Public Class frmDataCenter
 
         ' Header cells have index -1. Leaving them here keeps the grid's own header painting.
         If e.RowIndex < 0 Or e.ColumnIndex < 0 Then Exit Sub
+        ' Cells without a value, such as the new-row line, keep the grid's default painting.
+        If e.Value Is Nothing Then Exit Sub
 
         Dim bmp As Image
         Dim bSelected As Boolean
@@ -319,6 +321,7 @@ Partial Public Class frmDataCenter
                         ' The whole cell is filled first so that e.Paint, which skips the
                         ' background, draws on top of the grey.
                         e.Graphics.FillRectangle(myBrush, e.CellBounds)
+                        myBrush.Dispose()
 
                         e.Paint(e.CellBounds, paintParts)
 
@@ -354,6 +357,8 @@ Partial Public Class frmDataCenter
 
         e.Graphics.DrawEllipse(myPen,
                                New Rectangle(e.CellBounds.X + (e.CellBounds.Width / 2) - 5, (e.CellBounds.Y + 4), 10, 10))
+        myPen.Dispose()
+        myBrush.Dispose()
 
     End Sub
 
@@ -390,6 +395,8 @@ Partial Public Class frmDataCenter
             e.Graphics.DrawRectangle(myPen,
                                    New Rectangle(e.CellBounds.X + (e.CellBounds.Width / 2) - 6, (e.CellBounds.Y + 3), 12, 12))
         End If
+        myPen.Dispose()
+        myBrush.Dispose()
 
     End Sub
 
