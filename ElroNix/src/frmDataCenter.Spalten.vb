@@ -1873,7 +1873,7 @@ Partial Public Class frmDataCenter
                         Dim GesamtUmsatz As New DataGridViewTextBoxColumn
                         With GesamtUmsatz
                             .DataPropertyName = "GesamtUmsatz"
-                            .HeaderText = "Angebots Betrag"
+                            .HeaderText = "Auftragsbest. Betrag"
                             .Name = "GesamtUmsatz"
                             .ReadOnly = True
                             .DefaultCellStyle.Alignment = DataGridViewContentAlignment.TopRight
