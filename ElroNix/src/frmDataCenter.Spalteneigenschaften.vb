@@ -488,6 +488,7 @@ Partial Public Class frmDataCenter
             cbSpaltenname.Items.Clear()
 
             cbSpaltenname.BeginUpdate()
+            Try
             ' The placeholder takes index 0, which SelectedIndex = 0 selects after the fill.
             cbSpaltenname.Items.Add(" -- Bitte auswählen -- ")
 
@@ -512,7 +513,9 @@ Partial Public Class frmDataCenter
                     cbSpaltenname.Items.Add(strTemp)
                 End If
             Next
-            cbSpaltenname.EndUpdate()
+            Finally
+                cbSpaltenname.EndUpdate()
+            End Try
 
             cbSpaltenname.SelectedIndex = 0
 
