@@ -30,11 +30,10 @@ Partial Public Class frmDataCenter
             '
             For Each dgTempColumn In dgvDaten.Columns
                 If dgTempColumn.Visible = True Then
-                    ' Every visible header needs at least four characters, since Substring(0, 4)
-                    ' throws on shorter text and the Catch then leaves cbOption unfilled. A header
+                    ' A header shorter than four characters is checked as a whole. A header
                     ' with no space in its first four characters gets the "► " prefix. For
                     ' example, "Artikel Nr." checks "Arti" and becomes "► Artikel Nr.".
-                    intPosLeerX = dgTempColumn.HeaderText.Substring(0, 4).IndexOf(" ")
+                    intPosLeerX = dgTempColumn.HeaderText.Substring(0, Math.Min(4, dgTempColumn.HeaderText.Length)).IndexOf(" ")
                     If intPosLeerX = -1 Then
                         cbSpaltenname.Items.Add("► " & dgTempColumn.HeaderText)
                         ' Hashtable.Add throws on a duplicate key, so two visible columns with the
@@ -99,6 +98,7 @@ Partial Public Class frmDataCenter
         Dim dgvtbxDelFlag As DataGridViewTextBoxColumn
         Dim dgvtbxMatchcode As DataGridViewTextBoxColumn
         Dim intRefresh As Integer
+        Dim intSpalte As Integer
         Dim strSpalteBreite() As String
         Dim strSpalte As String
         Dim strSpalteTeile() As String
@@ -112,8 +112,8 @@ Partial Public Class frmDataCenter
                 Exit Sub
             End If
             subDisposeControls(True)
-            ' This is set before the grid is built, so after any later exception in this Try the
-            ' next call still leaves at the check above.
+            ' This is set before the grid is built. The Catch clears it again, so after an
+            ' exception in this Try the next call rebuilds the grid.
             strDatenGruppe = "Artikel"
             dgvDaten = New DataGridView
             With dgvDaten
@@ -257,17 +257,23 @@ Partial Public Class frmDataCenter
             End If
             '
             dgvDaten.Columns(fctReadInt32("frmDataCenter_Artikel_AktiveSpalte", "A"c, Nothing)).HeaderCell.Style.BackColor = Color.LightSteelBlue
-            ' The stored column index must point to a visible column, and the row must exist.
-            ' CurrentCell cannot be set on a hidden column such as ArtikelIdent at index 0, nor on
-            ' row 0 of an empty table. Setting it also raises the SelectionChanged handler
-            ' attached above.
-            dgvDaten.CurrentCell = dgvDaten(fctReadInt32("frmDataCenter_Artikel_AktiveSpalte", "A"c, Nothing), intRefresh)
+            ' CurrentCell cannot be set on a hidden column such as ArtikelIdent at index 0, so the
+            ' first visible column is used then, and an empty table gets no current cell. Setting
+            ' it also raises the SelectionChanged handler attached above.
+            intSpalte = fctReadInt32("frmDataCenter_Artikel_AktiveSpalte", "A"c, Nothing)
+            If Not dgvDaten.Columns(intSpalte).Visible Then
+                intSpalte = dgvDaten.Columns.GetFirstColumn(DataGridViewElementStates.Visible).Index
+            End If
+            If dgvDaten.Rows.Count > 0 Then
+                dgvDaten.CurrentCell = dgvDaten(intSpalte, intRefresh)
+            End If
             Call subRecordwechsel()
             '
         Catch ex As Exception
             Dim strProzedur As String = "Erzeugen Übersicht Artikel"
             Dim strFehlermeldung(4) As String
             '
+            strDatenGruppe = ""
             MessageBox.Show(ex.ToString)
             strFehlermeldung(0) = Me.Name
             strFehlermeldung(1) = "subOverviewArtikel"
