@@ -63,7 +63,6 @@ Partial Public Class frmEinstellungen
         Call subPositionen()
 
         Dim xACTIVE As Boolean = subReadBoolean("SysQuickInfo", "A"c, Nothing)
-        xACTIVE = True
         ' All three tooltip providers share one flag, so quick info is on or off for the whole
         ' window.
         ttNK.Active = xACTIVE
