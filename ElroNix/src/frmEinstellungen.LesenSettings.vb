@@ -127,7 +127,7 @@ lblFENBETO:
             If cbFENBETO.SelectedIndex = -1 Then
                 cbFENBETO.SelectedIndex = 0 ' Select first entry
             End If
-            If strFeldname = "SMLADRESSEN" Then GoTo lblMonitoring
+            If strFeldname = "ADRESSENSML" Then GoTo lblMonitoring
 
 lblAnrede:
             With cbAnrede
