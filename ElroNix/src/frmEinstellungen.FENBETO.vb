@@ -121,6 +121,10 @@ Partial Public Class frmEinstellungen
                 frmFENBETOEinstellungenSng.FENBETOEinstellungenSng_FENBETOIdent = 0
             Else
                 ' EDIT and DEL need a current row; only NEW works on an empty grid.
+                If dgvFENBETO.CurrentRow Is Nothing Then
+                    MessageBox.Show("Es sind keine FENBETO vorhanden")
+                    Exit Sub
+                End If
                 frmFENBETOEinstellungenSng.FENBETOEinstellungenSng_FENBETOIdent = CInt(dgvFENBETO.CurrentRow.Cells("FENBETOIdent").Value)
             End If
             frmFENBETOEinstellungenSng.FENBETOEinstellungenSng_Aktion = strAktion
@@ -184,6 +188,10 @@ Partial Public Class frmEinstellungen
                     frmFENBETOEinstellungenDetailsSng.FENBETOEinstellungenDetailsSng_FENBETOIdent = CInt(dgvFENBETO.CurrentRow.Cells("FENBETOIdent").Value)
                 Else
                     ' EDIT, DEL and COPY take both ids from the detail row itself.
+                    If dgvFENBETODetails.CurrentRow Is Nothing Then
+                        MessageBox.Show("Es sind keine FENBETO vorhanden")
+                        Exit Sub
+                    End If
                     frmFENBETOEinstellungenDetailsSng.FENBETOEinstellungenDetailsSng_FENBETOMerkmalIdent = CInt(dgvFENBETODetails.CurrentRow.Cells("DT_FENBETOMerkmalIdent").Value)
                     frmFENBETOEinstellungenDetailsSng.FENBETOEinstellungenDetailsSng_FENBETOIdent = CInt(dgvFENBETODetails.CurrentRow.Cells("DT_FENBETOIdent").Value)
                 End If
@@ -200,7 +208,7 @@ Partial Public Class frmEinstellungen
     End Sub
 
     Private Sub dgvFENBETOEinstellungenDetails_DoubleClick(sender As Object, e As EventArgs) Handles dgvFENBETODetails.DoubleClick
-        If bsFENBETOMulti.Count = 0 Then
+        If bsFENBETODetailsMulti.Count = 0 Then
             MessageBox.Show("Es sind keine FENBETO vorhanden")
             Exit Sub
         End If
@@ -520,11 +528,14 @@ Partial Public Class frmEinstellungen
             ' File.Exists is False for an empty name, so a cleared slot also ends in the message
             ' below.
             If File.Exists(ALL_txbBildName.Text) Then
+                Dim imgAlt As Image = ALL_pbGrafik.Image
                 ALL_pbGrafik.Image = Nothing
+                If imgAlt IsNot Nothing Then imgAlt.Dispose()
 
                 Using stream As FileStream = New FileStream(ALL_txbBildName.Text, FileMode.Open, FileAccess.Read)
-                    Dim ReturnImage As Image = New Bitmap(stream)
-                    ALL_pbGrafik.Image = ReturnImage
+                    Using ReturnImage As Image = New Bitmap(stream)
+                        ALL_pbGrafik.Image = New Bitmap(ReturnImage)
+                    End Using
                 End Using
 
                 If ALL_cbGrafik.Text = "Kopfgrafik, 1. Seite" Then
