@@ -342,10 +342,16 @@ Partial Public Class frmEinstellungen_Kopie
 
         ' The details list shows only the entries of the current main row. CInt makes the value
         ' numeric, so the filter text needs no quotes.
+        If bsFENBETODetailsMulti Is Nothing OrElse dgvFENBETO.CurrentRow Is Nothing Then Exit Sub
         bsFENBETODetailsMulti.Filter = "FENBETOIdent = " & CInt(dgvFENBETO.CurrentRow.Cells("FENBETOIdent").Value)
 
     End Sub
     Private Sub subShowFENBETO(strAktion As String)
+
+        If strAktion <> "NEW" AndAlso dgvFENBETO.CurrentRow Is Nothing Then
+            MessageBox.Show("Es sind keine FENBETO vorhanden")
+            Exit Sub
+        End If
 
         Using frm As New ElroNix.frmFENBETOEinstellungenSng
 
@@ -407,6 +413,11 @@ Partial Public Class frmEinstellungen_Kopie
 
     Private Sub subShowFENBETODetails(strAktion As String)
 
+        If strAktion <> "NEW" AndAlso dgvFENBETODetails.CurrentRow Is Nothing Then
+            MessageBox.Show("Es sind keine FENBETO vorhanden")
+            Exit Sub
+        End If
+
         Using frm As New ElroNix.frmFENBETOEinstellungenDetailsSng
 
             If strAktion = "NEW" Then
@@ -433,7 +444,7 @@ Partial Public Class frmEinstellungen_Kopie
     End Sub
     Private Sub dgvFENBETOEinstellungenDetails_DoubleClick(sender As System.Object, e As System.EventArgs) Handles dgvFENBETODetails.DoubleClick
 
-        If bsFENBETOMulti.Count = 0 Then
+        If bsFENBETODetailsMulti.Count = 0 Then
             MessageBox.Show("Es sind keine FENBETO vorhanden")
         Else
             Call subShowFENBETODetails("EDIT")
