@@ -166,7 +166,7 @@ Partial Public Class frmEinstellungen_Kopie
                 Exit Sub
             End If
             Dim openFileDialog As New OpenFileDialog
-            openFileDialog.Filter = "Alle Bilddateien|*.bmp;*.jpeg;*.gif;*.png"
+            openFileDialog.Filter = "Alle Bilddateien|*.bmp;*.jpg;*.jpeg;*.gif;*.png"
             If openFileDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                 txbBildName.Text = openFileDialog.FileName
                 If cbGrafik.Text = "Kopfgrafik, 1. Seite" Then
@@ -269,9 +269,13 @@ Partial Public Class frmEinstellungen_Kopie
             If File.Exists(txbBildName.Text) Then
                 ' The old image is removed first so that a file that fails to load does not leave
                 ' the previous graphic on view.
+                Dim imgAlt As Image = pbGrafik.Image
                 pbGrafik.Image = Nothing
-                Using stream As New System.IO.FileStream(txbBildName.Text, FileMode.Open)
-                    pbGrafik.Image = New Bitmap(stream)
+                If imgAlt IsNot Nothing Then imgAlt.Dispose()
+                Using stream As New System.IO.FileStream(txbBildName.Text, FileMode.Open, FileAccess.Read)
+                    Using bmpTemp As New Bitmap(stream)
+                        pbGrafik.Image = New Bitmap(bmpTemp)
+                    End Using
                 End Using
                 ' The caption changes only for the three known graphic types; any other selection
                 ' keeps the previous caption.
