@@ -62,7 +62,7 @@ Partial Public Class frmFENBETOEinstellungenDetailsSng
                         If mydr.RowState <> DataRowState.Deleted Then
                             ' The row with the same FENBETOMerkmalIdent is the one being edited, so it
                             ' is excluded and cannot collide with itself.
-                            If (mydr("FENBETOMerkmalNummer").ToString.Trim() = txbFENBETOMerkmalNummer.Text) And (mydr("FENBETOIdent") = intFENBETOIdent) And (mydr("FENBETOMerkmalIdent") <> intFENBETOMerkmalIdent) Then
+                            If (mydr("FENBETOMerkmalNummer").ToString.Trim() = txbFENBETOMerkmalNummer.Text.Trim()) And (mydr("FENBETOIdent") = intFENBETOIdent) And (mydr("FENBETOMerkmalIdent") <> intFENBETOMerkmalIdent) Then
                                 MessageBox.Show("Die Merkmalnummer >> " & txbFENBETOMerkmalNummer.Text & " << " & vbNewLine & _
                                                  "ist bereits vorhanden!" & vbNewLine & vbNewLine & _
                                                  "Bitte den Eintrag kontrollieren", "Kontrolle Merkmal-Nummer", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -182,8 +182,11 @@ Validierung:
                             Else
                                 ' New and copied records are saved through fctIncludeRecord, not
                                 ' through fctDatenaktualisierung, and the dialog closes
-                                ' afterwards.
-                                fctIncludeRecord()
+                                ' afterwards unless the insert failed.
+                                If Not fctIncludeRecord() Then
+                                    e.Cancel = True
+                                    Exit Sub
+                                End If
                             End If
                         End If
                     ElseIf strClose = "OK" Then
@@ -193,7 +196,10 @@ Validierung:
                                 e.Cancel = True
                                 Exit Sub
                             Else
-                                fctIncludeRecord()
+                                If Not fctIncludeRecord() Then
+                                    e.Cancel = True
+                                    Exit Sub
+                                End If
                             End If
                         End If
                     End If
@@ -264,10 +270,11 @@ Validierung:
                     End If
             End Select
         Catch ex As Exception
-            ' Any other error leaves the result False, so the dialog closes after the message.
+            ' Any other error returns True, so the dialog stays open after the message.
             fctShowMessageError( _
            New String() {Name, "fctDatenaktualisierung", Err.Number, Err.Description, _
                              "Probleme beim Aktualisieren der Daten"}, "Datenaktualisierung", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            fctDatenaktualisierung = True
         End Try
     End Function
 
@@ -369,10 +376,10 @@ Validierung:
                 ' Suchen und Position des aktuellen Datensatzes im Formular bestimmen
                 Dim naechstePos As Double
                 ' Danach noch sortieren
-                naechstePos = bsFENBETODetails.Find("FENBETOMerkmalIdent", intFENBETOMerkmalIdent)
-
                 ' Sorted by SRF, then by FENBETOMerkmalNummer.
                 bsFENBETODetails.Sort = "SRF ASC, FENBETOMerkmalNummer ASC"
+
+                naechstePos = bsFENBETODetails.Find("FENBETOMerkmalIdent", intFENBETOMerkmalIdent)
 
                 ' Suchen des nächstest Datensatzes und setzen der aktuellen Position im Formular
                 bsFENBETODetails.Position = CInt(naechstePos)
