@@ -22,8 +22,8 @@ Partial Public Class frmFENBETOEinstellungenDetailsSng
                 End Using
             Catch ex As Exception
                 ' Any exception from the dialog or the assignment ends here. The message shows the
-                ' form and handler names but not the exception text.
-                MessageBox.Show(Me.Name & " cbArtikelnummer_MouseDown" & "")
+                ' form and handler names and the exception text.
+                MessageBox.Show(Me.Name & " cbArtikelnummer_MouseDown" & Environment.NewLine & ex.Message)
             End Try
         End If
     End Sub
