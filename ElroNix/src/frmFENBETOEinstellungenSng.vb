@@ -336,7 +336,10 @@ Public Class frmFENBETOEinstellungenSng
                                 e.Cancel = True
                                 Exit Sub
                             Else
-                                fctIncludeRecord()                              'Datensatz anlegen!
+                                If Not fctIncludeRecord() Then                  'Datensatz anlegen!
+                                    e.Cancel = True
+                                    Exit Sub
+                                End If
                             End If
                         End If
 
@@ -346,7 +349,10 @@ Public Class frmFENBETOEinstellungenSng
                                 e.Cancel = True
                                 Exit Sub
                             Else                                                    'Keine Fehler, weiter geht's
-                                fctIncludeRecord()                              'Datensatz anlegen!
+                                If Not fctIncludeRecord() Then                  'Datensatz anlegen!
+                                    e.Cancel = True
+                                    Exit Sub
+                                End If
                             End If
                         End If
                     End If
@@ -518,14 +524,21 @@ Public Class frmFENBETOEinstellungenSng
             .Add("@identity", SqlDbType.Int).Direction = ParameterDirection.Output
         End With
 
-        ' The connection is opened only when it is closed, since it may still be open from an
-        ' earlier call.
-        If con.State = ConnectionState.Closed Then con.Open()
+        Try
+            ' The connection is opened only when it is closed and is closed again in Finally.
+            If con.State = ConnectionState.Closed Then con.Open()
 
-        cmdFENBETOAdressenBeziehung.ExecuteNonQuery()
+            cmdFENBETOAdressenBeziehung.ExecuteNonQuery()
 
-        bsFENBETOEinstellungenSng.Current.Item("FENBETOIdent") = cmdFENBETOAdressenBeziehung.Parameters.Item("@identity").Value
-        intFENBETOIdent = cmdFENBETOAdressenBeziehung.Parameters.Item("@identity").Value
+            bsFENBETOEinstellungenSng.Current.Item("FENBETOIdent") = cmdFENBETOAdressenBeziehung.Parameters.Item("@identity").Value
+            intFENBETOIdent = cmdFENBETOAdressenBeziehung.Parameters.Item("@identity").Value
+        Catch ex As Exception
+            Dim strMSGTEXT() As String = {Me.Name, "fctIncludeRecord", Err.Number, Err.Description, "Fehler beim Anlegen des Datensatzes"}
+            fctShowMessageError(strMSGTEXT, "Datenbankzugriff", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1)
+            Return False
+        Finally
+            con.Close()
+        End Try
 
         subUpdateMulti()
 
