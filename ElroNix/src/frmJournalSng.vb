@@ -444,7 +444,10 @@ Public Class frmJournalSng
                         End If
                         ' NEW and COPY are stored through the stored procedure, not through the
                         ' adapter, so the new identity can be read back.
-                        fctIncludeRecord()
+                        If Not fctIncludeRecord() Then
+                            e.Cancel = True
+                            Exit Sub
+                        End If
                     End If
                     '21. OK-Button zum Schließen des Formulars
                 ElseIf strClose = "OK" Then
@@ -456,7 +459,10 @@ Public Class frmJournalSng
                             Exit Sub
                         End If
                         '25. Aktionen ausführen
-                        fctIncludeRecord()
+                        If Not fctIncludeRecord() Then
+                            e.Cancel = True
+                            Exit Sub
+                        End If
                     Else
                         '.. NEIN:
                         '.. Nichts passiert
@@ -676,7 +682,9 @@ Public Class frmJournalSng
                 ' moves the user's booking to LfdNr 2. Example: an empty ledger gives max 0, so
                 ' the new LfdNr is 1; the system row is stored as 1 and the user's row as 2.
                 If bsJournalSng.Current("LfdNr") = 1 Then
-                    fctIncludeRecord_First()
+                    If Not fctIncludeRecord_First() Then
+                        Return False
+                    End If
                 End If
 
 
@@ -783,7 +791,11 @@ Public Class frmJournalSng
 
 
                 'Anpassen der Datenpool-Tabelle durch Einfügen der Zeile und Commit
-                dt = ElroNix.frmOffenePostenSng.dsJournalMulti.Tables("Journal")
+                If strGruppe = "OP" Then
+                    dt = ElroNix.frmOffenePostenSng.dsJournalMulti.Tables("Journal")
+                Else
+                    dt = ElroNix.frmMahnungenSng.dsJournalMulti.Tables("Journal")
+                End If
 
                 dRow = dt.NewRow()
                 With dRow
@@ -801,6 +813,7 @@ Public Class frmJournalSng
 
                 'Journalzeile nummerieren
                 bsJournalSng.Current("LfdNr") = bsJournalSng.Current("LfdNr") + 1
+                Return True
 
             Catch ex As Exception
                 Dim strError() As String = {Me.Name, "fctIncludeRecord", Err.Number, Err.Description, "Anlegen eines Datensatzes nicht möglich"}
