@@ -368,6 +368,7 @@ Public Class frmJournalTexte
             Catch ex As Exception
                 Dim strNeueMeldung() As String = New String() {Me.Name, "subNewRecord", Err.Number, Err.Description, "Anlegen eines Datensatzes nicht möglich"}
                 fctShowMessageError(strNeueMeldung, "Neuer Ort", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
+                Throw
             End Try
 
         Finally
@@ -635,6 +636,7 @@ Public Class frmJournalTexte
         Try
             strCloseWoher = "ABBRECHEN"
             Me.Close()
+            strCloseWoher = "KREUZ"
         Catch ex As Exception
             Dim strNeueMeldung() As String = New String() {Me.Name, "btnAbbrechen_Click", Err.Number, Err.Description, "Probleme beim Abbrechen (Änderungsrücksetzung oder Verlassen der Form)"}
             fctShowMessageError(strNeueMeldung, "Abbrechen", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
@@ -778,7 +780,11 @@ Public Class frmJournalTexte
                                 Exit Sub
                             End If
 
-                            subNewRecord()
+                            Try
+                                subNewRecord()
+                            Catch
+                                e.Cancel = True : Exit Sub
+                            End Try
 
                             bs.EndEdit()
                             ' Same reason as in subNewRecord: the row is already in the database.
@@ -873,7 +879,11 @@ Public Class frmJournalTexte
                                 e.Cancel = True
                                 Exit Sub
                             End If
-                            subNewRecord()
+                            Try
+                                subNewRecord()
+                            Catch
+                                e.Cancel = True : Exit Sub
+                            End Try
 
                             bs.EndEdit()
                             ds.AcceptChanges()
