@@ -27,6 +27,7 @@ Public Class frmKonten
     Dim intAnzahlFill As Integer
     Dim intAnredeKennung As Integer
     Dim intTitelKennung As Integer
+    Dim blnNeuanlageOK As Boolean
 
     ''' <summary>
     ''' The picker is declared As Object, so every member used on it (NullText, CalendarFont,
@@ -41,10 +42,6 @@ Public Class frmKonten
         ' attaches its binding.
         subGeburtstag()
         Dim strTitelVorname As String
-
-        'ONLY TEST
-        Me.Tag = "edit" & ";" & "3" & ";" & "10"
-
 
         Try
             ' Tag must hold at least three parts separated by ";", and the second and third must
@@ -82,6 +79,7 @@ Public Class frmKonten
             Call fctShowMessageError(strMessage, "Ablaufsteuerung", MessageBoxButtons.OK, MessageBoxIcon.Exclamation,
                                     MessageBoxDefaultButton.Button1)
             Me.Close()
+            Exit Sub
         End Try
 
         bsbanken = New BindingSource
@@ -92,6 +90,7 @@ Public Class frmKonten
         ' bs.
         Call subLesenSettings()
         Call subDBZugriff()
+        If bs Is Nothing Then Exit Sub
         Call subDatenBindung()
 
     End Sub
@@ -171,7 +170,15 @@ Public Class frmKonten
                 End Try
             End If
         Catch ex As Exception
-
+            Dim strMessage(0 To 4) As String
+            strMessage(0) = "frmKonten"
+            strMessage(1) = "subDBZugriff"
+            strMessage(2) = Err.Number
+            strMessage(3) = Err.Description
+            strMessage(4) = "Datenzugriff auf die Datenbank" & vbCrLf & "nicht möglich"
+            Call fctShowMessageError(strMessage, "Datenbankzugriff", MessageBoxButtons.OK,
+                                     MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            Me.Close()
         End Try
 
     End Sub
@@ -374,6 +381,7 @@ Public Class frmKonten
                 ' New rows are written by a stored procedure, not by the data adapter. The adapter
                 ' is used only for EDIT and DEL.
                 Call subNeuanlageAPP()
+                If Not blnNeuanlageOK Then Exit Sub
 
                 Dim txtAction As String
                 txtAction = IIf(strAktion = "NEW", "anlegen", "kopieren")
@@ -464,7 +472,6 @@ Public Class frmKonten
     ''' another user deleted it, or the reload failed.
     ''' </summary>
     Sub subDatenAktualisierungError()
-        MessageBox.Show("Hier bin ich")
         Select Case strAktion
             Case "DEL"
                 If fctDatasetFill() = 0 Then
@@ -482,7 +489,6 @@ Public Class frmKonten
                                                "Zugriffslogik", MessageBoxButtons.YesNo, MessageBoxIcon.Question,
                                                MessageBoxDefaultButton.Button1)
                     If result = DialogResult.Yes Then
-                        bs.RemoveCurrent()
                         ' Veranlassung, dass die aktuellen Daten gespeichert werden
                         bs.EndEdit()
                         Call subDatenAktualisierung()
@@ -491,6 +497,7 @@ Public Class frmKonten
                     End If
                 End If
             Case "EDIT"
+                Dim arrWerte() As Object = CType(bs.Current, DataRowView).Row.ItemArray
                 If fctDatasetFill() = 0 Then
                     Call fctShowMessageBox("Der Ansprechpartner wurde von einem" & vbCrLf &
                                            "anderen Nutzer gelöscht", "Zugriffslogik",
@@ -510,6 +517,7 @@ Public Class frmKonten
                     If result = DialogResult.No Then
                         Me.Close()
                     Else
+                        CType(bs.Current, DataRowView).Row.ItemArray = arrWerte
                         Call subDatenAktualisierung()
                         Call subAktionAppMulti(strAktion, bs.Current("KontenIdent"),
                                                IIf(IsDBNull(bs.Current("Kontonummer")), "", bs.Current("Kontonummer")),
@@ -525,6 +533,7 @@ Public Class frmKonten
 
     Sub subNeuanlageAPP()
         Dim cmd As SqlCommand
+        blnNeuanlageOK = False
         Try
             con.ConnectionString = strConnectionString
             cmd = New SqlCommand
@@ -549,6 +558,7 @@ Public Class frmKonten
             ' after a failed insert.
             If con.State = ConnectionState.Closed Then con.Open()
             cmd.ExecuteNonQuery()
+            blnNeuanlageOK = True
             ' vergebenen Identifikationsmerkmal 
             ' zurück lesen
             bs.Current("KontenIdent") = cmd.Parameters("@identity").Value
