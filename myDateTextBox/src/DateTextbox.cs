@@ -251,6 +251,10 @@ namespace myDateTextBox
             set
             {
                 m_NullText = value;
+                if (m_IsNull)
+                {
+                    Text = m_NullText;
+                }
             }
         }
 
