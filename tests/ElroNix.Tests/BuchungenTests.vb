@@ -152,6 +152,26 @@ Public Class BuchungenTests
     End Sub
 
     <Fact>
+    Public Sub Zwischensumme_vor_einer_Zeile_wird_gedruckt()
+        Grunddaten("RG")
+        Dim text As String = Nothing
+        Using b As New Bediener
+            b.Wenn(Of frmDataCenter)(
+                Sub(dc)
+                    Neu(b, dc, "Rechnungen", "RE-C3", {{1, "3"}, {2, "2"}})
+                    Ausfuehren("UPDATE tblBuchungsDetails SET StrgZS = 1, StrgSWPosition = 0, StrgZSText = 'Summe Schrauben' WHERE ArtikelNummer = 'A-200'")
+                    text = Ausdruck("RechnungRE-C3.pdf", Sub() Auf(dc, "Rechnungen", "RE-C3", dc.cmstDaten_miDrucken))
+                    dc.Close()
+                End Sub)
+            Starten(b)
+        End Using
+        ' The subtotal row before the book carries the screws' 7,50 as its subtotal
+        Dim zeile = text.Split({vbLf}, StringSplitOptions.None).Single(Function(z) z.Contains("ZeilenTyp=Z;"))
+        Assert.Contains("Bezeichnung=Summe Schrauben;", zeile)
+        Assert.Matches("Zwischensumme=7,50*$", zeile.Trim())
+    End Sub
+
+    <Fact>
     Public Sub Angebot_mit_Skonto_Abschnitt_und_Variante_wird_zur_Rechnung_und_steht_in_den_Listen()
         Grunddaten("AG")
         Einstellung("DefPosMitHG", "True")
