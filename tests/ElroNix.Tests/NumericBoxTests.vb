@@ -73,4 +73,18 @@ Public Class NumericBoxTests
             Assert.True(f.ValidateChildren())
         End Using
     End Sub
+
+    <Fact>
+    Public Sub Gueltiger_Wert_nach_Fehler_verliert_die_Fehlerfarbe()
+        Dim nb = Neu()
+        nb.ErrorColor = Drawing.Color.Red
+        nb.Text = "x"
+        Using d As New Bediener(DialogResult.Yes)
+            Assert.True(nb.CheckValue())
+        End Using
+        Assert.Equal(Drawing.Color.Red, nb.ForeColor)
+        nb.Text = "5"
+        Assert.True(nb.CheckValue())
+        Assert.NotEqual(Drawing.Color.Red, nb.ForeColor)
+    End Sub
 End Class
