@@ -67,4 +67,11 @@ Public Class DateTextboxTests
             Assert.False(Clipboard.ContainsText())
         Next
     End Sub
+
+    <Fact>
+    Public Sub Neuer_NullText_steht_gleich_im_leeren_Feld()
+        For Each db As TextBox In {New myDateTextBox.DateTextbox With {.NullText = "..."}, New ElroNix.DateTextbox With {.NullText = "..."}}
+            Assert.Equal("...", db.Text)
+        Next
+    End Sub
 End Class
