@@ -271,8 +271,8 @@ Public Class frmLieferantenSMMulti
             If txbSuchbegriff.Text.Trim.Length > 0 Then
 
                 ' Doubling single quotes keeps the search text inside the quoted literal of the
-                ' filter expression.
-                Dim strSuche As String = txbSuchbegriff.Text.Replace("'", "''")
+                ' filter expression; wildcards and brackets are matched as typed.
+                Dim strSuche As String = frmAlternativAdressenSMMulti.fctLikeText(txbSuchbegriff.Text)
 
                 strText = "Lieferantennummer LIKE '%" & strSuche & "%' OR " & _
                           "Matchcode LIKE '%" & strSuche & "%' OR " & _
@@ -284,7 +284,7 @@ Public Class frmLieferantenSMMulti
 
                 ' Keeps the LieferantenIdent > 0 condition so the hidden first entry stays
                 ' filtered out.
-                Me.bsLieferantenSMMulti.Filter = "LieferantenIdent > 0 And " & strText
+                Me.bsLieferantenSMMulti.Filter = "LieferantenIdent > 0 And (" & strText & ")"
 
             Else
 
