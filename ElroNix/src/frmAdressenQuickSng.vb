@@ -1085,7 +1085,7 @@ __NeueBeziehung: '============================== Typ ===========================
 
     Private Sub cbPFPostleitzahl_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbPFPostleitzahl.LostFocus
         cbPFPostleitzahl.DisplayMember = "Postleitzahl"
-        cbPFPostleitzahl.DropDownWidth = cbPostleitzahl.Size.Width
+        cbPFPostleitzahl.DropDownWidth = cbPFPostleitzahl.Size.Width
     End Sub
 
     ''' <summary>
