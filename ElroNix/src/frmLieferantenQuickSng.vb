@@ -1027,9 +1027,7 @@ Public Class frmLieferantenQuickSng
 	Private Sub cbPFPostleitzahl_LostFocus(sender As Object, e As EventArgs) Handles cbPFPostleitzahl.LostFocus
 		'Reset der DropDownListe
 		cbPFPostleitzahl.DisplayMember = "Postleitzahl"
-		' Both postcode combos are 224 wide in the designer, so this equals the PF combo's own
-		' width only while the two stay the same size.
-		cbPFPostleitzahl.DropDownWidth = cbPostleitzahl.Size.Width
+		cbPFPostleitzahl.DropDownWidth = cbPFPostleitzahl.Size.Width
 	End Sub
 
 	' Drop-down lists: Mono raises no TextChanged when the choice changes, so SelectedIndexChanged
