@@ -344,7 +344,7 @@ Partial Public Class frmLieferantenSng
 
     Private Sub cbPFPostleitzahl_LostFocus(sender As Object, e As EventArgs) Handles cbPFPostleitzahl.LostFocus
         cbPFPostleitzahl.DisplayMember = "Postleitzahl"
-        cbPFPostleitzahl.DropDownWidth = cbPostleitzahl.Size.Width
+        cbPFPostleitzahl.DropDownWidth = cbPFPostleitzahl.Size.Width
         bolPingPongPFPlz = False
     End Sub
 
