@@ -163,7 +163,9 @@ Partial Public Class frmLieferantenSng
 
 
         Catch ex As Exception
-
+            fctShowMessageError({Me.Name, "frmAdressenSng_FormClosing", Err.Number, Err.Description, "Probleme beim Schließen des Formulars"},
+                                "Formular schließen", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1)
+            e.Cancel = True
         End Try
     End Sub
 
