@@ -699,6 +699,7 @@ Public Class frmAdressArten
         Try
             strCloseWoher = "ABBRECHEN"
             Me.Close()
+            strCloseWoher = "KREUZ"
         Catch ex As Exception
             fctShowMessageError({Me.Name, "btnAbbrechen_Click", Err.Number.ToString, Err.Description,
                                  "Probleme beim Abbrechen (Änderungsrücksetzung oder Verlassen der Form)"}, "Abbrechen",
