@@ -970,6 +970,7 @@ Public Class frmAnreden
             ' The button only names the route. FormClosing decides what is saved or discarded.
             strCloseWoher = "ABBRECHEN"
             Me.Close()
+            strCloseWoher = "KREUZ"
         Catch ex As Exception
             modDialoge.fctShowMessageError(
                   New String() {Me.Name,                      '[0] Formular Name
