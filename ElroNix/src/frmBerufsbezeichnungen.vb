@@ -575,6 +575,7 @@ Public Class frmBerufsbezeichnungen
         Try
             strCloseWoher = "ABBRECHEN"
             Me.Close()
+            strCloseWoher = "KREUZ"
         Catch ex As Exception
             fctShowMessageError({Me.Name, "btnAbbrechen_Click", Err.Number, Err.Description, "Probleme beim Abbrechen (Änderungsrücksetzung oder Verlassen der Form)"}, "Parallelitätsverletzung", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
         End Try
