@@ -674,6 +674,7 @@ Public Class frmBriefanreden
         Try
             strCloseWoher = "ABBRECHEN"
             Me.Close()
+            strCloseWoher = "KREUZ"
         Catch ex As Exception
             Dim Fehler(4) As String
             Fehler(0) = Me.Name
