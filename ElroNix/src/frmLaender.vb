@@ -628,6 +628,7 @@ Public Class frmLaender
             ' Form Closing verständigen
             strCloseWoher = "ABBRECHEN"
             Me.Close()
+            strCloseWoher = "KREUZ"
         Catch exc As Exception
             Dim strErrorField(4) As String
             Dim strErrorTitle As String = "Abbrechen"
