@@ -777,6 +777,7 @@ Public Class frmOrte
         Try
             strCloseWoher = "ABBRECHEN"
             Call Me.Close()
+            strCloseWoher = "KREUZ"
         Catch ex As Exception
             Dim arr As String() = {Me.Name, "btnAbbrechen_Click", Err.Number, Err.Description, "Probleme beim Abbrechen (Änderungsrücksetzung oder Verlassen der Form)"}
             fctShowMessageError(arr, "Abbrechen", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
