@@ -984,6 +984,7 @@ Public Class frmSkontos
         Try
             strCloseWoher = "ABBRECHEN"
             Me.Close()
+            strCloseWoher = "KREUZ"
         Catch ex As Exception
             Dim strMessage() As String = {Me.Name, "btnAbbrechen_Click", _
                           Err.Number, Err.Description, _
