@@ -672,6 +672,7 @@ weiter:
         Try
             strCloseWoher = "ABBRECHEN"
             Me.Close()
+            strCloseWoher = "KREUZ"
         Catch ex As Exception
             Dim strErrorText(4) As String
             strErrorText(0) = Me.Name
