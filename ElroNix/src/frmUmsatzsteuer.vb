@@ -944,6 +944,7 @@ End Function
 
             Me.strCloseWoher = "ABBRECHEN"
             Me.Close()
+            Me.strCloseWoher = "KREUZ"
 
         Catch eJet As Exception
             Dim strMessage() As String = {Me.Name, "btnAbbrechen_Click", Err.Number, Err.Description, "Probleme beim Abbrechen (Änderungsrücksetzung oder Verlassen der Form)"}
