@@ -814,6 +814,7 @@ Public Class frmWarenGruppen
         Try
             strCloseWoher = "ABBRECHEN"
             Me.Close()
+            strCloseWoher = "KREUZ"
 
         Catch ex As Exception
             Dim strErrormsg() = New String() {Me.Name, "btnAbbrechen_Click", CStr(Err.Number), Err.Description, _
