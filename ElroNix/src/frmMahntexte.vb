@@ -885,6 +885,7 @@ Public Class frmMahntexte
             ' Must be set before Close, because FormClosing reads it to pick its branch.
             strCloseWoher = "ABBRECHEN"
             Me.Close()
+            strCloseWoher = "KREUZ"
 
         Catch ex As Exception
             Dim arrTexte(4) As String
