@@ -1149,6 +1149,7 @@ Partial Public Class frmAnwenderZugriffsrechte
 
             strCloseWoher = "ABBRECHEN"
             Me.Close()
+            strCloseWoher = "KREUZ"
 
         Catch ex As Exception
             Dim arrMessage(4) As String
