@@ -193,6 +193,7 @@ Partial Public Class frmAnwender
             Me.chbSperre.Enabled = True
 
             Me.Close()
+            strCloseWoher = "KREUZ"
 
         Catch ex As Exception
 
