@@ -13,8 +13,8 @@ Module modSuchenFiltern
             Dim Filtertext As String = " "
             'Suchtext
             Dim zaehler As Integer = 1
-            'Hochkommas im Suchtext maskieren
-            Dim SuchTextFilter As String = Replace(SuchText, "'", "''")
+            'Hochkommas, Klammern und Platzhalter im Suchtext maskieren
+            Dim SuchTextFilter As String = frmAlternativAdressenSMMulti.fctLikeText(SuchText)
             ' Uses DataPropertyName, not the column name, because the filter applies to the bound
             ' data source fields.
             Dim quelle = TryCast(DGV.DataSource, System.ComponentModel.ITypedList)
