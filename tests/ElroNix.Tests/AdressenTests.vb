@@ -455,6 +455,10 @@ Public Class AdressenTests
                 Sub(dc)
                     b.Wenn(Of frmAdressenSMMulti)(
                         Sub(m)
+                            ' A bracket or an apostrophe is searched for as typed
+                            Eingabe(m.txbSuchbegriff, "[O'N")
+                            Assert.Equal(0, m.dgvAdressen.Rows.Count)
+                            Assert.Equal("", Gezeigt(b))
                             Eingabe(m.txbSuchbegriff, "Zweit")
                             Assert.Equal(1, m.dgvAdressen.Rows.Count)
                             m.btnUebernehmen.PerformClick()
