@@ -52,6 +52,8 @@ Public Class AnwenderTests
                     Tippe(f.txbPasswort, "pw2", f.btnOK)
                     f.btnOK.PerformClick()
                     Neu(f, "meier", "x", "Doppelt")
+                    ' The refused name can be corrected
+                    Assert.True(f.txbLogInName.Enabled AndAlso f.txbPasswort.Enabled)
                     f.btnAbbrechen.PerformClick()
                     Sobald(Of frmAnwenderZugriffsrechte)(b, Function(z) z.gbDaten.Enabled,
                         Sub(z)
