@@ -129,6 +129,10 @@ Public Class frmLieferantenSMMulti
     Sub subUebertragen()
 
         ' Reads the hidden LieferantenIdent column. This requires a current row.
+        If dgvLieferanten.CurrentRow Is Nothing Then
+            fctLeeresDGV("Lieferanten")
+            Exit Sub
+        End If
         LieferantenSMMulti_LieferantenIdent = CInt(dgvLieferanten.CurrentRow.Cells("LieferantenIdent").Value)
         Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
