@@ -517,7 +517,7 @@ Public Class frmLieferantenDuplizieren
             fctShowMessageError(MessageBoxHeader, strTitel, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
             Exit Sub
         Finally
-
+            If Not con Is Nothing Then con.Close()
         End Try
     End Sub
 
