@@ -463,6 +463,10 @@ Partial Public Class frmArtikelSng
 			If strAktion = "NEW" Then
 				intArtikelIdent = Me.intArtikelIdent
 			Else
+				If dgvArtikelRabatte.CurrentRow Is Nothing Then
+					modDialoge.fctLeeresDGV("Rabatte")
+					Exit Sub
+				End If
 				intArtikelIdent = dgvArtikelRabatte.CurrentRow.Cells("AR_ArtikelIdent").Value.ToString
 				intArtikelRabattIdent = dgvArtikelRabatte.CurrentRow.Cells("AR_ArtikelRabattIdent").Value.ToString
 				intArtikelvariantenIdent = CInt(dgvArtikelRabatte.CurrentRow.Cells("AR_ArtikelvariantenIdent").Value)
