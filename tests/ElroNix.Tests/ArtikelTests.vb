@@ -135,6 +135,9 @@ Public Class ArtikelTests
                 Sub(dc)
                     Karte(b, dc, "A-1",
                         Sub(f)
+                            ' Enter in the empty special-price and discount grids tells that the list is empty
+                            Taste(f.dgvSonderPreise, Keys.Enter)
+                            Assert.StartsWith("Die Übersicht über Sonderpreise ist leer!", Gezeigt(b))
                             Dialog(Of frmArtikelPreiseStdSng)(b, f.cmstArtikelPreiseStd_miNeu,
                                 Sub(p)
                                     Eingabe(p.nbVKPreisNetto, "5,00")
@@ -161,6 +164,8 @@ Public Class ArtikelTests
                             Waehle(f.cbRabattVerfahren, 1)
                             Waehle(f.cbRabattArt, 1)
                             f.chbRabatt.Checked = True
+                            Taste(f.dgvArtikelRabatte, Keys.Enter)
+                            Assert.StartsWith("Die Übersicht über Rabatte ist leer!", Gezeigt(b))
                             Dialog(Of frmArtikelRabatteSng)(b, f.cmstArtikelRabatte_miNeu,
                                 Sub(p)
                                     Eingabe(p.nbWertBis, "10")
@@ -362,6 +367,9 @@ Public Class ArtikelTests
                                     Dialog(Of frmArtikelSMMulti)(b, d.cmstArtikelnummer_miUebersicht,
                                         Sub(m)
                                             Assert.Equal(2, m.dgvArtikel.Rows.Count)
+                                            m.txbSuchbegriff.Text = "Keiner"
+                                            m.btnUebernehmen.PerformClick()
+                                            Assert.StartsWith("Die Übersicht über Artikel ist leer!", b.Meldungen.Last())
                                             m.txbSuchbegriff.Text = "Schraube"
                                             Assert.Equal(1, m.dgvArtikel.Rows.Count)
                                             m.btnUebernehmen.PerformClick()
