@@ -151,9 +151,6 @@ Partial Public Class frmArtikelQuickSng
                     '' *** Der Delflag wird auf 1 gesetzt (Löschkennzeichen).
                     bsArtikel.Current("DelFlag") = True
 
-                    '' *** Auch wenn der delflag bereits hier direkt auf true gesetzt wird, stehen nicht 1, sondern 0 in der Datenbank.
-                    '' *** Dies wird durch die EndEdit-Aktion bedingt. Wird EndEdit ausgeführt, wird der Datensatz in die Transaktion übertragen
-                    '' *** und steht danach in der Datenbank.
                     bsArtikel.EndEdit()
                 ' COPY changes nothing here, so the fields keep the values of the loaded article.
                 Case "COPY"
