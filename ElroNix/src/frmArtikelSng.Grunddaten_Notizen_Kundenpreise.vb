@@ -306,6 +306,7 @@ Partial Public Class frmArtikelSng
             End If
 
         Catch ex As Exception
+            cLockUpdate.LockWindow(Me.Handle, False)
 
             Dim strCaption As String = "Ändern Sachmerkmale"
 
@@ -469,7 +470,6 @@ Partial Public Class frmArtikelSng
             End If
 
             ' With no notes, a double click goes to fctLeeresDGV instead of opening the dialog.
-            ' Any exception here is swallowed without a message.
             If bsNotizenMultiArtikel.Count = 0 Then
 
                 '' Notiz erfassen, da keine Notiz vorhanden
@@ -483,7 +483,7 @@ Partial Public Class frmArtikelSng
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -494,11 +494,15 @@ Partial Public Class frmArtikelSng
     ''' </summary>
     Private Sub subShowNotizen(ByVal strAktion As String)
 
-        Dim clsfrmNotizSng As New frmNotizenSng
-
         '' Zugriffsrecht testen, dann Aktion abarbeiten
         If Not modZugriffsrechte.ZRAlle("ART_NOT", strAktion, False) Then
             Call subZRMeldundNoAccessAlle(strAktion)
+            Return
+        End If
+
+        ' With no current note row there is nothing to edit, delete or copy.
+        If strAktion <> "NEW" AndAlso dgvNotizen.CurrentRow Is Nothing Then
+            Call fctLeeresDGV("Notizen")
             Return
         End If
 
@@ -522,6 +526,8 @@ Partial Public Class frmArtikelSng
 
         End If
 
+        Dim clsfrmNotizSng As New frmNotizenSng
+
         '' Hier wird die Aktion, die stimmige ObjIdent und die NotizIdent
         '' im Tag aus der Klasse gespeichert
         clsfrmNotizSng.Tag = strAktion & ";Artikel;" _
@@ -534,6 +540,7 @@ Partial Public Class frmArtikelSng
         clsfrmNotizSng.NotizenSng_DirektAnzeige = False
 
         clsfrmNotizSng.ShowDialog(Me)
+        clsfrmNotizSng.Dispose()
 
     End Sub
 
@@ -687,6 +694,10 @@ Partial Public Class frmArtikelSng
 
                 ' Actions other than NEW read the price, article and variant idents from the
                 ' current row. The variant ident later decides blnSperreVar.
+                If dgvKundenPreise.CurrentRow Is Nothing Then
+                    Call fctLeeresDGV("Kundenpreise")
+                    Exit Sub
+                End If
                 clsfrmKupreArtikelSng.KundenpreiseSng_KundenpreisIdent = CInt(dgvKundenPreise.CurrentRow.Cells("KP_KundenPreisIdent").Value)
                 clsfrmKupreArtikelSng.KundenpreiseSng_AllgemeinIdent = CInt(dgvKundenPreise.CurrentRow.Cells("KP_ArtikelIdent").Value)
                 intVarIdentAkt = CInt(dgvKundenPreise.CurrentRow.Cells("KP_ArtikelvariantenIdent").Value)
@@ -775,7 +786,7 @@ Partial Public Class frmArtikelSng
             subShowKundenpreise("EDIT")
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
