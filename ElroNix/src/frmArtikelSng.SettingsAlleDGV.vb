@@ -291,13 +291,12 @@ Partial Public Class frmArtikelSng
         End With
 
         With dgvArtikelPreiseStd
-            ' Unlike the other quality columns, this one gets no empty-cell text, so an empty
-            ' quality in standard prices shows as a blank cell.
             With .Columns("APS_QualID1")
                 .DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
                 .HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleLeft
                 .HeaderText = fctReadString("StrgLagerQualID1Name", "S"c, Nothing)
                 .Visible = subReadBoolean("StrgLagerQualID1Aktiv", "S"c, Nothing)
+                .DefaultCellStyle.NullValue = fctReadString("DefQualitaetOhneAngabeText", "S"c, Nothing)
             End With
             With .Columns("APS_ME")
                 .DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
