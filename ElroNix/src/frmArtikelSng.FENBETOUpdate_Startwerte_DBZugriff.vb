@@ -129,26 +129,26 @@ Partial Public Class frmArtikelSng
                         Select Case Art
                             Case 1
                                 If strName = "_t" Then
-                                    txtbox.Text = dsFENBETOData.Tables(0).Rows(iRowFENBETO).Item(5)
+                                    txtbox.Text = dsFENBETOData.Tables(0).Rows(iRowFENBETO).Item(5).ToString
                                     txtbox.SelectionStart = Len(txtbox.Text)
                                     txtbox.Focus()
                                 Else
-                                    txtbox.Text = dsFENBETOData.Tables(0).Rows(iRowFENBETO).Item(4)
+                                    txtbox.Text = dsFENBETOData.Tables(0).Rows(iRowFENBETO).Item(4).ToString
                                     txtbox.SelectionStart = Len(txtbox.Text)
                                     txtbox.Focus()
                                 End If
                             Case 2
                                 If strName = "_c" Then
-                                    cmb.Text = dsFENBETOData.Tables(0).Rows(iRowFENBETO).Item(5)
+                                    cmb.Text = dsFENBETOData.Tables(0).Rows(iRowFENBETO).Item(5).ToString
                                     cmb.SelectionStart = Len(cmb.Text)
                                     cmb.Focus()
                                 Else
-                                    cmb.Text = dsFENBETOData.Tables(0).Rows(iRowFENBETO).Item(4)
+                                    cmb.Text = dsFENBETOData.Tables(0).Rows(iRowFENBETO).Item(4).ToString
                                     cmb.SelectionStart = Len(cmb.Text)
                                     cmb.Focus()
                                 End If
                             Case 3
-                                numbox.Text = dsFENBETOData.Tables(0).Rows(iRowFENBETO).Item(4)
+                                numbox.Text = dsFENBETOData.Tables(0).Rows(iRowFENBETO).Item(4).ToString
                                 numbox.SelectionStart = Len(numbox.Text)
                                 numbox.Focus()
                             Case 5
@@ -168,15 +168,15 @@ Partial Public Class frmArtikelSng
                                 txtbox.SelectionStart = Len(txtbox.Text)
                                 txtbox.Focus()
                             Case 8 'Datumsfeld für Daten-Eingabe
-                                datBox.Text = dsFENBETOData.Tables(0).Rows(iRowFENBETO).Item(4)
+                                datBox.Text = dsFENBETOData.Tables(0).Rows(iRowFENBETO).Item(4).ToString
                                 datBox.SelectionStart = Len(datBox.Text)
                                 datBox.Focus()
                             Case 9
                                 ' The check box is ticked only when the stored value starts with
                                 ' "True" or "Ja"; any other value, including an empty one, clears
                                 ' it.
-                                If dsFENBETOData.Tables(0).Rows(iRowFENBETO).Item(4).startswith("True") _
-                                    Or dsFENBETOData.Tables(0).Rows(iRowFENBETO).Item(4).startswith("Ja") Then
+                                If dsFENBETOData.Tables(0).Rows(iRowFENBETO).Item(4).ToString.startswith("True") _
+                                    Or dsFENBETOData.Tables(0).Rows(iRowFENBETO).Item(4).ToString.startswith("Ja") Then
                                     chekbox.Checked = True
                                     chekbox.Focus()
                                 Else
