@@ -248,6 +248,9 @@ Public Class ArtikelTests
                             Zeile(f.dgvArtikelVarianten, "AV_QualID1", "B")
                             Dialog(Of frmArtikelVariantenSng)(b, f.cmstArtikelVarianten_miLoeschen, Sub(v) v.btnOK.PerformClick())
                             Kundenpreis(b, f, 2, "3,90")
+                            ' Enter in the still empty note list tells that it is empty
+                            Taste(f.dgvNotizen, Keys.Enter)
+                            Assert.StartsWith("Die Übersicht über Notizen ist leer!", Gezeigt(b))
                             Dialog(Of frmNotizenSng)(b, f.cmstNotizen_miNeu,
                                 Sub(n)
                                     Eingabe(n.txbKurzNotiz, "Hinweis")
