@@ -374,6 +374,28 @@ Public Class AnwenderTests
     End Sub
 
     <Fact>
+    Public Sub Wiederherstellung_aus_einer_fremden_Datei_meldet_den_Fehler()
+        NeueDatenbank()
+        Dim datei = IO.Path.Combine(IO.Path.GetTempPath(), "ElroNix_Notiz.txt")
+        IO.File.WriteAllText(datei, "Einkaufsliste")
+        Using b As New Bediener
+            b.Wenn(Of frmDataCenter)(
+                Sub(dc)
+                    b.Wenn(Of frmBackupRestore)(Sub(f)
+                                                    f.txbDateiname.Text = datei
+                                                    f.btnOK.PerformClick()
+                                                    Assert.NotEqual(DialogResult.Yes, f.DialogResult)
+                                                    f.btnAbbrechen.PerformClick()
+                                                End Sub)
+                    dc.mstDataCenter_miRestore.PerformClick()
+                    dc.Close()
+                End Sub)
+            Starten(b)
+            Assert.Equal({"Form/Modul:", "Die Anwendung schließen?"}, Meldungen(b).Select(Function(m) m.Split(CChar(vbTab))(0)))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Systeminformation_Werkzeuge_und_Handbuch()
         NeueDatenbank()
         Using b As New Bediener
