@@ -309,9 +309,10 @@ Public Class frmBuchungsDetails_AVLagerSMMulti
             ' Suchtext prüfen, ob inhalt oder nicht vorhanden...
             If txbSuchbegriff.Text.Trim.Length > 0 Then
 
-                ' Filtersyntax bestimmen...
-                strFilterText = "AKZ LIKE '%" + txbSuchbegriff.Text + "%' OR QualID1 LIKE '%" + txbSuchbegriff.Text + "%' OR " +
-                                "QualID2 LIKE '%" + txbSuchbegriff.Text + "%' OR MeBK LIKE '%" + txbSuchbegriff.Text + "%'"
+                ' Filtersyntax bestimmen (Hochkommas verdoppeln, Platzhalter und Klammern maskieren)...
+                Dim strSuche As String = frmAlternativAdressenSMMulti.fctLikeText(txbSuchbegriff.Text)
+                strFilterText = "AKZ LIKE '%" + strSuche + "%' OR QualID1 LIKE '%" + strSuche + "%' OR " +
+                                "QualID2 LIKE '%" + strSuche + "%' OR MeBK LIKE '%" + strSuche + "%'"
 
                 bsAVLager.Filter = "ArtikelIdent > 0 And " + strFilterText
 
