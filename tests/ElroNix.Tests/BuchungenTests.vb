@@ -438,4 +438,41 @@ Public Class BuchungenTests
         Assert.Equal("HAM-500 4.000 80.0000 80.0000 95.2000", Wert("SELECT CONCAT_WS(' ', ArtikelNummer, Menge, PreisGesamt, Umsatz, GesamtUmsatz) " &
                      "FROM tblBuchungsDetails d JOIN tblBuchungen b ON b.BuchungsIdent = d.BuchungsIdent"))
     End Sub
+
+    <Fact>
+    Public Sub Angebote_werden_zu_Rechnungen_mit_ihrem_Lager_und_ihrer_Summe()
+        Grunddaten()
+        Ausfuehren("INSERT INTO tblArtikelVarianten (ArtikelIdent, LieferantenIdent, QualID1, Favorit) VALUES (1, 1, 'B', 0)")
+        Ausfuehren("INSERT INTO tblLager (ArtikelIdent, ArtikelvariantenIdent, QualID2, LagerMeIdent, LagerBestand) SELECT 1, 3, '', LagerMeIdent, 50 FROM tblLager")
+        Dim meldungen = Hauptfenster(
+            Sub(dc, b)
+                ' 4 screws from the first stock row, 2 of variant B from its own; a second quote has no lines
+                Neu(b, dc, "Angebote", "AG-D1", {}, Sub(f)
+                                                      For Each z In {0, 1}
+                                                          Position(b, f, f.cmstPositionen_miNeu, 1, CStr(4 - 2 * z),
+                                                                   Sub(d) b.Wenn(Of frmBuchungsDetails_AVLagerSMMulti)(
+                                                                       Sub(v)
+                                                                           Dim g = Gitter(v)
+                                                                           g.CurrentCell = g.Rows(z).Cells(g.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.Visible).Index)
+                                                                           v.subUebertragen()
+                                                                       End Sub))
+                                                      Next
+                                                  End Sub)
+                Neu(b, dc, "Angebote", "AG-D2", {})
+                For Each nr In {"D1", "D2"}
+                    b.Wenn(Of frmBuchungenDuplizieren)(Sub(k)
+                                                          k.rbRechnung.Checked = True
+                                                          k.txbNeueNummer.Text = "RE-" & nr
+                                                          k.chbDirektAufruf.Checked = True
+                                                          k.btnOK.PerformClick()
+                                                      End Sub)
+                    Auf(dc, "Angebote", "AG-" & nr, dc.cmstDaten_miKopieren)
+                Next
+                ' The copies are shown directly in the invoices
+                Assert.Equal({"RE-D1", "RE-D2"}, Gitter(dc).Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("BuchungsNummer").Value)).OrderBy(Function(n) n))
+            End Sub)
+        Assert.DoesNotContain(meldungen, Function(m) m <> "Die Anwendung schließen?")
+        Assert.Equal("96.000 # 48.000", Zeilen("SELECT LagerIdent AS o, LagerBestand AS x FROM tblLager"))
+        Assert.Equal(0D, CDec(Wert("SELECT GesamtUmsatz FROM tblBuchungen WHERE BuchungsNummer = 'RE-D2'")))
+    End Sub
 End Class
