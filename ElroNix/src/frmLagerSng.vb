@@ -106,13 +106,13 @@ Public Class frmLagerSng
             scLID2__LID3.Panel2Collapsed = True
         Else
             scLID3__LID4.Panel1Collapsed = Not modSettings.subReadBoolean("StrgLagerLID3Aktiv", "S")
-            scLID3__LID4.Panel2Collapsed = Not modSettings.subReadBoolean("StrgLagerLID4Aktiv", "S")
+            scLID3__LID4.Panel2Collapsed = Not (modSettings.subReadBoolean("StrgLagerLID4Aktiv", "S") OrElse modSettings.subReadBoolean("StrgLagerLID5Aktiv", "S"))
         End If
         If Not modSettings.subReadBoolean("StrgLagerLID2Aktiv", "S") And Not modSettings.subReadBoolean("StrgLagerLID3Aktiv", "S") Then
             scLID1__LID2.Panel2Collapsed = True
         Else
             scLID2__LID3.Panel1Collapsed = Not modSettings.subReadBoolean("StrgLagerLID2Aktiv", "S")
-            scLID2__LID3.Panel2Collapsed = Not modSettings.subReadBoolean("StrgLagerLID3Aktiv", "S")
+            scLID2__LID3.Panel2Collapsed = Not (modSettings.subReadBoolean("StrgLagerLID3Aktiv", "S") OrElse modSettings.subReadBoolean("StrgLagerLID4Aktiv", "S") OrElse modSettings.subReadBoolean("StrgLagerLID5Aktiv", "S"))
         End If
         ' LID1 has no neighbour on the left, so its panel depends only on its own setting.
         scLID1__LID2.Panel1Collapsed = Not modSettings.subReadBoolean("StrgLagerLID1Aktiv", "S")
