@@ -475,4 +475,44 @@ Public Class BuchungenTests
         Assert.Equal("96.000 # 48.000", Zeilen("SELECT LagerIdent AS o, LagerBestand AS x FROM tblLager"))
         Assert.Equal(0D, CDec(Wert("SELECT GesamtUmsatz FROM tblBuchungen WHERE BuchungsNummer = 'RE-D2'")))
     End Sub
+
+    <Fact>
+    Public Sub Abgewiesene_Zeile_und_zurueckgetippte_Menge_zaehlen_einmal_zum_richtigen_Preis()
+        Grunddaten()
+        Dim kopfMinusZeile As Decimal = -1
+        Using b As New Bediener
+            b.Wenn(Of frmDataCenter)(
+                Sub(dc)
+                    ' 150 screws are more than the 100 in stock, so OK is refused; then 50 are booked
+                    Neu(b, dc, "Rechnungen", "RE-C6", New Object(-1, 1) {},
+                        Sub(f)
+                            Position(b, f, f.cmstPositionen_miNeu, vorher:=Sub(d)
+                                                                               Waehle(d.cbArtikelIdent, 1)
+                                                                               d.txbPosition.Text = "1"
+                                                                               Eingabe(d.nbBuchMenge, "150")
+                                                                               d.btnOK.PerformClick()
+                                                                               Eingabe(d.nbBuchMenge, "50")
+                                                                           End Sub)
+                            kopfMinusZeile = CDec(Wert("SELECT Umsatz - PreisGesamt FROM tblBuchungen JOIN tblBuchungsDetails"))
+                        End Sub)
+                    ' The quantity is typed down to 5 and back to 50
+                    b.Wenn(Of frmBuchungenSng)(Sub(f)
+                                                   f.dgvPositionen.CurrentCell = f.dgvPositionen.Rows(0).Cells("BD_Artikelbezeichnung1")
+                                                   Position(b, f, f.cmstPositionen_miBearbeiten, vorher:=Sub(d)
+                                                                                                             d.nbBuchMenge.Focus()
+                                                                                                             Eingabe(d.nbBuchMenge, "5")
+                                                                                                             Eingabe(d.nbBuchMenge, "50")
+                                                                                                         End Sub)
+                                                   f.btnOK.PerformClick()
+                                               End Sub)
+                    Auf(dc, "Rechnungen", "RE-C6", dc.cmstDaten_miBearbeiten)
+                    dc.Close()
+                End Sub)
+            Starten(b)
+            Assert.Contains(b.Meldungen, Function(m) m.StartsWith("Buchung wegen Unterdeckung"))
+        End Using
+        Assert.Equal(0D, kopfMinusZeile)
+        Assert.Equal("50.000 125.0000 125.0000 148.7500 50.000", Wert("SELECT CONCAT_WS(' ', d.Menge, d.PreisGesamt, b.Umsatz, b.GesamtUmsatz, l.LagerBestand) " &
+                     "FROM tblBuchungsDetails d JOIN tblBuchungen b ON b.BuchungsIdent = d.BuchungsIdent JOIN tblLager l"))
+    End Sub
 End Class
