@@ -191,4 +191,17 @@ Public Class StartTests
         End Using
         Assert.Equal({"NEW", "EDIT" & CInt(Wert("SELECT AdressenIdent FROM tblAdressen WHERE Adresse = 'Schulz'"))}, aufrufe)
     End Sub
+
+    <Fact>
+    Public Sub Schnellfilter_0_9_zeigt_jede_Adresse_die_mit_einer_Ziffer_beginnt()
+        NeueDatenbank()
+        Ausfuehren("INSERT INTO tblAdressen (AdressenNummer, Adresse, DelFlag) VALUES ('K-1', '1a Bau', 0), ('K-2', '90 Grad', 0), ('K-3', 'Meier', 0)")
+        Hauptfenster(Sub(dc, b)
+                         Klick(dc, "Stammdaten", "Adressen")
+                         Dim g = Gitter(dc)
+                         g.CurrentCell = g("Adresse", 0)
+                         dc.tcFilter.SelectedTab = dc.tcFilter.TabPages.Cast(Of TabPage).First(Function(t) t.Text = "0-9")
+                         Assert.Equal({"1a Bau", "90 Grad"}, g.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) r.Cells("Adresse").Value).OrderBy(Function(a) a))
+                     End Sub)
+    End Sub
 End Class
