@@ -289,9 +289,14 @@ Public Class LagerFenbetoTests
                                                                          End Sub)
                             e.cmstFENBETOEinstellungenDetails_miNeu.PerformClick()
                         Next
-                        ' Changed, one deleted, one copied under another number
+                        ' Changed (the other's number with a space first: refused), one deleted, one copied under another number
                         Zeile(e.dgvFENBETODetails, 1)
                         b.Wenn(Of frmFENBETOEinstellungenDetailsSng)(Sub(s)
+                                                                         s.txbFENBETOMerkmalNummer.Text = "1 "
+                                                                         Verlasse(s)
+                                                                         s.btnOK.PerformClick()
+                                                                         Assert.True(s.Visible)
+                                                                         s.txbFENBETOMerkmalNummer.Text = "2"
                                                                          s.txbLabelText.Text = "Länge"
                                                                          Verlasse(s)
                                                                          s.btnOK.PerformClick()
@@ -336,6 +341,7 @@ Public Class LagerFenbetoTests
         Assert.Equal("1|1|Merkmal 1|1|1|1|1|1; 1|2|Länge|1|1|1|1|0; 1|3|Länge|1|1|1|1|0", Merkmale())
         Assert.Single(m, Function(t) t.StartsWith("Die Hauptgruppe darf nicht leer sein!"))
         Assert.Single(m, Function(t) t.StartsWith("Die Merkmalnummer >> 1 << " & vbNewLine & "ist bereits vorhanden!"))
+        Assert.Single(m, Function(t) t.StartsWith("Die Merkmalnummer >> 1  << "))
     End Sub
 
     <Fact>
