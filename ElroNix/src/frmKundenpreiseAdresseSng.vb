@@ -906,7 +906,6 @@ Partial Public Class frmKundenpreiseAdresseSng
                             subUpdateMulti("EDIT")
                             Return True
                         End If
-                        MessageBox.Show("Hier bin ich")
                         subUpdateMulti("EDIT")
                     End If
 
