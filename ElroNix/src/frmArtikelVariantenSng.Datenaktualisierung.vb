@@ -269,7 +269,6 @@ Partial Public Class frmArtikelVariantenSng
                             subUpdateMulti("EDIT")
                             Return True
                         End If
-                        MessageBox.Show("Hier bin ich")
                         subUpdateMulti("EDIT")
                     End If
                 Case "EDIT"
