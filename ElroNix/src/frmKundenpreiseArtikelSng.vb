@@ -781,7 +781,6 @@ Public Class frmKundenpreiseArtikelSng
                             subUpdateMulti("EDIT")
                             Return True
                         Else
-                            MessageBox.Show("Hier bin ich")
                             subUpdateMulti("EDIT")
                         End If
                     End If
