@@ -728,7 +728,6 @@ Public Class frmLagerSng
                             fctDatenaktualisierung = True
                             Exit Function
                         Else
-                            MessageBox.Show("Hier bin ich")
                             subUpdateMulti("EDIT")
                         End If
 
