@@ -581,7 +581,7 @@ Public Class frmLieferantenQuickSng
 
 						' A cancel that is not confirmed with Yes still validates and saves the
 						' new record.
-						Call fctIncludeRecord()
+						If Not fctIncludeRecord() Then e.Cancel = True : Exit Sub
 					End If
 
 				ElseIf strClose = "OK" Then
@@ -592,7 +592,7 @@ Public Class frmLieferantenQuickSng
 							Exit Sub
 						End If
 
-						Call fctIncludeRecord()
+						If Not fctIncludeRecord() Then e.Cancel = True : Exit Sub
 					End If
 				End If
 		End Select
