@@ -846,7 +846,7 @@ Partial Public Class frmKundenpreiseAdresseSng
                             e.Cancel = True
                             Exit Sub
                         End If
-                        fctIncludeRecord()
+                        If Not fctIncludeRecord() Then e.Cancel = True : Exit Sub
                     End If
                 ElseIf strClose = "OK" Then
                     If fctOKMonitoring(strAktion, False, False) = DialogResult.Yes Then
@@ -854,7 +854,7 @@ Partial Public Class frmKundenpreiseAdresseSng
                             e.Cancel = True
                             Exit Sub
                         End If
-                        fctIncludeRecord()
+                        If Not fctIncludeRecord() Then e.Cancel = True : Exit Sub
                     End If
                 End If
         End Select
