@@ -721,7 +721,7 @@ Public Class frmKundenpreiseArtikelSng
                         If fctValidierung("Schaltfläche") Then e.Cancel = True : Exit Sub
                         ' Common-Methode zum Datensatz schreiben
                         ' Daten hinzufügen
-                        fctIncludeRecord()
+                        If Not fctIncludeRecord() Then e.Cancel = True : Exit Sub
                     End If
                 ElseIf strClose = "OK" Then
                     If fctOKMonitoring(strAktion, False, False) = DialogResult.Yes Then
@@ -729,7 +729,7 @@ Public Class frmKundenpreiseArtikelSng
                         If fctValidierung("Schaltfläche") Then e.Cancel = True : Exit Sub
                         ' Common-Methode zum Datensatz schreiben
                         ' Daten hinzufügen
-                        fctIncludeRecord()
+                        If Not fctIncludeRecord() Then e.Cancel = True : Exit Sub
                     End If
                 End If
         End Select
