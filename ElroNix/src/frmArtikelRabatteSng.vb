@@ -634,7 +634,7 @@ Public Class frmArtikelRabatteSng
                                 Exit Sub
                             End If
 
-                            fctIncludeRecord()
+                            If Not fctIncludeRecord() Then e.Cancel = True : Exit Sub
                         End If
 
                     ElseIf strClose = "OK" Then
@@ -644,7 +644,7 @@ Public Class frmArtikelRabatteSng
                                 Exit Sub
                             End If
 
-                            fctIncludeRecord()
+                            If Not fctIncludeRecord() Then e.Cancel = True : Exit Sub
                         End If
                     End If
 
