@@ -425,14 +425,14 @@ Public Class frmArtikelPreiseSng
                         'Validierung, wenn fehlerhaft -> Exit
                         If fctValidierung() Then e.Cancel = True : Exit Sub
                         'Datensatz aufnehmen
-                        Call fctIncludeRecord()
+                        If Not fctIncludeRecord() Then e.Cancel = True : Exit Sub
                     End If
                 ElseIf strClose = "OK" Then
                     If fctOKMonitoring(strAktion, False, False) = Windows.Forms.DialogResult.Yes Then
                         'Validierung, wenn fehlerhaft -> Exit
                         If fctValidierung() Then e.Cancel = True : Exit Sub
                         'Datensatz aufnehmen
-                        Call fctIncludeRecord()
+                        If Not fctIncludeRecord() Then e.Cancel = True : Exit Sub
                     End If
                 End If
 
