@@ -576,7 +576,7 @@ Public Class frmWiedervorlagenSng
                                 e.Cancel = True
                                 Exit Sub
                             Else
-                                fctIncludeRecord()
+                                If Not fctIncludeRecord() Then e.Cancel = True : Exit Sub
                             End If
                         End If
                     ElseIf strClose = "OK" Then
@@ -585,7 +585,7 @@ Public Class frmWiedervorlagenSng
                                 e.Cancel = True
                                 Exit Sub
                             Else
-                                fctIncludeRecord()
+                                If Not fctIncludeRecord() Then e.Cancel = True : Exit Sub
                             End If
                         End If
                     End If
