@@ -365,6 +365,7 @@ Public Class frmAdressArten
             Catch ex As Exception
                 fctShowMessageError({Me.Name, "subNewRecord", Err.Number.ToString, Err.Description, "Anlegen eines Datensatzes nicht möglich"}, "Neuer Ort",
                              MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
+                Throw
             End Try
 
         Finally
@@ -888,7 +889,11 @@ Public Class frmAdressArten
                                     Exit Sub
                                 Else
                                     'Daten sichern
-                                    subNewRecord()
+                                    Try
+                                        subNewRecord()
+                                    Catch
+                                        e.Cancel = True : Exit Sub
+                                    End Try
                                     ' subNewRecord has already accepted the row. These calls close
                                     ' any edit still open on bs without sending anything to the
                                     ' database.
@@ -990,7 +995,11 @@ Public Class frmAdressArten
                                     Exit Sub
                                 Else
                                     'UPDATE
-                                    subNewRecord()
+                                    Try
+                                        subNewRecord()
+                                    Catch
+                                        e.Cancel = True : Exit Sub
+                                    End Try
                                     bs.EndEdit()
                                     ds.AcceptChanges()
                                     bolChanges = True
