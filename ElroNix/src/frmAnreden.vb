@@ -535,6 +535,7 @@ Public Class frmAnreden
                     "Neuer Ort",
                     MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
 
+                Throw
             End Try
         Finally
             ' The connection is closed here whether the insert succeeded or failed.
@@ -1137,7 +1138,11 @@ Public Class frmAnreden
                                         e.Cancel = True
                                         Exit Sub
                                     Else
-                                        subNewRecord()
+                                        Try
+                                            subNewRecord()
+                                        Catch
+                                            e.Cancel = True : Exit Sub
+                                        End Try
                                         bs.EndEdit()
                                         ds.AcceptChanges()
                                         bolChanges = True
@@ -1241,7 +1246,11 @@ Public Class frmAnreden
                                         e.Cancel = True
                                         Exit Sub
                                     Else
-                                        subNewRecord()
+                                        Try
+                                            subNewRecord()
+                                        Catch
+                                            e.Cancel = True : Exit Sub
+                                        End Try
                                         bs.EndEdit()
                                         ds.AcceptChanges()
 
