@@ -280,6 +280,7 @@ Public Class frmBerufsbezeichnungen
                 ds.AcceptChanges()
             Catch ex As Exception
                 fctShowMessageError({Me.Name, "subNewRecord", Err.Number, Err.Description, "Anlegen eines Datensatzes nicht möglich"}, "Neuer Ort", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
+                Throw
             End Try
         Finally
             ' The connection is closed even when the insert fails. The error is only shown here,
@@ -698,7 +699,11 @@ Public Class frmBerufsbezeichnungen
                             End If
                             ' subNewRecord reads the field values from bs.Current, so it must run
                             ' before EndEdit and AcceptChanges.
-                            subNewRecord()
+                            Try
+                                subNewRecord()
+                            Catch
+                                e.Cancel = True : Exit Sub
+                            End Try
                             bs.EndEdit()
                             ds.AcceptChanges()
                             bolChanges = True
@@ -792,7 +797,11 @@ Public Class frmBerufsbezeichnungen
                                 e.Cancel = True
                                 Exit Sub
                             End If
-                            subNewRecord()
+                            Try
+                                subNewRecord()
+                            Catch
+                                e.Cancel = True : Exit Sub
+                            End Try
                             bs.EndEdit()
                             ds.AcceptChanges()
                             bolChanges = True
