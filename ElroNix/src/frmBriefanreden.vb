@@ -379,6 +379,7 @@ Public Class frmBriefanreden
                 Fehler(4) = "Anlegen eines Datensatzes nicht möglich"
 
                 modDialoge.fctShowMessageError(Fehler, "Neuer Ort", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
+                Throw
             End Try
         Finally
             ' Runs on success and on failure, so the connection is never left open here.
@@ -827,7 +828,11 @@ Public Class frmBriefanreden
                             ' row keeps the form open. Only edits let the form close.
                             If fctCrossIncludeMonitoring("Einfügen fortsetzen?") = DialogResult.Yes Then
                                 If fctValidierung() = True Then e.Cancel = True : Exit Sub  'Validierung not OK -> STOP!!!
-                                Call subNewRecord()
+                                Try
+                                    Call subNewRecord()
+                                Catch
+                                    e.Cancel = True : Exit Sub
+                                End Try
                                 bs.EndEdit()
                                 ds.AcceptChanges()
                                 bolChanges = True
@@ -898,7 +903,11 @@ Public Class frmBriefanreden
                                 Exit Sub
                             Else
                                 If fctValidierung() = True Then e.Cancel = True : Exit Sub
-                                Call subNewRecord()
+                                Try
+                                    Call subNewRecord()
+                                Catch
+                                    e.Cancel = True : Exit Sub
+                                End Try
                                 bs.EndEdit()
                                 ds.AcceptChanges()
                                 bolChanges = True
