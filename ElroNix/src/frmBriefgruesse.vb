@@ -349,6 +349,7 @@ Public Class frmBriefgruesse
         Catch ex As Exception
             Dim arrMeldung() As String = {Me.Name, "subNewRecord", CStr(Err.Number), Err.Description, "Anlegen eines Datensatzes nicht möglich"} 'muss für jede Prozedur geändert werden
             fctShowMessageError(arrMeldung, "Neuer Ort", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
+            Throw
         Finally
             con.Close()
         End Try
@@ -801,7 +802,11 @@ Public Class frmBriefgruesse
                                 e.Cancel = True
                                 Exit Sub
                             Else
-                                subNewRecord()
+                                Try
+                                    subNewRecord()
+                                Catch
+                                    e.Cancel = True : Exit Sub
+                                End Try
                                 bs.EndEdit()
                                 ds.AcceptChanges()
 
@@ -912,7 +917,11 @@ Public Class frmBriefgruesse
                                 Exit Sub
 
                             Else
-                                subNewRecord()
+                                Try
+                                    subNewRecord()
+                                Catch
+                                    e.Cancel = True : Exit Sub
+                                End Try
                                 bs.EndEdit()
                                 ds.AcceptChanges()
 
