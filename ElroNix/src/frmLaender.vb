@@ -315,6 +315,7 @@ Public Class frmLaender
             strErrorField(3) = Err.Description
             strErrorField(4) = "Anlegen eines Datensatzes nicht möglich"
             fctShowMessageError(strErrorField, sCaption, MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
+            Throw
         Finally
             ' Closes in every case, including when ExecuteNonQuery fails, so the connection string
             ' can be set again next time.
@@ -785,7 +786,11 @@ Public Class frmLaender
                                 e.Cancel = True
                                 Exit Sub
                             End If
-                            subNewRecord()
+                            Try
+                                subNewRecord()
+                            Catch
+                                e.Cancel = True : Exit Sub
+                            End Try
                             bs.EndEdit()
                             ds.AcceptChanges()
                             bolChanges = True
@@ -858,7 +863,11 @@ Public Class frmLaender
                                 e.Cancel = True
                                 Exit Sub
                             End If
-                            subNewRecord()
+                            Try
+                                subNewRecord()
+                            Catch
+                                e.Cancel = True : Exit Sub
+                            End Try
                             bs.EndEdit()
                             ds.AcceptChanges()
                             bolChanges = True
