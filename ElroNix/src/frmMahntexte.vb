@@ -642,6 +642,7 @@ Public Class frmMahntexte
             arrTexte(3) = Err.Description
             arrTexte(4) = "Anlegen eines Datensatzes nicht möglich"
             fctShowMessageError(arrTexte, strTitel, MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
+            Throw
         Finally
             ' Runs on success and on error, so the connection is always left closed.
             con.Close()
@@ -1053,7 +1054,11 @@ Public Class frmMahntexte
                             Else
                                 ' The row is inserted by the stored procedure. AcceptChanges
                                 ' afterwards keeps da.Update from inserting it again.
-                                Call subNewRecord()
+                                Try
+                                    Call subNewRecord()
+                                Catch
+                                    e.Cancel = True : Exit Sub
+                                End Try
                                 bs.EndEdit()
                                 ds.AcceptChanges()
                                 bolChanges = True
@@ -1152,7 +1157,11 @@ Public Class frmMahntexte
                                 Exit Sub
                             Else
 
-                                Call subNewRecord()
+                                Try
+                                    Call subNewRecord()
+                                Catch
+                                    e.Cancel = True : Exit Sub
+                                End Try
                                 bs.EndEdit()
                                 ds.AcceptChanges()
                                 bolChanges = True
