@@ -462,6 +462,7 @@ Public Class frmMe
         Catch myErr As Exception
             Dim strMessage() As String = {Me.Name, "subNewRecord", Err.Number, Err.Description, "Anlegen eines Datensatzes nicht möglich"}
             fctShowMessageError(strMessage, "Neuer Ort", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
+            Throw
         Finally
             ' Runs on success and on error alike. The connection is never left open by this
             ' method.
@@ -967,7 +968,11 @@ Public Class frmMe
                                 Exit Sub
                             End If
 
-                            subNewRecord()
+                            Try
+                                subNewRecord()
+                            Catch
+                                e.Cancel = True : Exit Sub
+                            End Try
                             bs.EndEdit()
                             ds.AcceptChanges()
                             bolChanges = True
@@ -1042,7 +1047,11 @@ Public Class frmMe
                                 e.Cancel = True
                                 Exit Sub
                             Else
-                                subNewRecord()
+                                Try
+                                    subNewRecord()
+                                Catch
+                                    e.Cancel = True : Exit Sub
+                                End Try
                                 bs.EndEdit()
                                 ds.AcceptChanges()
                                 bolChanges = True
