@@ -422,6 +422,7 @@ Public Class frmOrte
         Catch ex As Exception
             Dim arr As String() = {Me.Name, "subNewRecord", Err.Number, Err.Description, "Anlegen eines Datensatzes nicht möglich"}
             fctShowMessageError(arr, "Neuer Ort", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
+            Throw
         Finally
             con.Close()
         End Try
@@ -916,7 +917,11 @@ Public Class frmOrte
                                     Else
                                         ' The following AcceptChanges clears the Added state so
                                         ' da.Update does not insert the row a second time.
-                                        subNewRecord()
+                                        Try
+                                            subNewRecord()
+                                        Catch
+                                            e.Cancel = True : Exit Sub
+                                        End Try
                                         ' Filter aufheben und speichern
                                         bs.EndEdit()
                                         ds.AcceptChanges()
@@ -1034,7 +1039,11 @@ Public Class frmOrte
                                         e.Cancel = True
                                         Exit Sub
                                     Else
-                                        subNewRecord()
+                                        Try
+                                            subNewRecord()
+                                        Catch
+                                            e.Cancel = True : Exit Sub
+                                        End Try
                                         ' Filter aufheben und speichern
                                         bs.EndEdit()
                                         ds.AcceptChanges()
