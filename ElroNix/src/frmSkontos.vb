@@ -552,6 +552,7 @@ Public Class frmSkontos
                                   MessageBoxDefaultButton.Button1)
 
 
+            Throw
         Finally
             ' The shared connection is closed in every case; above it is opened only when found
             ' closed.
@@ -1188,7 +1189,11 @@ Public Class frmSkontos
 
                             ' subNewRecord writes the row; the AcceptChanges afterwards keeps
                             ' da.Update from inserting it again.
-                            subNewRecord()
+                            Try
+                                subNewRecord()
+                            Catch
+                                e.Cancel = True : Exit Sub
+                            End Try
                             bs.EndEdit()
                             'auch mit Dataset das AccpetChanges durchführen
                             ds.AcceptChanges()
@@ -1298,7 +1303,11 @@ Public Class frmSkontos
                                 Exit Sub
                             End If
 
-                            subNewRecord()
+                            Try
+                                subNewRecord()
+                            Catch
+                                e.Cancel = True : Exit Sub
+                            End Try
                             bs.EndEdit()
                             'auch mit Dataset das AccpetChanges durchführen
                             ds.AcceptChanges()
