@@ -384,6 +384,7 @@ Public Class frmTitel
                 strErrorText(4) = "Anlegen eines Datensatzes nicht möglich"
 
                 Call fctShowMessageError(strErrorText, "Neuer Ort", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
+                Throw
             End Try
 
         Finally
@@ -841,7 +842,11 @@ weiter:
                                 Exit Sub
                             End If
                             ' Sicherung
-                            Call subNewRecord()
+                            Try
+                                Call subNewRecord()
+                            Catch
+                                e.Cancel = True : Exit Sub
+                            End Try
 
                             bs.EndEdit()
                             ds.AcceptChanges()
@@ -932,7 +937,11 @@ weiter:
                                 e.Cancel = True
                                 Exit Sub
                             End If
-                            Call subNewRecord()
+                            Try
+                                Call subNewRecord()
+                            Catch
+                                e.Cancel = True : Exit Sub
+                            End Try
 
                             ' Datensatz aktualisieren
                             bs.EndEdit()
