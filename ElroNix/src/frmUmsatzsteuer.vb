@@ -582,6 +582,7 @@ Public Class frmUmsatzsteuer
         Catch e As Exception
             Dim strMessage() As String = {Me.Name, "subNewRecord", Err.Number, Err.Description, "Anlegen eines Datensatzes nicht möglich"}
             fctShowMessageError(strMessage, "Neuer Ort", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
+            Throw
         Finally
             ' The connection is closed here even when the insert fails, because the shared
             ' connection is opened only for this call.
@@ -1128,7 +1129,11 @@ End Function
                                 Exit Sub
                             End If
 
-                            Call subNewRecord()
+                            Try
+                                Call subNewRecord()
+                            Catch
+                                e.Cancel = True : Exit Sub
+                            End Try
 
                             Me.bs.EndEdit()
                             ' subNewRecord has already written the row through its own procedure.
@@ -1238,7 +1243,11 @@ End Function
                                 Exit Sub
                             End If
 
-                            Call subNewRecord()
+                            Try
+                                Call subNewRecord()
+                            Catch
+                                e.Cancel = True : Exit Sub
+                            End Try
 
                             Me.bs.EndEdit()
                             Me.ds.AcceptChanges()
