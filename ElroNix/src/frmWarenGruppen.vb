@@ -483,6 +483,7 @@ Public Class frmWarenGruppen
             Dim strErrormsg() = New String() {Me.Name, "subNewRecord", CStr(Err.Number), Err.Description, "Anlegen eines Datensatzes nicht möglich"}
             fctShowMessageError(strErrormsg, "Neuer Ort", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
 
+            Throw
         Finally
             ' The connection is closed on every path, including after a failed insert.
             con.Close()
@@ -972,7 +973,11 @@ Public Class frmWarenGruppen
                             Else
                                 'neuer Record
                                 '------------
-                                subNewRecord()
+                                Try
+                                    subNewRecord()
+                                Catch
+                                    e.Cancel = True : Exit Sub
+                                End Try
 
                                 'das Ergebnis hier anfügen
                                 '-------------------------
@@ -1126,7 +1131,11 @@ Public Class frmWarenGruppen
                             Else
                                 'neuer Record
                                 '------------
-                                subNewRecord()
+                                Try
+                                    subNewRecord()
+                                Catch
+                                    e.Cancel = True : Exit Sub
+                                End Try
 
                                 'das Ergebnis hier anfügen
                                 '-------------------------
