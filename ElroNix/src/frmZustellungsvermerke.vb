@@ -367,6 +367,7 @@ Public Class frmZustellungsvermerke
         Catch ex As Exception
             Dim strErrorText As String() = {Me.Name, "subNewRecord", Err.Number, Err.Description, "Anlegen eines Datensatzes nicht möglich"}
             fctShowMessageError(strErrorText, "Neuer Ort", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
+            Throw
         Finally
             ''' 7. Verbindung schließen
             con.Close()
@@ -755,7 +756,11 @@ Public Class frmZustellungsvermerke
                                 Exit Sub
                             End If
 
-                            subNewRecord()
+                            Try
+                                subNewRecord()
+                            Catch
+                                e.Cancel = True : Exit Sub
+                            End Try
                             ''' Speicherung der Daten
                             bs.EndEdit()
                             '''' Neuaufsetzen des gesamten Datenbestandes
@@ -847,7 +852,11 @@ Public Class frmZustellungsvermerke
                                 e.Cancel = True
                                 Exit Sub
                             End If
-                            subNewRecord()
+                            Try
+                                subNewRecord()
+                            Catch
+                                e.Cancel = True : Exit Sub
+                            End Try
                             ''' Speicherung der Daten
                             bs.EndEdit()
                             '''' Neuaufsetzen des gesamten Datenbestandes
