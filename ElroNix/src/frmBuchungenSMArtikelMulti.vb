@@ -480,7 +480,6 @@ Public Class frmBuchungenSMArtikelMulti
 
     End Sub
 
-
 #End Region
 
 #Region "Kontextmenü Daten"
