@@ -461,5 +461,4 @@ Public Class frmBuchungenSMMulti
         Catch ex As Exception
         End Try
     End Sub
-
 End Class
