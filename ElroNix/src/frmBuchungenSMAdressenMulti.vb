@@ -332,10 +332,10 @@ Exitsub:
                             Dim datSuchDatum As Date
                             If Date.TryParse(txbSuchbegriff.Text, datSuchDatum) = True Then
                                 If intZaehler = 1 Then
-                                    strScript = strScript & col.Name & " = #" & datSuchDatum.ToString("MM/dd/yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "#"
+                                    strScript = strScript & col.Name & " = '#" & datSuchDatum & "#'"
                                     intZaehler = intZaehler + 1
                                 Else
-                                    strScript = strScript & " OR " & col.Name & " = #" & datSuchDatum.ToString("MM/dd/yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "#"
+                                    strScript = strScript & " OR " & col.Name & " = '#" & datSuchDatum & "#'"
                                     intZaehler = intZaehler + 1
                                 End If
                             End If

@@ -435,10 +435,10 @@ Public Class frmBuchungenSMArtikelMulti
                             Dim d As Date
                             If Date.TryParse(txbSuchbegriff.Text, d) Then
                                 If intZähler = 1 Then
-                                    strSuchen = strSuchen & objSpalte.Name & " = " & "#" & d.ToString("MM/dd/yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "#"
+                                    strSuchen = strSuchen & objSpalte.Name & " = " & "'#" & d & "#'"
                                     intZähler = intZähler + 1
                                 Else
-                                    strSuchen = strSuchen & " OR " & objSpalte.Name & " = " & "#" & d.ToString("MM/dd/yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "#"
+                                    strSuchen = strSuchen & " OR " & objSpalte.Name & " = " & "'#" & d & "#'"
                                     intZähler = intZähler + 1
                                 End If
                             End If

@@ -414,10 +414,10 @@ Public Class frmBuchungenSMMulti
                         Dim dt As DateTime
                         If DateTime.TryParse(txbSuchbegriff.Text, dt) Then
                             If intCounter = 1 Then
-                                strText = strText & Spalte.Name & " = #" & dt.ToString("MM/dd/yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "#"
+                                strText = strText & Spalte.Name & " = '" & "#" & dt & "#" & "'"
                                 intCounter += 1
                             Else
-                                strText = strText & " OR " & Spalte.Name & " = #" & dt.ToString("MM/dd/yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "#"
+                                strText = strText & " OR " & Spalte.Name & " = '" & "#" & dt & "#" & "'"
                                 intCounter += 1
                             End If
                         End If
