@@ -121,6 +121,7 @@ Partial Public Class frmLieferantenSng
 
     Public Sub subDBZugriffAlle()
 
+        Dim conSng As SqlConnection = Nothing
         Try
             If strAktion = "NEW" Then
                 intAdressenIdent = fctIdentityNewLieferant()
@@ -136,11 +137,12 @@ Partial Public Class frmLieferantenSng
             dsAdressenSng = New DataSet
 
             'Verbindung öffnen
+            conSng = con
             If con.State = ConnectionState.Closed Then con.Open()
             'Kommando Command initialsieren / Verbindung hinzufügen
             cmd = New SqlCommand
             ' The connection is opened above, and Fill leaves an open connection open, so it stays
-            ' open after this method.
+            ' open until this method ends.
             cmd.Connection = con
 
             'Kommandotyp definieren
@@ -182,6 +184,8 @@ Partial Public Class frmLieferantenSng
             strFehlermeldung(3) = Err.Description
             strFehlermeldung(4) = "Fehler beim Datenbankzugriff"
             fctShowMessageError(strFehlermeldung, strMsgBoxTitel, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+        Finally
+            If conSng IsNot Nothing Then conSng.Close()
         End Try
     End Sub
 
