@@ -717,11 +717,23 @@ Public Class frmMahnungenSng
                     Else
                         frmJS.intJournalIdent = bsJournalMulti.Current("JournalIdent")
                     End If
-                    ' Even for NEW, the invoice and address idents come from the current journal
-                    ' row, so a row must be selected. With an empty grid Current is Nothing, and
-                    ' the error ends in the Catch.
-                    frmJS.intBuchungsIdent = bsJournalMulti.Current("BuchungsIdent")
-                    frmJS.intAdressenIdent = bsJournalMulti.Current("AdressenIdent")
+                    ' The invoice and address idents come from the current journal row. With an
+                    ' empty grid they come from this dialog's invoice and reminder row instead.
+                    If bsJournalMulti.Current Is Nothing Then
+                        frmJS.intBuchungsIdent = BuchungsIdent
+                        frmJS.intAdressenIdent = bsMahnungenSng.Current("AdressenIdent")
+                        ' The first booking also stores the invoice's own row, from its open item.
+                        Dim dvOP As New DataView(dsDatenPool.Tables("OffenePosten"), "BuchungsIdent = " & BuchungsIdent, "", DataViewRowState.CurrentRows)
+                        If dvOP.Count > 0 Then
+                            frmJS.dateBuchungsDatum = dvOP(0)("BuchungsDatum")
+                            frmJS.strBuchungsNummer = dvOP(0)("BuchungsNummer")
+                            frmJS.decSkontoBetrag = If(IsDBNull(dvOP(0)("SkontoBetrag")), 0D, dvOP(0)("SkontoBetrag"))
+                            frmJS.decGesamtUmsatz = If(IsDBNull(dvOP(0)("GesamtUmsatz")), 0D, dvOP(0)("GesamtUmsatz"))
+                        End If
+                    Else
+                        frmJS.intBuchungsIdent = bsJournalMulti.Current("BuchungsIdent")
+                        frmJS.intAdressenIdent = bsJournalMulti.Current("AdressenIdent")
+                    End If
                     frmJS.strGruppe = "Mahnung"
                     frmJS.strAktion = strAktion
                     If frmJS.ShowDialog = DialogResult.OK Then
