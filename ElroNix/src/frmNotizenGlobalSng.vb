@@ -534,7 +534,7 @@ Public Class frmNotizenGlobalSng
         Catch ex As Exception
             Dim strArray() As String = {Me.Name, "subLesenSettings", Err.Number, Err.Description, "Einstellungen für das Frame lassen sich nicht lesen"}
             fctShowMessageError(strArray, "Einstellungen", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
-            subWriteSize("frmNotizenSng_Size", New Size(0, 0), "A", Nothing)
+            subWriteSize("frmNotizenGlobalSng_Size", New Size(0, 0), "A", Nothing)
             ' Prevents the size and position of this session from being written on close.
             bolSizeReset = True
         End Try
