@@ -256,6 +256,7 @@ Public Class frmNotizenSMMulti
         ' shows the dialog.
         If ZRAlle("NOT", strAktion, False) = False Then
             Call subZRMeldundNoAccessAlle(strAktion)
+            frmNotizenDetails.Dispose()
             Exit Sub
         End If
 
@@ -274,6 +275,7 @@ Public Class frmNotizenSMMulti
         '.. Übergabe des Aktionsmodus an das Frame und positionieren der Frames
         frmNotizenDetails.strAktion = strAktion
         Call frmNotizenDetails.ShowDialog()
+        frmNotizenDetails.Dispose()
 
     End Sub
 
@@ -352,16 +354,15 @@ Public Class frmNotizenSMMulti
         If ZRAlle("NOT", "COPY", False) = False Then cmstNotizen_miKopieren.Enabled = False
         If ZRAlle("NOT", "DEL", False) = False Then cmstNotizen_miLoeschen.Enabled = False
 
-        ' The menu item is enabled by the EDIT right on WVAlle, while the click handler checks the
-        ' NEW right.
-        If ZRAlle("WVAlle", "EDIT", False) = False Then
+        ' The menu item is enabled by the NEW right on WVAlle, which the click handler also checks.
+        If ZRAlle("WVAlle", "NEW", False) = False Then
             cmstNotizen_miWVSetzen.Enabled = False
         End If
 
     End Sub
 
     Private Sub cmstNotizen_miWVSetzen_Click(sender As Object, e As EventArgs) Handles cmstNotizen_miWVSetzen.Click
-        Dim frmWiedervorlagenDetails As frmWiedervorlagenSng
+        Dim frmWiedervorlagenDetails As frmWiedervorlagenSng = Nothing
 
         '.. als Parameter(n) wird die IDENT übergeben, den Aktionsmodus setzen (EDIT, NEW, DEL)
         Try
@@ -384,6 +385,8 @@ Public Class frmNotizenSMMulti
 
         Catch ex As Exception
             MessageBox.Show(ex.ToString)
+        Finally
+            If frmWiedervorlagenDetails IsNot Nothing Then frmWiedervorlagenDetails.Dispose()
         End Try
 
     End Sub
