@@ -922,7 +922,7 @@ Public Class frmNotizenSng
 
                         Dim dvNotizen As New DataView(dsDatenPool.Tables("Notizen"))
                         dvNotizen.Sort = "NotizenIdent"
-                        Dim intRowNo As Integer = dvNotizen.Find(bsNotizenSng.Current("NotizenIdent"))
+                        Dim intRowNo As Integer = dvNotizen.Find(intNotizenIdent)
                         If intRowNo <> -1 Then
                             dvNotizen(intRowNo).BeginEdit()
                             Select Case strGruppe
