@@ -241,7 +241,11 @@ Public Class frmOffenePostenSng
                 End If
                 ' The database is written first. The in-memory row below is patched only so the
                 ' totals match without reading the journal again.
-                cmd.ExecuteNonQuery() 'Update ausführen
+                Try
+                    cmd.ExecuteNonQuery() 'Update ausführen
+                Finally
+                    con.Close()
+                End Try
 
                 'Journaleintrag in ds holen
                 dvRechnungJournal = New DataView(dsJournalMulti.Tables("Journal"))
