@@ -152,9 +152,19 @@ Public Class frmRTBSuchenErsetzen
         Dim intStartPositionAlleReplace As Integer = RTB.SelectionStart
         Dim intStartLength As Integer = RTB.SelectionLength
 
-        ' Works on the RTF markup rather than RTB.Text. It always compares case-insensitively,
-        ' ignoring chkGrossKlein, trims both texts, and -1 replaces every occurrence.
-        RTB.Rtf = Replace(RTB.Rtf, Trim(txbSuchtext.Text), Trim(txbErsetzenText.Text), 1, -1, CompareMethod.Text)
+        ' Works on RTB.Text through the selection, so the formatting is kept. It compares as set
+        ' by chkGrossKlein, trims both texts, and replaces every occurrence.
+        Dim strVergleich As CompareMethod = If(chkGrossKlein.Checked, CompareMethod.Binary, CompareMethod.Text)
+        Dim strSuch As String = Trim(txbSuchtext.Text)
+        Dim strErsetzen As String = Trim(txbErsetzenText.Text)
+        If (strSuch.Length <> 0) Then
+            Dim intPos As Integer = InStr(1, RTB.Text, strSuch, strVergleich)
+            Do While intPos > 0
+                RTB.Select(intPos - 1, strSuch.Length)
+                RTB.SelectedText = strErsetzen
+                intPos = InStr(intPos + strErsetzen.Length, RTB.Text, strSuch, strVergleich)
+            Loop
+        End If
 
         ' Re-applies the earlier selection by its numbers only. After replacing, it may cover
         ' different text.
