@@ -148,7 +148,7 @@ Public Class frmRTBTabs
 
     Private Sub btnTabBelegen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTabBelegen.Click
         Try
-            If Me.lbTabstopps.Items.Count > 32 Then
+            If Me.lbTabstopps.Items.Count >= 32 Then
                 MessageBox.Show("Die max. Anzahl von 32" + vbNewLine + "Tabstopps wurde überschritten!", " Anzahl zu groß")
 
                 Exit Sub
