@@ -34,7 +34,7 @@ Public NotInheritable Class frmStartSystem
         Dim tFrm As New frmDataCenter
         tFrm.Visible = False
         tFrm.ShowDialog()
-        tFrm.Visible = True
+        tFrm.Dispose()
         Me.Close()
     End Sub
 End Class
