@@ -112,8 +112,9 @@ Public Class frmWiedervorlagenSMMulti
                 ' Only the date parts are compared, so a target date of today already counts as
                 ' due, whatever its time.
                 If kzp.Date <= Date.Now.Date Then
-                    Dim sb As SolidBrush = New SolidBrush(Color.SlateGray)
-                    e.Graphics.FillRectangle(sb, e.CellBounds)
+                    Using sb As SolidBrush = New SolidBrush(Color.SlateGray)
+                        e.Graphics.FillRectangle(sb, e.CellBounds)
+                    End Using
                     e.Paint(e.CellBounds, paintParts)
                     e.Handled = True
                 End If
@@ -328,7 +329,7 @@ Public Class frmWiedervorlagenSMMulti
     Private Sub subShowWiedervorlagen(ByVal strAktion As String)
 
         Try
-            Dim frmWiedervorlagen As New ElroNix.frmWiedervorlagenSng
+            Using frmWiedervorlagen As New ElroNix.frmWiedervorlagenSng
 
             ' Double-click and the Enter, Delete and Insert keys reach here without the context
             ' menu's Opening check, so this is the rights check for those paths.
@@ -358,6 +359,7 @@ Public Class frmWiedervorlagenSMMulti
             End If
             frmWiedervorlagen.strAktion = strAktion
             frmWiedervorlagen.ShowDialog()
+            End Using
 
         Catch ex As Exception
             MessageBox.Show(ex.ToString)
