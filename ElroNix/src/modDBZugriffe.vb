@@ -15,7 +15,7 @@ Module modDBZugriffe
     ' Gibt den höchsten Wert des FeldNames + 1 zurück. Es dürfen keine Null-Werte vorhanden sein! Feldtyp: tinyint, smallint, int, money
     Public Function fctLastRecordInc(ByVal strTabelle As String, ByVal strFeldName As String) As Integer
 
-        ' Returns MAX(strFeldName) over the rows this user created (DatenAnlageVon), or 0 when
+        ' Returns MAX(strFeldName) + 1 over the rows this user created (DatenAnlageVon), or 1 when
         ' there are none. -1 means an error has already been shown. The table and column names go
         ' into the SQL text as given, and only the user name is a parameter, so they must be valid
         ' identifiers.
@@ -99,7 +99,7 @@ Module modDBZugriffe
             End Using
         End Using
 
-        Return Ident
+        Return Ident + 1
 
     End Function
 
@@ -2141,9 +2141,9 @@ Module modDBZugriffe
                         .Add("@ArtikelrabattVerfahren", SqlDbType.TinyInt).Value = ArtikelrabattVerfahren
                         .Add("@ArtikelrabattArt", SqlDbType.TinyInt).Value = ArtikelrabattArt
                         .Add("@QualID1_Aktiv", SqlDbType.Bit).Value = QualID1_Aktiv
-                        ' The number of decimals for the net price is read from the setting
-                        ' DefAnzDezPreisNetto at call time.
-                        .Add("@AnzDezPreisNetto", SqlDbType.TinyInt).Value = modSettings.fctReadByte("DefAnzDezPreisNetto", "S"c, Nothing)
+                        ' The number of decimals for the net price is taken from the argument
+                        ' AnzDezPreisNetto.
+                        .Add("@AnzDezPreisNetto", SqlDbType.TinyInt).Value = AnzDezPreisNetto
                         .Add("@VKPreis", SqlDbType.Money).Direction = ParameterDirection.Output
                         .Add("@VKPreisGesamt", SqlDbType.Money).Direction = ParameterDirection.Output
                         .Add("@VKVerfahren", SqlDbType.Char, 4).Direction = ParameterDirection.Output
