@@ -34,9 +34,9 @@ Module modDatum
         ' real date is given.
         dVon = IIf(IsDate(GueltigVon), GueltigVon, fctMakeMinDate())
         dBis = IIf(IsDate(GueltigBis), GueltigBis, fctMakeMaxDate())
-        ' This compares against the full current time, so an end date without a time stops
-        ' counting at midnight at the start of that day.
-        If dVon <= Date.Now And dBis >= Date.Now And (IsDBNull(Sperre) Or Sperre = False) Then Return True
+        ' An end date without a time counts for the whole of that day; one with a time is
+        ' compared against the full current time.
+        If dVon <= Date.Now And (dBis >= Date.Now Or dBis = Date.Today) And (IsDBNull(Sperre) Or Sperre = False) Then Return True
         Return False
     End Function
     ''' <summary>
