@@ -79,7 +79,7 @@ Module modDrucken
 						' string is passed when no file exists at that path.
 						objFakturaDruckObjekt.Parameter.Add("KopfgrafikErsteSeite", _
 															If(File.Exists(fctReadString("DefDruck_" & strKlasse & "_KopfgrafikErsteSeite", "S")), _
-															fctReadString("DefDruckKopfgrafikErsteSeite", "S"), ""))
+															fctReadString("DefDruck_" & strKlasse & "_KopfgrafikErsteSeite", "S"), ""))
 					End If
 				End If
 			Else
@@ -99,7 +99,7 @@ Module modDrucken
 					Else
 						objFakturaDruckObjekt.Parameter.Add("KopfgrafikFolgeseiten", _
 															If(File.Exists(fctReadString("DefDruck_" & strKlasse & "_KopfgrafikFolgeseiten", "S")), _
-															fctReadString("DefDruckKopfgrafikFolgeseiten", "S"), ""))
+															fctReadString("DefDruck_" & strKlasse & "_KopfgrafikFolgeseiten", "S"), ""))
 					End If
 				End If
 			Else
@@ -120,7 +120,7 @@ Module modDrucken
 					Else
 						objFakturaDruckObjekt.Parameter.Add("Fussgrafik", _
 															If(File.Exists(fctReadString("DefDruck_" & strKlasse & _
-																"_Fussgrafik", "S")), fctReadString("DefDruckFussgrafik", "S"), ""))
+																"_Fussgrafik", "S")), fctReadString("DefDruck_" & strKlasse & "_Fussgrafik", "S"), ""))
 					End If
 				End If
 			Else
@@ -188,7 +188,7 @@ Module modDrucken
 								"KopfgrafikErsteSeite.png", ""))
 					Else
 						objMahnungDruckObjekt.Parameter.Add("KopfgrafikErsteSeite"	, If(File.Exists(fctReadString("DefDruck_" & strKlasse & "_KopfgrafikErsteSeite", "S")), _
-								fctReadString("DefDruckKopfgrafikErsteSeite", "S"), ""))
+								fctReadString("DefDruck_" & strKlasse & "_KopfgrafikErsteSeite", "S"), ""))
 					End If
 				End If
 			Else
@@ -204,7 +204,7 @@ Module modDrucken
 						objMahnungDruckObjekt.Parameter.Add("KopfgrafikFolgeseiten"	, If(File.Exists(strReportsVerz & "KopfgrafikFolgeseiten.png"), strReportsVerz & "KopfgrafikFolgeseiten.png", ""))
 					Else
 						objMahnungDruckObjekt.Parameter.Add("KopfgrafikFolgeseiten"	, If(File.Exists(fctReadString("DefDruck_" & strKlasse & "_KopfgrafikFolgeseiten", "S")), _
-								fctReadString("DefDruckKopfgrafikFolgeseiten", "S"), ""))
+								fctReadString("DefDruck_" & strKlasse & "_KopfgrafikFolgeseiten", "S"), ""))
 					End If
 				End If
 			Else
@@ -222,7 +222,7 @@ Module modDrucken
 								strReportsVerz & "Fussgrafik.png", ""))
 					Else
 						objMahnungDruckObjekt.Parameter.Add("Fussgrafik"			, If(File.Exists(fctReadString("DefDruck_" & strKlasse & _
-									"_Fussgrafik", "S")), fctReadString("DefDruckFussgrafik", "S"), ""))
+									"_Fussgrafik", "S")), fctReadString("DefDruck_" & strKlasse & "_Fussgrafik", "S"), ""))
 					End If
 				End If
 			Else
