@@ -496,8 +496,6 @@ Module modFunktionen
         strTitel = IIf(Not strTitel.IndexOf("--") = 0, strTitel, "")
         strBeruf = IIf(Not strBeruf.IndexOf("--") = 0, strBeruf, "")
 
-        ErsetzenWennLeer = True
-
         Dim n As Integer
         Dim strBriefanrede As String
 
@@ -1340,11 +1338,11 @@ Module modFunktionen
             drArtikel = New DataView(dsArtikel.Tables("Artikel"))
 
             For Each drvRow In drArtikel
-                MeLookUp(0) = drvRow("VKMeIdent")
-                MeLookUp(1) = drvRow("EKMeIdent")
-                MeLookUp(2) = drvRow("BasisMeIdent")
-                MeLookUp(3) = drvRow("LagerMeIdent")
-                MeStaffelAktiv = drvRow("MeStaffelAktiv")
+                MeLookUp(0) = If(IsDBNull(drvRow("VKMeIdent")), 0, drvRow("VKMeIdent"))
+                MeLookUp(1) = If(IsDBNull(drvRow("EKMeIdent")), MeLookUp(0), drvRow("EKMeIdent"))
+                MeLookUp(2) = If(IsDBNull(drvRow("BasisMeIdent")), 0, drvRow("BasisMeIdent"))
+                MeLookUp(3) = If(IsDBNull(drvRow("LagerMeIdent")), MeLookUp(0), drvRow("LagerMeIdent"))
+                MeStaffelAktiv = If(IsDBNull(drvRow("MeStaffelAktiv")), False, drvRow("MeStaffelAktiv"))
             Next
 
             If MeStaffelAktiv Then  'Wenn MeStaffeln aktiv sind, werden für das Lookup die Staffel-Mes geladen
@@ -1618,7 +1616,7 @@ Module modFunktionen
     End Function
 
     Public Function fctLookupMe(ByVal MeBezeichnung As String) As Integer
-        'liest die Buchungsartbeschriftung aus
+        'liest die MeIdent zur Mengeneinheitbezeichnung aus
 
         Dim drBuchungsart As DataView
         Dim foundIndex As Integer
@@ -1628,13 +1626,13 @@ Module modFunktionen
         Try
             fctLookupMe = 0
 
-            drBuchungsart = New DataView(dsCrossRefZusatz.Tables("BuchungsArten"))
-            drBuchungsart.Sort = "BuchungsArtIdent"
+            drBuchungsart = New DataView(dsCrossRefArtikel.Tables("MeAlle"))
+            drBuchungsart.Sort = "MeBezeichnung"
 
             foundIndex = drBuchungsart.Find(MeBezeichnung)
 
             If foundIndex > -1 Then
-                fctLookupMe = drBuchungsart(foundIndex)("BuchungsArt")
+                fctLookupMe = drBuchungsart(foundIndex)("MeIdent")
             End If
 
 
@@ -1922,7 +1920,7 @@ Module modFunktionen
             Call fctShowMessageError(strError, ErrorStell, MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1)
 
             'in irgendwelchen Fehlerfällen wird der Rückgabewert von objMD5.Hash zurückgegeben
-            Return PWValue.Replace("-", "")
+            Return If(PWValue, "").Replace("-", "")
 
         End Try
 
