@@ -212,6 +212,7 @@ Module modIO
             For i As Integer = 0 To PDFNames.Length - 1
                 pdfCount += 1
             Next
+            PDFKey.Close()
         End If
         Return pdfCount
     End Function
