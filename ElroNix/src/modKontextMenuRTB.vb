@@ -164,7 +164,7 @@ Module modKontextMenuRTB
                     ' Only one editor window is opened. If frmRTBSng is already loaded, the click
                     ' does nothing.
                     If modSteuerung.fctIstFormGeladen("frmRTBSng") = False Then
-                        Dim frm As New frmRTBSng
+                        Using frm As New frmRTBSng
                         With frm
                             ' The form receives the plain text, the Rtf and the box itself. A
                             ' read-only box opens the editor in "DEL" mode, and any other box
@@ -184,6 +184,7 @@ Module modKontextMenuRTB
                             ' editor closes.
                             .ShowDialog()
                         End With
+                        End Using
                     End If
                 Catch ex As Exception
                     ' Any exception from creating or showing the editor produces only this generic
