@@ -51,7 +51,7 @@ Module modNetzwerk
         objWebClient = New Net.WebClient
 
         Try
-            strWANIP = objWebClient.DownloadString("fttp://whatismyip.com/automation/n09230945.asp")
+            strWANIP = objWebClient.DownloadString("http://whatismyip.com/automation/n09230945.asp")
             Return strWANIP
 
         Catch ex As Exception
