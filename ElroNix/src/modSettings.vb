@@ -193,7 +193,7 @@ Module modSettings
 
                     Dim SqlSelectCmd As New SqlCommand
                     Dim SqlCb As New SqlCommandBuilder
-                    Dim sqlconn As New SqlConnection
+                    Using sqlconn As New SqlConnection
                     sqlconn.ConnectionString = strConnectionString
 
                     Dim sqlCmd As New SqlCommand
@@ -217,6 +217,7 @@ Module modSettings
                     sqlCmd.ExecuteNonQuery()
 
                     sqlconn.Close()
+                    End Using
             End If
         Catch ex As Exception
             Dim strPrgPath As String = "Setzen Setting"
