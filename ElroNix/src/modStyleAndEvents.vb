@@ -73,10 +73,9 @@ Module modStyleAndEvents
                         ' this font together with the read-only state from bolNoChange.
                         ctrl.Font = New Font("Arial", 10, FontStyle.Regular)
 
-                        ' A control whose Name has fewer than three characters throws here. The
-                        ' Catch below then shows the exception and skips the rest of that
-                        ' control's settings, and the loop carries on with the next control.
-                        Select Case ctrl.Name.ToString.Substring(0, 3)
+                        ' A control whose Name has fewer than three characters gets a shorter
+                        ' prefix here and falls through to Case Else.
+                        Select Case Microsoft.VisualBasic.Left(ctrl.Name.ToString, 3)
                             Case "_01"
 
                                 ctrl.Font = New Font("Microsoft Sans Serif", 18, FontStyle.Regular)
@@ -154,7 +153,7 @@ Module modStyleAndEvents
                         nb.ShortcutsEnabled = False
                         ctrl.Font = New Font("Arial", 10, FontStyle.Regular)
 
-                        Select Case ctrl.Name.ToString.Substring(0, 3)
+                        Select Case Microsoft.VisualBasic.Left(ctrl.Name.ToString, 3)
                             Case "_01"
                                 ctrl.Font = New Font("Arial", 9, FontStyle.Bold)
                             Case "_02"
@@ -203,7 +202,7 @@ Module modStyleAndEvents
 
                         End With
 
-                        Select Case ctrl.Name.ToString.Substring(0, 3)
+                        Select Case Microsoft.VisualBasic.Left(ctrl.Name.ToString, 3)
 
                             ' "_05" combo boxes keep their designer state and are not disabled by
                             ' bolNoChange.
@@ -235,7 +234,7 @@ Module modStyleAndEvents
 
                 Case "Label"
 
-                    Select Case ctrl.Name.ToString.Substring(0, 3)
+                    Select Case Microsoft.VisualBasic.Left(ctrl.Name.ToString, 3)
 
                         Case "_01" 'Hilfetext in Tahoma, schwarz, 9er
 
@@ -256,7 +255,7 @@ Module modStyleAndEvents
 
                             ' This is reached only after the three-character prefixes. Any other
                             ' name starting with "_" gets black text and keeps its font.
-                            Select Case ctrl.Name.ToString.Substring(0, 1)
+                            Select Case Microsoft.VisualBasic.Left(ctrl.Name.ToString, 1)
 
                                 Case "_" 'Labels in Grundfarbe anzeigen
 
@@ -591,11 +590,11 @@ Module modStyleAndEvents
     End Sub
 
     ''' <summary>
-    ''' These handlers act on Form.ActiveForm, not on the sender, so they touch whichever window is
-    ''' active when the event fires.
+    ''' subClosedForm and subMonitoringOff act on the sender form. The other handlers act on
+    ''' Form.ActiveForm, not on the sender, so they touch whichever window is active when the event fires.
     ''' </summary>
     Sub subClosedForm(ByVal [sender] As Object, ByVal e As System.EventArgs)
-        modChangesMonitoring.subChangesDelete(Form.ActiveForm)
+        modChangesMonitoring.subChangesDelete(CType([sender], Form))
     End Sub
 
     Sub subMonitoringOn(ByVal [sender] As Object, ByVal e As System.EventArgs)
@@ -607,7 +606,7 @@ Module modStyleAndEvents
     End Sub
 
     Sub subMonitoringOff(ByVal [sender] As Object, ByVal e As System.EventArgs)
-        modChangesMonitoring.subChangesMonitoringOff(Form.ActiveForm)
+        modChangesMonitoring.subChangesMonitoringOff(CType([sender], Form))
     End Sub
 
     ''' <summary>
@@ -627,12 +626,13 @@ Module modStyleAndEvents
 
             Dim rt As RichTextBox = sender 'Übergabe des Wertes an Editor
 
-            Dim frmtxt As New frmRTBSng() With {.RTBIntern = True}
+            Using frmtxt As New frmRTBSng() With {.RTBIntern = True}
             With frmtxt
                 .RTB = rt
                 .RTBAktion = If(rt.ReadOnly, "DEL", "EDIT")
                 .ShowDialog()
             End With
+            End Using
 
         Catch ex As Exception
             ' Any failure while opening the editor shows only this fixed message.
