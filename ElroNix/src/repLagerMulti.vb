@@ -468,9 +468,9 @@ Public Class repLagerMulti
                         If Count = 1 Then
                             ' Two ticked articles A1 and B2 give "ArtikelNummer IN ('A1', 'B2'".
                             ' The closing bracket is added after the loop.
-                            strDW &= "ArtikelNummer IN ('" & MyRow.Cells("ArtikelNummer").Value.ToString & "'"
+                            strDW &= "ArtikelNummer IN ('" & MyRow.Cells("ArtikelNummer").Value.ToString.Replace("'", "''") & "'"
                         Else
-                            strDW &= ", '" & MyRow.Cells("ArtikelNummer").Value.ToString & "'"
+                            strDW &= ", '" & MyRow.Cells("ArtikelNummer").Value.ToString.Replace("'", "''") & "'"
                         End If
                     End If
                 Next
@@ -514,7 +514,7 @@ Public Class repLagerMulti
             If txbQualID1.Text.Length > 0 Then
                 If txbQualID1.Text.TrimEnd.Length > 0 And _
                     subReadBoolean("StrgLagerQualID1Aktiv", "S", Nothing) Then
-                    strQID1 = "(QualID1 = '" & txbQualID1.Text & "')"
+                    strQID1 = "(QualID1 = '" & txbQualID1.Text.Replace("'", "''") & "')"
                     strQID1Text = "(" & fctReadString("StrgLagerQualID1Name", "S", Nothing) & " = " & txbQualID1.Text.TrimEnd & ")"
                 Else
                     strQID1 = "(QualID1 = ' ' Or QualID1 Is NULL)"
@@ -526,7 +526,7 @@ Public Class repLagerMulti
             If txbQualID2.Text.Length > 0 Then
                 If txbQualID2.Text.TrimEnd.Length > 0 And _
                     subReadBoolean("StrgLagerQualID2Aktiv", "S", Nothing) Then
-                    strQID2 = "(QualID2 = '" & txbQualID2.Text & "')"
+                    strQID2 = "(QualID2 = '" & txbQualID2.Text.Replace("'", "''") & "')"
                     strQID2Text = "(" & fctReadString("StrgLagerQualID2Name", "S", Nothing) & " = " & txbQualID2.Text.TrimEnd & ")"
                 Else
                     strQID2 = "(QualID2 = ' ' Or QualID2 Is NULL)"
@@ -539,7 +539,7 @@ Public Class repLagerMulti
             If txbLID1.Text.Length > 0 Then
                 If txbLID1.Text.TrimEnd.Length > 0 And _
                     subReadBoolean("StrgLagerLID1Aktiv", "S", Nothing) Then
-                    strLID1 = "(LID1 = '" & txbLID1.Text & "')"
+                    strLID1 = "(LID1 = '" & txbLID1.Text.Replace("'", "''") & "')"
                     strLID1Text = "(" & fctReadString("StrgLagerLID1Name", "S", Nothing) & " = " & txbLID1.Text.TrimEnd & ")"
                 Else
                     strLID1 = "(LID1 = ' ' Or LID1 Is NULL)"
@@ -551,7 +551,7 @@ Public Class repLagerMulti
             If txbLID2.Text.Length > 0 Then
                 If txbLID2.Text.TrimEnd.Length > 0 And _
                     subReadBoolean("StrgLagerLID2Aktiv", "S", Nothing) Then
-                    strLID2 = "(LID2 = '" & txbLID2.Text & "')"
+                    strLID2 = "(LID2 = '" & txbLID2.Text.Replace("'", "''") & "')"
                     strLID2Text = "(" & fctReadString("StrgLagerLID2Name", "S", Nothing) & " = " & txbLID2.Text.TrimEnd & ")"
                 Else
                     strLID2 = "(LID2 = ' ' Or LID2 Is NULL)"
@@ -563,7 +563,7 @@ Public Class repLagerMulti
             If txbLID3.Text.Length > 0 Then
                 If txbLID3.Text.TrimEnd.Length > 0 And _
                     subReadBoolean("StrgLagerLID3Aktiv", "S", Nothing) Then
-                    strLID3 = "(LID3 = '" & txbLID3.Text & "')"
+                    strLID3 = "(LID3 = '" & txbLID3.Text.Replace("'", "''") & "')"
                     strLID3Text = "(" & fctReadString("StrgLagerLID3Name", "S", Nothing) & " = " & txbLID3.Text.TrimEnd & ")"
                 Else
                     strLID3 = "(LID3 = ' ' Or LID3 Is NULL)"
@@ -575,7 +575,7 @@ Public Class repLagerMulti
             If txbLID4.Text.Length > 0 Then
                 If txbLID4.Text.TrimEnd.Length > 0 And _
                     subReadBoolean("StrgLagerLID4Aktiv", "S", Nothing) Then
-                    strLID4 = "(LID4 = '" & txbLID4.Text & "')"
+                    strLID4 = "(LID4 = '" & txbLID4.Text.Replace("'", "''") & "')"
                     strLID4Text = "(" & fctReadString("StrgLagerLID4Name", "S", Nothing) & " = " & txbLID4.Text.TrimEnd & ")"
                 Else
                     strLID4 = "(LID4 = ' ' Or LID4 Is NULL)"
@@ -587,7 +587,7 @@ Public Class repLagerMulti
             If txbLID5.Text.Length > 0 Then
                 If txbLID5.Text.TrimEnd.Length > 0 And _
                     subReadBoolean("StrgLagerLID5Aktiv", "S", Nothing) Then
-                    strLID5 = "(LID5 = '" & txbLID5.Text & "')"
+                    strLID5 = "(LID5 = '" & txbLID5.Text.Replace("'", "''") & "')"
                     strLID5Text = "(" & fctReadString("StrgLagerLID5Name", "S", Nothing) & " = " & txbLID5.Text.TrimEnd & ")"
                 Else
                     strLID5 = "(LID5 = ' ' Or LID5 Is NULL)"
