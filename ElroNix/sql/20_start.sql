@@ -290,7 +290,7 @@ CREATE FUNCTION udf_FormatPreiseDC(p_ArtikelIdent INT) RETURNS LONGTEXT READS SQ
 RETURN (SELECT GROUP_CONCAT(CONCAT(FORMAT(p.VKPreisNetto, 2, 'de_DE'), ' / ', IFNULL(m.MeBezeichnungKurz, '')) ORDER BY p.MEIdent SEPARATOR '; ')
   FROM tblArtikelPreiseStd p LEFT JOIN tblMe m ON m.MeIdent = p.MEIdent
  WHERE p.ArtikelIdent = p_ArtikelIdent AND IFNULL(p.DelFlag, 0) = 0 AND IFNULL(p.Sperre, 0) = 0
-   AND NOW() BETWEEN IFNULL(p.GueltigVon, NOW()) AND IFNULL(p.GueltigBis, NOW()))$$
+   AND IFNULL(p.GueltigVon, NOW()) <= NOW() AND (IFNULL(p.GueltigBis, NOW()) >= NOW() OR p.GueltigBis = CURDATE()))$$
 
 CREATE FUNCTION udf_FormatSMLDC(p_ArtikelIdent INT, p_FENBETOIdent SMALLINT) RETURNS LONGTEXT READS SQL DATA
 RETURN (SELECT GROUP_CONCAT(CONCAT_WS(' ', CONCAT(m.LabelText, ':'), d.Wert, d.WertMe) ORDER BY m.SRF, m.FENBETOMerkmalNummer SEPARATOR '; ')

@@ -7,7 +7,7 @@ DELIMITER $$
 -- Price or discount valid now and not locked (as modDatum.fctAktivPreiseRabatte); TINYINT(1) so it arrives as bit
 CREATE OR REPLACE FUNCTION udf_AktivPreiseRabatte(p_GueltigVon DATETIME(3), p_GueltigBis DATETIME(3), p_Sperre TINYINT(1))
 RETURNS TINYINT(1) NOT DETERMINISTIC
-RETURN IFNULL(p_GueltigVon, NOW()) <= NOW() AND IFNULL(p_GueltigBis, NOW()) >= NOW() AND IFNULL(p_Sperre, 0) = 0$$
+RETURN IFNULL(p_GueltigVon, NOW()) <= NOW() AND (IFNULL(p_GueltigBis, NOW()) >= NOW() OR p_GueltigBis = CURDATE()) AND IFNULL(p_Sperre, 0) = 0$$
 
 -- Cards: one row of one base table each (the cards write back through SqlCommandBuilder) -----------------------------
 -- A new card first gets its row from usp_IdentityNew..., marked deleted (DelFlag 1) until it is saved, and reads it with

@@ -16,7 +16,7 @@ DELIMITER $$
 -- Helpers ----------------------------------------------------------------------------------------------------------------
 -- A price or discount row counts today when it is not locked and today lies in its period (modDatum.fctAktivPreiseRabatte)
 CREATE OR REPLACE FUNCTION udf_Aktiv(p_Von DATETIME(3), p_Bis DATETIME(3), p_Sperre TINYINT(1)) RETURNS TINYINT(1) NOT DETERMINISTIC
-RETURN IFNULL(p_Sperre, 0) = 0 AND NOW() BETWEEN IFNULL(p_Von, NOW()) AND IFNULL(p_Bis, NOW())$$
+RETURN IFNULL(p_Sperre, 0) = 0 AND IFNULL(p_Von, NOW()) <= NOW() AND (IFNULL(p_Bis, NOW()) >= NOW() OR p_Bis = CURDATE())$$
 
 -- Upper limit of a tier as the lists sort it: 10 digits, 3 decimals; none (NULL, 0) is 'für alle weiteren'
 CREATE OR REPLACE FUNCTION udf_MengeBisString(p_MengeBis DECIMAL(18,3)) RETURNS VARCHAR(20) DETERMINISTIC
