@@ -589,7 +589,7 @@ Public Class frmAnmeldung
 
             DataCenter.ShowDialog(Me)
 
-            DataCenter.Visible = True
+            DataCenter.Dispose()
 
 
             Exit Sub
