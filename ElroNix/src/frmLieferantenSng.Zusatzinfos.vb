@@ -370,6 +370,10 @@ Partial Public Class frmLieferantenSng
             strweitergabeAdressenIdent = intAdressenIdent
 
         Else
+            If dgvNotizen.CurrentRow Is Nothing Then
+                modDialoge.fctLeeresDGV("Notizen")
+                Exit Sub
+            End If
             strweitergabeAdressenIdent = dgvNotizen.CurrentRow.Cells("NOZ_AllgemeinIdent").Value.ToString()
             strweitergabeNotizenIdent = dgvNotizen.CurrentRow.Cells("NOZ_NotizenIdent").Value.ToString()
 
@@ -386,6 +390,7 @@ Partial Public Class frmLieferantenSng
             .NotizenSng_DirektAnzeige = False
             .ShowDialog(Me)
         End With
+        frmNotizen.Dispose()
 
     End Sub
 
@@ -534,6 +539,10 @@ Partial Public Class frmLieferantenSng
             strweitergabeAdressenIdent = intAdressenIdent
 
         Else
+            If dgvAlternativAdressen.CurrentRow Is Nothing Then
+                modDialoge.fctLeeresDGV("Alternativen Adressen")
+                Exit Sub
+            End If
             strweitergabeAlternativAdressenIdent = dgvAlternativAdressen.CurrentRow.Cells("AA_AlternativAdressenIdent").Value.ToString()
             strweitergabeAdressenIdent = dgvAlternativAdressen.CurrentRow.Cells("AA_LieferantenIdent").Value.ToString()
         End If
@@ -554,6 +563,7 @@ Partial Public Class frmLieferantenSng
             .DirektAnzeige = False
             .ShowDialog(Me)
         End With
+        frmAA.Dispose()
 
     End Sub
 
@@ -638,6 +648,10 @@ Partial Public Class frmLieferantenSng
         If strAktion = "NEW" Then
             strweitergabeAdressenIdent = intAdressenIdent
         Else
+            If dgvAnsprechpartner.CurrentRow Is Nothing Then
+                modDialoge.fctLeeresDGV("Ansprechpartner")
+                Exit Sub
+            End If
             strweitergabeAnsprechpartnerIdent = dgvAnsprechpartner.CurrentRow.Cells("APP_AnsprechpartnerIdent").Value.ToString()
             strweitergabeAdressenIdent = dgvAnsprechpartner.CurrentRow.Cells("APP_LieferantenIdent").Value.ToString()
         End If
@@ -650,6 +664,7 @@ Partial Public Class frmLieferantenSng
             .DirektAnzeige = False
             .ShowDialog(Me)
         End With
+        frmAP.Dispose()
 
     End Sub
 
