@@ -275,9 +275,9 @@ Partial Public Class frmKundenpreiseAdresseSng
     Private Sub frmKundenPreiseSng_Shown(sender As System.Object, e As System.EventArgs) Handles Me.Shown
 
         'Prüfen ob Datensätze vorhanden sind
-        If intAnzahlKundenPreise = 0 And Not strAktion = "NEW" Then
-            ' The select returned no row for the given ident. Closing runs FormClosing, whose
-            ' first branch handles this case.
+        If intAnzahlKundenPreise <= 0 And Not strAktion = "NEW" Then
+            ' The select returned no row for the given ident, or the read failed (-1). Closing
+            ' runs FormClosing, whose first branch handles this case.
             Me.Close()
         End If
 
@@ -509,6 +509,7 @@ Partial Public Class frmKundenpreiseAdresseSng
             End With
 
         Catch ex As Exception
+            intAnzahlKundenPreise = -1
             Dim strMsgTitle = "Datenbankzugriff"
             Dim strFehler(4) As String
             strFehler(0) = Me.Name
@@ -784,11 +785,10 @@ Partial Public Class frmKundenpreiseAdresseSng
     Private Sub frmArtikelSng_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         'Kein Datensatz vorhanden
-        If intAnzahlKundenPreise = 0 And Not strAktion = "NEW" Then
-            ' An existing price that could not be read is removed from the parent list. The form
-            ' then closes without saving window settings.
-            fctNoRecordMonitoring(0)
-            subUpdateMulti("DEL")
+        If intAnzahlKundenPreise <= 0 And Not strAktion = "NEW" Then
+            ' An existing price that the select did not find is removed from the parent list; one
+            ' whose read failed stays. The form then closes without saving window settings.
+            If intAnzahlKundenPreise = 0 Then fctNoRecordMonitoring(0) : subUpdateMulti("DEL")
             Exit Sub
         End If
 
@@ -958,7 +958,7 @@ Partial Public Class frmKundenpreiseAdresseSng
     ''' <remarks></remarks>
     Public Sub subUpdateMulti(Optional ByVal strWert As String = "")
         ' An explicit action overrides strAktion. FormClosing passes DEL to remove a row whose
-        ' price could not be read.
+        ' price was not found.
         Dim strAktionMulti As String = IIf(strWert.Length > 0, strWert, strAktion)
         Dim bsMe As New BindingSource
         Dim bsArtikel As New BindingSource
