@@ -912,7 +912,7 @@ Partial Public Class frmKundenpreiseAdresseSng
                 Case "EDIT"
                     If fctdsArtikelSngFill() = 0 Then
                         fctEditNoRecordMonitoring()
-                        subUpdateMulti("")
+                        subUpdateMulti("DEL")
                     Else
                         If fctEditChangeRecordMonitoring() = DialogResult.Yes Then
                             ' Yes keeps the form open on the reloaded data.
