@@ -870,8 +870,8 @@ Partial Public Class frmKundenpreiseAdresseSng
     ''' <returns>True, wenn das Formular geöffnet bleiben soll</returns>
     ''' <remarks></remarks>
     Public Function fctDatenaktualisierung() As Boolean
-        ' Returns True when the form should stay open, which happens only after a concurrency
-        ' conflict answered with Yes. All other paths, including a reported error, return False.
+        ' Returns True when the form should stay open, which happens after a concurrency
+        ' conflict answered with Yes or after a reported error. All other paths return False.
         Try
             If fctHatGeaendert(dsKundenpreiseSng, "Kundenpreise", strAktion, "") Then
                 daKundenpreiseSng.Update(dsKundenpreiseSng, "Kundenpreise")
@@ -932,6 +932,7 @@ Partial Public Class frmKundenpreiseAdresseSng
             strFehler(4) = "Probleme beim Aktualisieren der Daten"
 
             fctShowMessageError(strFehler, strMsgTitle, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            Return True
         End Try
 
     End Function
