@@ -130,9 +130,9 @@ Public Class frmKundenpreiseArtikelSng
 
     Private Sub frmKundenPreiseSng_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
 
-        ' A non-NEW dialog with no loaded row closes at once. FormClosing then takes its no-record
-        ' branch.
-        If intAnzahlKundenPreise = 0 And strAktion <> "NEW" Then Me.Close()
+        ' A non-NEW dialog with no loaded row, or whose read failed (-1), closes at once.
+        ' FormClosing then takes its no-record branch.
+        If intAnzahlKundenPreise <= 0 And strAktion <> "NEW" Then Me.Close()
 
         nbMengeBis.Focus()
         nbKundenpreis.Focus()
@@ -392,6 +392,7 @@ Public Class frmKundenpreiseArtikelSng
             Next
 
         Catch ex As Exception
+            intAnzahlKundenPreise = -1
 
             strError(0) = Me.Name
             strError(1) = "subDBZugriff"
@@ -669,12 +670,11 @@ Public Class frmKundenpreiseArtikelSng
     ''' settings.
     ''' </summary>
     Private Sub frmArtikelSng_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' No row was found for an existing price. The entry is removed from the caller's list and
-        ' the settings are not written.
-        If intAnzahlKundenPreise = 0 And strAktion <> "NEW" Then
-            fctNoRecordMonitoring(0)
+        ' No row was found for an existing price. The entry is removed from the caller's list (not
+        ' after a failed read) and the settings are not written.
+        If intAnzahlKundenPreise <= 0 And strAktion <> "NEW" Then
             ' Updates der Multi-Einträge rückgängig machen
-            subUpdateMulti("DEL")
+            If intAnzahlKundenPreise = 0 Then fctNoRecordMonitoring(0) : subUpdateMulti("DEL")
             Exit Sub
         End If
         Select Case strAktion
@@ -740,8 +740,8 @@ Public Class frmKundenpreiseArtikelSng
 
     ''' <summary>
     ''' Writes the changed row through the adapter, then copies it into the caller's list. Returns
-    ''' True only after a concurrency conflict where the reloaded record still exists and the user
-    ''' answers Yes; this keeps the dialog open.
+    ''' True after a concurrency conflict where the reloaded record still exists and the user
+    ''' answers Yes, or after a reported error; this keeps the dialog open.
     ''' </summary>
     Public Function fctDatenaktualisierung() As Boolean
 
@@ -787,7 +787,7 @@ Public Class frmKundenpreiseArtikelSng
                 Case "EDIT"
                     If fctdsArtikelSngFill() = 0 Then
                         fctEditNoRecordMonitoring()
-                        subUpdateMulti()
+                        subUpdateMulti("DEL")
                     Else
                         If fctEditChangeRecordMonitoring() = DialogResult.Yes Then
                             Return True
@@ -806,6 +806,7 @@ Public Class frmKundenpreiseArtikelSng
             strError(4) = "Probleme beim Aktualisieren der Daten"
 
             fctShowMessageError(strError, "Datenaktualisierung", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            Return True
 
         End Try
 
