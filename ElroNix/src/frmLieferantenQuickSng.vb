@@ -624,8 +624,8 @@ Public Class frmLieferantenQuickSng
 						Call fctDeleteNoRecordMonitoring()
 					Else
 						If fctDeleteChangeRecordMonitoring() = DialogResult.Yes Then
-							' True keeps the form open. This is the only path that returns True;
-							' every other outcome lets closing proceed.
+							' True keeps the form open. Besides a failed update, this is the only path
+							' that returns True; every other outcome lets closing proceed.
 							Return True
 						End If
 					End If
@@ -649,6 +649,7 @@ Public Class frmLieferantenQuickSng
 			strErrorText(4) = "Probleme beim Aktualisieren der Daten"
 
 			Call modDialoge.fctShowMessageError(strErrorText, strTitle, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+			Return True
 		End Try
 	End Function
 
