@@ -9,10 +9,10 @@ Partial Public Class frmLieferantenSng
 
 
     ''' <summary>
-    ''' Saves the address row only when fctHatGeaendert reports a change. Returns True only after a
-    ''' concurrency conflict on EDIT or DEL where the user answers Yes, and the closing handler then
-    ''' sets e.Cancel so the dialog stays open. Every other path returns False and lets the form
-    ''' close, including a NEW conflict and any other exception.
+    ''' Saves the address row only when fctHatGeaendert reports a change. Returns True after a
+    ''' concurrency conflict on EDIT or DEL where the user answers Yes, or after any other exception,
+    ''' and the closing handler then sets e.Cancel so the dialog stays open. Every other path returns
+    ''' False and lets the form close, including a NEW conflict.
     ''' </summary>
     Function fctDatenaktualisierung() As Boolean
         Try
@@ -81,7 +81,7 @@ Partial Public Class frmLieferantenSng
             aryFehler(3) = Err.Description
             aryFehler(4) = "Probleme beim Aktualisieren der Daten"
             fctShowMessageError(aryFehler, strText, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
-
+            Return True
         End Try
     End Function
 
