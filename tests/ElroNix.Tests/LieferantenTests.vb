@@ -30,6 +30,9 @@ Public Class LieferantenTests
                     Next
                     b.Wenn(Of frmLieferantenSng)(
                         Sub(f)
+                            ' Enter in the still empty note list tells that it is empty
+                            Taste(f.dgvNotizen, Keys.Enter)
+                            Assert.StartsWith("Die Übersicht über Notizen ist leer!", Gezeigt(b))
                             b.Wenn(Of frmAlternativAdressenSng)(
                                 Sub(a)
                                     Wahl(a.cbAdressArt, "Lager")
