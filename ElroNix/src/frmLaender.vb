@@ -586,7 +586,7 @@ Public Class frmLaender
                 ' Option Compare Text makes the comparison case-insensitive, e.g. "de " equals
                 ' "DE". The loop stops at the first match.
                 bolLandVorhanden = True
-                If bolDulikatGesperrt Then
+                If bolGesperrt Then
                     bolLandDoppelt = True
                     Exit For
                 Else
