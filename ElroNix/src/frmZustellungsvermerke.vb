@@ -613,7 +613,7 @@ Public Class frmZustellungsvermerke
                 strvglZSVM = drv("Zustellungsvermerk")
                 strvglGruppe = drv("Gruppe")
                 bollDelFlag = drv("DelFlag")
-                bolInputOk = strZSVM.Trim = strvglZSVM.Trim Or strGruppe.Trim = strvglGruppe.Trim
+                If strZSVM.Trim = strvglZSVM.Trim And strGruppe.Trim = strvglGruppe.Trim Then bolDouble = True
             Next
             If bolDouble Then
                 If bolDoubleTest Then

@@ -80,7 +80,7 @@ Public Class ReferenzenTests
         T(Of frmZustellungsvermerke)(Function(dc) dc.mstDC_RefTab_miZustellungsvermerke, "tblZustellungsvermerke", "Zustellungsvermerk", Sub(f, s)
                                                                                                                                                E.Eingabe(f.txbZustellungsvermerk, s)
                                                                                                                                                E.Eingabe(f.txbGruppe, "VF")
-                                                                                                                                           End Sub, "True False 2")}
+                                                                                                                                           End Sub)}
 
     ''' <summary>Makes the row with the name the current one, as a click on it does.</summary>
     Private Shared Sub Zeile(f As Form, r As Tabelle, name As String)
@@ -160,8 +160,7 @@ Public Class ReferenzenTests
             End Sub)
     End Sub
 
-    ''' <summary>Each form whose code checks it refuses an empty name and a name it holds already (Mahntexte checks neither;
-    ''' Zustellungsvermerke's duplicate check never sets its flag).</summary>
+    ''' <summary>Each form whose code checks it refuses an empty name and a name it holds already (Mahntexte checks neither).</summary>
     <Fact>
     Public Sub Referenztabellen_lehnen_leeren_und_doppelten_Namen_ab()
         Im_Programm(
