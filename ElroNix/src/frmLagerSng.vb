@@ -82,7 +82,7 @@ Public Class frmLagerSng
 
         ' Read after subDoAction so that for NEW this is the unit just assigned from
         ' LagerSng_LagerMe, which makes the comparison in Shown equal.
-        LagerMeOrig = bsLagerSng.Current("LagerMeIdent")
+        If bsLagerSng.Current IsNot Nothing Then LagerMeOrig = bsLagerSng.Current("LagerMeIdent")
 
         'checkde QualID1,2 und LIDs
         lblQualID1.Text = modSettings.fctReadString("StrgLagerQualID1Name", "S")
