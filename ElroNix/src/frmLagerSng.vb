@@ -736,7 +736,7 @@ Public Class frmLagerSng
                     Dim intAnzahlLager As Int32 = fctdsLagerSngFill()
                     If intAnzahlLager = 0 Then
                         modDialoge.fctEditNoRecordMonitoring()
-                        subUpdateMulti()
+                        subUpdateMulti("DEL")
                     Else
                         Dim dlgResult As DialogResult = modDialoge.fctEditChangeRecordMonitoring()
                         If dlgResult = Windows.Forms.DialogResult.Yes Then
@@ -911,10 +911,10 @@ Public Class frmLagerSng
                 Case "DEL"
                     ' Removes whatever row is current in the overview, so the same precondition as
                     ' for EDIT applies.
-                    frmArtikelSng.bsZusatzLager.RemoveCurrent()
+                    If LagerSng_DirektAnzeige = False Then frmArtikelSng.bsZusatzLager.RemoveCurrent()
                     Dim dvViewArtikelVariante As New DataView(dsDatenPool.Tables("Lager"))
                     dvViewArtikelVariante.Sort = "LagerIdent"
-                    Dim foundIndexVariante = dvViewArtikelVariante.Find(bsLagerSng.Current("LagerIdent"))
+                    Dim foundIndexVariante = dvViewArtikelVariante.Find(LagerSng_LagerIdent)
                     If foundIndexVariante <> -1 Then
                         dvViewArtikelVariante(foundIndexVariante).Delete()
                     End If
