@@ -102,13 +102,13 @@ Public Class frmLagerSng
             scLID4__LID5.Panel1Collapsed = Not modSettings.subReadBoolean("StrgLagerLID4Aktiv", "S")
             scLID4__LID5.Panel2Collapsed = Not modSettings.subReadBoolean("StrgLagerLID5Aktiv", "S")
         End If
-        If Not modSettings.subReadBoolean("StrgLagerLID3Aktiv", "S") And Not modSettings.subReadBoolean("StrgLagerLID4Aktiv", "S") Then
+        If Not modSettings.subReadBoolean("StrgLagerLID3Aktiv", "S") And Not modSettings.subReadBoolean("StrgLagerLID4Aktiv", "S") And Not modSettings.subReadBoolean("StrgLagerLID5Aktiv", "S") Then
             scLID2__LID3.Panel2Collapsed = True
         Else
             scLID3__LID4.Panel1Collapsed = Not modSettings.subReadBoolean("StrgLagerLID3Aktiv", "S")
             scLID3__LID4.Panel2Collapsed = Not (modSettings.subReadBoolean("StrgLagerLID4Aktiv", "S") OrElse modSettings.subReadBoolean("StrgLagerLID5Aktiv", "S"))
         End If
-        If Not modSettings.subReadBoolean("StrgLagerLID2Aktiv", "S") And Not modSettings.subReadBoolean("StrgLagerLID3Aktiv", "S") Then
+        If Not modSettings.subReadBoolean("StrgLagerLID2Aktiv", "S") And Not modSettings.subReadBoolean("StrgLagerLID3Aktiv", "S") And Not modSettings.subReadBoolean("StrgLagerLID4Aktiv", "S") And Not modSettings.subReadBoolean("StrgLagerLID5Aktiv", "S") Then
             scLID1__LID2.Panel2Collapsed = True
         Else
             scLID2__LID3.Panel1Collapsed = Not modSettings.subReadBoolean("StrgLagerLID2Aktiv", "S")
