@@ -28,7 +28,7 @@ Partial Public Class frmBuchungsDetailsSng
             End If
 
             '---------------------------------------anpassen LID3, LID4---------------------------------------
-            If subReadBoolean("StrgLagerLID3Aktiv", "S"c, Nothing) = False And subReadBoolean("StrgLagerLID4Aktiv", "S"c, Nothing) = False Then
+            If subReadBoolean("StrgLagerLID3Aktiv", "S"c, Nothing) = False And subReadBoolean("StrgLagerLID4Aktiv", "S"c, Nothing) = False And subReadBoolean("StrgLagerLID5Aktiv", "S"c, Nothing) = False Then
                 Me.scLID2__LID3.Panel2Collapsed = True
             Else
                 ' This Else writes scLID3__LID4.Panel2Collapsed again, this time from LID4 or LID5,
@@ -39,7 +39,7 @@ Partial Public Class frmBuchungsDetailsSng
             End If
 
             '---------------------------------------anpassen LID2, LID3---------------------------------------
-            If subReadBoolean("StrgLagerLID2Aktiv", "S"c, Nothing) = False And subReadBoolean("StrgLagerLID3Aktiv", "S"c, Nothing) = False Then
+            If subReadBoolean("StrgLagerLID2Aktiv", "S"c, Nothing) = False And subReadBoolean("StrgLagerLID3Aktiv", "S"c, Nothing) = False And subReadBoolean("StrgLagerLID4Aktiv", "S"c, Nothing) = False And subReadBoolean("StrgLagerLID5Aktiv", "S"c, Nothing) = False Then
                 Me.scLID1__LID2.Panel2Collapsed = True
             Else
                 ' As above, this Else writes scLID2__LID3.Panel2Collapsed again from LID3, LID4 or LID5,
