@@ -959,9 +959,8 @@ Public Class frmLagerSng
                 .Add("@LID3", SqlDbType.VarChar, 10).Value = IIf(IsDBNull(bsLagerSng.Current("LID3")) OrElse Len(bsLagerSng.Current("LID3")) = 0, DBNull.Value, bsLagerSng.Current("LID3"))
                 .Add("@LID4", SqlDbType.VarChar, 10).Value = IIf(IsDBNull(bsLagerSng.Current("LID4")) OrElse Len(bsLagerSng.Current("LID4")) = 0, DBNull.Value, bsLagerSng.Current("LID4"))
                 .Add("@LID5", SqlDbType.VarChar, 10).Value = IIf(IsDBNull(bsLagerSng.Current("LID5")) OrElse Len(bsLagerSng.Current("LID5")) = 0, DBNull.Value, bsLagerSng.Current("LID5"))
-                ' The unit is taken from LagerSng_LagerMe, not from the bound record. TinyInt
-                ' limits it to 0 to 255.
-                .Add("@LagerMeIdent", SqlDbType.TinyInt).Value = LagerSng_LagerMe
+                ' The unit is taken from the bound record. TinyInt limits it to 0 to 255.
+                .Add("@LagerMeIdent", SqlDbType.TinyInt).Value = bsLagerSng.Current("LagerMeIdent")
                 .Add("@LagerBestand", SqlDbType.Decimal, 9).Value = IIf(IsDBNull(bsLagerSng.Current("LagerBestand")) = True OrElse bsLagerSng.Current("LagerBestand") = 0, 0, bsLagerSng.Current("LagerBestand"))
                 .Add("@Sperre", SqlDbType.Bit).Value = bsLagerSng.Current("Sperre")
                 .Add("@Bemerkung", SqlDbType.Text).Value = bsLagerSng.Current("Bemerkung")
