@@ -979,7 +979,11 @@ Public Class frmLagerSng
         End If
 
         'ausführen
-        cmd.ExecuteNonQuery()
+        Try
+            cmd.ExecuteNonQuery()
+        Finally
+            con.Close()
+        End Try
 
 
         'Aktualisieren der Daten ???
