@@ -483,6 +483,7 @@ Public Class frmLagerSng
                     dvViewVariant = New DataView(frmArtikelSng.dsZusatzArtikelVarianten.Tables("ArtikelVarianten"))
                 End If
                 dvViewVariant.RowFilter = ""
+                dvQualID1 = dvViewVariant
                 With cbQualID1
                     .DataSource = dvViewVariant
                     .DisplayMember = "QualID1"
@@ -508,6 +509,7 @@ Public Class frmLagerSng
 
                 Dim dvViewVariant As New DataView(dsDatenPool.Tables("ArtikelVarianten"))
                 dvViewVariant.RowFilter = ""
+                dvQualID1 = dvViewVariant
                 With cbQualID1
                     .DataSource = dvViewVariant
                     .DisplayMember = "QualID1"
