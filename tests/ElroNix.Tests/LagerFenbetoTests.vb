@@ -98,6 +98,34 @@ Public Class LagerFenbetoTests
         Assert.Single(m, Function(t) t.StartsWith("Bevor Sie Veränderungen am Lager vornehmen," & vbNewLine & "muss eine Variante aufgenommen werden!"))
     End Sub
 
+    ''' <summary>A copy of a position stored in another unit than the article's keeps the unit the dialog shows.</summary>
+    <Fact>
+    Public Sub Lager_kopieren_behaelt_die_gezeigte_Einheit()
+        NeueDatenbank()
+        ArtikelMitVariante()
+        Ausfuehren("INSERT INTO tblMe (MeIdent, MeBezeichnungKurz, MeBezeichnung, MeGruppe, BasisfaktorWert, BasisfaktorPotenz) VALUES (2, 'Kt', 'Karton', 'Anzahl', 1, 0)")
+        Ausfuehren("INSERT INTO tblLager (ArtikelIdent, ArtikelvariantenIdent, QualID2, LID1, LagerMeIdent, LagerBestand, Sperre) VALUES (1, 1, '', 'R1', 2, 5, 0)")
+        Hauptfenster(
+            Sub(dc, b)
+                Klick(dc, "Stammdaten", "Artikel")
+                Zeile(Gitter(dc), 0)
+                b.Wenn(Of frmArtikelSng)(Sub(f)
+                                             b.Wenn(Of frmLagerSng)(Sub(l)
+                                                                        Assert.Equal("Karton", l.cbLagerMe.Text)
+                                                                        l.txbLID1.Text = "R2"
+                                                                        Verlasse(l)
+                                                                        l.btnOK.PerformClick()
+                                                                    End Sub)
+                                             f.tcStammdaten.SelectedTab = f.tpLager
+                                             Zeile(f.dgvLager, 0)
+                                             f.cmstLager_miKopieren.PerformClick()
+                                             f.btnCancel.PerformClick()
+                                         End Sub)
+                dc.cmstDaten_miBearbeiten.PerformClick()
+            End Sub)
+        Assert.Equal("R1|2; R2|2", Zeilen("tblLager", "LagerIdent", "LID1, LagerMeIdent"))
+    End Sub
+
     ''' <summary>Two positions of A-1, the second locked.</summary>
     Private Shared Sub ZweiLagerplaetze()
         ArtikelMitVariante()
