@@ -771,8 +771,8 @@ Public Class frmNotizenSng
                 Dim dvNotizen As New DataView(dsDatenPool.Tables("Notizen"))
                 dvNotizen.Sort = "NotizenIdent"
                 ' Find needs the Sort on NotizenIdent and returns -1 when the note is not in the
-                ' pool.
-                Dim intRowNo As Integer = dvNotizen.Find(bsNotizenSng.Current("NotizenIdent"))
+                ' pool. A vanished note has no row, so nothing is looked up.
+                Dim intRowNo As Integer = If(bsNotizenSng.Count = 0, -1, dvNotizen.Find(bsNotizenSng.Current("NotizenIdent")))
 
                 If intRowNo <> -1 Then
                     dvNotizen(intRowNo).BeginEdit()
