@@ -411,8 +411,8 @@ Public Class frmNotizenGlobalSng
                 Dim dvNotizen As New DataView(dsDatenPool.Tables("Notizen"))
                 dvNotizen.Sort = "NotizenIdent"
                 ' Find needs the Sort on NotizenIdent and returns -1 when the note is not in the
-                ' overview.
-                Dim intPosition As Integer = dvNotizen.Find(bsNotizenSng.Current("NotizenIdent"))
+                ' overview. A vanished note has no row, so nothing is looked up.
+                Dim intPosition As Integer = If(bsNotizenSng.Count = 0, -1, dvNotizen.Find(bsNotizenSng.Current("NotizenIdent")))
 
                 If intPosition <> -1 Then
                     dvNotizen(intPosition).BeginEdit()
@@ -463,7 +463,7 @@ Public Class frmNotizenGlobalSng
                 Case "DEL"
                     Dim dvNotizen As New DataView(dsDatenPool.Tables("Notizen"))
                     dvNotizen.Sort = "NotizenIdent"
-                    Dim intPosition As Integer = dvNotizen.Find(bsNotizenSng.Current("NotizenIdent"))
+                    Dim intPosition As Integer = dvNotizen.Find(intNotizenIdent)
                     If intPosition <> -1 Then
                         ' Delete followed by AcceptChanges removes the row from the table entirely
                         ' instead of leaving it marked deleted.
