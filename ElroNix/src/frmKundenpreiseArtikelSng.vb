@@ -1148,7 +1148,7 @@ Public Class frmKundenpreiseArtikelSng
             fctShowMessageError(strError, "Einstellungen", MessageBoxButtons.OK, _
                                 MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1)
 
-            subWriteSize("frmKundenpreiseSng_Location", New Size(0, 0), "A", Nothing)
+            subWriteSize("frmKundenpreiseSng_Size", New Size(0, 0), "A", Nothing)
             ' The flag stops subSchreibenSettings from saving size and location when the dialog
             ' closes.
             bolSizeReset = True
