@@ -213,6 +213,35 @@ Public Class NotizenTests
     End Sub
 
     <Fact>
+    Public Sub Von_anderen_geloeschte_Notizen_gehen_aus_den_Listen()
+        NeueDatenbank()
+        KundeMitNotizUndWiedervorlage()
+        Dim m = Hauptfenster(
+            Sub(dc, b)
+                Klick(dc, "Stammdaten", "Adressen")
+                b.Wenn(Of frmAdressenSng)(Sub(a)
+                                              a.tcAlleZusatzdaten.SelectedTab = a.tpZusatzinfos
+                                              a.tcZusatzinfos.SelectedTab = a.tpNotizen
+                                              Ausfuehren("DELETE FROM tblNotizen WHERE Kurznotiz = 'Kundennotiz'")
+                                              a.cmstNotizen_miBearbeiten.PerformClick()
+                                              Assert.Equal(0, a.dgvNotizen.Rows.Count)
+                                              a.Close()
+                                          End Sub)
+                dc.subAufruf("EDIT")
+                b.Wenn(Of frmNotizenSMMulti)(Sub(uv)
+                                                 Ausfuehren("DELETE FROM tblNotizen")
+                                                 uv.cmstNotizen_miBearbeiten.PerformClick()
+                                                 Assert.Equal(0, uv.dgvNotizen.Rows.Count)
+                                                 uv.Close()
+                                             End Sub)
+                dc.mstDC_Zusatzinfo_miNotizenGlobal.PerformClick()
+                Klick(dc, "Referenzen", "Notizen")
+                Assert.Equal(0, Gitter(dc).Rows.Count)
+            End Sub)
+        Assert.All(m, Sub(t) Assert.True(t.StartsWith("Die Informationen wurden bereits") OrElse t = "Die Anwendung schließen?", t))
+    End Sub
+
+    <Fact>
     Public Sub Wiedervorlagen_anlegen_aendern_kopieren_loeschen()
         NeueDatenbank()
         Dim morgen = Today.AddDays(1).ToString("yyyy-MM-dd")
