@@ -369,8 +369,13 @@ Public Class NotizenTests
                                         ed.tsBearbeiten_miFinden.PerformClick()
                                         b.Warte(Function() Not Application.OpenForms.OfType(Of frmRTBSuchen).Any())
                                         b.Wenn(Of frmRTBSuchenErsetzen)(Sub(s)
-                                                                           s.txbSuchtext.Text = "hallo"
+                                                                           s.chkGrossKlein.Checked = True
+                                                                           s.txbSuchtext.Text = "Hallo"
                                                                            s.txbErsetzenText.Text = "Servus"
+                                                                           s.btnAlleErsetzen.PerformClick()
+                                                                           Assert.Equal("Servus Welt, hallo Mond", ed.rtbGD.Text.TrimEnd())
+                                                                           s.chkGrossKlein.Checked = False
+                                                                           s.txbSuchtext.Text = "hallo"
                                                                            s.btnAlleErsetzen.PerformClick()
                                                                            s.Close()
                                                                        End Sub)
