@@ -435,9 +435,8 @@ Partial Public Class frmAdressenSng
             cmstNotizen_miLoeschen.Enabled = False
         End If
 
-        ' The reminder item is shown depending on the EDIT right for WVAlle. The click itself
-        ' checks the NEW right.
-        If Not ZRAlle("WVAlle", "EDIT", False) Then
+        ' The reminder item is enabled by the NEW right on WVAlle, which the click also checks.
+        If Not ZRAlle("WVAlle", "NEW", False) Then
             cmstNotizen_miWVSetzen.Enabled = False
         End If
     End Sub
