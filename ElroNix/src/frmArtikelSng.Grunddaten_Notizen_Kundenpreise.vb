@@ -658,7 +658,7 @@ Partial Public Class frmArtikelSng
         If Not ZRAlle("ART_NOT", "DEL", False) Then
             Me.cmstNotizen_miLoeschen.Enabled = False
         End If
-        If Not ZRAlle("WVAlle", "EDIT", False) Then
+        If Not ZRAlle("WVAlle", "NEW", False) Then
             Me.cmstNotizen_miWVSetzen.Enabled = False
         End If
 
