@@ -347,6 +347,7 @@ Partial Public Class frmAdressenSng
         frmNotizen.NotizenSng_Adresse2 = txbName2.Text
         frmNotizen.NotizenSng_DirektAnzeige = False
         frmNotizen.ShowDialog(Me)
+        frmNotizen.Dispose()
     End Sub
 
     Private Sub dgvNotizen_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvNotizen.CellDoubleClick
@@ -462,6 +463,7 @@ Partial Public Class frmAdressenSng
             frmWiedervorlage.Kurzbeschreibung = If(Not IsDBNull(bsNotizenMultiAdresse.Current("KurzNotiz")), bsNotizenMultiAdresse.Current("KurzNotiz"), "")
             frmWiedervorlage.strAktion = "NEW"
             frmWiedervorlage.ShowDialog()
+            frmWiedervorlage.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.ToString)
         End Try
