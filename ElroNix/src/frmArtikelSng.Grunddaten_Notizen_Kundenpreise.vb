@@ -592,6 +592,7 @@ Partial Public Class frmArtikelSng
             clsfrmWieder.strAktion = "NEW"
 
             clsfrmWieder.ShowDialog()
+            clsfrmWieder.Dispose()
 
         Catch ex As Exception
             MessageBox.Show(ex.ToString)
