@@ -140,6 +140,7 @@ Partial Public Class frmDataCenter
                     frmWV.VerweisIdent = If(IsDBNull(bsDaten.Current("VerweisIdent")), 0, bsDaten.Current("VerweisIdent"))
                     frmWV.strAktion = "EDIT"
                     frmWV.ShowDialog()
+                    frmWV.Dispose()
                 Catch ex As Exception
                     Dim strMsgText() As String = {Me.Name, "cmstDataCenterLager_Click", CStr(Err.Number), Err.Description, "Fehler beim Kontext-Menu Wiedervorlagen"}
                     Call fctShowMessageError(strMsgText, "Kontextmenu Wiedervorlagen", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
@@ -218,6 +219,7 @@ Partial Public Class frmDataCenter
                     frmNot.NotizenSng_DirektAnzeige = True
                     ' Passing Me makes this form the owner of the modal dialog.
                     frmNot.ShowDialog(Me)
+                    frmNot.Dispose()
                 Else
                     MessageBox.Show("Anzeige nicht möglich!" & vbNewLine &
                                     "Die Notiz kann nicht angezeigt werden" & vbNewLine &
@@ -255,6 +257,7 @@ Partial Public Class frmDataCenter
                     notGlobal.strAktion = "EDIT"
                     notGlobal.DirektAnzeige = True
                     notGlobal.ShowDialog(Me)
+                    notGlobal.Dispose()
                 Else
                     MessageBox.Show("Anzeige nicht möglich!" & vbNewLine &
                                     "Die globale Notiz kann nicht angezeigt werden" & vbNewLine &
