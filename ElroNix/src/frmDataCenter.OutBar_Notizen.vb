@@ -351,6 +351,7 @@ Partial Public Class frmDataCenter
                     frmN.Tag = "EDIT;Alle;" & Me.bsDaten.Current("NotizenIdent").ToString & ";0"
                     frmN.NotizenSng_DirektAnzeige = True
                     frmN.ShowDialog(Me)
+                    frmN.Dispose()
                 Else
                     MessageBox.Show("Anzeige nicht möglich!" & vbNewLine & _
                                     "Die Notiz kann nicht angezeigt werden" & vbNewLine & _
@@ -385,6 +386,7 @@ Partial Public Class frmDataCenter
                     frmN.strAktion = "EDIT"
                     frmN.DirektAnzeige = True
                     frmN.ShowDialog(Me)
+                    frmN.Dispose()
                 Else
                     MessageBox.Show("Anzeige nicht möglich!" & vbNewLine & _
                                     "Die globale Notiz kann nicht angezeigt werden" & vbNewLine & _
