@@ -468,9 +468,8 @@ Partial Public Class frmLieferantenSng
             cmstNotizen_miLoeschen.Enabled = False
         End If
 
-        ' The reminder item needs WVAlle "EDIT" to be enabled here, and the click handler also
-        ' requires WVAlle "NEW".
-        If Not modZugriffsrechte.ZRAlle("WVAlle", "EDIT", False) Then
+        ' The reminder item is enabled by the NEW right on WVAlle, which the click also checks.
+        If Not modZugriffsrechte.ZRAlle("WVAlle", "NEW", False) Then
             cmstNotizen_miWVSetzen.Enabled = False
         End If
     End Sub
@@ -495,6 +494,7 @@ Partial Public Class frmLieferantenSng
                 .Kurzbeschreibung = If(IsDBNull(bsNotizenMultiAdresse.Current("KurzNotiz")), "", bsNotizenMultiAdresse.Current("KurzNotiz"))
                 .strAktion = "NEW"
                 .ShowDialog()
+                .Dispose()
             End With
 
 
