@@ -139,7 +139,9 @@ Public Class frmWiedervorlagenSng
             ' condition and also removes the ident from the pooled lists.
             If intAnzahlWV = 0 And strAktion <> "NEW" Then
                 Call fctNoRecordMonitoring(0)
+                Call cLockUpdate.LockWindow(Me.Handle, False)
                 Me.Close()
+                Exit Sub
             End If
 
             If strAktion = "DEL" Then
