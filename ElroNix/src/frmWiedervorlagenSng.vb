@@ -648,7 +648,7 @@ Public Class frmWiedervorlagenSng
                 Case "EDIT"
                     If fctdsArtikelSngFill() = 0 Then
                         Call fctEditNoRecordMonitoring()
-                        Call subUpdateMulti()
+                        Call subUpdateMulti("DEL")
                     Else
                         If fctEditChangeRecordMonitoring() = Windows.Forms.DialogResult.Yes Then
                             Return True
