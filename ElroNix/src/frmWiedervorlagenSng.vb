@@ -737,7 +737,7 @@ Public Class frmWiedervorlagenSng
                         .Add("@Deaktiviert", SqlDbType.Bit).Value = bsWVSng.Current("Deaktiviert")
                         .Add("@StdAnzeigeDatum", SqlDbType.Date).Value = bsWVSng.Current("StdAnzeigeDatum")
                         .Add("@StdAnzeigeVorlauf", SqlDbType.TinyInt).Value = bsWVSng.Current("StdAnzeigeVorlauf")
-                        .Add("@EndeDatum", SqlDbType.Date).Value = DBNull.Value
+                        .Add("@EndeDatum", SqlDbType.Date).Value = bsWVSng.Current("EndeDatum")
                         .Add("@Kurzbeschreibung", SqlDbType.VarChar, 100).Value = bsWVSng.Current("Kurzbeschreibung")
                         .Add("@Beschreibung", SqlDbType.Text).Value = bsWVSng.Current("Beschreibung")
                         ' Tinyint holds 0 to 255. The up-down controls keep their default range of
