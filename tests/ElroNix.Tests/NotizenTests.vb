@@ -253,6 +253,7 @@ Public Class NotizenTests
                             b.Wenn(Of frmWiedervorlagenSng)(Sub(w)
                                                                Assert.True(w.txbKurzbeschreibung.Enabled)
                                                                w.txbKurzbeschreibung.Text = k
+                                                               w.dtpEndeDatum.Value = Today.AddDays(30)
                                                                w.btnOK.PerformClick()
                                                                If w.Visible Then w.btnAbbrechen.PerformClick()
                                                            End Sub)
@@ -286,6 +287,9 @@ Public Class NotizenTests
         Assert.Equal($"Erste geändert|0|0|0|{morgen}|3|1|Nicht angefangen|sa; Zweite|1|0|0|{morgen}|1|1|Nicht angefangen|sa; " &
                      $"Zweite|0|0|0|{morgen}|1|1|Nicht angefangen|sa", Wiedervorlagen())
         Assert.Equal("1,0,0", Wert("SELECT GROUP_CONCAT(Erledigt ORDER BY WiedervorlageIdent) FROM tblWiedervorlagen"))
+        ' The end date of the new ones and of the copy is saved
+        Dim ende = Today.AddDays(30).ToString("yyyy-MM-dd")
+        Assert.Equal($"{ende},{ende},{ende}", Wert("SELECT GROUP_CONCAT(DATE(EndeDatum) ORDER BY WiedervorlageIdent) FROM tblWiedervorlagen"))
     End Sub
 
     <Fact>
