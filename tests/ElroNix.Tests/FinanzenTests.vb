@@ -138,6 +138,11 @@ Public Class FinanzenTests
         Anlegen()
         BriefLoeschen(1)
         BriefLoeschen(2)
+        ' A footer graphic of the letters' own, given by its full path
+        Dim fuss = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Reports", "Fussgrafik.png")
+        For Each s In {({"DefDruck_MNG_FussDrucken", "True"}), ({"DefDruck_MNG_FussExtern", "True"}), ({"DefDruck_MNG_Fussgrafik", fuss})}
+            Ausfuehren("CALL usp_IdentityNewSettings(@p0, 1, 'String', 'S', @p1, 1)", s(0), s(1))
+        Next
         Using b As New Bediener
             b.Wenn(Of frmDataCenter)(
                 Sub(dc)
@@ -158,7 +163,7 @@ Public Class FinanzenTests
         Dim brief1 = Brief(1)
         For Each teil In {"Variable KundenNr = K-100", "Variable Titel = 1. Mahnung", "Oben 1", "Unten 1", "Variable Saldo = 121,5000",
                           "Zeile LfdNr=1; Datum=" & Today.ToString("dd.MM.yyyy"), "Buchungstext=Rechnung: RE-1001; Betrag=119,0000",
-                          "Zeile LfdNr=2;", "Buchungstext=1. Mahnung; Betrag=2,5000"}
+                          "Zeile LfdNr=2;", "Buchungstext=1. Mahnung; Betrag=2,5000", "Variable Fussgrafik = " & fuss}
             Assert.Contains(teil, brief1)
         Next
         Assert.Contains("Buchungstext=3. Mahnung; Betrag=7,5000", Brief(2))
