@@ -375,6 +375,8 @@ Partial Public Class frmDataCenter
 
         e.Graphics.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
         e.Graphics.DrawLine(myPen, X, X2, Y, Y2)
+        myPen.Dispose()
+        myBrush.Dispose()
 
     End Sub
 
