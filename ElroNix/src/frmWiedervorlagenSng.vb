@@ -942,6 +942,7 @@ Public Class frmWiedervorlagenSng
                         frmNotizen.Tag = "EDIT" + ";" + "Alle" + ";" + bsWVSng.Current("VerweisIdent").ToString + ";" + "0"
                         frmNotizen.NotizenSng_DirektAnzeige = True
                         frmNotizen.ShowDialog(Me)
+                        frmNotizen.Dispose()
                     Else
                         MessageBox.Show("Anzeige nicht möglich!" + vbNewLine + "Die Notiz kann nicht angezeigt werden" + vbNewLine + "Evtl. wurde die Notiz von einem anderen Anwender gelöscht", "Anzeige verweigert")
 
@@ -959,6 +960,7 @@ Public Class frmWiedervorlagenSng
                         frmNotizenGlobal.strAktion = "EDIT"
                         frmNotizenGlobal.DirektAnzeige = True
                         frmNotizenGlobal.ShowDialog(Me)
+                        frmNotizenGlobal.Dispose()
                     Else
                         MessageBox.Show("Anzeige nicht möglich!" + vbNewLine + "Die globale Notiz kann nicht angezeigt werden" + vbNewLine + "Evtl. wurde die Notiz von einem anderen Anwender gelöscht", "Anzeige verweigert")
 
