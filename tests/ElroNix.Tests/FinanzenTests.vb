@@ -303,4 +303,23 @@ Public Class FinanzenTests
         Assert.Contains("Sehr geehrte Damen und Herren", text)
         Assert.Contains("Hochachtungsvoll", text)
     End Sub
+
+    ''' <summary>The first booking from a dunning process whose invoice has no journal yet also stores the invoice's own row.</summary>
+    <Fact>
+    Public Sub Erste_Journalbuchung_aus_der_Mahnung()
+        Anlegen()
+        Hauptfenster(Sub(dc, b)
+                         Klick(dc, "Finanzen", "Mahnungen")
+                         Steuerung(b, journal:=False)
+                         Menue(dc, "RE-1001", dc.cmstDCMahnungen_miMPAktivieren)
+                         b.Wenn(Of frmMahnungenSng)(Sub(f)
+                                                        Journal(b, "Zahlung", "0", "10")
+                                                        f.cmstJournal_miNeu.PerformClick()
+                                                        f.btnOK.PerformClick()
+                                                    End Sub)
+                         Menue(dc, "RE-1001", dc.cmstDCMahnungen_miMPBearbeiten)
+                     End Sub)
+        Assert.Equal("1 Rechnung: RE-1001 119.0000 0.0000; 2 Zahlung 0.0000 10.0000",
+                     Wert("SELECT GROUP_CONCAT(CONCAT_WS(' ', LfdNr, BuchungsText, Soll, Haben) ORDER BY LfdNr SEPARATOR '; ') FROM tblJournal"))
+    End Sub
 End Class
