@@ -667,8 +667,8 @@ __NeueBeziehung: '============================== Typ ===========================
     End Sub
 
     ''' <summary>
-    ''' Returns True only when the dialog must stay open after a concurrency conflict; False after
-    ''' saving, when nothing changed, or after an error.
+    ''' Returns True when the dialog must stay open after a concurrency conflict or an error; False
+    ''' after saving or when nothing changed.
     ''' </summary>
     Function fctDatenaktualisierung() As Boolean
         Dim strError(4) As String
@@ -712,8 +712,7 @@ __NeueBeziehung: '============================== Typ ===========================
                     End If
             End Select
         Catch ex As Exception
-            ' Any other error is only reported; the function then returns False and the dialog
-            ' closes.
+            ' Any other error is reported, and the dialog stays open with the unsaved entry.
             Dim strTitelError As String = "Datenaktualisierung"
 
             strError(0) = Me.Name
@@ -722,6 +721,7 @@ __NeueBeziehung: '============================== Typ ===========================
             strError(3) = Err.Description
             strError(4) = "Probleme beim Aktualisieren der Daten"
             fctShowMessageError(strError, strTitelError, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            Return True
         End Try
     End Function
 
