@@ -7,9 +7,9 @@ Partial Public Class frmAdressenSng
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Saves the address row if it changed. It returns True only when a concurrency conflict ends
-    ''' with the user answering Yes, and FormClosing then keeps the form open. Every other path,
-    ''' including a failed save, returns False.
+    ''' Saves the address row if it changed. It returns True when a concurrency conflict ends with
+    ''' the user answering Yes, or when the save fails, and FormClosing then keeps the form open.
+    ''' Every other path returns False.
     ''' </summary>
     Public Function fctDatenaktualisierung() As Boolean
         Try
@@ -77,6 +77,7 @@ Partial Public Class frmAdressenSng
             strMeldung(4) = "Probleme beim Aktualisieren der Daten"
 
             fctShowMessageError(strMeldung, strTitel, MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1)
+            Return True
         End Try
     End Function
 
