@@ -411,8 +411,9 @@ BG:         With cbBriefgruss
     End Sub
 
     ''' <summary>
-    ''' Writes changed rows through the adapter and then calls subUpdateMulti. Returns True only
-    ''' when the dialog must stay open after a concurrency conflict. Otherwise it returns False.
+    ''' Writes changed rows through the adapter and then calls subUpdateMulti. Returns True when the
+    ''' dialog must stay open after a concurrency conflict or a failed save. Otherwise it returns
+    ''' False.
     ''' </summary>
     Public Function fctDatenaktualisierung() As Boolean
         Try
@@ -466,6 +467,7 @@ BG:         With cbBriefgruss
             Dim strProcedure As String = "Datenaktualisierung"
             Dim strError() As String = {"frmAlternativAdressen", "subDatenaktualisierung", Err.Number, Err.Description, "Probleme beim Aktualisieren der Daten"}
             fctShowMessageError(strError, strProcedure, MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1)
+            Return True
         End Try
 
     End Function
