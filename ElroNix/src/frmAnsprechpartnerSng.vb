@@ -461,8 +461,8 @@ gb_ende:
     End Sub
 
     ''' <summary>
-    ''' Returns True when the dialog must stay open. That happens only when the user, after a
-    ''' concurrency conflict, chooses to look at the record again.
+    ''' Returns True when the dialog must stay open. That happens when the user, after a
+    ''' concurrency conflict, chooses to look at the record again, or when the save fails.
     ''' </summary>
     Function fctDatenaktualisierung() As Boolean
         Try
@@ -515,6 +515,7 @@ gb_ende:
             End Select
         Catch ex As Exception
             fctShowMessageError(New String() {Me.Name, "subDatenaktualisierung", Err.Number, Err.Description, "Probleme beim Aktualisieren der Daten"}, "Datenaktualisierung", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            Return True
         End Try
     End Function
 
