@@ -524,8 +524,8 @@ Public Class frmArtikelPreiseStdSng
     End Sub
 
     ''' <summary>
-    ''' This returns True only when the user chose to keep the dialog open after a concurrency
-    ''' conflict; otherwise it returns the default False.
+    ''' This returns True when the user chose to keep the dialog open after a concurrency conflict,
+    ''' or when the save fails; otherwise it returns the default False.
     ''' </summary>
     Public Function fctDatenaktualisierung() As Boolean
         Try
@@ -591,6 +591,7 @@ Public Class frmArtikelPreiseStdSng
             Dim strMessage() As String = {Me.Name, "subDatenaktualisierung", Err.Number, Err.Description, _
                                           "Probleme beim Aktualisieren der Daten"}
             fctShowMessageError(strMessage, strMcaption, MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1)
+            Return True
         End Try
     End Function
 
