@@ -268,8 +268,8 @@ Partial Public Class frmBuchungenSng
     End Sub
 
     ''' <summary>
-    ''' Returns True when the form has to stay open for further editing. Returns False after a save,
-    ''' after an error message, or when nothing had to be saved.
+    ''' Returns True when the form has to stay open for further editing, also after an error message.
+    ''' Returns False after a save, or when nothing had to be saved.
     ''' </summary>
     Public Function fctDatenaktualisierung() As Boolean
         '2019-07-25: vereinfachte Version
@@ -356,7 +356,7 @@ Partial Public Class frmBuchungenSng
 
             ElroNix.modDialoge.fctShowMessageError(strErrorLocation, strMessage, MessageBoxButtons.OK,
                                                   MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
-
+            Return True
         End Try
 
     End Function
