@@ -476,9 +476,9 @@ Public Class frmJournalSng
     End Sub
     'Daten aktualisieren
     Public Function fctDatenaktualisierung() As Boolean
-        ' This returns True only in the concurrency branches where the user chose to look at the
-        ' reloaded data; the caller then keeps the form open. Every other path returns False, and
-        ' the form closes.
+        ' This returns True in the concurrency branches where the user chose to look at the
+        ' reloaded data, and after a failed save; the caller then keeps the form open. Every other
+        ' path returns False, and the form closes.
         Try
             'Wurden Daten geändert?
             If fctHatGeaendert(dsJournalSng, "Journal", Me.strAktion, "") Then
@@ -541,6 +541,7 @@ Public Class frmJournalSng
             Dim strMsgTitle As String = "Datenaktualisierung"
             Dim strError() As String = {Me.Name, "subDatenaktualisierung", Err.Number, Err.Description, "Probleme beim Aktualisieren der Daten"}
             fctShowMessageError(strError, strMsgTitle, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            Return True
         End Try
     End Function
     'Datensätze nach Aktualisieren füllen
