@@ -256,7 +256,7 @@ Public Class frmNotizenGlobalSng
                                 End If
 
                                 ' True means the dialog must stay open, for example when the user
-                                ' wants to see a record another user changed.
+                                ' wants to see a record another user changed or the save failed.
                                 If fctDatenaktualisierung() Then
                                     e.Cancel = True
                                     Exit Sub
@@ -384,6 +384,7 @@ Public Class frmNotizenGlobalSng
             Dim strMessage As String = "Datenaktualisierung"
             Dim strArray() As String = {Me.Name, "subDatenaktualisierung", Err.Number, Err.Description, "Probleme beim Aktualisieren der Daten"}
             fctShowMessageError(strArray, strMessage, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            Return True
         End Try
     End Function
 
