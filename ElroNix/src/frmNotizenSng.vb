@@ -570,8 +570,8 @@ Public Class frmNotizenSng
                                         e.Cancel = True
                                         Exit Sub
                                     Else
-                                        ' True means a concurrency conflict where the user chose
-                                        ' to stay. The dialog stays open with the reloaded data.
+                                        ' True means a failed save, or a concurrency conflict
+                                        ' where the user chose to stay with the reloaded data.
                                         If fctDatenaktualisierung() Then
                                             e.Cancel = True
                                             Exit Sub
@@ -667,8 +667,8 @@ Public Class frmNotizenSng
 
     ''' <summary>
     ''' Writes the Notizen row through the command builder and mirrors it into the overview lists.
-    ''' Returns True only when a concurrency conflict ends with the user answering Yes, which keeps
-    ''' the dialog open. All other paths return False.
+    ''' Returns True when a concurrency conflict ends with the user answering Yes, or when the save
+    ''' fails, which keeps the dialog open. All other paths return False.
     ''' </summary>
     Public Function fctDatenaktualisierung() As Boolean
 
@@ -739,6 +739,7 @@ Public Class frmNotizenSng
             strMessage(4) = "Probleme beim Aktualisieren der Daten"
 
             Call fctShowMessageError(strMessage, strTitel, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            Return True
         End Try
 
     End Function
