@@ -325,7 +325,8 @@ BG:         With cbBriefgruss
     Private Sub frmArtikelSng_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
             ' With no rows loaded outside NEW, the record no longer exists. The dialog reports
-            ' this and closes without saving settings.
+            ' this and closes without saving settings; after a failed read (-1) it only closes.
+            If intAnzahlAlternativAdressen < 0 And strAktion <> "NEW" Then Exit Sub
             If intAnzahlAlternativAdressen = 0 And strAktion <> "NEW" Then
                 Call fctNoRecordMonitoring(0)
                 Call subUpdateMulti("DEL")

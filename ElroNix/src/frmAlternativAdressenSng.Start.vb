@@ -25,9 +25,9 @@ Partial Public Class frmAlternativAdressenSng
             subLesenStartwerte()
             subDBZugriff()
             ' The form closes when Fill loaded no row, except for NEW, where a missing row is
-            ' expected because the new row is added later. If subDBZugriff failed, the count stays
-            ' 0, so the form also closes.
-            If (intAnzahlAlternativAdressen = 0) And (strAktion <> "NEW") Then
+            ' expected because the new row is added later. If subDBZugriff failed, the count is
+            ' -1, so the form also closes.
+            If (intAnzahlAlternativAdressen <= 0) And (strAktion <> "NEW") Then
                 Me.Close()
             Else
                 'Datenbindung durchführen
@@ -244,6 +244,7 @@ Partial Public Class frmAlternativAdressenSng
             Next
 
         Catch ex As Exception
+            If intAnzahlAlternativAdressen = 0 Then intAnzahlAlternativAdressen = -1
             Dim strHeader As String = "Datenbankzugriff"
             Dim arrMessage() As String
             arrMessage = {"frmAlternativAdressenSng", "subDBZugriff", Err.Number, Err.Description, "Fehler beim Datenbankzugriff"}
