@@ -71,9 +71,10 @@ Public Class frmAnsprechpartnerSng
             subLesenSettings()
             subLesenStartwerte()
             subDBZugriff()
-            ' In EDIT, COPY or DEL without a row, the form closes at once. FormClosing then takes
-            ' its first branch and removes the entry from the overview.
-            If intAnzahlAnsprechpartner = 0 And strAktion <> "NEW" Then
+            ' In EDIT, COPY or DEL without a row, or after a failed read (-1), the form closes at
+            ' once. FormClosing then takes its first branch and removes the entry from the overview
+            ' for a missing row only.
+            If intAnzahlAnsprechpartner <= 0 And strAktion <> "NEW" Then
                 Me.Close()
                 Exit Sub
             End If
@@ -217,6 +218,7 @@ Public Class frmAnsprechpartnerSng
             Next
 
         Catch ex As Exception
+            If intAnzahlAnsprechpartner = 0 Then intAnzahlAnsprechpartner = -1
             fctShowMessageError(New String() {Me.Name, "subDBZugriff", Err.Number, Err.Description, "Fehler beim Datenbankzugriff"}, "Datenbankzugriff", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         End Try
     End Sub
@@ -398,6 +400,7 @@ gb_ende:
     Private Sub frmArtikelSng_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         Try
             '1. Keine Daten vorhanden + Aktion<> NEW
+            If intAnzahlAnsprechpartner < 0 And strAktion <> "NEW" Then Exit Sub
             If intAnzahlAnsprechpartner = 0 And strAktion <> "NEW" Then
                 fctNoRecordMonitoring(0)
                 subUpdateMulti("DEL")
