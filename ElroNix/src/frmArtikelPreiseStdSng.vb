@@ -96,10 +96,11 @@ Public Class frmArtikelPreiseStdSng
 
     Private Sub frmArtikelPreiseStdSng_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
         Try
-            ' With no record loaded for EDIT, DEL or COPY there is nothing to show. Closing routes
-            ' through FormClosing, which removes the overview row.
-            If intAnzahlArtikelPreiseStd = 0 And strAktion <> "NEW" Then
-                fctNoRecordMonitoring(0)
+            ' With no record loaded for EDIT, DEL or COPY, or after a failed read (-1), there is
+            ' nothing to show. Closing routes through FormClosing, which removes the overview row
+            ' of a missing record only.
+            If intAnzahlArtikelPreiseStd <= 0 And strAktion <> "NEW" Then
+                If intAnzahlArtikelPreiseStd = 0 Then fctNoRecordMonitoring(0)
                 Me.Close()
             End If
 
@@ -267,6 +268,7 @@ Public Class frmArtikelPreiseStdSng
             Next
 
         Catch ex As Exception
+            If intAnzahlArtikelPreiseStd = 0 Then intAnzahlArtikelPreiseStd = -1
             strMcaption = "Datenbankzugriff"
             Dim strMessage() As String = {Me.Name, "subDBZugriff", Err.Number, Err.Description, _
                                           "Fehler beim Datenbankzugriff"}
@@ -449,7 +451,8 @@ Public Class frmArtikelPreiseStdSng
     ''' </summary>
     Private Sub frmArtikelPreisStdSng_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         ' The record vanished before the dialog could use it, so it is removed from the overview
-        ' and the settings are not written.
+        ' and the settings are not written. One whose read failed (-1) stays in the overview.
+        If intAnzahlArtikelPreiseStd < 0 And strAktion <> "NEW" Then Exit Sub
         If intAnzahlArtikelPreiseStd = 0 And strAktion <> "NEW" Then
             fctNoRecordMonitoring(0)
             subUpdateMulti("DEL")
