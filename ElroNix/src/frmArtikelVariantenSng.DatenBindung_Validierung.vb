@@ -6,7 +6,7 @@ Partial Public Class frmArtikelVariantenSng
     Inherits System.Windows.Forms.Form
 
     Private Sub frmKundenPreiseSng_Shown(sender As Object, e As EventArgs) Handles Me.Shown
-        If intAnzahlArtikelVarianten = 0 And Not (strAktion = "NEW") Then
+        If intAnzahlArtikelVarianten <= 0 And Not (strAktion = "NEW") Then
             'Fenster wieder schliessen wenn keine Artikel-Variante vorhanden ist!
             '---------------------------------------------------------------------
             Me.Close()
@@ -244,6 +244,7 @@ Partial Public Class frmArtikelVariantenSng
             Next
 
         Catch exp As Exception
+            If intAnzahlArtikelVarianten = 0 Then intAnzahlArtikelVarianten = -1
             strMeldungen(0) = Me.Name
             strMeldungen(1) = "subDBZugriff"
             strMeldungen(2) = Err.Number

@@ -16,7 +16,8 @@ Partial Public Class frmArtikelVariantenSng
     Private Sub frmArtikelSng_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' A count of zero from the last fill means the variant no longer exists in the database.
         ' In that case nothing is saved, the list is refreshed as after a delete, and settings are
-        ' not written.
+        ' not written. After a failed read (-1) the dialog only closes and the list stays.
+        If intAnzahlArtikelVarianten < 0 And strAktion <> "NEW" Then Exit Sub
         If intAnzahlArtikelVarianten = 0 And strAktion <> "NEW" Then
             fctNoRecordMonitoring(0)
             subUpdateMulti("DEL")
