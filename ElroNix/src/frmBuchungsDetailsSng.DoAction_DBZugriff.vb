@@ -322,6 +322,7 @@ Partial Public Class frmBuchungsDetailsSng
             dsDetailsSng.EnforceConstraints = True
 
         Catch ex As System.Exception
+            If intAnzahlDetailsSng = 0 Then intAnzahlDetailsSng = -1
 
             Dim arrError() As String = {Me.Name, "subDBZugriff Details", CStr(Err.Number), Err.Description, "Fehler beim Datenbankzugriff"}
             fctShowMessageError(arrError, "Datenbankzugriff Details", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)

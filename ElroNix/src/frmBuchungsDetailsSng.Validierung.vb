@@ -83,7 +83,9 @@ Partial Public Class frmBuchungsDetailsSng
 
     Private Sub frmBuchungsDetailsSng_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' No records are left on an existing booking. This path reports that, runs the
-        ' multi-update with DEL and exits before the settings are written.
+        ' multi-update with DEL and exits before the settings are written. After a failed read
+        ' (-1) it only exits, and the line stays in the booking's list.
+        If intAnzahlDetailsSng < 0 And Not strAktion = "NEW" Then Exit Sub
         If intAnzahlDetailsSng = 0 And Not strAktion = "NEW" Then
             ' - Funktionsaufruf -------------------------------------------------------------------
             modDialoge.fctNoRecordMonitoring(0)
