@@ -283,6 +283,7 @@ Public Class frmJournalSng
             Next
 
         Catch ex As Exception
+            If intAnzahlJournal = 0 Then intAnzahlJournal = -1
             Dim strMsgTitle As String = "Datenbankzugriff"
             Dim strError() As String = {Me.Name, "subDBZugriff", Err.Number, Err.Description, "Fehler beim Datenbankzugriff"}
             fctShowMessageError(strError, strMsgTitle, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
@@ -368,6 +369,8 @@ Public Class frmJournalSng
     Private Sub frmArtikelSng_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
 
         'Keinen Datensatz gefunden
+        ' After a failed read (-1) the form only closes, and the booking stays in the overview.
+        If intAnzahlJournal < 0 And Not Me.strAktion = "NEW" Then Exit Sub
         If intAnzahlJournal = 0 And Not Me.strAktion = "NEW" Then
             ' When no record was found, the user is told, and the row is removed from the overview
             ' before anything else runs. The settings are not written on this path.
