@@ -136,9 +136,10 @@ Public Class frmNotizenSng
     Private Sub frmNotizenSng_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
 
         ' Nothing was loaded for an existing note, so it is reported and the dialog closes.
-        ' FormClosing then removes the note from the overview lists.
-        If intAnzahlNotizen = 0 And strAktion <> "NEW" Then
-            Call fctNoRecordMonitoring(0)
+        ' FormClosing then removes the note from the overview lists. After a failed read (-1) the
+        ' dialog only closes.
+        If intAnzahlNotizen <= 0 And strAktion <> "NEW" Then
+            If intAnzahlNotizen = 0 Then Call fctNoRecordMonitoring(0)
             Me.Close()
         End If
 
@@ -402,6 +403,7 @@ Public Class frmNotizenSng
             strMessage(4) = "Fehler beim Datenbankzugriff"
 
             Call fctShowMessageError(strMessage, strTitel, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            If intAnzahlNotizen = 0 Then intAnzahlNotizen = -1
         End Try
 
     End Sub
@@ -546,7 +548,9 @@ Public Class frmNotizenSng
 
         Try
             ' This is the same condition as in Shown: the note has vanished, so it is removed from
-            ' the overview lists and the window settings are not saved.
+            ' the overview lists and the window settings are not saved. One whose read failed (-1)
+            ' stays in them.
+            If intAnzahlNotizen < 0 And strAktion <> "NEW" Then Exit Sub
             If intAnzahlNotizen = 0 And strAktion <> "NEW" Then  ' wenn keine Notizen vorhanden sind
                 Call subUpdateMulti("DEL")
                 Exit Sub
