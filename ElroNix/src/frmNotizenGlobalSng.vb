@@ -62,10 +62,10 @@ Public Class frmNotizenGlobalSng
     '******                                     Form angezeigt                                     **********
     '********************************************************************************************************
     Private Sub frmNotizenSng_Shown(sender As Object, e As EventArgs) Handles Me.Shown
-        ' Nothing was loaded for an existing note, so the dialog closes at once. FormClosing meets
-        ' the same condition and removes the entry from the overview.
-        If intAnzahlNotizen = 0 And strAktion <> "NEW" Then
-            fctNoRecordMonitoring(0)
+        ' Nothing was loaded for an existing note, or the read failed (-1), so the dialog closes at
+        ' once. FormClosing meets the same condition and removes a missing entry from the overview.
+        If intAnzahlNotizen <= 0 And strAktion <> "NEW" Then
+            If intAnzahlNotizen = 0 Then fctNoRecordMonitoring(0)
             Me.Close()
         End If
         If strAktion = "DEL" Then
@@ -168,6 +168,7 @@ Public Class frmNotizenGlobalSng
 
         Catch ex As Exception
             Dim strMessage As String = "Datenbankzugriff"
+            If intAnzahlNotizen = 0 Then intAnzahlNotizen = -1
             Dim strArray() As String = {"frmNotizenGlobalSng", "subDBZugriff", Err.Number, Err.Description, "Fehler beim Datenbankzugriff"}
             fctShowMessageError(strArray, strMessage, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         End Try
@@ -233,6 +234,7 @@ Public Class frmNotizenGlobalSng
     Private Sub frmArtikelSng_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Try
             ' Kontrolle falls kein Datensatz vorhanden ist
+            If intAnzahlNotizen < 0 And strAktion <> "NEW" Then Exit Sub
             If intAnzahlNotizen = 0 And strAktion <> "NEW" Then
                 subUpdateMulti("DEL")
                 Exit Sub
