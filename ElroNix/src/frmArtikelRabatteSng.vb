@@ -136,8 +136,9 @@ Public Class frmArtikelRabatteSng
     End Sub
 
     Private Sub frmArtikelRabatteSng_Shown(sender As Object, e As EventArgs) Handles Me.Shown
-        ' A missing record closes the dialog at once, and FormClosing then drops it from the list.
-        If intAnzahlArtikelRabatte = 0 And strAktion <> "NEW" Then
+        ' A missing record, or a failed read (-1), closes the dialog at once, and FormClosing then
+        ' drops a missing one from the list.
+        If intAnzahlArtikelRabatte <= 0 And strAktion <> "NEW" Then
             Me.Close()
         End If
 
@@ -337,6 +338,7 @@ Public Class frmArtikelRabatteSng
             Next
 
         Catch ex As Exception
+            If intAnzahlArtikelRabatte = 0 Then intAnzahlArtikelRabatte = -1
             Dim strExceptionMessage(4) As String
             strExceptionMessage(0) = Me.Name
             strExceptionMessage(1) = "subDBZugriff"
@@ -571,6 +573,7 @@ Public Class frmArtikelRabatteSng
 #Region "Datenaktualisierung"
     Private Sub frmArtikelPreisStdSng_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         'Aktualisierung der Datenbank: Akttualisieren, Neuanlegen, Löschen
+        If intAnzahlArtikelRabatte < 0 And strAktion <> "NEW" Then Exit Sub
         If intAnzahlArtikelRabatte = 0 And strAktion <> "NEW" Then
             ' The record was not found at load time, so only the list row is dropped. Exit Sub
             ' also skips saving the window settings.
