@@ -76,9 +76,9 @@ Public Class frmArtikelPreiseSng
 
     Private Sub frmArtikelPreiseStdSng_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Shown
 
-        ' Nothing was loaded for an existing price. Closing here lets FormClosing report it and
-        ' remove the entry from the overview.
-        If intAnzahlSonderPreise = 0 And strAktion <> "NEW" Then Me.Close()
+        ' Nothing was loaded for an existing price, or the read failed (-1). Closing here lets
+        ' FormClosing report a missing one and remove the entry from the overview.
+        If intAnzahlSonderPreise <= 0 And strAktion <> "NEW" Then Me.Close()
 
         nbMengeBis.Focus()
         nbArtikelPreis.Focus()
@@ -220,6 +220,7 @@ Public Class frmArtikelPreiseSng
             Next
 
         Catch ex As Exception
+            If intAnzahlSonderPreise = 0 Then intAnzahlSonderPreise = -1
             Dim strProc As String = "Datenbankzugriff"
             Dim strMsg() As String = {Me.Name, "subDBZugriff", Err.Number, Err.Description, "Fehler beim Datenbankzugriff"}
             Call fctShowMessageError(strMsg, strProc, MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1)
@@ -384,6 +385,7 @@ Public Class frmArtikelPreiseSng
     Private Sub frmArtikelPreisStdSng_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         'wenn keine Datensätze vorhanden sind...
+        If intAnzahlSonderPreise < 0 And strAktion <> "NEW" Then Exit Sub
         If intAnzahlSonderPreise = 0 And strAktion <> "NEW" Then Call fctNoRecordMonitoring(0) : subUpdateMulti("DEL") : Exit Sub
 
         Select Case strAktion
