@@ -68,8 +68,9 @@ Public Class frmFENBETOEinstellungenSng
     End Sub
 
     Private Sub frmKundenPreiseSng_Shown(sender As System.Object, e As System.EventArgs) Handles MyBase.Shown
-        ' A missing record closes the dialog at once, and FormClosing then shows the notice.
-        If intAnzahlFENBETOEinstellungen = 0 And Not strAktion = "NEW" Then Me.Close()
+        ' A missing record, or a failed read (-1), closes the dialog at once, and FormClosing then
+        ' shows the notice for a missing one.
+        If intAnzahlFENBETOEinstellungen <= 0 And Not strAktion = "NEW" Then Me.Close()
         txbFENBETONummer.Focus()
     End Sub
 
@@ -180,6 +181,7 @@ Public Class frmFENBETOEinstellungenSng
             dsFENBETOEinstellungenSng.Tables("FENBETO").Columns("FENBETOIdent").ReadOnly = False
 
         Catch ex As Exception
+            If intAnzahlFENBETOEinstellungen = 0 Then intAnzahlFENBETOEinstellungen = -1
             Dim strMSGTEXT() As String = {Me.Name, "subDBZugriff", Err.Number, Err.Description, "Fehler beim Datenbankzugriff"}
             fctShowMessageError(strMSGTEXT, "Datenbankzugriff", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1)
         End Try
@@ -280,6 +282,7 @@ Public Class frmFENBETOEinstellungenSng
     Private Sub frmArtikelSng_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         ' No row was loaded for an existing record, so show the notice and remove the entry from
         ' the calling list.
+        If intAnzahlFENBETOEinstellungen < 0 And Not strAktion = "NEW" Then Exit Sub
         If intAnzahlFENBETOEinstellungen = 0 And Not strAktion = "NEW" Then
             fctNoRecordMonitoring(0)                            'Hinweismeldung
             subUpdateMulti("DEL")                               'In übergeordnete Listen eintragen
