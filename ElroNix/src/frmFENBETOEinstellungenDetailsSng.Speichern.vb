@@ -121,6 +121,7 @@ Validierung:
 
     Private Sub frmArtikelSng_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Wenn keine Records vorhanden, direkt Schließen und paar Aktivitäten, falls keine records vorhanden sind
+        If intAnzahlFENBETOEinstellungenDetailsSng < 0 And Not strAktion = "NEW" Then Exit Sub
         If intAnzahlFENBETOEinstellungenDetailsSng = 0 And Not strAktion = "NEW" Then
             fctNoRecordMonitoring(0)
             subUpdateMulti("DEL")

@@ -91,9 +91,9 @@ Partial Public Class frmFENBETOEinstellungenDetailsSng
     End Sub
 
     Private Sub frmKundenPreiseSng_Shown(sender As Object, e As EventArgs) Handles Me.Shown
-        ' The row count comes from Fill. When no row was loaded, or loading failed, every action
-        ' except NEW closes the dialog at once.
-        If (intAnzahlFENBETOEinstellungenDetailsSng = 0) And strAktion <> "NEW" Then
+        ' The row count comes from Fill. When no row was loaded, or loading failed (-1), every
+        ' action except NEW closes the dialog at once.
+        If (intAnzahlFENBETOEinstellungenDetailsSng <= 0) And strAktion <> "NEW" Then
             Me.Close()
         End If
 
@@ -278,6 +278,7 @@ Partial Public Class frmFENBETOEinstellungenDetailsSng
             Next
 
         Catch ex As Exception
+            If intAnzahlFENBETOEinstellungenDetailsSng = 0 Then intAnzahlFENBETOEinstellungenDetailsSng = -1
             Dim strTitle As String = "Datenbankzugriff"
 
             Dim strReportedText(4) As String
