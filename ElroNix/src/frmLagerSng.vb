@@ -158,7 +158,7 @@ Public Class frmLagerSng
     Private Sub frmLagerSng_Shown(sender As Object, e As EventArgs) Handles Me.Shown
 
         'Sicherstellen, dass Dialog geschlossen wird bei delete und intanzahl = 0
-        If intAnzahlLager = 0 And strAktion <> "NEW" Then
+        If intAnzahlLager <= 0 And strAktion <> "NEW" Then
             Me.Close()
         End If
         nbLagerBestand.Focus()
@@ -382,6 +382,7 @@ Public Class frmLagerSng
             Next
 
         Catch ex As Exception
+            If intAnzahlLager = 0 Then intAnzahlLager = -1
 
             Dim strCaption As String = "Datenbankzugriff"
             Dim strFehler As String() = New String(4) {}
@@ -616,7 +617,8 @@ Public Class frmLagerSng
         'Prüfen, ob Löschen bei intanzahl = 0
         Dim dlgResult As DialogResult
         ' No row was found for an existing position, so it is removed from the overviews. The
-        ' window settings are not saved in this case.
+        ' window settings are not saved in this case. One whose read failed (-1) stays.
+        If intAnzahlLager < 0 And strAktion <> "NEW" Then Exit Sub
         If intAnzahlLager = 0 And strAktion <> "NEW" Then
             modDialoge.fctNoRecordMonitoring(0)
             subUpdateMulti("DEL")
