@@ -497,9 +497,8 @@ Public Class frmArtikelPreiseStdSng
                             End If
                         End If
                     End If
-                ' New and copied rows are inserted through fctIncludeRecord, not the adapter. Its
-                ' Boolean result is not checked here, so a failed insert still lets the dialog
-                ' close after its error message.
+                ' New and copied rows are inserted through fctIncludeRecord, not the adapter. A
+                ' failed insert keeps the dialog open after its error message.
                 Case "NEW", "COPY"
                     If strClose = "CANCEL" Then
                         If fctCancelMonitoring(strAktion, False, False) <> DialogResult.Yes Then
