@@ -136,9 +136,10 @@ Public Class frmWiedervorlagenSng
             Call cLockUpdate.LockWindow(Me.Handle, True)
 
             ' The record no longer exists, so the dialog closes. FormClosing sees the same
-            ' condition and also removes the ident from the pooled lists.
-            If intAnzahlWV = 0 And strAktion <> "NEW" Then
-                Call fctNoRecordMonitoring(0)
+            ' condition and also removes the ident from the pooled lists. After a failed read (-1)
+            ' the dialog only closes.
+            If intAnzahlWV <= 0 And strAktion <> "NEW" Then
+                If intAnzahlWV = 0 Then Call fctNoRecordMonitoring(0)
                 Call cLockUpdate.LockWindow(Me.Handle, False)
                 Me.Close()
                 Exit Sub
@@ -378,6 +379,7 @@ Public Class frmWiedervorlagenSng
 
         Catch ex As Exception
             Call fctShowMessageError(New String() {"frmWiedervorlagenSng", "subDBZugriff", Err.Number, Err.Description, "Fehler beim Datenbankzugriff"}, "Datenbankzugriff", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            If intAnzahlWV = 0 Then intAnzahlWV = -1
         End Try
     End Sub
 
@@ -521,6 +523,8 @@ Public Class frmWiedervorlagenSng
 
     Private Sub frmWiedervorlagenSng_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Try
+            ' A reminder whose read failed (-1) stays in the pooled lists.
+            If intAnzahlWV < 0 And strAktion <> "NEW" Then Exit Sub
             If intAnzahlWV = 0 And strAktion <> "NEW" Then
                 Call fctNoRecordMonitoring(0)
                 Call subUpdateMulti("DEL")
