@@ -608,8 +608,8 @@ Public Class frmWiedervorlagenSng
     End Sub
 
     ''' <summary>
-    ''' Returns True to keep the dialog open. It returns False after a successful save, after a
-    ''' handled conflict, and after any other error.
+    ''' Returns True to keep the dialog open, also after an error. It returns False after a
+    ''' successful save and after a handled conflict.
     ''' </summary>
     Function fctDatenaktualisierung() As Boolean
         Try
@@ -664,6 +664,7 @@ Public Class frmWiedervorlagenSng
 
         Catch ex As Exception
             Call fctShowMessageError(New String() {Me.Name, "subDatenaktualisierung", Err.Number, Err.Description, "Probleme beim Aktualisieren der Daten"}, "Datenaktualisierung", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            Return True
         End Try
     End Function
 
