@@ -514,7 +514,7 @@ Public Class frmMahnungenSng
             ' A concurrency error means the database row no longer matched. A refill decides what
             ' happened: zero rows means it was removed elsewhere, otherwise it was changed
             ' elsewhere. Returning True makes FormClosing cancel the close, so the dialog stays
-            ' open with the reloaded data; every other path returns False.
+            ' open with the reloaded data, as after a failed save; every other path returns False.
             Select Case strAktion
                 Case Is = "NEW"
                     Call fctNoIncludeMonitoring()
@@ -552,6 +552,7 @@ Public Class frmMahnungenSng
             strMsg(3) = Err.Description
             strMsg(4) = "Probleme beim Aktualisieren der Daten"
             fctShowMessageError(strMsg, strTitl, MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1)
+            Return True
         End Try
     End Function
 
