@@ -625,6 +625,7 @@ Public Class frmOffenePostenSng
             Dim strMessage As String = "Datenaktualisierung"
             Dim strTags() As String = {Me.Name, "subDatenaktualisierung", Err.Number.ToString, Err.Description, "Probleme beim Aktualisieren der Daten"}
             fctShowMessageError(strTags, strMessage, MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1)
+            bolReturnValue = True
         End Try
 
         Return bolReturnValue
