@@ -609,7 +609,7 @@ Public Class frmOffenePostenSng
                 Case "EDIT"
                     If fctdsOPSngFill() = 0 Then
                         fctEditNoRecordMonitoring()
-                        subUpdateMulti()
+                        subUpdateMulti("DEL")
                     Else
                         Select Case fctEditChangeRecordMonitoring()
                             Case Windows.Forms.DialogResult.Yes
