@@ -509,7 +509,7 @@ Partial Public Class frmKundenpreiseAdresseSng
             End With
 
         Catch ex As Exception
-            intAnzahlKundenPreise = -1
+            If intAnzahlKundenPreise = 0 Then intAnzahlKundenPreise = -1
             Dim strMsgTitle = "Datenbankzugriff"
             Dim strFehler(4) As String
             strFehler(0) = Me.Name

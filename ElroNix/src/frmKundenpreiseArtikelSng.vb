@@ -392,7 +392,7 @@ Public Class frmKundenpreiseArtikelSng
             Next
 
         Catch ex As Exception
-            intAnzahlKundenPreise = -1
+            If intAnzahlKundenPreise = 0 Then intAnzahlKundenPreise = -1
 
             strError(0) = Me.Name
             strError(1) = "subDBZugriff"
