@@ -1087,7 +1087,7 @@ Public Class frmAdressArten
 
     End Sub
 
-    Private Sub txbBriefanredeKBZ_LostFocus(sender As Object, e As EventArgs) Handles txbAdressartKBZ.LostFocus
+    Private Sub txbAdressartKBZ_LostFocus(sender As Object, e As EventArgs) Handles txbAdressartKBZ.LostFocus
         '==============================================================
 
         '20.06.2016 Leerzeichen vor Text entfernen

@@ -681,7 +681,7 @@ Public Class frmAdressGruppen
         Return True
     End Function
 
-    Private Sub frmOrte_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmAdressGruppen_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
 
             ' Closes with CloseReason.None are cancelled, and so is the one a button's DialogResult
@@ -852,7 +852,7 @@ Public Class frmAdressGruppen
     ''' The trimmed value goes to both row and box, so stored codes have no outer spaces. Errors,
     ''' for example when there is no current row, are ignored.
     ''' </summary>
-    Private Sub txbBriefanredeKBZ_LostFocus(sender As Object, e As EventArgs) Handles txbAdressGruppenKBZ.LostFocus
+    Private Sub txbAdressGruppenKBZ_LostFocus(sender As Object, e As EventArgs) Handles txbAdressGruppenKBZ.LostFocus
         Try
             bs.Current("AdressGruppenKurzBezeichnung") = txbAdressGruppenKBZ.Text.Trim
             txbAdressGruppenKBZ.Text = txbAdressGruppenKBZ.Text.Trim

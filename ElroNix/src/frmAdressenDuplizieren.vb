@@ -781,7 +781,7 @@ Public Class frmAdressenDuplizieren
     ''' Runs on every close, including after Close in the OK and cancel handlers, so size and
     ''' position are saved whichever way the dialog ends.
     ''' </summary>
-    Private Sub frmOrte_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmAdressenDuplizieren_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Try
             subSchreibenSettings()
 

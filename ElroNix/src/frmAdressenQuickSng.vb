@@ -583,7 +583,7 @@ __NeueBeziehung: '============================== Typ ===========================
     End Function
 
 
-    Private Sub frmArtikelSng_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub frmAdressenQuickSng_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles MyBase.FormClosing
         ' The record was missing at load: nothing is saved and the layout is not written.
         If intAnzahlAdressenQuick = 0 And strAktion <> "NEW" Then
             fctNoRecordMonitoring(1)

@@ -370,7 +370,7 @@ Partial Public Class frmAdressenSng
     ''' <summary>
     ''' Startdefinitionen
     ''' </summary>
-    Private Sub frmArtikelSng_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub frmAdressenSng_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
 
         ' Everything in Shown runs inside this Try, so any failure is reported as an
         ' address-number error, and bolStart then stays False.

@@ -409,7 +409,7 @@ line9:
             fctShowMessageError(strError, strMethode, MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
         End Try
     End Function
-    Private Sub frmArtikelSng_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmAlternativAdressenQuickSng_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         'Kontrolle ob Record vorhanden
         If intAnzahlAlternativAdressen = 0 And Not strAktion = "NEW" Then
             fctNoRecordMonitoring(0)

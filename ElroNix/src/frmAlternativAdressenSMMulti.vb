@@ -47,7 +47,7 @@ Public Class frmAlternativAdressenSMMulti
 
 #Region " Laden "
 
-    Private Sub frmAnsprechpartnerMulti_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmAlternativAdressenSMMulti_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
 
             ' This must run before subDatenbindung, which reads its tables from dsDatenPool.
@@ -120,7 +120,7 @@ Public Class frmAlternativAdressenSMMulti
 #End Region
 
 #Region " Start, Load und Show "
-    Private Sub frmAdressenSMMulti_Shown(sender As Object, e As System.EventArgs) Handles MyBase.Shown
+    Private Sub frmAlternativAdressenSMMulti_Shown(sender As Object, e As System.EventArgs) Handles MyBase.Shown
         Try
             ' With bolStart already True, this assignment raises SelectedValueChanged and
             ' pre-filters the grid. In mode 6 the value is matched against LieferantenIdent.

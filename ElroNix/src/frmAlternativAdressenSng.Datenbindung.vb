@@ -322,7 +322,7 @@ BG:         With cbBriefgruss
     ''' Decides what happens to pending changes when the dialog closes. Setting e.Cancel = True
     ''' keeps the dialog open so the entry can be corrected.
     ''' </summary>
-    Private Sub frmArtikelSng_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmAlternativAdressenSng_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
             ' With no rows loaded outside NEW, the record no longer exists. The dialog reports
             ' this and closes without saving settings; after a failed read (-1) it only closes.

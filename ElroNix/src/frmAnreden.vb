@@ -436,7 +436,7 @@ Public Class frmAnreden
             chbSperreAPP.DataBindings.Add("Checked", bs, "SperreAPP", True)
             chbPrivatanrede.DataBindings.Add("Checked", bs, "Privatanrede", True)
             ' This binds Text rather than Value, so an empty box can stand for NULL.
-            ' nudSRFOrt_LostFocus does the conversion.
+            ' nudSRF_LostFocus does the conversion.
             nudSRF.DataBindings.Add("Text", bs, "SRF")
 
         Catch ex As Exception
@@ -1116,7 +1116,7 @@ Public Class frmAnreden
     ''' insert prompt. In every "NEW" route the close is cancelled and the form stays open in "EDIT"
     ''' mode, so only the edit path actually closes the window.
     ''' </summary>
-    Private Sub frmOrte_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmAnreden_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
             ' A close with CloseReason.None is always refused; btnInsert carries DialogResult Cancel
             ' in the designer, so clicking it can raise this close request (Mono: before the Click,
@@ -1383,7 +1383,7 @@ Public Class frmAnreden
     ''' NULL and "", while "3" stays "3". Empty text makes CDbl throw, and the error is swallowed,
     ''' so the row keeps its value.
     ''' </summary>
-    Private Sub nudSRFOrt_LostFocus(sender As Object, e As System.EventArgs) Handles nudSRF.LostFocus
+    Private Sub nudSRF_LostFocus(sender As Object, e As System.EventArgs) Handles nudSRF.LostFocus
         Try
             bs.Current("SRF") = IIf(CDbl(nudSRF.Text) = 0, DBNull.Value, nudSRF.Text)
             nudSRF.Text = IIf(CDbl(nudSRF.Text) = 0, "", nudSRF.Text)

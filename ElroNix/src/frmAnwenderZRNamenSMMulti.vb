@@ -336,7 +336,7 @@ Public Class frmAnwenderZRNamenSMMulti
 
 
   End Sub
-  Private Sub frmAnsprechpartnerMulti_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+  Private Sub frmAnwenderZRNamenSMMulti_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
     Call subSchreibenSettings()
   End Sub
 

@@ -755,7 +755,7 @@ Public Class frmArtikelDuplizieren
     ''' Every way of closing, whether OK, Abbrechen or the window button, passes through here, so
     ''' the size and position are saved each time.
     ''' </summary>
-    Private Sub frmOrte_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmArtikelDuplizieren_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
             subSchreibenSettings()
         Catch ex As Exception

@@ -26,7 +26,7 @@ Public Class frmArtikelPreiseSng
     Public Property ArtikelPreiseSng_VKMe As Short
     Public Property VariantenSperre As Boolean
 
-    Private Sub frmArtikelPreiseStd_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmArtikelPreiseSng_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Call subLesenSettings()
         Call subLesenStartwerte()
@@ -74,7 +74,7 @@ Public Class frmArtikelPreiseSng
 
     End Sub
 
-    Private Sub frmArtikelPreiseStdSng_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+    Private Sub frmArtikelPreiseSng_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Shown
 
         ' Nothing was loaded for an existing price, or the read failed (-1). Closing here lets
         ' FormClosing report a missing one and remove the entry from the overview.
@@ -382,7 +382,7 @@ Public Class frmArtikelPreiseSng
     ''' The closing event does the saving. e.Cancel keeps the form open after a failed check or a
     ''' concurrency abort. After an early exit the settings are not written.
     ''' </summary>
-    Private Sub frmArtikelPreisStdSng_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmArtikelPreiseSng_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         'wenn keine Datensätze vorhanden sind...
         If intAnzahlSonderPreise < 0 And strAktion <> "NEW" Then Exit Sub

@@ -131,7 +131,7 @@ Partial Public Class frmArtikelQuickSng
     ''' Setting e.Cancel to True keeps the dialog open after a failed validation or save. Settings
     ''' are written only when no branch exits early.
     ''' </summary>
-    Private Sub frmArtikelSng_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmArtikelQuickSng_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         '--> Prüfen ob es eine Anzahl Datensätze grösser 0 ist
         If intAnzahlArtikelQuick = 0 And strAktion = "NEW" = False Then

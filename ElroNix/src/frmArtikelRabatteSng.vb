@@ -571,7 +571,7 @@ Public Class frmArtikelRabatteSng
     End Function
 
 #Region "Datenaktualisierung"
-    Private Sub frmArtikelPreisStdSng_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub frmArtikelRabatteSng_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         'Aktualisierung der Datenbank: Akttualisieren, Neuanlegen, Löschen
         If intAnzahlArtikelRabatte < 0 And strAktion <> "NEW" Then Exit Sub
         If intAnzahlArtikelRabatte = 0 And strAktion <> "NEW" Then

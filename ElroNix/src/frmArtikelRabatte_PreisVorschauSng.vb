@@ -345,7 +345,7 @@ Public Class frmArtikelRabatte_PreisVorschauSng
 
 #Region "Sonstige Ereignisse"
 
-    Private Sub frmArtikelPreisStdSng_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmArtikelRabatte_PreisVorschauSng_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
     End Sub
 

@@ -105,7 +105,7 @@ Public Class frmArtikelSMMulti
         Me.Close()
     End Sub
 
-    Private Sub dgvAdressen_DoubleClick(sender As Object, e As EventArgs) Handles dgvArtikel.DoubleClick
+    Private Sub dgvArtikel_DoubleClick(sender As Object, e As EventArgs) Handles dgvArtikel.DoubleClick
         ' With no visible rows, a double-click shows a message instead of taking over an article.
         If bsArtikelSMMulti.Count = 0 Then
             Call fctLeeresDGV("Artikel")
