@@ -491,7 +491,7 @@ Public Class frmAdressArten
 
                 Case "DEL"
 
-                    '26.11.18 Neue Logik #29087
+                    '26.11.18 Neue Logik
                     If fctCrossDeleteMonitoring() = Windows.Forms.DialogResult.Yes Then
                         'UPDATE
                         fctUpdate()
