@@ -285,10 +285,10 @@ Public Class frmAdressenDuplizieren
                 ' cache row is added for them.
                 If dsOriginalTabellen.Tables("KP").Rows.Count > 0 Then
                     ' da.Fill opens a closed connection itself and closes it again, so the
-                    ' connection is closed at this point; 0 is ConnectionState.Closed. The stored
+                    ' connection is closed at this point. The stored
                     ' procedure calls need an open connection, and it is opened only when there
                     ' are rows to copy.
-                    If con.State = 0 Then
+                    If con.State = ConnectionState.Closed Then
                         con.Open()
                     End If
                     ' Each row is inserted by its own call, with no transaction around the calls.
@@ -368,7 +368,7 @@ Public Class frmAdressenDuplizieren
 
                 If dsOriginalTabellen.Tables("AP").Rows.Count > 0 Then
 
-                    If con.State = 0 Then
+                    If con.State = ConnectionState.Closed Then
                         con.Open()
                     End If
 
@@ -492,7 +492,7 @@ Public Class frmAdressenDuplizieren
 
                 If dsOriginalTabellen.Tables("AA").Rows.Count > 0 Then
 
-                    If con.State = 0 Then
+                    If con.State = ConnectionState.Closed Then
                         con.Open()
                     End If
 
@@ -590,7 +590,7 @@ Public Class frmAdressenDuplizieren
                 End With
 
                 If dsOriginalTabellen.Tables("Notizen").Rows.Count > 0 Then
-                    If con.State = 0 Then
+                    If con.State = ConnectionState.Closed Then
                         con.Open()
                     End If
                     For Each drNotizen As DataRow In dsOriginalTabellen.Tables("Notizen").Rows
