@@ -286,8 +286,8 @@ Partial Public Class frmAnwenderZugriffsrechte
                     If chkBericht.Checked = True Then
                         chkExecute.Checked = True
                     Else
-                        drResult = MessageBox.Show("Möchten Sie die folgenden" & Microsoft.VisualBasic.Chr(13) & Microsoft.VisualBasic.Chr(10) & _
-                                        "Stamm-Zugriffsberechtigen löschen?" & Microsoft.VisualBasic.Chr(13) & Microsoft.VisualBasic.Chr(10) & _
+                        drResult = MessageBox.Show("Möchten Sie die folgenden" & vbCrLf & _
+                                        "Stamm-Zugriffsberechtigen löschen?" & vbCrLf & _
                                         " - " & "Execute",
                                         "Löschen Zugriffsberechtigungen", MessageBoxButtons.YesNo)
                         If drResult = DialogResult.Yes Then
@@ -1107,11 +1107,11 @@ Partial Public Class frmAnwenderZugriffsrechte
                 If blnDuplicate Then
                     'Gesperrt versus nicht gesperrt
                     If bolDoubletLocked Then
-                        MessageBox.Show("Die Briefanrede ist schon vorhanden!" & Chr(13) & Chr(10) & _
-                                        "Duplikat ist gesperrt!" & Chr(13) & Chr(10) & Chr(13) & Chr(10) & _
+                        MessageBox.Show("Die Briefanrede ist schon vorhanden!" & vbCrLf & _
+                                        "Duplikat ist gesperrt!" & vbCrLf & vbCrLf & _
                                         "Bitte die Daten anpassen", "Validierung")
                     Else
-                        MessageBox.Show("Die Briefanrede ist schon vorhanden!" & Chr(13) & Chr(10) & Chr(13) & Chr(10) & _
+                        MessageBox.Show("Die Briefanrede ist schon vorhanden!" & vbCrLf & vbCrLf & _
                                         "Bitte die Daten anpassen", "Validierung")
                     End If
                     Return True
@@ -1121,15 +1121,15 @@ Partial Public Class frmAnwenderZugriffsrechte
                 'Will heißen, in Bearbeitung ist der Name kommt aber jetzt doppelt vor
                 'Es wird die Sperre aller vorhandenen Duplikate vorausgesetzt
                 If blnDPlocked = True Then
-                    MessageBox.Show("Die Briefanrede kommt mehrfach vor!" & Chr(13) & Chr(10) & _
-                                    "Duplikat ist gesperrt!" & Chr(13) & Chr(10) & Chr(13) & Chr(10) & _
+                    MessageBox.Show("Die Briefanrede kommt mehrfach vor!" & vbCrLf & _
+                                    "Duplikat ist gesperrt!" & vbCrLf & vbCrLf & _
                                     "Bitte die Daten anpassen", "Validierung")
                     Return True
                 End If
 
                 If blnKZpresent = True Then
-                    MessageBox.Show("Die Kurzbezeichnung für die Briefanrede kommt mehrfach vor!" & Chr(13) & Chr(10) & _
-                                    "Duplikat ist gesperrt!" & Chr(13) & Chr(10) & Chr(13) & Chr(10) & _
+                    MessageBox.Show("Die Kurzbezeichnung für die Briefanrede kommt mehrfach vor!" & vbCrLf & _
+                                    "Duplikat ist gesperrt!" & vbCrLf & vbCrLf & _
                                     "Bitte die Daten anpassen", "Validierung")
                     Return True
                 End If

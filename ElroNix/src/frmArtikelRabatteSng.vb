@@ -455,7 +455,7 @@ Public Class frmArtikelRabatteSng
 
                 ' A unit ident of 0 counts as no unit chosen.
                 If cbMe.SelectedValue = 0 Then
-                    MessageBox.Show("Die Mengeneinheit darf nicht leer sein!" & Chr(13) & Chr(10) & Chr(13) & Chr(10) &
+                    MessageBox.Show("Die Mengeneinheit darf nicht leer sein!" & vbCrLf & vbCrLf &
                                     "Bitte den Eintrag kontrollieren!",
                                     "Kontrolle Mengeneinheit",
                                     MessageBoxButtons.OK,
@@ -468,7 +468,7 @@ Public Class frmArtikelRabatteSng
                 ' The text is compared with a number at run time, so "0,00" also counts as zero.
                 ' Answering No keeps the dialog open.
                 If nbArtikelRabatt.Text = 0 Then
-                    If MessageBox.Show("Der Artikel-Rabatt hat den Wert 0 !" & Chr(13) & Chr(10) & Chr(13) & Chr(10) &
+                    If MessageBox.Show("Der Artikel-Rabatt hat den Wert 0 !" & vbCrLf & vbCrLf &
                                        "Soll der Wert übernommen werden?",
                                        "Kontrolle Artikelrabatt",
                                        MessageBoxButtons.YesNo,
@@ -521,16 +521,16 @@ Public Class frmArtikelRabatteSng
 
                 If bolDoppelterSatz = True Then
                     If bolIdenticalRabatt = True Then
-                        MessageBox.Show("Identischer Datensatz für Rabatte schon vorhanden!" & Chr(13) & Chr(10) &
-                                        "Rabatt ebenfalls identisch" & Chr(13) & Chr(10) & Chr(13) & Chr(10) &
+                        MessageBox.Show("Identischer Datensatz für Rabatte schon vorhanden!" & vbCrLf &
+                                        "Rabatt ebenfalls identisch" & vbCrLf & vbCrLf &
                                         "Bitte den Rabatt anpassen und einen Gültigkeits-Zeitraum setzen!",
                                        "Duplikat vorhanden",
                                        MessageBoxButtons.OK,
                                        MessageBoxIcon.Information)
 
                     Else
-                        MessageBox.Show("Identischer Datensatz für Rabatte schon vorhanden!" & Chr(13) & Chr(10) & Chr(13) & Chr(10) &
-                                        "Bei unterschiedlichen Rabatt-Werten bitte" & Chr(13) & Chr(10) &
+                        MessageBox.Show("Identischer Datensatz für Rabatte schon vorhanden!" & vbCrLf & vbCrLf &
+                                        "Bei unterschiedlichen Rabatt-Werten bitte" & vbCrLf &
                                         "einen Gültigkeits-Zeitraum setzen",
                                        "Duplikat vorhanden",
                                        MessageBoxButtons.OK,
@@ -543,8 +543,8 @@ Public Class frmArtikelRabatteSng
                 ' Both bounds pass through the same helpers as in the duplicate check before start
                 ' and end are compared.
                 If fctCheckDateMin(dtxbGueltigVon.Text) > fctCheckDateMax(dtxbGueltigBis.Text) Then
-                    MessageBox.Show("Das Datum für - Gültig von - ist größer" & Chr(13) & Chr(10) &
-                                    "als das Datum für - Gültig Bis -." & Chr(13) & Chr(10) & Chr(13) & Chr(10) &
+                    MessageBox.Show("Das Datum für - Gültig von - ist größer" & vbCrLf &
+                                    "als das Datum für - Gültig Bis -." & vbCrLf & vbCrLf &
                                     " Bitte Start oder Ende anpassen!",
                                     "Ungültige Zeitspanne",
                                     MessageBoxButtons.OK,

@@ -263,16 +263,16 @@ Public Class frmArtikelRabatte_PreisVorschauSng
                     ' or 3 need Euro. These checks use the stored properties, while the price call
                     ' uses the combo selections.
                     If Me.RabattBasis = 1 And Me.VKMe = 255 Then
-                        MessageBox.Show("Die Konstellation aus Rabatt-Basis >Menge<" & Chr(13) &
-                                    Chr(10) & "und der Angabe Euro ist nicht zulässig!" & Chr(13) & Chr(10) & Chr(13) & Chr(10) &
+                        MessageBox.Show("Die Konstellation aus Rabatt-Basis >Menge<" & vbCrLf &
+                                    "und der Angabe Euro ist nicht zulässig!" & vbCrLf & vbCrLf &
                                     "Bitte die Konstellation prüfen und anpassen!", "Konstellation falsch", MessageBoxButtons.OK, MessageBoxIcon.Information)
                         nbMenge.Focus()
                         Exit Sub
                     End If
 
                     If (Me.RabattBasis = 2 Or Me.RabattBasis = 3) And Not Me.VKMe = 255 Then
-                        MessageBox.Show("Die Konstellation aus Rabatt-Basis >Preis oder Umsatz<" & Chr(13) &
-                                    Chr(10) & "in Verbindung mit einer Mengeneinheit ist nicht zulässig!" & Chr(13) & Chr(10) & Chr(13) & Chr(10) &
+                        MessageBox.Show("Die Konstellation aus Rabatt-Basis >Preis oder Umsatz<" & vbCrLf &
+                                    "in Verbindung mit einer Mengeneinheit ist nicht zulässig!" & vbCrLf & vbCrLf &
                                     "Bitte die Konstellation prüfen und anpassen!", "Konstellation falsch", MessageBoxButtons.OK, MessageBoxIcon.Information)
                         nbMenge.Focus()
                         Exit Sub
@@ -307,14 +307,14 @@ Public Class frmArtikelRabatte_PreisVorschauSng
                 ' The fields have already been written at this point, so the zeros stay visible
                 ' behind the message.
                 If Ergebnis(0) = 0 Then
-                    MessageBox.Show("Das System konnte keinen Preis errechnen!" & Chr(13) & Chr(10) &
-                                        Chr(13) & Chr(10) &
-                                        "Folgende Gründe können vorliegen: " & Chr(13) & Chr(10) &
-                                        " - Die Menge liegt außerhalb der Grenzen" & Chr(13) & Chr(10) &
-                                        "     Nehmen Sie einen zusätzlichen Rabattsatz" & Chr(13) & Chr(10) &
-                                        "     auf mit einem Höchstwert oder der Menge 0,0" & Chr(13) & Chr(10) &
-                                        "     (Wird als unendlich interpretiert)" & Chr(13) & Chr(10) &
-                                        " - Rabatt-Art Menge verlangt eine Einheit ungleich Eur" & Chr(13) & Chr(10) &
+                    MessageBox.Show("Das System konnte keinen Preis errechnen!" & vbCrLf &
+                                        vbCrLf &
+                                        "Folgende Gründe können vorliegen: " & vbCrLf &
+                                        " - Die Menge liegt außerhalb der Grenzen" & vbCrLf &
+                                        "     Nehmen Sie einen zusätzlichen Rabattsatz" & vbCrLf &
+                                        "     auf mit einem Höchstwert oder der Menge 0,0" & vbCrLf &
+                                        "     (Wird als unendlich interpretiert)" & vbCrLf &
+                                        " - Rabatt-Art Menge verlangt eine Einheit ungleich Eur" & vbCrLf &
                                         " - Rabatt-Art Preis oder Umsatz verlangen die Einheit Eur", "Berechnungsfehler", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Exit Sub
                 End If
