@@ -90,10 +90,10 @@ Partial Public Class frmArtikelQuickSng
             With scDynLieferant__QualID1
                 .Name = "scDynLieferant__QualID1"
                 .AutoScroll = True
-                .Anchor = CType(AnchorStyles.Top _
+                .Anchor = AnchorStyles.Top _
                     Or AnchorStyles.Left _
                     Or AnchorStyles.Right _
-                    Or AnchorStyles.Bottom, AnchorStyles)
+                    Or AnchorStyles.Bottom
                 .Location = New Point(2, 13)
                 ' Width is read after the group box has been added and docked. It already holds
                 ' the parent's width, not the 30 set in its Size.
@@ -113,9 +113,9 @@ Partial Public Class frmArtikelQuickSng
                 .Location = New Point(2, -3)
                 .Font = New Font("Tahoma", 8, FontStyle.Bold)
                 .TextAlign = ContentAlignment.TopLeft
-                .Anchor = CType(AnchorStyles.Top _
+                .Anchor = AnchorStyles.Top _
                 Or AnchorStyles.Left _
-                Or AnchorStyles.Right, AnchorStyles)
+                Or AnchorStyles.Right
                 .Text = "Lieferant"
                 ' Panel1.Width equals the SplitterDistance set just before, so this label must be
                 ' sized after the splitter is placed.
@@ -132,9 +132,9 @@ Partial Public Class frmArtikelQuickSng
                 .Enabled = True
                 ' DropDownList allows only listed suppliers and no typed text.
                 .DropDownStyle = ComboBoxStyle.DropDownList
-                .Anchor = CType(AnchorStyles.Top _
+                .Anchor = AnchorStyles.Top _
                                 Or AnchorStyles.Left _
-                                Or AnchorStyles.Right, AnchorStyles)
+                                Or AnchorStyles.Right
                 .Size = New Size(scDynLieferant__QualID1.Panel1.Width - 5, 22)
                 .Dock = DockStyle.None
                 .TabIndex = 8
@@ -149,9 +149,9 @@ Partial Public Class frmArtikelQuickSng
                 .Location = New Point(2, -3)
                 .Text = "QualID1"
                 .Font = New Font("Tahoma", 8, FontStyle.Bold)
-                .Anchor = CType(AnchorStyles.Top _
+                .Anchor = AnchorStyles.Top _
                     Or AnchorStyles.Left _
-                    Or AnchorStyles.Right, AnchorStyles)
+                    Or AnchorStyles.Right
                 .Size = New Size(scDynLieferant__QualID1.Panel2.Width - 4, 22)
                 .TextAlign = ContentAlignment.MiddleLeft
             End With
@@ -163,9 +163,9 @@ Partial Public Class frmArtikelQuickSng
                 .Font = New Font("Tahoma", 9, FontStyle.Regular)
                 .Location = New Point(2, 20)
                 .Enabled = True
-                .Anchor = CType(AnchorStyles.Top _
+                .Anchor = AnchorStyles.Top _
                                 Or AnchorStyles.Left _
-                                Or AnchorStyles.Right, AnchorStyles)
+                                Or AnchorStyles.Right
                 .Size = New Size(scDynLieferant__QualID1.Panel2.Width - 5, 22)
                 .Dock = DockStyle.None
                 ' Input is capped at 10 characters, the same as for QualID2.
@@ -181,10 +181,10 @@ Partial Public Class frmArtikelQuickSng
             With scDynEKPreisNetto__Mwst
                 .Name = "scDynEKPreisNetto__Mwst"
                 .AutoScroll = True
-                .Anchor = CType(AnchorStyles.Top _
+                .Anchor = AnchorStyles.Top _
                     Or AnchorStyles.Left _
                     Or AnchorStyles.Right _
-                    Or AnchorStyles.Bottom, AnchorStyles)
+                    Or AnchorStyles.Bottom
                 .Location = New Point(2, 60)
                 .Size = New System.Drawing.Size(gbArtikelVarianten.Width - 4, 48)
                 .TabStop = False
@@ -218,9 +218,9 @@ Partial Public Class frmArtikelQuickSng
                 .Location = New Point(2, 0)
                 .Font = New Font("Tahoma", 8, FontStyle.Bold)
                 .TextAlign = ContentAlignment.TopLeft
-                .Anchor = CType(AnchorStyles.Top _
+                .Anchor = AnchorStyles.Top _
                     Or AnchorStyles.Left _
-                    Or AnchorStyles.Right, AnchorStyles)
+                    Or AnchorStyles.Right
                 .Text = "Preis EK (Netto)"
                 .Size = New Size(scDynEKPreisNetto__Mwst.Panel1.Width - 4, 22)
                 .TextAlign = ContentAlignment.MiddleRight
@@ -233,9 +233,9 @@ Partial Public Class frmArtikelQuickSng
                 .Font = New Font("Tahoma", 9, FontStyle.Regular)
                 .Location = New Point(2, 23)
                 .Enabled = True
-                .Anchor = CType(AnchorStyles.Top _
+                .Anchor = AnchorStyles.Top _
                                 Or AnchorStyles.Left _
-                                Or AnchorStyles.Right, AnchorStyles)
+                                Or AnchorStyles.Right
                 .Size = New Size(scDynEKPreisNetto__Mwst.Panel1.Width - 4, 22)
                 .Dock = DockStyle.None
                 ' Prices carry four decimal places. The start text uses a comma as the decimal
@@ -261,9 +261,9 @@ Partial Public Class frmArtikelQuickSng
                 .Location = New Point(2, 0)
                 .Font = New Font("Tahoma", 8, FontStyle.Bold)
                 .TextAlign = ContentAlignment.TopLeft
-                .Anchor = CType(AnchorStyles.Top _
+                .Anchor = AnchorStyles.Top _
                     Or AnchorStyles.Left _
-                    Or AnchorStyles.Right, AnchorStyles)
+                    Or AnchorStyles.Right
                 .Text = "Mwst. EK (%)"
                 .Size = New Size(scDynMwst__EKPreisBrutto.Panel1.Width - 4, 22)
                 .TextAlign = ContentAlignment.MiddleRight
@@ -277,9 +277,9 @@ Partial Public Class frmArtikelQuickSng
                 .Location = New Point(2, 23)
                 .Enabled = True
                 .DropDownStyle = ComboBoxStyle.DropDownList
-                .Anchor = CType(AnchorStyles.Top _
+                .Anchor = AnchorStyles.Top _
                                 Or AnchorStyles.Left _
-                                Or AnchorStyles.Right, AnchorStyles)
+                                Or AnchorStyles.Right
                 .Size = New Size(scDynMwst__EKPreisBrutto.Panel1.Width - 4, 22)
                 .Dock = DockStyle.None
                 .TabIndex = 4
@@ -298,9 +298,9 @@ Partial Public Class frmArtikelQuickSng
                 .Location = New Point(2, 0)
                 .Font = New Font("Tahoma", 8, FontStyle.Bold)
                 .TextAlign = ContentAlignment.TopLeft
-                .Anchor = CType(AnchorStyles.Top _
+                .Anchor = AnchorStyles.Top _
                     Or AnchorStyles.Left _
-                    Or AnchorStyles.Right, AnchorStyles)
+                    Or AnchorStyles.Right
                 .Text = "Preis EK (Brutto)"
                 .Size = New Size(scDynMwst__EKPreisBrutto.Panel2.Width - 4, 22)
                 .TextAlign = ContentAlignment.MiddleRight
@@ -313,9 +313,9 @@ Partial Public Class frmArtikelQuickSng
                 .Font = New Font("Tahoma", 9, FontStyle.Regular)
                 .Location = New Point(2, 23)
                 .Enabled = True
-                .Anchor = CType(AnchorStyles.Top _
+                .Anchor = AnchorStyles.Top _
                                 Or AnchorStyles.Left _
-                                Or AnchorStyles.Right, AnchorStyles)
+                                Or AnchorStyles.Right
                 .Size = New Size(scDynMwst__EKPreisBrutto.Panel2.Width - 5, 22)
                 .Dock = DockStyle.None
                 .Decimale = 4
@@ -333,10 +333,10 @@ Partial Public Class frmArtikelQuickSng
             With scDynVKPreisNetto__Mwst
                 .Name = "scDynVKPreisNetto__Mwst"
                 .AutoScroll = True
-                .Anchor = CType(AnchorStyles.Top _
+                .Anchor = AnchorStyles.Top _
                     Or AnchorStyles.Left _
                     Or AnchorStyles.Right _
-                    Or AnchorStyles.Bottom, AnchorStyles)
+                    Or AnchorStyles.Bottom
                 ' This uses the same location as the EK row, but inside gbStandardPreise. It is
                 ' sized from gbArtikelVarianten because both groups dock Top in gbZusatzdaten and
                 ' so share its width.
@@ -363,9 +363,9 @@ Partial Public Class frmArtikelQuickSng
                 .Location = New Point(2, -5)
                 .Font = New Font("Tahoma", 8, FontStyle.Bold)
                 .TextAlign = ContentAlignment.TopLeft
-                .Anchor = CType(AnchorStyles.Top _
+                .Anchor = AnchorStyles.Top _
                     Or AnchorStyles.Left _
-                    Or AnchorStyles.Right, AnchorStyles)
+                    Or AnchorStyles.Right
                 .Text = "Preis VK (Netto)"
                 .Size = New Size(scDynVKPreisNetto__Mwst.Panel1.Width - 4, 22)
                 .TextAlign = ContentAlignment.MiddleRight
@@ -378,9 +378,9 @@ Partial Public Class frmArtikelQuickSng
                 .Font = New Font("Tahoma", 9, FontStyle.Regular)
                 .Location = New Point(2, 18)
                 .Enabled = True
-                .Anchor = CType(AnchorStyles.Top _
+                .Anchor = AnchorStyles.Top _
                                 Or AnchorStyles.Left _
-                                Or AnchorStyles.Right, AnchorStyles)
+                                Or AnchorStyles.Right
                 .Size = New Size(scDynVKPreisNetto__Mwst.Panel1.Width - 4, 22)
                 .Dock = DockStyle.None
                 .Decimale = 4
@@ -403,9 +403,9 @@ Partial Public Class frmArtikelQuickSng
                 .Location = New Point(2, -5)
                 .Font = New Font("Tahoma", 8, FontStyle.Bold)
                 .TextAlign = ContentAlignment.TopLeft
-                .Anchor = CType(AnchorStyles.Top _
+                .Anchor = AnchorStyles.Top _
                     Or AnchorStyles.Left _
-                    Or AnchorStyles.Right, AnchorStyles)
+                    Or AnchorStyles.Right
                 .Text = "Mwst. VK (%)"
                 .Size = New Size(scDynMwst__VKPreisBrutto.Panel1.Width - 4, 22)
                 .TextAlign = ContentAlignment.MiddleRight
@@ -419,9 +419,9 @@ Partial Public Class frmArtikelQuickSng
                 .Location = New Point(2, 18)
                 .Enabled = True
                 .DropDownStyle = ComboBoxStyle.DropDownList
-                .Anchor = CType(AnchorStyles.Top _
+                .Anchor = AnchorStyles.Top _
                                 Or AnchorStyles.Left _
-                                Or AnchorStyles.Right, AnchorStyles)
+                                Or AnchorStyles.Right
                 ' This is sized from the EK rate panel. Both price rows have the same width and
                 ' the same 0.4 splits, so the two panels come out equally wide.
                 .Size = New Size(scDynMwst__EKPreisBrutto.Panel1.Width - 4, 22)
@@ -440,9 +440,9 @@ Partial Public Class frmArtikelQuickSng
                 .Location = New Point(2, -5)
                 .Font = New Font("Tahoma", 8, FontStyle.Bold)
                 .TextAlign = ContentAlignment.TopLeft
-                .Anchor = CType(AnchorStyles.Top _
+                .Anchor = AnchorStyles.Top _
                     Or AnchorStyles.Left _
-                    Or AnchorStyles.Right, AnchorStyles)
+                    Or AnchorStyles.Right
                 .Text = "Preis VK (Brutto)"
                 .Size = New Size(scDynMwst__VKPreisBrutto.Panel2.Width - 4, 22)
                 .TextAlign = ContentAlignment.MiddleRight
@@ -455,9 +455,9 @@ Partial Public Class frmArtikelQuickSng
                 .Font = New Font("Tahoma", 9, FontStyle.Regular)
                 .Location = New Point(2, 18)
                 .Enabled = True
-                .Anchor = CType(AnchorStyles.Top _
+                .Anchor = AnchorStyles.Top _
                                 Or AnchorStyles.Left _
-                                Or AnchorStyles.Right, AnchorStyles)
+                                Or AnchorStyles.Right
                 .Size = New Size(scDynMwst__VKPreisBrutto.Panel2.Width - 5, 22)
                 .Dock = DockStyle.None
                 .Decimale = 4
@@ -478,10 +478,10 @@ Partial Public Class frmArtikelQuickSng
                 .Name = "scDynQualID2__Bestand"
                 .AutoScroll = True
                 .BackColor = Color.Beige
-                .Anchor = CType(AnchorStyles.Top _
+                .Anchor = AnchorStyles.Top _
                     Or AnchorStyles.Left _
                     Or AnchorStyles.Right _
-                    Or AnchorStyles.Bottom, AnchorStyles)
+                    Or AnchorStyles.Bottom
                 .Location = New Point(2, 13)
                 .Size = New System.Drawing.Size(gbLager.Width - 4, 48)
                 .TabStop = False
@@ -498,9 +498,9 @@ Partial Public Class frmArtikelQuickSng
                 .Location = New Point(2, -3)
                 .Font = New Font("Tahoma", 8, FontStyle.Bold)
                 .TextAlign = ContentAlignment.TopLeft
-                .Anchor = CType(AnchorStyles.Top _
+                .Anchor = AnchorStyles.Top _
                 Or AnchorStyles.Left _
-                Or AnchorStyles.Right, AnchorStyles)
+                Or AnchorStyles.Right
                 .Text = "QualID2"
                 .Size = New Size(scDynQualID2__Bestand.Panel1.Width - 4, 22)
                 .TextAlign = ContentAlignment.MiddleLeft
@@ -514,9 +514,9 @@ Partial Public Class frmArtikelQuickSng
                 .Location = New Point(2, 20)
                 .Enabled = True
                 .MaxLength = 10
-                .Anchor = CType(AnchorStyles.Top _
+                .Anchor = AnchorStyles.Top _
                     Or AnchorStyles.Left _
-                    Or AnchorStyles.Right, AnchorStyles)
+                    Or AnchorStyles.Right
                 .Size = New Size(scDynQualID2__Bestand.Panel1.Width - 5, 22)
                 .Dock = DockStyle.None
                 .TextAlign = HorizontalAlignment.Left
@@ -532,9 +532,9 @@ Partial Public Class frmArtikelQuickSng
                 .Location = New Point(2, -3)
                 .Font = New Font("Tahoma", 8, FontStyle.Bold)
                 .TextAlign = ContentAlignment.TopLeft
-                .Anchor = CType(AnchorStyles.Top _
+                .Anchor = AnchorStyles.Top _
                     Or AnchorStyles.Left _
-                    Or AnchorStyles.Right, AnchorStyles)
+                    Or AnchorStyles.Right
                 .Text = "Bestand"
                 .Size = New Size(scDynQualID2__Bestand.Panel2.Width - 4, 22)
                 .TextAlign = ContentAlignment.MiddleRight
@@ -547,9 +547,9 @@ Partial Public Class frmArtikelQuickSng
                 .Font = New Font("Tahoma", 9, FontStyle.Regular)
                 .Location = New Point(2, 20)
                 .Enabled = True
-                .Anchor = CType(AnchorStyles.Top _
+                .Anchor = AnchorStyles.Top _
                                 Or AnchorStyles.Left _
-                                Or AnchorStyles.Right, AnchorStyles)
+                                Or AnchorStyles.Right
                 .Size = New Size(scDynQualID2__Bestand.Panel2.Width - 5, 22)
                 .Dock = DockStyle.None
                 ' Stock carries three decimal places and starts at "0,000". No recalculation
