@@ -134,15 +134,13 @@ Public Class frmAdressArten
         'Festlegen aktuelle Datenbank
         subAktuelleDatenbank()
 
-        Dim strAktDB As String = strConnectionString
-
         Dim intAnzahl As Integer = 0
 
         '1. Try
         Try
             con = New SqlClient.SqlConnection
 
-            con.ConnectionString = strAktDB
+            con.ConnectionString = strConnectionString
             ds = New DataSet
             cmd = New SqlClient.SqlCommand
             cmd.Connection = con
@@ -168,10 +166,9 @@ Public Class frmAdressArten
             bs.DataSource = ds
             bs.DataMember = CStr(strTabelle)
 
-            Dim strFilter As String = "DelFlag = 0"
             ' Soft-deleted rows stay in the table and in the duplicate check, but are hidden from
             ' the grid and the detail fields.
-            bs.Filter = strFilter
+            bs.Filter = "DelFlag = 0"
 
             'Spalte AdressartIdent auf ReadWrite setzen
             For Each Spalte As DataColumn In ds.Tables(strTabelle).Columns

@@ -112,11 +112,10 @@ Public Class frmAdressGruppen
         subAktuelleDatenbank()
 
         Dim intCount As Integer
-        Dim strConnect As String = strConnectionString
 
         Try
             con = New SqlClient.SqlConnection
-            con.ConnectionString = strConnect
+            con.ConnectionString = strConnectionString
             ds = New DataSet
             cmd = New SqlClient.SqlCommand
             cmd.Connection = con
@@ -139,8 +138,7 @@ Public Class frmAdressGruppen
 
             ' Soft-deleted groups stay in the table but are hidden from the grid and the bound
             ' controls.
-            Dim strFilter As String = "DelFlag = 0"
-            bs.Filter = strFilter
+            bs.Filter = "DelFlag = 0"
 
 
             ' AddWithKey can mark the identity column read-only. It is made writable because the

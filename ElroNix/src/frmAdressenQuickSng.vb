@@ -249,12 +249,10 @@ Public Class frmAdressenQuickSng
     Sub subDBZugriff()
         subAktuelleDatenbank()
 
-        Dim strConnectionString As String
         Dim strError(4) As String
         Try
-            strConnectionString = modDB.strConnectionString
             con = New SqlConnection
-            con.ConnectionString = strConnectionString
+            con.ConnectionString = modDB.strConnectionString
 
             dsAdressenQuickSng = New DataSet
 
@@ -829,7 +827,6 @@ __NeueBeziehung: '============================== Typ ===========================
     ''' from the procedure are not caught here.
     ''' </summary>
     Function fctIncludeRecord() As Boolean
-        ' Uses the module-level strConnectionString, not the local variable of subDBZugriff.
         con.ConnectionString = strConnectionString
 
         Dim cmd As New SqlCommand

@@ -117,7 +117,6 @@ Partial Public Class frmAdressenSng
     ''' </summary>
     Public Sub subDBZugriff()
 
-        Dim strConStringLocal As String
         Dim strTextMessage As String
 
         Try
@@ -130,9 +129,8 @@ Partial Public Class frmAdressenSng
                 ' for existing ones.
                 bolDelFlag = True
             End If
-            strConStringLocal = strConnectionString
             con = New SqlClient.SqlConnection
-            con.ConnectionString = strConStringLocal
+            con.ConnectionString = strConnectionString
             dsAdressenSng = New DataSet
 
             cmd = New SqlClient.SqlCommand
@@ -182,7 +180,6 @@ Partial Public Class frmAdressenSng
 
         ' Durchführen des ConnectionString
         Call subAktuelleDatenbank()
-        Dim strConStringLocal As String = strConnectionString
         Dim intNumberOfRecords As Int32 = 0
         Dim bitIsEmpty As Boolean = False
 
@@ -200,7 +197,7 @@ Partial Public Class frmAdressenSng
             con = New SqlClient.SqlConnection
             ' The connection is not opened here. Fill opens a closed connection and closes it
             ' again afterwards.
-            con.ConnectionString = strConStringLocal
+            con.ConnectionString = strConnectionString
 
             dsNotizenMultiAdresse = New DataSet
             ' SELECT - Command

@@ -258,18 +258,15 @@ Partial Public Class frmAlternativAdressenQuickSng
         'Connection zur aktuellen Datenbank
         subAktuelleDatenbank()
 
-        Dim strConn As String
-
         Try
             '//////////////////////////////////////////////
             '   Alternative Adressen
             '//////////////////////////////////////////////
-            strConn = strConnectionString
 
             ' The connection is not opened here. Fill opens a closed connection itself and closes
             ' it again afterwards.
             con = New SqlConnection
-            con.ConnectionString = strConn
+            con.ConnectionString = strConnectionString
 
             dsAlternativAdressenSng = New DataSet
 

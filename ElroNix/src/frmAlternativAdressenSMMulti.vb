@@ -187,8 +187,7 @@ Public Class frmAlternativAdressenSMMulti
             Dim msg() As String = {Me.Name, "subLesenSettings", Err.Number, Err.Description, "Einstellungen für das Frame lassen sich nicht lesen"}
             Call fctShowMessageError(msg, "Einstellungen", MessageBoxButtons.OK, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1)
             ' Size 0,0 is Size.Empty, so the next load skips the restore in the test above.
-            Dim NewSize As Size = New Size(0, 0)
-            Call subWriteSize("frmAlternativAdressenSMMulti_Size", NewSize, "A"c, Nothing)
+            Call subWriteSize("frmAlternativAdressenSMMulti_Size", New Size(0, 0), "A"c, Nothing)
             ' This stops the closing handler from overwriting the cleared size with the current
             ' one.
             bolSizeReset = True

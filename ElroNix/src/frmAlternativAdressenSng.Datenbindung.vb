@@ -479,7 +479,6 @@ BG:         With cbBriefgruss
     ''' exception passes to the caller.
     ''' </summary>
     Public Function fctdsArtikelSngFill() As Integer
-        Dim intReturn As Integer = 0
         Try
             ' Clearing first keeps the fill from merging the new rows with the rows already
             ' loaded.
@@ -489,9 +488,8 @@ BG:         With cbBriefgruss
             dsAlternativAdressenSng.EnforceConstraints = False
             intAnzahlAlternativAdressen = daAlternativAdressenSng.Fill(dsAlternativAdressenSng, "AlternativAdressen")
             dsAlternativAdressenSng.EnforceConstraints = True
-            intReturn = intAnzahlAlternativAdressen
 
-            Return intReturn
+            Return intAnzahlAlternativAdressen
 
         Catch ex As Exception
             dsAlternativAdressenSng.EnforceConstraints = True

@@ -212,9 +212,8 @@ Partial Public Class frmAlternativAdressenSng
         ' the message and closes the form.
         subAktuelleDatenbank()
         Try
-            Dim strCon As String = strConnectionString
             con = New SqlClient.SqlConnection()
-            con.ConnectionString = strCon
+            con.ConnectionString = strConnectionString
             dsAlternativAdressenSng = New DataSet
             'Command-Objekt instanzieren
             cmd = New SqlClient.SqlCommand
