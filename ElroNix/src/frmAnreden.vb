@@ -172,14 +172,13 @@ Public Class frmAnreden
     Public Sub subDBZugriff()
         ' Aktuelle Datenbank?
         modDB.subAktuelleDatenbank()
-        Dim strConnectionString As String = modDB.strConnectionString
         Dim RecordsAffected As Integer = 0
 
         Try
 
             con = New SqlClient.SqlConnection
 
-            con.ConnectionString = strConnectionString
+            con.ConnectionString = modDB.strConnectionString
 
             ds = New DataSet
 
@@ -212,9 +211,7 @@ Public Class frmAnreden
 
             ' Rows marked deleted stay in the DataSet but are hidden from the grid and from the
             ' detail controls.
-            Dim strFilter As String = "DelFlag = 0"
-
-            bs.Filter = strFilter
+            bs.Filter = "DelFlag = 0"
 
             ' The key schema can mark these columns read-only. AnredeIdent is written by
             ' btnInsert_Click and subNewRecord, so it must stay writable.

@@ -183,9 +183,8 @@ Public Class frmAnsprechpartnerSng
         Call subAktuelleDatenbank()
 
         Try
-            Dim strConnection As String = strConnectionString
             con = New SqlConnection
-            con.ConnectionString = strConnection
+            con.ConnectionString = strConnectionString
 
             dsAnsprechpartnerSng = New DataSet
 
@@ -382,8 +381,7 @@ gb_ende:
         Try
             'Nachname muss gefüllt werden
             If txbNachname.Text.Trim.Length = 0 Then
-                Dim strInhalt As String = vbCrLf & vbCrLf & "Bitte den Eintrag kontrollieren!"
-                MessageBox.Show("Der Nachname darf nicht leer sein!" & strInhalt, "Kontrolle Nachname", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                MessageBox.Show("Der Nachname darf nicht leer sein!" & vbCrLf & vbCrLf & "Bitte den Eintrag kontrollieren!", "Kontrolle Nachname", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 txbNachname.Focus()
                 Return True
             End If

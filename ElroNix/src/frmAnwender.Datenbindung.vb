@@ -9,12 +9,11 @@ Partial Public Class frmAnwender
     ''' </summary>
     Public Sub subDBZugriff()
         Call subAktuelleDatenbank()
-        Dim strConn As String = strConnectionString
         Dim myRows As Integer = 0
 
         Try
             con = New SqlClient.SqlConnection
-            con.ConnectionString = strConn
+            con.ConnectionString = strConnectionString
 
             ds = New DataSet
 
@@ -46,8 +45,7 @@ Partial Public Class frmAnwender
 
             ' Rows with DelFlag set stay in the table but are hidden from the grid and the detail
             ' fields.
-            Dim strFilter = "DelFlag = 0"
-            bs.Filter = strFilter
+            bs.Filter = "DelFlag = 0"
 
             ' AddWithKey can mark the key column ReadOnly, as it does for an identity column; this
             ' clears the flag so a value can be assigned to it in the table. Under Option Compare

@@ -331,7 +331,6 @@ Partial Public Class frmAnwenderZugriffsrechte
     Public Sub subDBZugriff(ByVal intAnwenderdetailsIdent As Int32)
         modDB.subAktuelleDatenbank()
 
-        Dim strConnection As String = strConnectionString
         Dim intZRAnzahl As Int32 = 0
         Dim intZRNamenAnzahl As Int32 = 0
 
@@ -339,7 +338,7 @@ Partial Public Class frmAnwenderZugriffsrechte
         Try
             'Zugriffsrechte - Vorbesetzt mit Haupttabelle
             con = New SqlConnection()
-            con.ConnectionString = strConnection
+            con.ConnectionString = strConnectionString
             dsAlleTabellen = New DataSet()
             cmdZR = New SqlCommand
             cmdZR.Connection = con
