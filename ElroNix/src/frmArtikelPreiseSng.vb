@@ -185,11 +185,9 @@ Public Class frmArtikelPreiseSng
         'Zugriff auf die DB und holen der Daten
 
         Try
-            'Stringzuweisungen
-            Dim strCon As String = strConnectionString
 
             con = New SqlClient.SqlConnection
-            con.ConnectionString = strCon
+            con.ConnectionString = strConnectionString
             dsSonderPreiseSng = New DataSet
 
             cmd = New SqlClient.SqlCommand
@@ -598,10 +596,9 @@ Public Class frmArtikelPreiseSng
         'Rückgabe - True = Datensatz aufgenommen, value = Ident
         Try
             Dim cmdInclude As SqlClient.SqlCommand
-            Dim strCon As String = strConnectionString
             'Fehlerbehandlung
             Try
-                con.ConnectionString = strCon
+                con.ConnectionString = strConnectionString
                 cmdInclude = New SqlClient.SqlCommand
                 cmdInclude.Connection = con
                 cmdInclude.CommandType = CommandType.StoredProcedure

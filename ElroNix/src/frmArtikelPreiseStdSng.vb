@@ -228,10 +228,9 @@ Public Class frmArtikelPreiseStdSng
         Dim strMcaption As String
         Try
             'Datenbankverbindung zur Tabelle herstellen
-            Dim strVerbindung As String = strConnectionString
 
             con = New SqlClient.SqlConnection
-            con.ConnectionString = strVerbindung
+            con.ConnectionString = strConnectionString
 
             'Dataset erzeugen
             dsArtikelPreiseStdSng = New DataSet

@@ -175,13 +175,11 @@ Partial Public Class frmArtikelQuickSng
 
         Try
 
-            ' *** Connectionstring einlesen.
-            Dim strConnection As String = strConnectionString
             '' *** Verbindung wird nur teilweise geöffnet.
             '' *** und sie wird global deklariert
             con = New SqlClient.SqlConnection
             '' *** Übergebenen ConnectionString aus der Übergabe entgegen nehmen.
-            con.ConnectionString = strConnection
+            con.ConnectionString = strConnectionString
             '' If we're not open, open: 
             If con.State = ConnectionState.Closed Then
                 con.Open()

@@ -300,10 +300,8 @@ Public Class frmArtikelRabatteSng
 
     Public Sub subDBZugriff()
         Try
-            Dim strConnectionString As String = modDB.strConnectionString
-
             con = New SqlClient.SqlConnection()
-            con.ConnectionString = strConnectionString
+            con.ConnectionString = modDB.strConnectionString
 
             dsArtikelRabatteSng = New DataSet
 
