@@ -196,7 +196,7 @@ Public Class frmAdressArten
             Dim I_Adressart As New DataGridViewTextBoxColumn
             Dim I_SperreA As New DataGridViewCheckBoxColumn
             Dim I_SperreL As New DataGridViewCheckBoxColumn
-            Dim I_SperreA_ As New DataGridViewTextBoxColumn
+            Dim I_SRF As New DataGridViewTextBoxColumn
             Dim I_Sperre As New DataGridViewCheckBoxColumn
 
             With I_ID
@@ -249,7 +249,7 @@ Public Class frmAdressArten
             DgvWDH_SRF.NullValue = "..."
             DgvWDH_SRF.Alignment = DataGridViewContentAlignment.MiddleCenter
 
-            With I_SperreA_
+            With I_SRF
                 .DefaultCellStyle = DgvWDH_SRF
                 .DataPropertyName = "SRF"
                 .HeaderText = "SRF"
@@ -274,7 +274,7 @@ Public Class frmAdressArten
                 .Columns.Add(I_Adressart)
                 .Columns.Add(I_SperreA)
                 .Columns.Add(I_SperreL)
-                .Columns.Add(I_SperreA_)
+                .Columns.Add(I_SRF)
                 .Columns.Add(I_Sperre)
             End With
 
