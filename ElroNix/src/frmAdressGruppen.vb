@@ -502,21 +502,21 @@ Public Class frmAdressGruppen
         Dim intIdent As Integer = 0, bolDelFlag As Boolean, strGruppe As String = Nothing, strKBZ As String = Nothing
         Dim dvMyView As DataView
         Dim drMyRowView As DataRowView
-        Dim intPKIdent As Integer, bolDelFlagGesperrt As Boolean = False, strNeueBriefanrede As String, strNeueBriefanredeKBZ As String
+        Dim intPKIdent As Integer, bolDelFlagGesperrt As Boolean = False, strNeueAdressGruppe As String, strNeueAdressGruppeKBZ As String
 
         intPKIdent = bs.Current("AdressGruppenIdent")
-        strNeueBriefanredeKBZ = bs.Current("AdressGruppenKurzBezeichnung")
-        strNeueBriefanrede = bs.Current("AdressGruppenBezeichnung")
+        strNeueAdressGruppeKBZ = bs.Current("AdressGruppenKurzBezeichnung")
+        strNeueAdressGruppe = bs.Current("AdressGruppenBezeichnung")
 
-        Dim bolFoundBriefanrede As Boolean, bolFoundBriefanredeKBZ As Boolean
-        Dim bolFoundBriefanredeDouble As Boolean, bolFoundBriefanredeKBZDouble As Boolean
-        Dim bolFoundBriefanredeDelFlaGesperrt As Boolean
+        Dim bolFoundAdressGruppe As Boolean, bolFoundAdressGruppeKBZ As Boolean
+        Dim bolFoundAdressGruppeDouble As Boolean, bolFoundAdressGruppeKBZDouble As Boolean
+        Dim bolFoundAdressGruppeDelFlaGesperrt As Boolean
 
-        bolFoundBriefanrede = False
-        bolFoundBriefanredeKBZ = False
-        bolFoundBriefanredeDelFlaGesperrt = False
-        bolFoundBriefanredeDouble = False
-        bolFoundBriefanredeKBZDouble = False
+        bolFoundAdressGruppe = False
+        bolFoundAdressGruppeKBZ = False
+        bolFoundAdressGruppeDelFlaGesperrt = False
+        bolFoundAdressGruppeDouble = False
+        bolFoundAdressGruppeKBZDouble = False
 
         ' The view covers the whole table, not the DelFlag filter of bs, so soft-deleted groups
         ' still block reuse of their name or short code.
@@ -532,10 +532,10 @@ Public Class frmAdressGruppen
             ' A clash on either the name or the short code counts. Both sides are trimmed and,
             ' under Option Compare Text, compared case-insensitively, so "abc" matches "ABC ". The
             ' first clash ends the search.
-            If strNeueBriefanrede.Trim = strGruppe.Trim Or strNeueBriefanredeKBZ.Trim = strKBZ.Trim Then
-                bolFoundBriefanrede = True
+            If strNeueAdressGruppe.Trim = strGruppe.Trim Or strNeueAdressGruppeKBZ.Trim = strKBZ.Trim Then
+                bolFoundAdressGruppe = True
                 If bolDelFlagGesperrt Then
-                    bolFoundBriefanredeDelFlaGesperrt = True
+                    bolFoundAdressGruppeDelFlaGesperrt = True
                     Exit For
                 Else
                     Exit For
@@ -543,8 +543,8 @@ Public Class frmAdressGruppen
             End If
         Next
 
-        If bolFoundBriefanrede Then
-            If bolFoundBriefanredeDelFlaGesperrt Then
+        If bolFoundAdressGruppe Then
+            If bolFoundAdressGruppeDelFlaGesperrt Then
                 MessageBox.Show("Die Adress-Gruppe ist schon vorhanden!" + vbCrLf + _
                                 "Duplikat ist gesperrt!" + vbCrLf + vbCrLf + _
                                 "Bitte die Daten anpassen", "Validierung")
@@ -556,14 +556,14 @@ Public Class frmAdressGruppen
             End If
         End If
 
-        If bolFoundBriefanredeDouble Then
+        If bolFoundAdressGruppeDouble Then
             MessageBox.Show("Die Adress-Gruppe kommt mehrfach vor!" + vbCrLf + _
                             "Duplikat ist gesperrt!" + vbCrLf + vbCrLf + _
                             "Bitte die Daten anpassen", "Validierung")
             Return True
         End If
 
-        If bolFoundBriefanredeKBZDouble Then
+        If bolFoundAdressGruppeKBZDouble Then
             MessageBox.Show("Die Kurzbezeichnung für die AdressGruppe kommt mehrfach vor!" + vbCrLf + _
                             "Duplikat ist gesperrt!" + vbCrLf + vbCrLf + _
                             "Bitte die Daten anpassen", "Validierung")
