@@ -877,7 +877,7 @@ Partial Public Class frmArtikelSng
     ''' <summary>
     ''' frmKundenpreiseArtikelSng speichert selbst; die Listenzeile gilt danach als unverändert.
     ''' </summary>
-    Private Sub sbpKundenpreise_bndtfwkEntfernen(sender As Object, e As DataRowChangeEventArgs)
+    Private Sub sbpKundenpreise_RowChanged(sender As Object, e As DataRowChangeEventArgs)
         If e.Action = DataRowAction.Add Or e.Action = DataRowAction.Change Then e.Row.AcceptChanges()
     End Sub
 

@@ -28,7 +28,7 @@ Partial Public Class frmArtikelSng
             AddHandler tblArtikel.ColumnChanged, AddressOf subArtikel_Changed
 
             tblKundenpreise_AddHandler = Me.dsKundenPreiseMultiArtikel.Tables("Kundenpreise")
-            AddHandler tblKundenpreise_AddHandler.RowChanged, AddressOf sbpKundenpreise_bndtfwkEntfernen
+            AddHandler tblKundenpreise_AddHandler.RowChanged, AddressOf sbpKundenpreise_RowChanged
             AddHandler tblKundenpreise_AddHandler.RowDeleted, AddressOf sbpKundenpreise_RowDeleted
 
             'Lager-Positionen füllen
