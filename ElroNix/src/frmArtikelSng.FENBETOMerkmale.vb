@@ -142,7 +142,7 @@ Partial Public Class frmArtikelSng
                 If iRow >= 0 Then                     'FENBETOData exsitiert
                     ' Trims carriage returns, tabs and line feeds from both ends of a value.
                     ' Spaces inside and at the ends are kept.
-                    Dim SplitChars() As Char = New Char() {Chr(13), Chr(9), Chr(13), Chr(10)}
+                    Dim SplitChars() As Char = New Char() {ControlChars.Cr, ControlChars.Tab, ControlChars.Cr, ControlChars.Lf}
                     'Haupmerkmasl
                     If strHmm = ":t" Or strHmm = ":c" Then
                         ' Columns are addressed by position: 4, 5 and 6 take the same values that
@@ -177,7 +177,7 @@ Partial Public Class frmArtikelSng
                         intMerkmalIdent = CheckBox.Tag
                     End If
                     'FENBETOData NewRow
-                    Dim SplitChars() As Char = New Char() {Chr(13), Chr(9), Chr(13), Chr(10)}
+                    Dim SplitChars() As Char = New Char() {ControlChars.Cr, ControlChars.Tab, ControlChars.Cr, ControlChars.Lf}
                     dt = dsFENBETOData.Tables("FENBETOData")
                     NewRow = dt.NewRow()
                     With NewRow
@@ -253,7 +253,7 @@ Partial Public Class frmArtikelSng
 
                         ' A default made only of trailing whitespace counts as no default.
                         If strDefaultWert.TrimEnd.Length > 0 Then
-                            Dim SplitChars() As Char = New Char() {Chr(13), Chr(9), Chr(13), Chr(10)}
+                            Dim SplitChars() As Char = New Char() {ControlChars.Cr, ControlChars.Tab, ControlChars.Cr, ControlChars.Lf}
 
                             Select Case sTyp                                        'Defaultwert eintragen
                                 Case "txb"
@@ -300,7 +300,7 @@ Partial Public Class frmArtikelSng
                         End If
 
                         If strMeDefaultWert.TrimEnd.Length > 0 Then 'Defaultwert Me eintragen
-                            Dim SplitChars() As Char = New Char() {Chr(13), Chr(9), Chr(13), Chr(10)}
+                            Dim SplitChars() As Char = New Char() {ControlChars.Cr, ControlChars.Tab, ControlChars.Cr, ControlChars.Lf}
                             Select Case sTyp
                                 Case ":txbMe"
                                     Dim txt As TextBox = CType(c, TextBox)
