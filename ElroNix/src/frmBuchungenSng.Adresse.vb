@@ -144,7 +144,7 @@ Partial Public Class frmBuchungenSng
 
         Try
 
-            If Not byteBuchungsArt = 6 Then
+            If Not byteBuchungsArt = eSysBuchart.Bestellung Then
 
                 Using frmAdressenSMMultiNeu As New frmAdressenSMMulti()
                     If frmAdressenSMMultiNeu.ShowDialog() = DialogResult.OK Then

@@ -19,7 +19,7 @@ Partial Public Class frmBuchungenSng
 
         Try
             ' BuchungsArt 6 takes the supplier forms. Every other value takes the customer forms.
-            If Me.byteBuchungsArt <> 6 Then
+            If Me.byteBuchungsArt <> eSysBuchart.Bestellung Then
                 'DEBI-Buchungen:
                 Using frm As New frmAdressenQuickSng
                     ' be aware: frmAdressenSM has changed to frmAdressenQuickSng:
@@ -117,7 +117,7 @@ Partial Public Class frmBuchungenSng
                 Exit Sub
             End If
 
-            If Me.byteBuchungsArt <> 6 Then
+            If Me.byteBuchungsArt <> eSysBuchart.Bestellung Then
                 'DEBI-Buchungen:
                 Using frm As New frmAdressenQuickSng
                     'AdressenIdent is of type INT and Nullable:

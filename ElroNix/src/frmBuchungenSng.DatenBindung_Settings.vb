@@ -32,7 +32,7 @@ Partial Public Class frmBuchungenSng
             Dim dvStatus As New DataView(dsCrossRefZusatz.Tables("BuchungsStatus"))
             ' Only type 2 lists status idents 1 to 254. All other types see only idents of 255 and
             ' above.
-            If byteBuchungsArt = 2 Then
+            If byteBuchungsArt = eSysBuchart.Rechnung Then
                 dvStatus.RowFilter = "BuchungsStatusIdent > 0 AND BuchungsStatusIdent < 255"
             Else
                 dvStatus.RowFilter = "BuchungsStatusIdent >= 255"
@@ -60,7 +60,7 @@ Partial Public Class frmBuchungenSng
 ZuLaden__Skonto:
             Dim dvSkonto As New DataView(dsCrossRefZusatz.Tables("Skontos"))
             ' Types 2, 8 and 10 offer skonto idents 0 to 254. All others are limited to ident 255.
-            If byteBuchungsArt = 2 Or byteBuchungsArt = 8 Or byteBuchungsArt = 10 Then
+            If byteBuchungsArt = eSysBuchart.Rechnung Or byteBuchungsArt = eSysBuchart.Angebot Or byteBuchungsArt = eSysBuchart.Auftragsbestaetigung Then
                 dvSkonto.RowFilter = "SkontoIdent >= 0 AND SkontoIdent < 255"
             Else
                 dvSkonto.RowFilter = "SkontoIdent = 255"
@@ -84,7 +84,7 @@ ZuLaden__BuchungsBasis:
             Dim dvBuchungsBasis As New DataView(dsCrossRefZusatz.Tables("PreisBasen"))
             ' Types 3 and 6 are limited to price basis 255. All other types get every basis below
             ' 255.
-            If Not (byteBuchungsArt = 3 Or byteBuchungsArt = 6) Then
+            If Not (byteBuchungsArt = eSysBuchart.Lieferschein Or byteBuchungsArt = eSysBuchart.Bestellung) Then
                 dvBuchungsBasis.RowFilter = "PreisbasisIdent < 255"
             Else
                 dvBuchungsBasis.RowFilter = "PreisbasisIdent = 255"
@@ -105,7 +105,7 @@ ZuLaden__SkontoBasis:
             Dim dvSkontoBasis As New DataView(dsCrossRefZusatz.Tables("PreisBasen"))
             ' Types 3, 4 and 6 allow only basis 255. The others exclude both 255 and idents 0 and
             ' 1.
-            If byteBuchungsArt = 3 Or byteBuchungsArt = 4 Or byteBuchungsArt = 6 Then
+            If byteBuchungsArt = eSysBuchart.Lieferschein Or byteBuchungsArt = eSysBuchart.Gutschrift Or byteBuchungsArt = eSysBuchart.Bestellung Then
                 dvSkontoBasis.RowFilter = "PreisbasisIdent = 255"
             Else
                 dvSkontoBasis.RowFilter = "PreisbasisIdent < 255 AND PreisbasisIdent > 1"
@@ -254,7 +254,7 @@ ZuLaden__SkontoBasis:
                 strArr = Nothing
                 ' Types 3 and 6 keep a separate column layout. The key must match the one chosen
                 ' when writing; the other kind's layout may not be stored yet.
-                If byteBuchungsArt = 6 Or byteBuchungsArt = 3 Then
+                If byteBuchungsArt = eSysBuchart.Bestellung Or byteBuchungsArt = eSysBuchart.Lieferschein Then
                     strArr = fctReadString("frmBuchungenSng_dgvPositionenOP_SI", "A"c, Nothing).Split({";"c}, StringSplitOptions.RemoveEmptyEntries)
                 Else
                     strArr = fctReadString("frmBuchungenSng_dgvPositionen_SI", "A"c, Nothing).Split({";"c}, StringSplitOptions.RemoveEmptyEntries)
@@ -333,7 +333,7 @@ ZuLaden__SkontoBasis:
             Next
 
             ' Must use the same key as the read in subLesenSettings for the same byteBuchungsArt.
-            If byteBuchungsArt = 6 Or byteBuchungsArt = 3 Then
+            If byteBuchungsArt = eSysBuchart.Bestellung Or byteBuchungsArt = eSysBuchart.Lieferschein Then
                 subWriteString("frmBuchungenSng_dgvPositionenOP_SI", sbSpaltenbreite.ToString, "A"c, Nothing)
             Else
                 subWriteString("frmBuchungenSng_dgvPositionen_SI", sbSpaltenbreite.ToString, "A"c, Nothing)

@@ -199,32 +199,32 @@ Partial Public Class frmBuchungenSng
 
             'Option Druckzugriffsrechte
             Select Case bsBuchungenSng.Current("BuchungsartIdent")
-                Case 2
+                Case eSysBuchart.Rechnung
                     If Not ZRAlle("VK_RG", "DV", False) Then
                         Call subZRMeldundNoAccessAlle("DV")
                         Return
                     End If
-                Case 3
+                Case eSysBuchart.Lieferschein
                     If Not ZRAlle("VK_LS", "DV", False) Then
                         Call subZRMeldundNoAccessAlle("DV")
                         Return
                     End If
-                Case 4
+                Case eSysBuchart.Gutschrift
                     If Not ZRAlle("VK_GS", "DV", False) Then
                         Call subZRMeldundNoAccessAlle("DV")
                         Return
                     End If
-                Case 8 '25.01.13, Praxistest
+                Case eSysBuchart.Angebot '25.01.13, Praxistest
                     If Not ZRAlle("VK_AG", "DV", False) Then
                         Call subZRMeldundNoAccessAlle("DV")
                         Return
                     End If
-                Case 10
+                Case eSysBuchart.Auftragsbestaetigung
                     If Not ZRAlle("VK_AGB", "DV", False) Then
                         Call subZRMeldundNoAccessAlle("DV")
                         Return
                     End If
-                Case 6
+                Case eSysBuchart.Bestellung
                     If Not ZRAlle("VK_BG", "DV", False) Then
                         Call subZRMeldundNoAccessAlle("DV")
                         Return

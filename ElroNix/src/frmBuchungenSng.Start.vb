@@ -105,14 +105,14 @@ Partial Public Class frmBuchungenSng
                 ' otherwise the master address ("SA") of AdressenIdent is shown. Type 6 looks up
                 ' supplier addresses, all others customer addresses.
                 If bsBuchungenSng.Current("AlternativadressenIdent") > 0 Then
-                    If byteBuchungsArt = 6 Then
+                    If byteBuchungsArt = eSysBuchart.Bestellung Then
                         arrAdressenWerte = fctSelectBuchungen_LI_Adresse_AA("AA", bsBuchungenSng.Current("AlternativadressenIdent"), False)
                     Else
                         arrAdressenWerte = fctSelectBuchungen_KD_Adresse_AA("AA", bsBuchungenSng.Current("AlternativadressenIdent"), False)
                     End If
                     gbAdresse.Text = "Alternativ-Adresse"
                 Else
-                    If byteBuchungsArt = 6 Then
+                    If byteBuchungsArt = eSysBuchart.Bestellung Then
                         arrAdressenWerte = fctSelectBuchungen_LI_Adresse_AA("SA", bsBuchungenSng.Current("AdressenIdent"), False)
                     Else
                         arrAdressenWerte = fctSelectBuchungen_KD_Adresse_AA("SA", bsBuchungenSng.Current("AdressenIdent"), False)
@@ -120,7 +120,7 @@ Partial Public Class frmBuchungenSng
                     gbAdresse.Text = "Stamm-Adresse"
                 End If
 
-                If byteBuchungsArt = 6 Then
+                If byteBuchungsArt = eSysBuchart.Bestellung Then
                     cmstAdresse_miUebersicht.Text = "Übersicht Lieferanten"
                     cmstAdresse_miNeu.Text = "Neuer Lieferant"
                     cmstAdresse_miAAUebersicht.Text = "Übersicht altern. Adressen"
@@ -151,11 +151,11 @@ Partial Public Class frmBuchungenSng
 
             ' The alternative-product column appears only for type 8. The supplier article number
             ' column appears only for type 6.
-            If bsBuchungenSng.Current("BuchungsArtIdent") = 8 Then
+            If bsBuchungenSng.Current("BuchungsArtIdent") = eSysBuchart.Angebot Then
                 dgvPositionen.Columns("BD_Alternativ_Produkt").Visible = True
             End If
 
-            If bsBuchungenSng.Current("BuchungsArtIdent") = 6 Then
+            If bsBuchungenSng.Current("BuchungsArtIdent") = eSysBuchart.Bestellung Then
                 dgvPositionen.Columns("BD_ArtikelNrLieferant").Visible = True
             End If
 
@@ -201,7 +201,7 @@ Partial Public Class frmBuchungenSng
             ' Only invoices (2) allow the status to be changed. Type 3 and type 6 lock all basis
             ' and discount controls. Type 4 keeps only the booking basis.
             Select Case byteBuchungsArt
-                Case 2
+                Case eSysBuchart.Rechnung
                     cbBuchungsStatus.Enabled = True
 
                     cbBuchungsBasis.Enabled = True
@@ -212,7 +212,7 @@ Partial Public Class frmBuchungenSng
 
                     Me.Icon = My.Resources.Invoice
 
-                Case 3
+                Case eSysBuchart.Lieferschein
                     cbBuchungsStatus.Enabled = False
 
                     cbBuchungsBasis.Enabled = False
@@ -224,7 +224,7 @@ Partial Public Class frmBuchungenSng
                     Me.Icon = My.Resources.Packing_list2
 
 
-                Case 4
+                Case eSysBuchart.Gutschrift
                     cbBuchungsStatus.Enabled = False
 
                     cbBuchungsBasis.Enabled = True
@@ -235,7 +235,7 @@ Partial Public Class frmBuchungenSng
 
                     Me.Icon = My.Resources.Credit_Note
 
-                Case 6
+                Case eSysBuchart.Bestellung
                     cbBuchungsStatus.Enabled = False
 
                     cbBuchungsBasis.Enabled = False
@@ -246,7 +246,7 @@ Partial Public Class frmBuchungenSng
 
                     Me.Icon = My.Resources.Order
 
-                Case 8
+                Case eSysBuchart.Angebot
                     cbBuchungsStatus.Enabled = False
 
                     cbBuchungsBasis.Enabled = True
@@ -257,7 +257,7 @@ Partial Public Class frmBuchungenSng
 
                     Me.Icon = My.Resources.Delivery_Note
 
-                Case 10
+                Case eSysBuchart.Auftragsbestaetigung
                     cbBuchungsStatus.Enabled = False
 
                     cbBuchungsBasis.Enabled = True
@@ -333,7 +333,7 @@ Partial Public Class frmBuchungenSng
 
             ' Types 6 and 3 are quantity-only documents, so prices, VAT and the total discount are
             ' hidden or locked.
-            If byteBuchungsArt = 6 Or byteBuchungsArt = 3 Then
+            If byteBuchungsArt = eSysBuchart.Bestellung Or byteBuchungsArt = eSysBuchart.Lieferschein Then
                 dgvPositionen.Columns("BD_UmsatzsteuerSatz").Visible = False
                 dgvPositionen.Columns("BD_PreisStd").Visible = False
 
@@ -350,42 +350,42 @@ Partial Public Class frmBuchungenSng
             End If
 
             Select Case bsBuchungenSng.Current("BuchungsartIdent")
-                Case 2
+                Case eSysBuchart.Rechnung
                     'Rechnung
                     cmstPositionen_miNeu.Image = My.Resources.Invoice_Add_24
                     cmstPositionen_miBearbeiten.Image = My.Resources.Invoice_Write_24
                     cmstPositionen_miKopieren.Image = My.Resources.Invoice_Copy_24
                     cmstPositionen_miLoeschen.Image = My.Resources.Invoice_Remove_24
 
-                Case 3
+                Case eSysBuchart.Lieferschein
                     'Lieferscheine
                     cmstPositionen_miNeu.Image = My.Resources.Packing_list2_Add_24
                     cmstPositionen_miBearbeiten.Image = My.Resources.Packing_list2_Write_24
                     cmstPositionen_miKopieren.Image = My.Resources.Packing_list2_Copy_24
                     cmstPositionen_miLoeschen.Image = My.Resources.Packing_list2_Remove_24
 
-                Case 4
+                Case eSysBuchart.Gutschrift
                     'Gutschrift
                     cmstPositionen_miNeu.Image = My.Resources.Credit_Note_Add_24
                     cmstPositionen_miBearbeiten.Image = My.Resources.Credit_Note_Write_24
                     cmstPositionen_miKopieren.Image = My.Resources.Credit_Note_Copy_24
                     cmstPositionen_miLoeschen.Image = My.Resources.Credit_Note_Remove_24
 
-                Case 6
+                Case eSysBuchart.Bestellung
                     'Lieferantenbestellung
                     cmstPositionen_miNeu.Image = My.Resources.Order_Add_24
                     cmstPositionen_miBearbeiten.Image = My.Resources.Order_Write_24
                     cmstPositionen_miKopieren.Image = My.Resources.Order_Copy_24
                     cmstPositionen_miLoeschen.Image = My.Resources.Order_Remove_24
 
-                Case 8
+                Case eSysBuchart.Angebot
                     'Angebot
                     cmstPositionen_miNeu.Image = My.Resources.Delivery_Note_Add_24
                     cmstPositionen_miBearbeiten.Image = My.Resources.Delivery_Note_Write_24
                     cmstPositionen_miKopieren.Image = My.Resources.Delivery_Note_Copy_24
                     cmstPositionen_miLoeschen.Image = My.Resources.Delivery_Note_Remove_24
 
-                Case 10
+                Case eSysBuchart.Auftragsbestaetigung
                     'Auftragsbestätigung
                     cmstPositionen_miNeu.Image = My.Resources.Complaint_Add_24
                     cmstPositionen_miBearbeiten.Image = My.Resources.Complaint_Write_24
@@ -396,7 +396,7 @@ Partial Public Class frmBuchungenSng
             If strAktion = "DEL" Then
 
                 Select Case byteBuchungsArt
-                    Case 2, 4
+                    Case eSysBuchart.Rechnung, eSysBuchart.Gutschrift
                         'Keine komplette Löschung
                         If bsBuchDetailsMulti.Count > 0 Then
                             MessageBox.Show("Aus Sicherheitsgründen kann keine komplette" & vbNewLine &
@@ -410,7 +410,7 @@ Partial Public Class frmBuchungenSng
                             strAktion = "EDIT"
                             strAktion_MultiUpdate = "EDIT"
 
-                            If byteBuchungsArt = 2 Then
+                            If byteBuchungsArt = eSysBuchart.Rechnung Then
                                 Me.Text = "Rechnung - Löschen einzelner Artikel"
                             Else
                                 Me.Text = "Gutschrift - Löschen einzelner Artikel"
@@ -442,22 +442,22 @@ Partial Public Class frmBuchungenSng
                 ' For a type outside this list, strBelegTPDB is still Nothing when it is passed to
                 ' fctNeueAutoNummerArray.
                 Select Case bsBuchungenSng.Current("BuchungsartIdent")
-                    Case 2
+                    Case eSysBuchart.Rechnung
                         strBelegTPDB = "Rechnungen"
 
-                    Case 3
+                    Case eSysBuchart.Lieferschein
                         strBelegTPDB = "LScheine"
 
-                    Case 4
+                    Case eSysBuchart.Gutschrift
                         strBelegTPDB = "Gutschriften"
 
-                    Case 6
+                    Case eSysBuchart.Bestellung
                         strBelegTPDB = "Bestellungen"
 
-                    Case 8
+                    Case eSysBuchart.Angebot
                         strBelegTPDB = "Angebote"
 
-                    Case 10
+                    Case eSysBuchart.Auftragsbestaetigung
                         strBelegTPDB = "AuftBest"
 
                 End Select

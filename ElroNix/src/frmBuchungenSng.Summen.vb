@@ -164,7 +164,7 @@ Partial Public Class frmBuchungenSng
             End If
 
             ' The early-payment discount is handled only for booking types 2, 8 and 10.
-            If byteBuchungsArt = 2 Or byteBuchungsArt = 8 Or byteBuchungsArt = 10 Then 'Skontoverarbeitung
+            If byteBuchungsArt = eSysBuchart.Rechnung Or byteBuchungsArt = eSysBuchart.Angebot Or byteBuchungsArt = eSysBuchart.Auftragsbestaetigung Then 'Skontoverarbeitung
 
                 If bsBuchungenSng.Current.Item("SkontoIdent") > 0 Then
 

@@ -399,17 +399,17 @@ Partial Public Class frmBuchungenSng
 
             'Tabellen-Objekt definieren
             Select Case bsBuchungenSng.Current("BuchungsArtIdent")
-                Case 2
+                Case eSysBuchart.Rechnung
                     tbl = dsDatenPool.Tables("Rechnungen")
-                Case 3
+                Case eSysBuchart.Lieferschein
                     tbl = dsDatenPool.Tables("Lieferscheine")
-                Case 4
+                Case eSysBuchart.Gutschrift
                     tbl = dsDatenPool.Tables("Gutschriften")
-                Case 6
+                Case eSysBuchart.Bestellung
                     tbl = dsDatenPool.Tables("Bestellungen")
-                Case 8
+                Case eSysBuchart.Angebot
                     tbl = dsDatenPool.Tables("Angebote")
-                Case 10
+                Case eSysBuchart.Auftragsbestaetigung
                     tbl = dsDatenPool.Tables("AuftBest")
             End Select
 
@@ -476,7 +476,7 @@ Partial Public Class frmBuchungenSng
             End Select
 
             ' Invoices (type 2) also feed the dunning and open item lists, so both are reloaded.
-            If bsBuchungenSng.Current("BuchungsArtIdent") = 2 Then
+            If bsBuchungenSng.Current("BuchungsArtIdent") = eSysBuchart.Rechnung Then
                 Call modDB.subDatenPool("MAHNUNGEN", True, False)
                 ' Emptied first so the reload starts from an empty table.
                 dsDatenPool.Tables("OffenePosten").Clear()
