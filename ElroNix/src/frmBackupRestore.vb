@@ -86,12 +86,12 @@ Public Class frmBackupRestore
             Me.Close()
         Catch ex As Exception
             Dim strTitel = "Abbrechen"
-            Dim strIconName() As String = {Me.Name, _
+            Dim strError() As String = {Me.Name, _
                                            "btnAbbrechen_Click", _
                                            CStr(Err.Number), _
                                            Err.Description, _
                                            "Probleme beim Abbrechen"}
-            modDialoge.fctShowMessageError(strIconName, strTitel, MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
+            modDialoge.fctShowMessageError(strError, strTitel, MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
         End Try
     End Sub
 
@@ -246,13 +246,13 @@ Public Class frmBackupRestore
         Catch ex As Exception
 
             Dim strTitel As String = "Datenbankzugriff"
-            Dim strIconName() As String = {Me.Name,
+            Dim strError() As String = {Me.Name,
                                            "btnOK_Click",
                                            CStr(Err.Number),
                                            Err.Description,
                                            "Fehler beim Backup / Restore"}
 
-            modDialoge.fctShowMessageError(strIconName, strTitel, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            modDialoge.fctShowMessageError(strError, strTitel, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         Finally
         End Try
 
@@ -327,12 +327,12 @@ Public Class frmBackupRestore
         Try
             subSchreibenSettings()
         Catch ex As Exception
-            Dim strIconName() As String = {Me.Name, _
+            Dim strError() As String = {Me.Name, _
                                            "Form_Closing", _
                                            CStr(Err.Number), _
                                            Err.Description, _
                                            "Probleme beim Schließen der Form"}
-            modDialoge.fctShowMessageError(strIconName, "Form Schließen", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
+            modDialoge.fctShowMessageError(strError, "Form Schließen", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
 
         End Try
     End Sub
