@@ -304,13 +304,13 @@ Exitsub:
                 Else
                     Select Case col.ValueType.ToString
                         Case "System.Int32" 'Ganze Zahlen
-                            Dim strNumber As Integer = 0
-                            If Integer.TryParse(txbSuchbegriff.Text, strNumber) = True Then
+                            Dim intNumber As Integer = 0
+                            If Integer.TryParse(txbSuchbegriff.Text, intNumber) = True Then
                                 If intZaehler = 1 Then
-                                    strScript = strScript & col.Name & " = " & strNumber
+                                    strScript = strScript & col.Name & " = " & intNumber
                                     intZaehler = intZaehler + 1
                                 Else
-                                    strScript = strScript & " OR " & col.Name & " = " & strNumber
+                                    strScript = strScript & " OR " & col.Name & " = " & intNumber
                                     intZaehler = intZaehler + 1
                                 End If
                             End If
