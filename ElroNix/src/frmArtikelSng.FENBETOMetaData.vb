@@ -789,8 +789,8 @@ Partial Public Class frmArtikelSng
                             "Der Trenner wird auf einen Standardwert zurückgeschoben",
                             "Darstellungsproblem bei den FENBETO-Daten", MessageBoxButtons.OK, MessageBoxIcon.Information)
             If cbFENBETO.SelectedValue > 0 Then
-                Dim strPanel2MinSInt32 As String = "frmArtikelSng_FENBETO_" & cbFENBETO.SelectedValue.ToString & "_scHMM_MeMM_Panel2MinSize"
-                subWriteInt32(strPanel2MinSInt32, 25, "A"c, Nothing)
+                Dim strKeyHMM_MEMM_Panel2MinSize As String = "frmArtikelSng_FENBETO_" & cbFENBETO.SelectedValue.ToString & "_scHMM_MeMM_Panel2MinSize"
+                subWriteInt32(strKeyHMM_MEMM_Panel2MinSize, 25, "A"c, Nothing)
                 scHMM_MeMM.Panel2MinSize = 50
                 scHMM_MeMM.Panel2Collapsed = False
             End If
