@@ -169,14 +169,13 @@ Public Class frmJournalTexte
 
         ' Runs before strConnectionString is read below.
         subAktuelleDatenbank()
-        ' The local con is the connection string. Me.con is the connection field.
-        Dim con As String = strConnectionString
+        Dim strConnect As String = strConnectionString
         Dim iAnzahl As Integer = 0
 
         Try
             ' Connection festlegen 
             Me.con = New SqlConnection
-            Me.con.ConnectionString = con
+            Me.con.ConnectionString = strConnect
             '' Dataset festlegen 
             ds = New DataSet
             '' Sqlcommando einstellen 
