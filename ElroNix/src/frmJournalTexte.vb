@@ -571,12 +571,12 @@ Public Class frmJournalTexte
             '' Duplikat Journal-Texte kontrollieren
             Dim intID As Integer = 0
             Dim intDupID As Integer = bs.Current("JNBuchungstextIdent")
-            Dim strOrt As String
-            Dim strDupOrt As String = Nothing
+            Dim strJournalText As String
+            Dim strDupJournalText As String = Nothing
             Dim bolDupActiv As Boolean = False
             Dim bolDupIsActiv As Boolean = False
 
-            strOrt = bs.Current("JNBuchungsText")
+            strJournalText = bs.Current("JNBuchungsText")
             Dim bolExistenzDelFlag As Boolean = False
             Dim bolExistenz As Boolean = False
             Dim bolExistenzIsActiv As Boolean = False
@@ -589,13 +589,13 @@ Public Class frmJournalTexte
 
             For Each datarowView As DataRowView In dv
                 intID = datarowView.Item("JNBuchungstextIdent")
-                strDupOrt = datarowView.Item("JNBuchungsText")
+                strDupJournalText = datarowView.Item("JNBuchungsText")
                 bolExistenzDelFlag = datarowView.Item("DelFlag")
                 ' Option Compare Text at the top of the file makes this comparison
                 ' case-insensitive, so "Miete" and " MIETE " count as duplicates after trimming.
                 ' The view covers the whole table, including rows with DelFlag set, so a
                 ' soft-deleted text also blocks reuse.
-                If strOrt.Trim = strDupOrt.Trim Then
+                If strJournalText.Trim = strDupJournalText.Trim Then
                     bolExistenz = True
                     If bolExistenzIsActiv = False Then
                         Exit For
