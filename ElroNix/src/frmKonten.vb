@@ -97,8 +97,8 @@ Public Class frmKonten
 
     Sub subDBZugriff()
         Try
-            Dim strMsg As String
             Dim strCaption As String
+            Dim strMsg As String
             ' Verbindungscontainer erzeugen und die Verbindungsinformationen zuweisen
             ' Eigenschaft ConnectionString ist eine gemeinsame Eigenschaft
             ' des abgeleiteten Verbindungsobjekts, auf das von dem vorhandenen
@@ -130,11 +130,11 @@ Public Class frmKonten
                 ' fctDatasetFill also returns 0 when the fill fails, so a database error ends up
                 ' in the same "account no longer available" path as a deleted row.
                 If fctDatasetFill() = 0 Then
-                    strMsg = "Datenbankzugriff"
-                    strCaption = "Die Informationen zum gewünschten Konto" & vbCrLf &
+                    strCaption = "Datenbankzugriff"
+                    strMsg = "Die Informationen zum gewünschten Konto" & vbCrLf &
                                  "stehen nicht mehr zur Verfügung!" & vbCrLf & vbCrLf &
                                  "Konto wird aus Sammelanzeige entfernt!"
-                    Call fctShowMessageBox(strCaption, "Datenbankzugriff", MessageBoxButtons.OK,
+                    Call fctShowMessageBox(strMsg, "Datenbankzugriff", MessageBoxButtons.OK,
                                            MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
 
                     Me.Close()
