@@ -40,7 +40,7 @@ Public Class frmKonten
 
         ' The date picker must be configured and placed in the group box before subDatenBindung
         ' attaches its binding.
-        subGeburtstag()
+        subEinzugerlaubnisVom()
         Dim strTitelVorname As String
 
         Try
@@ -626,7 +626,7 @@ Public Class frmKonten
     ''' <summary>
     ''' Sets up the date picker created in code, since it is not part of the designer layout.
     ''' </summary>
-    Sub subGeburtstag()
+    Sub subEinzugerlaubnisVom()
         ' Setzen des Source-Objekt
         gbKontodaten.Controls.Add(dtpEinzugerlaubnisVom)
         dtpEinzugerlaubnisVom.CalendarFont = New Font("Arial", 9, FontStyle.Regular, GraphicsUnit.Point, 0)
