@@ -118,7 +118,6 @@ Partial Public Class frmFENBETOEinstellungenDetailsSng
     ''' Stellt die Startwerte bereit
     ''' </summary>
     Sub subLesenStartwerte()
-        Dim strMeldung() As String
         Try
             Me.strAktion = Me.FENBETOEinstellungenDetailsSng_Aktion
             Me.intFENBETOMerkmalIdent = Me.FENBETOEinstellungenDetailsSng_FENBETOMerkmalIdent
@@ -151,9 +150,8 @@ Partial Public Class frmFENBETOEinstellungenDetailsSng
             strReportedText(2) = Err.Number
             strReportedText(3) = Err.Description
             strReportedText(4) = "Fehler bei der Startwert-Übergabe"
-            strMeldung = strReportedText
 
-            Call modDialoge.fctShowMessageError(strMeldung, strTitle, MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1)
+            Call modDialoge.fctShowMessageError(strReportedText, strTitle, MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1)
         End Try
     End Sub
 
@@ -161,7 +159,6 @@ Partial Public Class frmFENBETOEinstellungenDetailsSng
     ''' Aktionen ausführen
     ''' </summary>
     Sub subDoAction()
-        Dim strMeldung() As String
         Try
             Select Case Me.strAktion
                 ' EDIT and COPY leave the loaded row unchanged at start.
@@ -220,9 +217,8 @@ Partial Public Class frmFENBETOEinstellungenDetailsSng
             strReportedText(2) = Err.Number
             strReportedText(3) = Err.Description
             strReportedText(4) = "Fehler bei der Startwert-Übergabe"
-            strMeldung = strReportedText
 
-            Call modDialoge.fctShowMessageError(strMeldung, strTitle, MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1)
+            Call modDialoge.fctShowMessageError(strReportedText, strTitle, MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1)
         End Try
     End Sub
 
@@ -230,7 +226,6 @@ Partial Public Class frmFENBETOEinstellungenDetailsSng
     ''' Datenbankzugriff
     ''' </summary>
     Sub subDBZugriff()
-        Dim strMeldung() As String
         Try
             ' The connection is never opened here; Fill opens a closed connection and closes it
             ' again afterwards.
@@ -287,9 +282,8 @@ Partial Public Class frmFENBETOEinstellungenDetailsSng
             strReportedText(2) = Err.Number
             strReportedText(3) = Err.Description
             strReportedText(4) = "Fehler beim Datenbankzugriff"
-            strMeldung = strReportedText
 
-            Call modDialoge.fctShowMessageError(strMeldung, strTitle, MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1)
+            Call modDialoge.fctShowMessageError(strReportedText, strTitle, MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1)
         End Try
     End Sub
 
@@ -297,7 +291,6 @@ Partial Public Class frmFENBETOEinstellungenDetailsSng
     ''' Datenbindung
     ''' </summary>
     Sub subDatenBindung()
-        Dim strMeldung() As String
         Try
             ' DataMember needs the table "FENBETODetails" created by Fill. If the database step
             ' failed, this throws, and none of the bindings below are added.
@@ -573,9 +566,8 @@ Partial Public Class frmFENBETOEinstellungenDetailsSng
             strReportedText(2) = Err.Number
             strReportedText(3) = Err.Description
             strReportedText(4) = "Datenbindung nicht möglich"
-            strMeldung = strReportedText
 
-            Call modDialoge.fctShowMessageError(strMeldung, strTitle, MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1)
+            Call modDialoge.fctShowMessageError(strReportedText, strTitle, MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1)
         End Try
     End Sub
 
