@@ -318,11 +318,11 @@ Partial Public Class frmEinstellungen_Kopie
             End With
 
         Catch ex As Exception
-            Dim formname As String = "Datenbankzugriff"
+            Dim strHeader As String = "Datenbankzugriff"
             ' Inside Catch, Err is filled from the caught exception, so Err.Number and
             ' Err.Description describe it.
             Dim errorstring() As String = {Me.Name, "subDBZugriff", CStr(Err.Number), Err.Description, "Fehler beim Datenbankzugriff"}
-            fctShowMessageError(errorstring, formname, MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1)
+            fctShowMessageError(errorstring, strHeader, MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1)
         End Try
 
 
