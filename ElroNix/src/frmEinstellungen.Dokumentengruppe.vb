@@ -55,8 +55,8 @@ Partial Public Class frmEinstellungen
 
             End If
         Catch ex As Exception
-            Dim text As String() = {Me.Name, "cbPFPostleitzahl_MouseDown", CStr(Err.Number), Err.Description, "Mausbetätigung beim Feld PFPlz"}
-            fctShowMessageError(text, "Rechte Maustaste", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
+            Dim strError As String() = {Me.Name, "cbPFPostleitzahl_MouseDown", CStr(Err.Number), Err.Description, "Mausbetätigung beim Feld PFPlz"}
+            fctShowMessageError(strError, "Rechte Maustaste", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
 
         End Try
     End Sub
