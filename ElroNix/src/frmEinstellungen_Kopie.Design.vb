@@ -91,15 +91,15 @@ Partial Public Class frmEinstellungen_Kopie
             '=============================================================================
 
             Dim j As Integer = 0
-            Dim sc As New System.Text.StringBuilder(2000)
+            Dim sbDetails As New System.Text.StringBuilder(2000)
             j = 0
 
             For Each col As DataGridViewColumn In dgvFENBETODetails.Columns
                 j = j + 1
-                If j <> 1 Then sc.Append(";")
-                sc.Append(col.Name.ToString + ":" + col.DisplayIndex.ToString + ":" + col.Width.ToString)
+                If j <> 1 Then sbDetails.Append(";")
+                sbDetails.Append(col.Name.ToString + ":" + col.DisplayIndex.ToString + ":" + col.Width.ToString)
             Next
-            Call subWriteString("frmEinstellungen_dgvFENBETODetails_SI", sc.ToString, "A"c, Nothing)
+            Call subWriteString("frmEinstellungen_dgvFENBETODetails_SI", sbDetails.ToString, "A"c, Nothing)
 
         Catch ex As Exception
             Dim strSource As String = "Schreiben Einstellungen"
