@@ -338,7 +338,7 @@ Public Class frmKundenpreiseArtikelSng
     Public Sub subDBZugriff()
 
         Dim strError(4) As String
-        Dim dcDateiInfo As DataColumn
+        Dim dcSpalte As DataColumn
         Dim strConnection As String
 
         Try
@@ -387,8 +387,8 @@ Public Class frmKundenpreiseArtikelSng
 
             ' AddWithKey marks key and identity columns read-only. Clearing ReadOnly on every
             ' column is what lets fctIncludeRecord write the new identity into KundenPreisIdent.
-            For Each dcDateiInfo In dsKundenpreiseSng.Tables("Kundenpreise").Columns
-                dcDateiInfo.ReadOnly = False
+            For Each dcSpalte In dsKundenpreiseSng.Tables("Kundenpreise").Columns
+                dcSpalte.ReadOnly = False
             Next
 
         Catch ex As Exception
