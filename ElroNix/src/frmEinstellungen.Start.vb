@@ -62,12 +62,12 @@ Partial Public Class frmEinstellungen
         Call AnzeigeMe()
         Call subPositionen()
 
-        Dim xACTIVE As Boolean = subReadBoolean("SysQuickInfo", "A"c, Nothing)
+        Dim bolQuickInfo As Boolean = subReadBoolean("SysQuickInfo", "A"c, Nothing)
         ' All three tooltip providers share one flag, so quick info is on or off for the whole
         ' window.
-        ttNK.Active = xACTIVE
-        ttDokumente.Active = xACTIVE
-        ttMNG.Active = xACTIVE
+        ttNK.Active = bolQuickInfo
+        ttDokumente.Active = bolQuickInfo
+        ttMNG.Active = bolQuickInfo
 
         ' Controls leer oder Standardwert setzen
         intStart = 1
