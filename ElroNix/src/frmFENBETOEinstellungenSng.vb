@@ -504,12 +504,12 @@ Public Class frmFENBETOEinstellungenSng
 
         con.ConnectionString = strConnection
 
-        Dim cmdFENBETOAdressenBeziehung As New SqlCommand
+        Dim cmdInsert As New SqlCommand
 
-        cmdFENBETOAdressenBeziehung.Connection = con
-        cmdFENBETOAdressenBeziehung.CommandType = CommandType.StoredProcedure
-        cmdFENBETOAdressenBeziehung.CommandText = "usp_IdentityNewFENBETO"
-        With cmdFENBETOAdressenBeziehung.Parameters
+        cmdInsert.Connection = con
+        cmdInsert.CommandType = CommandType.StoredProcedure
+        cmdInsert.CommandText = "usp_IdentityNewFENBETO"
+        With cmdInsert.Parameters
             .Add("@FENBETONummer", SqlDbType.VarChar, 15).Value = bsFENBETOEinstellungenSng.Current.Item("FENBETONummer")
             .Add("@Bezeichnung", SqlDbType.VarChar, 70).Value = bsFENBETOEinstellungenSng.Current.Item("Bezeichnung")
             .Add("@HauptGruppenIdent", SqlDbType.TinyInt).Value = bsFENBETOEinstellungenSng.Current.Item("HauptGruppenIdent")
@@ -531,10 +531,10 @@ Public Class frmFENBETOEinstellungenSng
             ' The connection is opened only when it is closed and is closed again in Finally.
             If con.State = ConnectionState.Closed Then con.Open()
 
-            cmdFENBETOAdressenBeziehung.ExecuteNonQuery()
+            cmdInsert.ExecuteNonQuery()
 
-            bsFENBETOEinstellungenSng.Current.Item("FENBETOIdent") = cmdFENBETOAdressenBeziehung.Parameters.Item("@identity").Value
-            intFENBETOIdent = cmdFENBETOAdressenBeziehung.Parameters.Item("@identity").Value
+            bsFENBETOEinstellungenSng.Current.Item("FENBETOIdent") = cmdInsert.Parameters.Item("@identity").Value
+            intFENBETOIdent = cmdInsert.Parameters.Item("@identity").Value
         Catch ex As Exception
             Dim strMSGTEXT() As String = {Me.Name, "fctIncludeRecord", Err.Number, Err.Description, "Fehler beim Anlegen des Datensatzes"}
             fctShowMessageError(strMSGTEXT, "Datenbankzugriff", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1)
