@@ -4,7 +4,6 @@ Partial Public Class frmDataCenter
     Inherits System.Windows.Forms.Form
 
     '------------------------------------------------------------------------------------------------------------------------
-    '   20120115	Ereignis Nr. 344
     Public Sub subOverviewFENBETO_SetSearchColumn()
         '------------------------------------------------------------------------------------------------------------------------
         ' setzen Suchfelder
@@ -80,7 +79,6 @@ Partial Public Class frmDataCenter
     End Sub
     '
     '------------------------------------------------------------------------------------------------------------------------
-    '   20130821	Ereignis Nr. 503
     Public Sub subOverviewArtikel()
         '------------------------------------------------------------------------------------------------------------------------
         ' zeigt die Artikel in einem DGV an
@@ -286,7 +284,6 @@ Partial Public Class frmDataCenter
     End Sub
     '
     '------------------------------------------------------------------------------------------------------------------------
-    '   20130304	Ereignis Nr. 515
     Public Sub subOverview_SetUnknownColumns(dsDataset As DataSet, strTabelle As String)
         '------------------------------------------------------------------------------------------------------------------------
         'die unbekannten Spalten setzen
@@ -373,7 +370,6 @@ boxNext:
     End Sub
     '
     '------------------------------------------------------------------------------------------------------------------------
-    '   20111025  Ereignis Nr. 319
     Public Sub subOverviewFENBETO_Show(intFENBETO As Integer, intQuelle As Integer)
         '------------------------------------------------------------------------------------------------------------------------
         ' Ausgabe der Dokumente als Liste der FENBETO

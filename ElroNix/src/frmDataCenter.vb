@@ -79,12 +79,12 @@ Partial Public Class frmDataCenter
     Private strSQLScript As String
     Private dsFENBETOMeta As DataSet
     Private daFENBETOMeta As SqlDataAdapter
-    Public strDatenGruppe As String 'Grundaktion und Userrechte beim Start  Z 35112
+    Public strDatenGruppe As String 'Grundaktion und Userrechte beim Start
     Private strTabText As String
     Private intSuchaktion As Integer
-    Private intAdressenIdentLast As Integer 'z 33316
+    Private intAdressenIdentLast As Integer
     Private strAktualisierungsZeit As String
-    Private bolStoppFENBETO As Boolean 'Z 34899
+    Private bolStoppFENBETO As Boolean
     Private _Demo As Boolean 'Z28208 Hinweissystem
     ''' <summary>
     ''' Until assigned this holds the default value of Date, so a comparison against it before
