@@ -304,7 +304,7 @@ Partial Public Class frmDataCenter
                 ' Only element 5 of the rights array decides whether the editor opens. The whole
                 ' array is then handed to the dialog as ZR.
                 Dim ZRemp() As Boolean = ZRRef("ORT")
-                If ZRemp(5) = False Then
+                If ZRemp(GetZR.Suchen) = False Then
                     subZRMeldungNoAccessRef()
                     Exit Sub
                 End If
@@ -335,7 +335,7 @@ Partial Public Class frmDataCenter
                 ' own key, check element 5, pass the array on, open the dialog modally, then
                 ' refresh on Yes.
                 Dim ZRemp() As Boolean = ZRRef("SST")
-                If ZRemp(5) = False Then
+                If ZRemp(GetZR.Suchen) = False Then
                     subZRMeldungNoAccessRef()
                     Exit Sub
                 End If
@@ -358,7 +358,7 @@ Partial Public Class frmDataCenter
             Using frmRefTit As New frmTitel
 
                 Dim ZRemp() As Boolean = ZRRef("TIT")
-                If ZRemp(5) = False Then
+                If ZRemp(GetZR.Suchen) = False Then
                     subZRMeldungNoAccessRef()
                     Exit Sub
                 End If
@@ -381,7 +381,7 @@ Partial Public Class frmDataCenter
             Using frmRefBB As New frmBerufsbezeichnungen
 
                 Dim ZRemp() As Boolean = ZRRef("BB")
-                If ZRemp(5) = False Then
+                If ZRemp(GetZR.Suchen) = False Then
                     subZRMeldungNoAccessRef()
                     Exit Sub
                 End If
@@ -404,7 +404,7 @@ Partial Public Class frmDataCenter
             Using frmRefBBr As New frmBriefanreden
 
                 Dim ZRemp() As Boolean = ZRRef("BAR")
-                If ZRemp(5) = False Then
+                If ZRemp(GetZR.Suchen) = False Then
                     subZRMeldungNoAccessRef()
                     Exit Sub
                 End If
@@ -427,7 +427,7 @@ Partial Public Class frmDataCenter
             Using frmRefBGr As New frmBriefgruesse
 
                 Dim ZRemp() As Boolean = ZRRef("BGR")
-                If ZRemp(5) = False Then
+                If ZRemp(GetZR.Suchen) = False Then
                     subZRMeldungNoAccessRef()
                     Exit Sub
                 End If
@@ -450,7 +450,7 @@ Partial Public Class frmDataCenter
             Using frmRefSko As New frmSkontos
 
                 Dim ZRemp() As Boolean = ZRRef("SKT")
-                If ZRemp(5) = False Then
+                If ZRemp(GetZR.Suchen) = False Then
                     subZRMeldungNoAccessRef()
                     Exit Sub
                 End If
@@ -476,7 +476,7 @@ Partial Public Class frmDataCenter
             Using frmRefJouTex As New frmJournalTexte
 
                 Dim ZRemp() As Boolean = ZRRef("JT")
-                If ZRemp(5) = False Then
+                If ZRemp(GetZR.Suchen) = False Then
                     subZRMeldungNoAccessRef()
                     Exit Sub
                 End If
@@ -502,7 +502,7 @@ Partial Public Class frmDataCenter
             Using frmRefLan As New frmLaender
 
                 Dim ZRemp() As Boolean = ZRRef("LDR")
-                If ZRemp(5) = False Then
+                If ZRemp(GetZR.Suchen) = False Then
                     subZRMeldungNoAccessRef()
                     Exit Sub
                 End If
@@ -526,7 +526,7 @@ Partial Public Class frmDataCenter
             Using frmRefMtx As New frmMahntexte
 
                 Dim ZRemp() As Boolean = ZRRef("LDR")
-                If ZRemp(5) = False Then
+                If ZRemp(GetZR.Suchen) = False Then
                     subZRMeldungNoAccessRef()
                     Exit Sub
                 End If
@@ -549,7 +549,7 @@ Partial Public Class frmDataCenter
             Using frmRefAda As New frmAdressArten
 
                 Dim ZRemp() As Boolean = ZRRef("ADA")
-                If ZRemp(5) = False Then
+                If ZRemp(GetZR.Suchen) = False Then
                     subZRMeldungNoAccessRef()
                     Exit Sub
                 End If
@@ -573,7 +573,7 @@ Partial Public Class frmDataCenter
             Using frmRefAdg As New frmAdressGruppen
 
                 Dim ZRemp() As Boolean = ZRRef("ADG")
-                If ZRemp(5) = False Then
+                If ZRemp(GetZR.Suchen) = False Then
                     subZRMeldungNoAccessRef()
                     Exit Sub
                 End If
@@ -597,7 +597,7 @@ Partial Public Class frmDataCenter
             Using frmRefAnr As New frmAnreden
 
                 Dim ZRemp() As Boolean = ZRRef("AR")
-                If ZRemp(5) = False Then
+                If ZRemp(GetZR.Suchen) = False Then
                     subZRMeldungNoAccessRef()
                     Exit Sub
                 End If
