@@ -18,7 +18,7 @@ Partial Public Class frmBuchungsDetailsSng
    rbIntern.Checked = Not bsArtikelSng.Current("InfoBasis")
    ' Booking kind 6 takes EKMeIdent and all other kinds take VKMeIdent. The row and the combo box
    ' get the same value, so they agree.
-   If byteBuchungsArtIdent = 6 Then
+   If byteBuchungsArtIdent = eSysBuchart.Bestellung Then
     bsDetailsSng.Current("MeIdent") = bsArtikelSng.Current("EKMeIdent")
     cbVKMe.SelectedValue = bsArtikelSng.Current("EKMeIdent")
    Else
@@ -30,7 +30,7 @@ Partial Public Class frmBuchungsDetailsSng
    deMwst = 0
    ' For booking kinds 6 and 3 the rate box shows 0, while the detail row still gets the article's
    ' rate from the line above.
-   If byteBuchungsArtIdent = 6 Or byteBuchungsArtIdent = 3 Then 'kein ekbereich
+   If byteBuchungsArtIdent = eSysBuchart.Bestellung Or byteBuchungsArtIdent = eSysBuchart.Lieferschein Then 'kein ekbereich
     deMwst = 0
    Else
     deMwst = bsArtikelSng.Current("UmsatzsteuerSatz")

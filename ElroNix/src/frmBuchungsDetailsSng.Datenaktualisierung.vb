@@ -78,7 +78,7 @@ Partial Public Class frmBuchungsDetailsSng
                                     ' Before any stock is taken, the article's current LAGER unit
                                     ' must equal the unit chosen on the line; otherwise the save
                                     ' stops.
-                                    If (byteBuchungsArtIdent = 2 Or byteBuchungsArtIdent = 4) And bsDetailsSng.Current("AlternativProdukt") = False Then
+                                    If (byteBuchungsArtIdent = eSysBuchart.Rechnung Or byteBuchungsArtIdent = eSysBuchart.Gutschrift) And bsDetailsSng.Current("AlternativProdukt") = False Then
                                         'Bereits bestehender und geänderter Artikelsatz (HASCHANGES)
                                         If fctDBMeDirekt(bsDetailsSng.Current("ArtikelIdent"), "LAGER") <> CShort(cbLagerMe.SelectedValue) Then
                                             subBuchungFehlerLagerMe()
@@ -130,7 +130,7 @@ Partial Public Class frmBuchungsDetailsSng
                                 End If
                             Else 'hier einer ohne Lagersätze
                                 If bsDetailsSng.Current("AutoBestandsanpassung") = True Then
-                                    If (byteBuchungsArtIdent = 2 Or byteBuchungsArtIdent = 4) And bsDetailsSng.Current("AlternativProdukt") = False Then
+                                    If (byteBuchungsArtIdent = eSysBuchart.Rechnung Or byteBuchungsArtIdent = eSysBuchart.Gutschrift) And bsDetailsSng.Current("AlternativProdukt") = False Then
                                         'wenn intfehler dann umrechnungsfehler
                                         fctDBMengenUmrechnungMe(bsDetailsSng.Current("ArtikelIdent"), "VK", "LAGER", bsDetailsSng.Current("Menge"), decLagerMenge, strQual1, strQual2, strError, intError)
                                         If intError <> 0 Then
@@ -204,7 +204,7 @@ Partial Public Class frmBuchungsDetailsSng
                         If bsDetailsSng.Current("Lagerhaltig") = True Then
                             If intAnzahlLagerSng > 0 Then
                                 If bsDetailsSng.Current("AutoBestandsanpassung") = True Then
-                                    If (byteBuchungsArtIdent = 2 Or byteBuchungsArtIdent = 4) And bsDetailsSng.Current("AlternativProdukt") = False Then
+                                    If (byteBuchungsArtIdent = eSysBuchart.Rechnung Or byteBuchungsArtIdent = eSysBuchart.Gutschrift) And bsDetailsSng.Current("AlternativProdukt") = False Then
                                         'Bestand der bestehenden Buchung nur anpassen, wenn Kennung gesetzt ist
                                         If bsDetailsSng.Current("BestandAngepasst") Then
 
@@ -363,7 +363,7 @@ Partial Public Class frmBuchungsDetailsSng
                                 ' Without a stock record, the returned quantity always becomes a
                                 ' new record with a positive stock.
                                 If bsDetailsSng.Current("AutoBestandsanpassung") = True Then
-                                    If (byteBuchungsArtIdent = 2 Or byteBuchungsArtIdent = 4) And bsDetailsSng.Current("AlternativProdukt") = False Then
+                                    If (byteBuchungsArtIdent = eSysBuchart.Rechnung Or byteBuchungsArtIdent = eSysBuchart.Gutschrift) And bsDetailsSng.Current("AlternativProdukt") = False Then
                                         If bsDetailsSng.Current("BestandAngepasst") Then
 
                                             ' Both branches convert from the line's VK unit; they
@@ -516,7 +516,7 @@ Partial Public Class frmBuchungsDetailsSng
                                     ' A line that already took stock only has the change applied.
                                     ' A line that never did has its full new quantity taken now.
                                     If bsDetailsSng.Current("BestandAngepasst") Then
-                                        If (byteBuchungsArtIdent = 2 Or byteBuchungsArtIdent = 4) And bsDetailsSng.Current("AlternativProdukt") = False Then
+                                        If (byteBuchungsArtIdent = eSysBuchart.Rechnung Or byteBuchungsArtIdent = eSysBuchart.Gutschrift) And bsDetailsSng.Current("AlternativProdukt") = False Then
                                             If fctDBMeDirekt(bsDetailsSng.Current("ArtikelIdent"), "LAGER") <> CShort(cbLagerMe.SelectedValue) Then
                                                 subBuchungFehlerLagerMe()
                                                 fctDatenaktualisierung = True
@@ -538,7 +538,7 @@ Partial Public Class frmBuchungsDetailsSng
                                             bsDetailsSng.Current("BestandAngepasst") = True
                                         End If
                                     Else
-                                        If (byteBuchungsArtIdent = 2 Or byteBuchungsArtIdent = 4) And bsDetailsSng.Current("AlternativProdukt") = False Then
+                                        If (byteBuchungsArtIdent = eSysBuchart.Rechnung Or byteBuchungsArtIdent = eSysBuchart.Gutschrift) And bsDetailsSng.Current("AlternativProdukt") = False Then
                                             ' Here the stock record's own unit is compared,
                                             ' because the full quantity is subtracted from it.
                                             If bsLagerSng.Current("LagerMeIdent") <> CShort(cbLagerMe.SelectedValue) Then
@@ -562,7 +562,7 @@ Partial Public Class frmBuchungsDetailsSng
                             Else    'hier einer ohne Lagersätze
                                 If bsDetailsSng.Current("BestandAngepasst") Then
                                     If bsDetailsSng.Current("AutoBestandsanpassung") = True Then
-                                        If (byteBuchungsArtIdent = 2 Or byteBuchungsArtIdent = 4) And bsDetailsSng.Current("AlternativProdukt") = False Then
+                                        If (byteBuchungsArtIdent = eSysBuchart.Rechnung Or byteBuchungsArtIdent = eSysBuchart.Gutschrift) And bsDetailsSng.Current("AlternativProdukt") = False Then
                                             ' This message only informs. The save continues, the
                                             ' line and totals are written, and no stock record is
                                             ' changed or created.

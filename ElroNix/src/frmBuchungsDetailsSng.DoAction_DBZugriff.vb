@@ -211,7 +211,7 @@ Partial Public Class frmBuchungsDetailsSng
                     ' This must stay after the defaults above. For booking types 6 and 3 it
                     ' overrides them and turns off all discount, stock and order flags, and the
                     ' Code 128 text.
-                    If byteBuchungsArtIdent = 6 Or byteBuchungsArtIdent = 3 Then
+                    If byteBuchungsArtIdent = eSysBuchart.Bestellung Or byteBuchungsArtIdent = eSysBuchart.Lieferschein Then
 
                         chbSkonto.Checked = False
                         bsDetailsSng.Current("Skonto") = False

@@ -119,7 +119,7 @@ Handles cmstArtikelnummer_miNeu.Click, cmstArtikelnummer_miUebersicht.Click, cms
                     decBuchmengeOld = nbBuchMenge.Text
                     ' Booking types 3 and 6 never get price determination, here or in the other
                     ' two entry points.
-                    If Not (byteBuchungsArtIdent = 6 Or byteBuchungsArtIdent = 3) Then
+                    If Not (byteBuchungsArtIdent = eSysBuchart.Bestellung Or byteBuchungsArtIdent = eSysBuchart.Lieferschein) Then
                         _01btnPreisermittlung.Enabled = True
                     End If
                 End If
@@ -140,7 +140,7 @@ Handles cmstArtikelnummer_miNeu.Click, cmstArtikelnummer_miUebersicht.Click, cms
                 ' differs from the last priced value runs pricing again. Example: old 5, typing "12"
                 ' prices at 1 and again at 12; Leave then finds 12 already stored.
                 If Not decBuchmengeOld = CDec(nbBuchMenge.Text) Then
-                    If Not (byteBuchungsArtIdent = 6 Or byteBuchungsArtIdent = 3) Then
+                    If Not (byteBuchungsArtIdent = eSysBuchart.Bestellung Or byteBuchungsArtIdent = eSysBuchart.Lieferschein) Then
                         _01btnPreisermittlung.Enabled = True
                         decBuchmengeOld = CDec(nbBuchMenge.Text)
                         ' While the user types, each new quantity starts a new pricing round.
@@ -157,7 +157,7 @@ Handles cmstArtikelnummer_miNeu.Click, cmstArtikelnummer_miUebersicht.Click, cms
     End Sub
 
     Private Sub _01btnPreisermittlung_Click(sender As Object, e As EventArgs) Handles _01btnPreisermittlung.Click
-        If Not (byteBuchungsArtIdent = 6 Or byteBuchungsArtIdent = 3) Then
+        If Not (byteBuchungsArtIdent = eSysBuchart.Bestellung Or byteBuchungsArtIdent = eSysBuchart.Lieferschein) Then
             ' Only the pass counter is reset. KeineNeueRunde keeps whatever value the last pricing
             ' run left.
             PECountLoop = 0    '---> Parameter für den Ablauf eines Durchganges bei der Preisermittlung

@@ -61,7 +61,7 @@ Partial Public Class frmBuchungsDetailsSng
 
                 ' Type 4 is the only booking type whose negative quantity passes without the
                 ' warning.
-                If CDec(Me.nbBuchMenge.Text) < 0 And Me.byteBuchungsArtIdent <> 4 Then
+                If CDec(Me.nbBuchMenge.Text) < 0 And Me.byteBuchungsArtIdent <> eSysBuchart.Gutschrift Then
                     If MessageBox.Show("Die Buchungsmenge sollte nur bei einer" & vbCrLf _
                                 & "Gutschrift negativ sein!" & vbCrLf & vbCrLf _
                                 & "Möchten Sie mit der Buchung trotzdem fortfahren?", _

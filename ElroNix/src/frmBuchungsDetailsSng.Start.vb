@@ -213,7 +213,7 @@ Partial Public Class frmBuchungsDetailsSng
         End If
 
 
-        If Me.byteBuchungsArtIdent = 8 Then
+        If Me.byteBuchungsArtIdent = eSysBuchart.Angebot Then
             Me.chbAlternativProdukt.Visible = True
         Else
             Me.chbAlternativProdukt.Visible = False
@@ -243,7 +243,7 @@ Partial Public Class frmBuchungsDetailsSng
 
         ' Types 3 and 6 lock all prices and the ZS option. Type 6 also relabels the quantity as
         ' order units.
-        If Me.byteBuchungsArtIdent = 6 Or Me.byteBuchungsArtIdent = 3 Then
+        If Me.byteBuchungsArtIdent = eSysBuchart.Bestellung Or Me.byteBuchungsArtIdent = eSysBuchart.Lieferschein Then
             Me._01btnPreisermittlung.Enabled = False
             Me.gbPreise.Enabled = False
             Me.gbPreisgestaltung.Enabled = False
@@ -253,12 +253,12 @@ Partial Public Class frmBuchungsDetailsSng
             Me.chbZS.Enabled = False
             Me.txbZSText.Enabled = False
 
-            If Me.byteBuchungsArtIdent = 6 Then
+            If Me.byteBuchungsArtIdent = eSysBuchart.Bestellung Then
                 Me.lblMe_BuchMenge.Text = "Bestell-ME"
             End If
         End If
 
-        If Me.byteBuchungsArtIdent = 6 Then
+        If Me.byteBuchungsArtIdent = eSysBuchart.Bestellung Then
             Me.txbQualID2.ContextMenuStrip = Me.cmstQualID2
             cmstQualID2_miAktivieren.Text = modSettings.fctReadString("StrgLagerQualID2Name", "S"c, Nothing) & " aktivieren"
         End If
@@ -267,12 +267,12 @@ Partial Public Class frmBuchungsDetailsSng
 
         ' No Case Else, so other types keep the form's existing icon.
         Select Case Me.byteBuchungsArtIdent
-            Case Is = 2 : Me.Icon = My.Resources.Invoice
-            Case Is = 3 : Me.Icon = My.Resources.Packing_list2
-            Case Is = 4 : Me.Icon = My.Resources.Credit_Note
-            Case Is = 6 : Me.Icon = My.Resources.Order
-            Case Is = 8 : Me.Icon = My.Resources.Delivery_Note
-            Case Is = 10 : Me.Icon = My.Resources.Complaint
+            Case Is = eSysBuchart.Rechnung : Me.Icon = My.Resources.Invoice
+            Case Is = eSysBuchart.Lieferschein : Me.Icon = My.Resources.Packing_list2
+            Case Is = eSysBuchart.Gutschrift : Me.Icon = My.Resources.Credit_Note
+            Case Is = eSysBuchart.Bestellung : Me.Icon = My.Resources.Order
+            Case Is = eSysBuchart.Angebot : Me.Icon = My.Resources.Delivery_Note
+            Case Is = eSysBuchart.Auftragsbestaetigung : Me.Icon = My.Resources.Complaint
         End Select
 
         ' This runs last, so the button is always disabled after Load, whatever the earlier steps

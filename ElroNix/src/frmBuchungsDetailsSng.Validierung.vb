@@ -55,7 +55,7 @@ Partial Public Class frmBuchungsDetailsSng
                 ' Any booking type other than 4 gets this prompt. The message treats negative
                 ' quantities as expected only for credit notes. A zero quantity already passed the
                 ' check above and never reaches this one.
-                If CDec(nbBuchMenge.Text) < 0 And byteBuchungsArtIdent <> 4 Then
+                If CDec(nbBuchMenge.Text) < 0 And byteBuchungsArtIdent <> eSysBuchart.Gutschrift Then
                     If MessageBox.Show("Die Buchungsmenge sollte nur bei einer" & vbCrLf &
                                        "Gutschrift negativ sein!" & vbCrLf & vbCrLf &
                                        "Möchten Sie mit der Buchung trotzdem fortfahren?",

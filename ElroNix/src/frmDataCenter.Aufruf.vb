@@ -457,7 +457,7 @@ Partial Public Class frmDataCenter
                             frmBuchSng.TP = Nothing
                             ' The BuchungsArt number is the only setting that tells this shared
                             ' booking dialog which document type to open.
-                            frmBuchSng.byteBuchungsArt = 2
+                            frmBuchSng.byteBuchungsArt = eSysBuchart.Rechnung
 
                             frmBuchSng.ShowDialog()
                             frmBuchSng.Dispose()
@@ -466,7 +466,7 @@ Partial Public Class frmDataCenter
                             ' The value passed to subCopyBuchungen must stay equal to the
                             ' byteBuchungsArt set for this group's dialog. Each booking group uses
                             ' its own pair: 2, 4, 8, 3, 10 and 6.
-                            Call subCopyBuchungen(CInt(dgvDaten.CurrentRow.Cells("BuchungsIdent").Value), CStr(dgvDaten.CurrentRow.Cells("BuchungsNummer").Value), 2)
+                            Call subCopyBuchungen(CInt(dgvDaten.CurrentRow.Cells("BuchungsIdent").Value), CStr(dgvDaten.CurrentRow.Cells("BuchungsNummer").Value), eSysBuchart.Rechnung)
 
                     End Select
 
@@ -495,13 +495,13 @@ Partial Public Class frmDataCenter
                             frmBuchSng.TP = Nothing
                             ' This value must match the one passed to subCopyBuchungen in this
                             ' group's copy branch.
-                            frmBuchSng.byteBuchungsArt = 4
+                            frmBuchSng.byteBuchungsArt = eSysBuchart.Gutschrift
 
                             frmBuchSng.ShowDialog()
                             frmBuchSng.Dispose()
                         Case Else
 
-                            Call subCopyBuchungen(CInt(dgvDaten.CurrentRow.Cells("BuchungsIdent").Value), CStr(dgvDaten.CurrentRow.Cells("BuchungsNummer").Value), 4)
+                            Call subCopyBuchungen(CInt(dgvDaten.CurrentRow.Cells("BuchungsIdent").Value), CStr(dgvDaten.CurrentRow.Cells("BuchungsNummer").Value), eSysBuchart.Gutschrift)
 
                     End Select
 
@@ -529,12 +529,12 @@ Partial Public Class frmDataCenter
                             frmBuchSng.TP = Nothing
                             ' This value must match the one passed to subCopyBuchungen in this
                             ' group's copy branch.
-                            frmBuchSng.byteBuchungsArt = 8
+                            frmBuchSng.byteBuchungsArt = eSysBuchart.Angebot
 
                             frmBuchSng.ShowDialog()
                             frmBuchSng.Dispose()
                         Case Else
-                            Call subCopyBuchungen(CInt(dgvDaten.CurrentRow.Cells("BuchungsIdent").Value), CStr(dgvDaten.CurrentRow.Cells("BuchungsNummer").Value), 8)
+                            Call subCopyBuchungen(CInt(dgvDaten.CurrentRow.Cells("BuchungsIdent").Value), CStr(dgvDaten.CurrentRow.Cells("BuchungsNummer").Value), eSysBuchart.Angebot)
 
                     End Select
 
@@ -561,12 +561,12 @@ Partial Public Class frmDataCenter
                             frmBuchSng.TP = Nothing
                             ' This value must match the one passed to subCopyBuchungen in this
                             ' group's copy branch.
-                            frmBuchSng.byteBuchungsArt = 3
+                            frmBuchSng.byteBuchungsArt = eSysBuchart.Lieferschein
 
                             frmBuchSng.ShowDialog()
                             frmBuchSng.Dispose()
                         Case Else
-                            Call subCopyBuchungen(CInt(dgvDaten.CurrentRow.Cells("BuchungsIdent").Value), CStr(dgvDaten.CurrentRow.Cells("BuchungsNummer").Value), 3)
+                            Call subCopyBuchungen(CInt(dgvDaten.CurrentRow.Cells("BuchungsIdent").Value), CStr(dgvDaten.CurrentRow.Cells("BuchungsNummer").Value), eSysBuchart.Lieferschein)
 
                     End Select
 
@@ -594,12 +594,12 @@ Partial Public Class frmDataCenter
                             frmBuchSng.TP = Nothing
                             ' This value must match the one passed to subCopyBuchungen in this
                             ' group's copy branch.
-                            frmBuchSng.byteBuchungsArt = 10
+                            frmBuchSng.byteBuchungsArt = eSysBuchart.Auftragsbestaetigung
 
                             frmBuchSng.ShowDialog()
                             frmBuchSng.Dispose()
                         Case Else
-                            Call subCopyBuchungen(CInt(dgvDaten.CurrentRow.Cells("BuchungsIdent").Value), CStr(dgvDaten.CurrentRow.Cells("BuchungsNummer").Value), 10)
+                            Call subCopyBuchungen(CInt(dgvDaten.CurrentRow.Cells("BuchungsIdent").Value), CStr(dgvDaten.CurrentRow.Cells("BuchungsNummer").Value), eSysBuchart.Auftragsbestaetigung)
 
                     End Select
 
@@ -628,12 +628,12 @@ Partial Public Class frmDataCenter
                             frmEinkauf.TP = Nothing
                             ' This value must match the one passed to subCopyBuchungen in this
                             ' group's copy branch.
-                            frmEinkauf.byteBuchungsArt = 6
+                            frmEinkauf.byteBuchungsArt = eSysBuchart.Bestellung
                             frmEinkauf.ShowDialog()
                             frmEinkauf.Dispose()
 
                         Case Else
-                            Call subCopyBuchungen(CInt(dgvDaten.CurrentRow.Cells("BuchungsIdent").Value), CStr(dgvDaten.CurrentRow.Cells("BuchungsNummer").Value), 6)
+                            Call subCopyBuchungen(CInt(dgvDaten.CurrentRow.Cells("BuchungsIdent").Value), CStr(dgvDaten.CurrentRow.Cells("BuchungsNummer").Value), eSysBuchart.Bestellung)
 
 
                     End Select

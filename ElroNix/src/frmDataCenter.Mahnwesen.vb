@@ -70,7 +70,7 @@ Partial Public Class frmDataCenter
                         .strAktion = "EDIT"
                         .bolOnlyRead = False
                         .TP = Nothing
-                        .byteBuchungsArt = 2
+                        .byteBuchungsArt = eSysBuchart.Rechnung
                     End With
                     frm_RG.ShowDialog()
 

@@ -193,7 +193,7 @@ Partial Public Class frmDataCenter
                         .strAktion = "EDIT"
                         .bolOnlyRead = False
                         .TP = Nothing
-                        .byteBuchungsArt = 2 'Rechnung
+                        .byteBuchungsArt = eSysBuchart.Rechnung
 
                         .ShowDialog()
 
