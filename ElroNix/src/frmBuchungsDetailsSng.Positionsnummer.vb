@@ -89,7 +89,7 @@ Partial Public Class frmBuchungsDetailsSng
             ' Location and size are taken from the combo box before it is disposed below.
             .Location = cbArtikelIdent.Location
             .Enabled = True
-            .Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or (System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right)), System.Windows.Forms.AnchorStyles)
+            .Anchor = System.Windows.Forms.AnchorStyles.Top Or (System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right)
             .Size = cbArtikelIdent.Size
             .Dock = System.Windows.Forms.DockStyle.None
             .MaxLength = 30
