@@ -38,7 +38,7 @@ Public Class frmBuchungsDetailsHGSng
     Public Property BuchungsDetailsHGSng_HGKennung As String
     Public Property BuchungsDetailsHGSng_HGText As String
 
-    Private Sub frmAnsprechpartner_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmBuchungsDetailsHGSng_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
         'Einstellungen lesen
         subLesenSettings()
@@ -315,7 +315,7 @@ Public Class frmBuchungsDetailsHGSng
     End Function
 
   
-    Private Sub frmArtikelSng_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub frmBuchungsDetailsHGSng_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
 
         If intAnzahlBuchungDetailsHG < 0 And strAktion <> "NEW" Then Exit Sub
 

@@ -64,7 +64,7 @@ Public Class frmBuchungsDetails_AVLagerSMMulti
 
     End Sub
 
-    Private Sub frmArtikelSMMulti_Shown(sender As Object, e As System.EventArgs) Handles Me.Shown
+    Private Sub frmBuchungsDetails_AVLagerSMMulti_Shown(sender As Object, e As System.EventArgs) Handles Me.Shown
 
         ' Fokus auf Datagridview festlegen...
         dgvAVLager.Focus()
@@ -285,7 +285,7 @@ Public Class frmBuchungsDetails_AVLagerSMMulti
     ''' <summary>
     ''' Runs on every close, OK or Cancel, so the layout is saved either way.
     ''' </summary>
-    Private Sub frmArtikelSMMulti_FormClosed(sender As Object, e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmBuchungsDetails_AVLagerSMMulti_FormClosed(sender As Object, e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
         ' Settings schreiben...
         subSchreibenSettings()
