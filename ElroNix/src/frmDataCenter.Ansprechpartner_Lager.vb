@@ -71,19 +71,19 @@ Partial Public Class frmDataCenter
         Catch ex As Exception
             ' An error is shown but not rethrown, and e.Cancel stays unset. The menu therefore
             ' still opens, with whatever item states were set before the failure.
-            Dim strFormsize() As String
+            Dim strMessage() As String
             Dim strCaption As String
 
             strCaption = "Kontextmenu Ansprechpartner"
             ' There are five slots: form name, method name, error number, error text and a
             ' message.
-            ReDim strFormsize(4)
-            strFormsize(0) = Name
-            strFormsize(1) = "cmstDataCenterAP_Aktiv"
-            strFormsize(2) = Err.Number
-            strFormsize(3) = Err.Description
-            strFormsize(4) = "Fehler beim Kontextmenu der Ansprechpartner xxx"
-            fctShowMessageError(strFormsize, strCaption, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            ReDim strMessage(4)
+            strMessage(0) = Name
+            strMessage(1) = "cmstDataCenterAP_Aktiv"
+            strMessage(2) = Err.Number
+            strMessage(3) = Err.Description
+            strMessage(4) = "Fehler beim Kontextmenu der Ansprechpartner xxx"
+            fctShowMessageError(strMessage, strCaption, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         End Try
     End Sub
 
@@ -135,17 +135,17 @@ Partial Public Class frmDataCenter
             If ZRAlle("VK_RG", "OV", False) = False And ZRAlle("VK_GS", "OV", False) = False And ZRAlle("VK_AG", "OV", False) = False And ZRAlle("VK_LS", "OV", False) = False And ZRAlle("VK_AGB", "OV", False) = False And ZRAlle("EK_BG", "OV", False) = False Then cmstDataCenterLager_miAlleBuchungen.Enabled = False
 
         Catch ex As Exception
-            Dim strFormsize() As String
+            Dim strMessage() As String
             Dim strCaption As String
 
             strCaption = "Kontextmenu Lager"
-            ReDim strFormsize(4)
-            strFormsize(0) = Name
-            strFormsize(1) = "cmstDataCenterLager_Aktiv"
-            strFormsize(2) = Err.Number
-            strFormsize(3) = Err.Description
-            strFormsize(4) = "Fehler beim Kontextmenu der Ansprechpartner"
-            fctShowMessageError(strFormsize, strCaption, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            ReDim strMessage(4)
+            strMessage(0) = Name
+            strMessage(1) = "cmstDataCenterLager_Aktiv"
+            strMessage(2) = Err.Number
+            strMessage(3) = Err.Description
+            strMessage(4) = "Fehler beim Kontextmenu der Ansprechpartner"
+            fctShowMessageError(strMessage, strCaption, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         End Try
 
     End Sub
@@ -290,17 +290,17 @@ Partial Public Class frmDataCenter
             End Select
 
         Catch ex As Exception
-            Dim strFormsize() As String
+            Dim strMessage() As String
             Dim strCaption As String
 
             strCaption = "Kontextmenu alternative Adressen"
-            ReDim strFormsize(4)
-            strFormsize(0) = Name
-            strFormsize(1) = "cmstDataCenterAP_Click"
-            strFormsize(2) = Err.Number
-            strFormsize(3) = Err.Description
-            strFormsize(4) = "Fehler beim Kontext-Menu der Ansprechpartner"
-            fctShowMessageError(strFormsize, strCaption, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            ReDim strMessage(4)
+            strMessage(0) = Name
+            strMessage(1) = "cmstDataCenterAP_Click"
+            strMessage(2) = Err.Number
+            strMessage(3) = Err.Description
+            strMessage(4) = "Fehler beim Kontext-Menu der Ansprechpartner"
+            fctShowMessageError(strMessage, strCaption, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         End Try
     End Sub
 
@@ -439,17 +439,17 @@ Partial Public Class frmDataCenter
             End Select
 
         Catch ex As Exception
-            Dim strFormsize() As String
+            Dim strMessage() As String
             Dim strCaption As String
 
             strCaption = "Kontextmenu Lagerdaten"
-            ReDim strFormsize(4)
-            strFormsize(0) = Name
-            strFormsize(1) = "cmstDataCenterLager_Click"
-            strFormsize(2) = Err.Number
-            strFormsize(3) = Err.Description
-            strFormsize(4) = "Fehler beim Kontext-Menu der Lagerdaten"
-            fctShowMessageError(strFormsize, strCaption, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            ReDim strMessage(4)
+            strMessage(0) = Name
+            strMessage(1) = "cmstDataCenterLager_Click"
+            strMessage(2) = Err.Number
+            strMessage(3) = Err.Description
+            strMessage(4) = "Fehler beim Kontext-Menu der Lagerdaten"
+            fctShowMessageError(strMessage, strCaption, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         End Try
     End Sub
 
