@@ -952,8 +952,8 @@ Partial Public Class frmDataCenter
 
                     With Me.dgvDaten.Columns
                         ' Erstellen der Spalten
-                        Dim ELID1 As New DataGridViewTextBoxColumn
-                        With ELID1
+                        Dim LagerIdent As New DataGridViewTextBoxColumn
+                        With LagerIdent
                             .DataPropertyName = "LagerIdent"
                             .HeaderText = "LagerIdent"
                             .Name = "LagerIdent"
@@ -1130,7 +1130,7 @@ Partial Public Class frmDataCenter
                         ' The display order follows this array: the hidden keys first, then the
                         ' article data, the quality and LID levels, stock, unit, Sperre and the
                         ' remaining columns.
-                        Me.dgvDaten.Columns.AddRange(New DataGridViewColumn() {ELID1, ArtikelvariantenIdent, ArtikelIdent, Artikelnummer, _
+                        Me.dgvDaten.Columns.AddRange(New DataGridViewColumn() {LagerIdent, ArtikelvariantenIdent, ArtikelIdent, Artikelnummer, _
                                                                                Artikelbezeichnung1, Artikelbezeichnung2, QualID1, QualID2, _
                                                                                LID1, LID2, LID3, LID4, LID5, LagerBestand, ME_, Sperre, _
                                                                                AdressenKurzKennung, SoundexID, LieferantenIdent})
