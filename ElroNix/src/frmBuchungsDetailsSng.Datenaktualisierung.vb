@@ -446,34 +446,34 @@ Partial Public Class frmBuchungsDetailsSng
                         'dann Menge vom neuen Bestand abziehen
                         'beides nur anpassen, wenn AnzahlLager > 0 ist
 
-                        Dim decAltVK As Decimal = 0
+                        Dim decNeuVK As Decimal = 0
                         Dim decVkUeberGesamt As Decimal = 0
-                        Dim decAltUSt As Decimal = 0
+                        Dim decNeuUSt As Decimal = 0
                         Dim decUStUeberGesamt As Decimal = 0
-                        Dim decNewUSt As Decimal = 0
-                        Dim decZSonstigeKostenAlt As Decimal = 0
-                        Dim decZSonstigeKosten As Decimal = 0
+                        Dim decAltUSt As Decimal = 0
+                        Dim decAltUStNS As Decimal = 0
+                        Dim decNeuUStNS As Decimal = 0
 
-                        ' decAltVK and decAltUSt hold the values of the edited line, while
-                        ' decNewUSt and decZSonstigeKostenAlt are computed from
+                        ' decNeuVK and decNeuUSt hold the values of the edited line, while
+                        ' decAltUSt and decAltUStNS are computed from
                         ' DetailPreisGesamtOld.
-                        decAltVK = bsDetailsSng.Current("PreisGesamt")
+                        decNeuVK = bsDetailsSng.Current("PreisGesamt")
+                        If UmsatzsteuerBefreit = True Then
+                            decNeuUSt = 0
+                        Else
+                            If bsDetailsSng.Current("UmsatzsteuerSatz") = UStSatzES Then
+                                decNeuUSt = Math.Round(bsDetailsSng.Current("PreisGesamt") * bsDetailsSng.Current("UmsatzsteuerSatz") / 100, 2)
+                            Else
+                                decNeuUStNS = Math.Round(bsDetailsSng.Current("PreisGesamt") * bsDetailsSng.Current("UmsatzsteuerSatz") / 100, 2)
+                            End If
+                        End If
                         If UmsatzsteuerBefreit = True Then
                             decAltUSt = 0
                         Else
                             If bsDetailsSng.Current("UmsatzsteuerSatz") = UStSatzES Then
-                                decAltUSt = Math.Round(bsDetailsSng.Current("PreisGesamt") * bsDetailsSng.Current("UmsatzsteuerSatz") / 100, 2)
+                                decAltUSt = Math.Round(DetailPreisGesamtOld * bsDetailsSng.Current("UmsatzsteuerSatz") / 100, 2)
                             Else
-                                decZSonstigeKosten = Math.Round(bsDetailsSng.Current("PreisGesamt") * bsDetailsSng.Current("UmsatzsteuerSatz") / 100, 2)
-                            End If
-                        End If
-                        If UmsatzsteuerBefreit = True Then
-                            decNewUSt = 0
-                        Else
-                            If bsDetailsSng.Current("UmsatzsteuerSatz") = UStSatzES Then
-                                decNewUSt = Math.Round(DetailPreisGesamtOld * bsDetailsSng.Current("UmsatzsteuerSatz") / 100, 2)
-                            Else
-                                decZSonstigeKostenAlt = Math.Round(DetailPreisGesamtOld * bsDetailsSng.Current("UmsatzsteuerSatz") / 100, 2)
+                                decAltUStNS = Math.Round(DetailPreisGesamtOld * bsDetailsSng.Current("UmsatzsteuerSatz") / 100, 2)
                             End If
                         End If
 
@@ -481,10 +481,10 @@ Partial Public Class frmBuchungsDetailsSng
                         ' 150.00 at a rate of 19 equal to UStSatzES give Umsatz +50.00,
                         ' UmsatzsteuerES +28.50 - 19.00 = +9.50 and GesamtUmsatz +59.50. Both
                         ' amounts are taxed at the line's current rate.
-                        bsBuchungsDetailsHauptSng.Current("Umsatz") += decAltVK - DetailPreisGesamtOld
-                        bsBuchungsDetailsHauptSng.Current("UmsatzsteuerES") += decAltUSt - decNewUSt
-                        bsBuchungsDetailsHauptSng.Current("UmsatzsteuerNS") += decZSonstigeKosten - decZSonstigeKostenAlt
-                        bsBuchungsDetailsHauptSng.Current("GesamtUmsatz") += (decAltVK - DetailPreisGesamtOld) + (decAltUSt - decNewUSt) + (decZSonstigeKosten - decZSonstigeKostenAlt)
+                        bsBuchungsDetailsHauptSng.Current("Umsatz") += decNeuVK - DetailPreisGesamtOld
+                        bsBuchungsDetailsHauptSng.Current("UmsatzsteuerES") += decNeuUSt - decAltUSt
+                        bsBuchungsDetailsHauptSng.Current("UmsatzsteuerNS") += decNeuUStNS - decAltUStNS
+                        bsBuchungsDetailsHauptSng.Current("GesamtUmsatz") += (decNeuVK - DetailPreisGesamtOld) + (decNeuUSt - decAltUSt) + (decNeuUStNS - decAltUStNS)
 
                         If bsDetailsSng.Current("Lagerhaltig") = True Then
                             If intAnzahlLagerSng > 0 Then
