@@ -77,7 +77,6 @@ Partial Public Class frmBuchungsDetailsSng
 
             ' Inside a Catch block, Err.Number and Err.Description reflect the exception caught
             ' here. That is what the argument array passes on.
-            Dim e As Exception = ex
             Dim strTitel As String = "Datenbankzugriff Artikel"
             Dim strArgumenteError() As String = {Me.Name,
                                                         "subDBZugriff_Artikel",
@@ -245,7 +244,6 @@ Partial Public Class frmBuchungsDetailsSng
 
 		Catch ex As System.Exception
 
-            Dim e As Exception = ex
 			Dim strTitel As String = "Datenbankzugriff Varianten und Lager"
 			Dim strArgumenteError() As String = {Me.Name,
 														"subDBZugriff_AVLager",
@@ -332,7 +330,6 @@ Partial Public Class frmBuchungsDetailsSng
         Catch ex As System.Exception
 
             ' Err.Number and Err.Description reflect the exception caught in this block.
-            Dim e As Exception = ex
             Dim strTitel As String = "Datenbankzugriff Lager"
             Dim strArgumenteError() As String = {Me.Name,
                                                         "subDBZugriff_Lager",
@@ -403,7 +400,6 @@ Partial Public Class frmBuchungsDetailsSng
         Catch ex As System.Exception
 
             ' Err.Number and Err.Description reflect the exception caught in this block.
-            Dim e As Exception = ex
             Dim strTitel As String = "Multianzeige Varianten / Lager"
             Dim strArgumenteError() As String = {Me.Name,
 														"subAVLager_Multianzeige",

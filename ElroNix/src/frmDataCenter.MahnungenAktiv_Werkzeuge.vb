@@ -179,7 +179,6 @@ Partial Public Class frmDataCenter
 
     Private Sub mstDC_Werkzeuge_miNotePad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mstDC_Werkzeuge_miNotePad.Click
         Try
-            Dim myProcess As New Process()
             Process.Start("notepad")
         Catch ex As Exception
             MessageBox.Show("NotePad kann nicht geöffnet werden!", "Fehler beim NotePad", MessageBoxButtons.OK, MessageBoxIcon.Error)
