@@ -178,9 +178,9 @@ Partial Public Class frmBuchungsDetailsSng
 
     End Sub 'subDBZugriff_FENBETO
 
-    'fctIncludeRecord
+    'fctVKPreisermittlung
     'Ruft die VK-Preisermittlung für den Artikel auf
-    Public Function fctIncludeRecord(ByVal intArtikelIdent As Integer, ByVal intAdressenIdent As Integer, ByVal strQualID1 As String, ByVal strQualID2 As String, ByVal dblMenge As Double, ByVal byteMeIdent As Byte, ByVal bolRabatt As Boolean, Optional ByVal bolQualID1_Aktiv As Boolean = True, Optional ByVal bolQualID2_Aktiv As Boolean = True) As Boolean
+    Public Function fctVKPreisermittlung(ByVal intArtikelIdent As Integer, ByVal intAdressenIdent As Integer, ByVal strQualID1 As String, ByVal strQualID2 As String, ByVal dblMenge As Double, ByVal byteMeIdent As Byte, ByVal bolRabatt As Boolean, Optional ByVal bolQualID1_Aktiv As Boolean = True, Optional ByVal bolQualID2_Aktiv As Boolean = True) As Boolean
         'Aufruf der gespeicherten Prozedur für das VKPreisProcedure
 
         con.ConnectionString = strConnectionString
