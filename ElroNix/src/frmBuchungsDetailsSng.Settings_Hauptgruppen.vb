@@ -150,7 +150,7 @@ Partial Public Class frmBuchungsDetailsSng
 
     Private Sub subShowHauptgruppen(strAktion As String)
         Try
-            Dim lIText As Integer = cbHG.SelectedIndex                                      'Selected Index in Variable speichern (Wird benötigt um nach Abbruch der Aktion den Vorherigen Stand anzuzeigen
+            Dim intIndexAlt As Integer = cbHG.SelectedIndex                                 'Selected Index in Variable speichern (Wird benötigt um nach Abbruch der Aktion den Vorherigen Stand anzuzeigen
             Using frmBuchungsDetailsHGSng As New frmBuchungsDetailsHGSng()
                 If strAktion = "NEW" Then
                     frmBuchungsDetailsHGSng.BuchungsDetailsHGSng_BuchDetailHGIdent = 0      'wenn neuer Eintrag dann Default Id
@@ -174,11 +174,11 @@ Partial Public Class frmBuchungsDetailsSng
                             cbHG.SelectedIndex = cbHG.Items.Count - 1
                         Case "DEL"
                             ' After a delete the entry before the old one is selected. If the
-                            ' first entry was deleted, lIText - 1 is -1, which clears the
+                            ' first entry was deleted, intIndexAlt - 1 is -1, which clears the
                             ' selection.
-                            cbHG.SelectedIndex = lIText - 1
+                            cbHG.SelectedIndex = intIndexAlt - 1
                         Case "EDIT"
-                            cbHG.SelectedIndex = lIText
+                            cbHG.SelectedIndex = intIndexAlt
                     End Select
                 End If
             End Using
