@@ -5,7 +5,7 @@ Imports System.Data.SqlClient
 Partial Public Class frmArtikelVariantenSng
     Inherits System.Windows.Forms.Form
 
-    Private Sub frmKundenPreiseSng_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+    Private Sub frmArtikelVariantenSng_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         If intAnzahlArtikelVarianten <= 0 And Not (strAktion = "NEW") Then
             'Fenster wieder schliessen wenn keine Artikel-Variante vorhanden ist!
             '---------------------------------------------------------------------

@@ -13,7 +13,7 @@ Partial Public Class frmArtikelVariantenSng
     ''' Closing is cancelled through e.Cancel when validation fails or saving asks to keep the
     ''' dialog open. Both fctValidierung and fctDatenaktualisierung signal that by returning True.
     ''' </summary>
-    Private Sub frmArtikelSng_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmArtikelVariantenSng_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' A count of zero from the last fill means the variant no longer exists in the database.
         ' In that case nothing is saved, the list is refreshed as after a delete, and settings are
         ' not written. After a failed read (-1) the dialog only closes and the list stays.

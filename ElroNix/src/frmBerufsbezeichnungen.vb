@@ -669,7 +669,7 @@ Public Class frmBerufsbezeichnungen
         Return True
     End Function
 
-    Private Sub frmOrte_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmBerufsbezeichnungen_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' 11.11.2013 for X-Ansteuerung durch User
         Try
             ' Any close with CloseReason None is cancelled outright. btnInsert and btnAbbrechen carry

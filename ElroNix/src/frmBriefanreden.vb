@@ -808,7 +808,7 @@ Public Class frmBriefanreden
         Return True
     End Function
 
-    Private Sub frmOrte_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmBriefanreden_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Dim Fehler(4) As String
         Try
             '''Bei Fehlleitung nicht schließen (Mono raises the close of a button's DialogResult before its Click, as UserClosing with the DialogResult set)

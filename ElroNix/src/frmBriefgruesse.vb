@@ -777,7 +777,7 @@ Public Class frmBriefgruesse
     ''' <param name="sender">unter anderem Objekt Me</param>
     ''' <param name="e">Ereignisdaten des Schließvorgangs</param>
     ''' <remarks></remarks>
-    Private Sub frmOrte_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmBriefgruesse_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Try
             ' A close raised by a button's DialogResult arrives with CloseReason.None and is
             ' cancelled here; btnInsert carries DialogResult Cancel. Mono raises it before the

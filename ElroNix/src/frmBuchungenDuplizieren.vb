@@ -1346,7 +1346,7 @@ Public Class frmBuchungenDuplizieren
         End Try
     End Sub
 
-    Private Sub frmOrte_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmBuchungenDuplizieren_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
             subSchreibenSettings()
         Catch ex As Exception

@@ -111,7 +111,7 @@ Exitsub:
     ''' <summary>
     ''' Focus on the grid so Enter and the arrow keys act on rows right away.
     ''' </summary>
-    Private Sub frmAdressenSMMulti_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
+    Private Sub frmBuchungenSMAdressenMulti_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
         Try
             dgvAdressen.Focus()
         Catch ex As Exception
@@ -120,7 +120,7 @@ Exitsub:
 
     End Sub
 
-    Private Sub frmAAdressenSMMulti_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+    Private Sub frmBuchungenSMAdressenMulti_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
         ' Runs on every close, including Cancel and Escape, so the last layout is kept unless
         ' bolSizeReset is set.
         Call subSchreibenSettings()

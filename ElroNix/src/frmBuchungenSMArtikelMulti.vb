@@ -153,7 +153,7 @@ Public Class frmBuchungenSMArtikelMulti
 
     End Sub
 
-    Private Sub frmAdressenSMMulti_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
+    Private Sub frmBuchungenSMArtikelMulti_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
         Try
             dgvArtikel.Focus()
         Catch ex As Exception
@@ -161,7 +161,7 @@ Public Class frmBuchungenSMArtikelMulti
         End Try
     End Sub
 
-    Private Sub frmAAdressenSMMulti_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmBuchungenSMArtikelMulti_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         ' Speichern im Register
         subSchreibenSettings()
     End Sub

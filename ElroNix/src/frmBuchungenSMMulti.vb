@@ -130,7 +130,7 @@ Public Class frmBuchungenSMMulti
     ''' Focus auf das DataGrid setzen
     ''' </summary>
     ''' <remarks></remarks>
-    Private Sub frmAdressenSMMulti_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+    Private Sub frmBuchungenSMMulti_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         Try
             ' Done in Shown, because in Load the window is not yet visible and cannot take the
             ' focus.
@@ -147,7 +147,7 @@ Public Class frmBuchungenSMMulti
     ''' bei einem Break, zu Testzwecken, noch die Prozedur aufrufen
     ''' </summary>
     ''' <remarks></remarks>
-    Private Sub frmAAdressenSMMulti_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+    Private Sub frmBuchungenSMMulti_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
         ' Runs on every close, including Abbrechen and Übernehmen, so the layout is saved each
         ' time.
         subSchreibenSettings()
