@@ -119,7 +119,7 @@ Validierung:
         Return True
     End Function
 
-    Private Sub frmArtikelSng_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmFENBETOEinstellungenDetailsSng_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Wenn keine Records vorhanden, direkt Schließen und paar Aktivitäten, falls keine records vorhanden sind
         If intAnzahlFENBETOEinstellungenDetailsSng < 0 And Not strAktion = "NEW" Then Exit Sub
         If intAnzahlFENBETOEinstellungenDetailsSng = 0 And Not strAktion = "NEW" Then

@@ -45,7 +45,7 @@ Partial Public Class frmFENBETOEinstellungenDetailsSng
     ''' <summary>
     ''' Laden des Dialogs
     ''' </summary>
-    Private Sub frmKundenPreise_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmFENBETOEinstellungenDetailsSng_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Mono closes a modal form as soon as a button's DialogResult is set, before the button's Click
         ' runs; Abbrechen closes the form through its own handler.
         btnAbbrechen.DialogResult = DialogResult.None
@@ -90,7 +90,7 @@ Partial Public Class frmFENBETOEinstellungenDetailsSng
         End Try
     End Sub
 
-    Private Sub frmKundenPreiseSng_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+    Private Sub frmFENBETOEinstellungenDetailsSng_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         ' The row count comes from Fill. When no row was loaded, or loading failed (-1), every
         ' action except NEW closes the dialog at once.
         If (intAnzahlFENBETOEinstellungenDetailsSng <= 0) And strAktion <> "NEW" Then

@@ -67,7 +67,7 @@ Public Class frmFENBETOEinstellungenSng
         intStart = 1
     End Sub
 
-    Private Sub frmKundenPreiseSng_Shown(sender As System.Object, e As System.EventArgs) Handles MyBase.Shown
+    Private Sub frmFENBETOEinstellungenSng_Shown(sender As System.Object, e As System.EventArgs) Handles MyBase.Shown
         ' A missing record, or a failed read (-1), closes the dialog at once, and FormClosing then
         ' shows the notice for a missing one.
         If intAnzahlFENBETOEinstellungen <= 0 And Not strAktion = "NEW" Then Me.Close()
@@ -279,7 +279,7 @@ Public Class frmFENBETOEinstellungenSng
     ''' e.Cancel = True keeps the dialog open. The Exit Sub after it also skips
     ''' subSchreibenSettings, so size and position are only stored when the dialog really closes.
     ''' </summary>
-    Private Sub frmArtikelSng_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub frmFENBETOEinstellungenSng_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         ' No row was loaded for an existing record, so show the notice and remove the entry from
         ' the calling list.
         If intAnzahlFENBETOEinstellungen < 0 And Not strAktion = "NEW" Then Exit Sub

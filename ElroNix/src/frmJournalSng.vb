@@ -116,7 +116,7 @@ Public Class frmJournalSng
 #End Region
 
     '1. Laden der Seite
-    Private Sub frmOP_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmJournalSng_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         subLesenSettings()
 
@@ -366,7 +366,7 @@ Public Class frmJournalSng
     End Function
 
     '10. Before Close
-    Private Sub frmArtikelSng_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmJournalSng_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
 
         'Keinen Datensatz gefunden
         ' After a failed read (-1) the form only closes, and the booking stays in the overview.

@@ -752,7 +752,7 @@ Public Class frmJournalTexte
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub frmOrte_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub frmJournalTexte_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         Try
             '' Closing Reason user clicked the X or alt+F4 killed the form - Form Termination wird abgebrochen
             ' Mono raises the close of a button's DialogResult before its Click, as UserClosing with the DialogResult set

@@ -782,7 +782,7 @@ Partial Public Class frmKundenpreiseAdresseSng
     ''' Prüfen und Speichern der Änderungen beim Schließen des Formulars
     ''' </summary>
     ''' <remarks></remarks>
-    Private Sub frmArtikelSng_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmKundenpreiseAdresseSng_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         'Kein Datensatz vorhanden
         If intAnzahlKundenPreise <= 0 And Not strAktion = "NEW" Then

@@ -669,7 +669,7 @@ Public Class frmKundenpreiseArtikelSng
     ''' takes the cancel path. Leaving with e.Cancel set keeps the dialog open and skips writing the
     ''' settings.
     ''' </summary>
-    Private Sub frmArtikelSng_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmKundenpreiseArtikelSng_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' No row was found for an existing price. The entry is removed from the caller's list (not
         ' after a failed read) and the settings are not written.
         If intAnzahlKundenPreise <= 0 And strAktion <> "NEW" Then
