@@ -9,7 +9,7 @@ Imports System.Data.SqlClient
 ''' </summary>
 Public Class CDB
 
-    Private fUse_recGUID_statt_Identity As Boolean   '#25109 Wegen Replikation die neue Methode verwenden!
+    Private fUse_recGUID_statt_Identity As Boolean   'Wegen Replikation die neue Methode verwenden!
 
     Private fConnectionString As String
     Private fConnectionTimeoutInSek As Integer
@@ -759,7 +759,7 @@ Public Class CDB
     Public Function Open() As Boolean
         'Stellt die Verbindung zu der gewählten Datenbank/Mandant her (via lokalen-SQL-Server)
         'Returnwert:
-        '       True        :falls die Datenbank bereits geöffnet war, sonst False     '#4978 05.11.2008
+        '       True        :falls die Datenbank bereits geöffnet war, sonst False
         Dim ConStr As String
         Dim CmdConn As SqlClient.SqlCommand
         Dim Returnwert As Boolean
@@ -792,7 +792,6 @@ Public Class CDB
                 End If
                 .Open()
 
-                '#5334 
                 'SET DATEFORMAT importiert englische Datumsangaben, z. B. zum  Nachimport nach einem Update.
 
                 '-öffnen der Datenbank 
