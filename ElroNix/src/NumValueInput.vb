@@ -277,7 +277,7 @@ Partial Public Class NumValueInput
             mCheckValue = True
         Else
             'Error - Msg
-            If MsgBox(IIf(mErrorNegativ, Me.ErrorNegativMsg, Me.ErrorMsg) & Chr(10) & Chr(13) & Me.ErrorMsgPart, CType(MsgBoxStyle.Critical Or MsgBoxStyle.YesNo, Microsoft.VisualBasic.MsgBoxStyle), Me.ErrorMsgTitle) = MsgBoxResult.Yes Then
+            If MsgBox(IIf(mErrorNegativ, Me.ErrorNegativMsg, Me.ErrorMsg) & vbLf & vbCr & Me.ErrorMsgPart, CType(MsgBoxStyle.Critical Or MsgBoxStyle.YesNo, Microsoft.VisualBasic.MsgBoxStyle), Me.ErrorMsgTitle) = MsgBoxResult.Yes Then
                 'Value 0
                 Me.Text = "0"
                 ' NumValue is set to 0 before formatting, so it does not depend on CalculateExact.
@@ -365,7 +365,7 @@ Partial Public Class NumValueInput
                 Me.Info()
                 e.Handled = True
             ' Enter moves focus like Tab, which triggers validation of this box.
-            Case Chr(13)
+            Case ControlChars.Cr
                 SendKeys.Send("{TAB}")
             Case "="c
                 Dim intTaskId As Integer = Shell("CALC.EXE", AppWinStyle.NormalFocus)
@@ -382,8 +382,8 @@ Partial Public Class NumValueInput
     End Sub
 
     Public Sub Info()
-        MsgBox("TextBox-Class for numeric inputs only." & Chr(13) & Chr(10) & _
-                "This Inputbox accept only numeric Values." & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "(c) by J.Muster", MsgBoxStyle.Information, "Info")
+        MsgBox("TextBox-Class for numeric inputs only." & vbCrLf & _
+                "This Inputbox accept only numeric Values." & vbCrLf & vbCrLf & "(c) by J.Muster", MsgBoxStyle.Information, "Info")
     End Sub
 
 End Class

@@ -209,7 +209,7 @@ Public Class NumericBox
         Else
             ' varTemp is True only when a negative number was rejected, so that case gets
             ' ErrorNegativMsg. Yes resets the box to zero.
-            If MsgBox(IIf(varTemp = True, ErrorNegativMsg, ErrorMsg) & Chr(10) & Chr(13) & ErrorMsgPart, MsgBoxStyle.Critical + MsgBoxStyle.YesNo, ErrorMsgTitle) = MsgBoxResult.Yes Then
+            If MsgBox(IIf(varTemp = True, ErrorNegativMsg, ErrorMsg) & vbLf & vbCr & ErrorMsgPart, MsgBoxStyle.Critical + MsgBoxStyle.YesNo, ErrorMsgTitle) = MsgBoxResult.Yes Then
 
                 Text = "0"
                 NumValue = CDbl(Text)
@@ -299,7 +299,7 @@ Public Class NumericBox
         Select Case e.KeyChar
             Case "?"c
                 Info()
-            Case ChrW(13)
+            Case ControlChars.Cr
                 ' Moving on with Tab also raises validation.
                 SendKeys.Send("{TAB}")
             Case "="c
@@ -317,7 +317,7 @@ Public Class NumericBox
     End Sub
 
     Public Sub Info()
-        MsgBox("TextBox-Class for numeric inputs only." & Chr(13) & Chr(10) & "This Inputbox accept only numeric Values." & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "(c) by F.Velvoza", MsgBoxStyle.Information, "Info")
+        MsgBox("TextBox-Class for numeric inputs only." & vbCrLf & "This Inputbox accept only numeric Values." & vbCrLf & vbCrLf & "(c) by F.Velvoza", MsgBoxStyle.Information, "Info")
     End Sub
 
 End Class
