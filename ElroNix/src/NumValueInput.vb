@@ -277,7 +277,7 @@ Partial Public Class NumValueInput
             mCheckValue = True
         Else
             'Error - Msg
-            If MsgBox(IIf(mErrorNegativ, Me.ErrorNegativMsg, Me.ErrorMsg) & vbLf & vbCr & Me.ErrorMsgPart, CType(MsgBoxStyle.Critical Or MsgBoxStyle.YesNo, Microsoft.VisualBasic.MsgBoxStyle), Me.ErrorMsgTitle) = MsgBoxResult.Yes Then
+            If MsgBox(IIf(mErrorNegativ, Me.ErrorNegativMsg, Me.ErrorMsg) & vbLf & vbCr & Me.ErrorMsgPart, MsgBoxStyle.Critical Or MsgBoxStyle.YesNo, Me.ErrorMsgTitle) = MsgBoxResult.Yes Then
                 'Value 0
                 Me.Text = "0"
                 ' NumValue is set to 0 before formatting, so it does not depend on CalculateExact.
