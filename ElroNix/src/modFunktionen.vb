@@ -1564,12 +1564,12 @@ Module modFunktionen
 
             strAdresse = IIf(Not hatPostfach, strPostfach.Trim, strPostfach.Trim) _
                          + IIf(Not hatPostfach,
-                               IIf(Len(strBasis.Trim + " " + strBasis2.Trim) > 40, Chr(10) & strBasis.Trim & Chr(10) & strBasis2.Trim, Chr(10) & (strBasis.Trim + " " + strBasis2.Trim).Trim),
-                               IIf(Len((strOrt.Trim + " " + strBasis2.Trim + " " + strBasis.Trim).Trim) > 40, Chr(10) & (strOrt.Trim + " " + strBasis2.Trim).Trim & Chr(10) & strBasis.Trim, Chr(10) & (strOrt.Trim + " " + strBasis2.Trim + " " + strBasis.Trim).Trim)) _
+                               IIf(Len(strBasis.Trim + " " + strBasis2.Trim) > 40, vbLf & strBasis.Trim & vbLf & strBasis2.Trim, vbLf & (strBasis.Trim + " " + strBasis2.Trim).Trim),
+                               IIf(Len((strOrt.Trim + " " + strBasis2.Trim + " " + strBasis.Trim).Trim) > 40, vbLf & (strOrt.Trim + " " + strBasis2.Trim).Trim & vbLf & strBasis.Trim, vbLf & (strOrt.Trim + " " + strBasis2.Trim + " " + strBasis.Trim).Trim)) _
                          + IIf(strAdressZusatz,
-                               IIf(Len(strPostfachOrt) > 0, Chr(10) & "Postfach " & strPostfachOrt, "") + vbLf + sKz + " " + IIf(strStrasseNr.ToUpper = "DEUTSCHLAND", strPostOrt, strPostOrt.ToUpper),
-                               IIf(Len(strSuch) > 0, Chr(10) & strSuch, "") + IIf(Len(strPostLand) > 0, Chr(10) & strPostLand.Trim, "") + vbLf + strPostPlz + " " + IIf(strStrasseNr.ToUpper = "DEUTSCHLAND", strPostOrt, strPostOrt.ToUpper)) _
-                         + IIf(strStrasseNr.ToUpper = "DEUTSCHLAND", "", Chr(10) & strStrasseNr.ToUpper)
+                               IIf(Len(strPostfachOrt) > 0, vbLf & "Postfach " & strPostfachOrt, "") + vbLf + sKz + " " + IIf(strStrasseNr.ToUpper = "DEUTSCHLAND", strPostOrt, strPostOrt.ToUpper),
+                               IIf(Len(strSuch) > 0, vbLf & strSuch, "") + IIf(Len(strPostLand) > 0, vbLf & strPostLand.Trim, "") + vbLf + strPostPlz + " " + IIf(strStrasseNr.ToUpper = "DEUTSCHLAND", strPostOrt, strPostOrt.ToUpper)) _
+                         + IIf(strStrasseNr.ToUpper = "DEUTSCHLAND", "", vbLf & strStrasseNr.ToUpper)
 
 
         Catch ex As Exception

@@ -87,7 +87,7 @@ Module modStringmanipulation
         Dim Zeilen = Split(strText, "::")
         Dim i As Integer
         Dim zeile As String
-        Dim CrLf As Char() = {Chr(13), Chr(9), Chr(13), Chr(10)}
+        Dim CrLf As Char() = {ControlChars.Cr, ControlChars.Tab, ControlChars.Cr, ControlChars.Lf}
         i = 0
         fctTooltipText = Nothing
         For Each zeile In Zeilen
