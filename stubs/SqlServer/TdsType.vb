@@ -94,7 +94,7 @@ Friend Class TdsType
             Case &H3B, &H3E : t = New TdsType(FLTN)
             Case &H3C, &H7A : t = New TdsType(MONEYN)
             Case &H3A, &H3D : t = New TdsType(DTN)
-            Case &H24 : t = New TdsType(GUID)
+            Case GUID : t = New TdsType(GUID)
             Case DECN, NUMN : t = New TdsType(DECN, 0, r.B(p), r.B(p + 1))
             Case VARCHAR, CHR : t = New TdsType(VARCHAR, l)
             Case NVARCHAR, NCHAR : t = New TdsType(NVARCHAR, l)
