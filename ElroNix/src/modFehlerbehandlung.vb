@@ -13,11 +13,9 @@ Module modFehlerbehandlung
                                                    ByVal Buttons As System.Windows.Forms.MessageBoxButtons, _
                                                    ByVal Icon As System.Windows.Forms.MessageBoxIcon, _
                                                    Optional ByVal DefaultButton As system.Windows.Forms.MessageBoxDefaultButton = System.Windows.Forms.MessageBoxDefaultButton.Button1) As System.Windows.Forms.DialogResult
-        Dim Result As System.Windows.Forms.DialogResult
         Dim strTexte() As String
         strTexte = Text.Split(";"c)
-        Result = MessageBox.Show(strTexte(0), Caption, Buttons, Icon, DefaultButton)
-        Return Result
+        Return MessageBox.Show(strTexte(0), Caption, Buttons, Icon, DefaultButton)
     End Function
     ''' <summary>
     ''' Application.ThreadException only covers unhandled exceptions on the Windows Forms UI thread,

@@ -35,8 +35,7 @@ Module modNetzwerk
             ' GetValue(1) takes the second resolved address, whose position depends on the
             ' resolver's order. With fewer than two addresses it throws and the Catch shows the
             ' exception.
-            Dim localip As String = System.Net.Dns.GetHostEntry(System.Net.Dns.GetHostName()).AddressList.GetValue(1).ToString
-            Return localip
+            Return System.Net.Dns.GetHostEntry(System.Net.Dns.GetHostName()).AddressList.GetValue(1).ToString
         Catch ex As Exception
             MessageBox.Show(ex.ToString())
             Return 0
@@ -44,15 +43,12 @@ Module modNetzwerk
     End Function
 
     Public Function fctWANIp() As String
-        Dim strWANIP As String
-
         Dim objWebClient As Net.WebClient
 
         objWebClient = New Net.WebClient
 
         Try
-            strWANIP = objWebClient.DownloadString("http://whatismyip.com/automation/n09230945.asp")
-            Return strWANIP
+            Return objWebClient.DownloadString("http://whatismyip.com/automation/n09230945.asp")
 
         Catch ex As Exception
             'Handle error(s).
