@@ -629,7 +629,6 @@ Class CGH
         If Zahl = 0 AndAlso LeerStringWenn0 <> False Then
             Return ""
         Else
-            Dim result As String
             Dim h As String
 
             If FormatString = "" Then
@@ -642,9 +641,7 @@ Class CGH
                 h = FormatString
             End If
 
-            result = Zahl.ToString(h)
-
-            Return result
+            Return Zahl.ToString(h)
         End If
 
     End Function
