@@ -235,14 +235,14 @@ Module modSettings
         Dim strWert As String = fctLesenSetting("Size", SetName, SetBereich, SetUGName)
         Dim arrSizeWert As String() = strWert.Split(":")
         Dim arrSizeValues As String() = arrSizeWert(0).Split(";")
-        Dim strSize As New Size(CInt(arrSizeValues(0)), CInt(arrSizeValues(1)))
-        Dim strHoechstSize As Size = SystemInformation.PrimaryMonitorMaximizedWindowSize
+        Dim sizWert As New Size(CInt(arrSizeValues(0)), CInt(arrSizeValues(1)))
+        Dim sizHoechst As Size = SystemInformation.PrimaryMonitorMaximizedWindowSize
         ' If either side exceeds a maximized window on the primary monitor, both sides are
         ' replaced by the maximized size, not just the larger one.
-        If strSize.Height > strHoechstSize.Height Or strSize.Width > strHoechstSize.Width Then
-            Return strHoechstSize
+        If sizWert.Height > sizHoechst.Height Or sizWert.Width > sizHoechst.Width Then
+            Return sizHoechst
         Else
-            Return strSize
+            Return sizWert
         End If
 
     End Function
