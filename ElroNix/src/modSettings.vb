@@ -264,8 +264,7 @@ Module modSettings
     Public Function fctReadPoint(ByVal SetName As String, Optional ByVal SetBereich As Char = "A", Optional ByVal SetUGName As String = Nothing) As System.Drawing.Point
         Dim strWert As String = fctLesenSetting("Point", SetName, SetBereich, SetUGName)
         Dim arrPointWert As String() = strWert.Split(";")
-        Dim strPoint As New Point(CInt(arrPointWert(0)), CInt(arrPointWert(1)))
-        Return strPoint
+        Return New Point(CInt(arrPointWert(0)), CInt(arrPointWert(1)))
     End Function
     ''' <summary>
     ''' Point.ToString "{X=10,Y=20}" is stored as "10;20".
