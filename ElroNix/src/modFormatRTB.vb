@@ -17,7 +17,7 @@ Module modFormatRTB
         Dim strBackcolorStd As String
         Dim strFarbPositionen As String
         Dim strFarb() As String
-        Dim strFarbNr As Integer
+        Dim intFarbIndex As Integer
         Dim strFarb_Standard() As String
         Dim lngFarbNr As Integer
         Dim lngFarbPos As Integer
@@ -84,14 +84,14 @@ Module modFormatRTB
             ' text, so it can never match, and 0 means the color was not found. Option Compare
             ' Text makes the match case-insensitive.
             strFarb = Split(str_colortbl, ";")                              ' Die im RTF-Kopf enthaltenen definierten Farben
-            strFarbNr = 0
+            intFarbIndex = 0
             lngFarbNr = 0
             For Each str_colortbl_Test In strFarb
                 If str_colortbl_Test = str_colortbls Then
-                    lngFarbNr = strFarbNr
+                    lngFarbNr = intFarbIndex
                     Exit For
                 Else
-                    strFarbNr = strFarbNr + 1
+                    intFarbIndex = intFarbIndex + 1
                 End If
             Next
             ' Returns 0, the same value as on error.
@@ -142,7 +142,7 @@ Module modFormatRTB
         Dim strBackcolorStd As String
         Dim strFarbPositionen As String
         Dim strFarb() As String
-        Dim strFarbNr As Integer
+        Dim intFarbIndex As Integer
         Dim strFarb_Standard() As String
         Dim lngFarbNr As Integer
         Dim lngFarbPos As Integer
@@ -221,14 +221,14 @@ Module modFormatRTB
                 lng_Ende_colortbl = str_RTF.IndexOf("}", lng_Anfang_colortbl)                          ' Ende des RTF-Farbstrings
                 str_colortbl = str_RTF.Substring(lng_Anfang_colortbl, lng_Ende_colortbl - lng_Anfang_colortbl)  ' Anfang+Ende zusammengesetzt
                 strFarb = Split(str_colortbl, ";")                              ' Die im RTF-Kopf enthaltenen definierten Farben
-                strFarbNr = 0
+                intFarbIndex = 0
                 lngFarbNr = 0
                 For Each str_colortbl_Test In strFarb
                     If str_colortbl_Test = str_colortbls Then
-                        lngFarbNr = strFarbNr
+                        lngFarbNr = intFarbIndex
                         Exit For
                     Else
-                        strFarbNr = strFarbNr + 1
+                        intFarbIndex = intFarbIndex + 1
                     End If
                 Next
                 ' Leaving here returns False without a message. Only SA and the highlight in the
