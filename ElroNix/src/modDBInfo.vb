@@ -14,7 +14,7 @@ Module modDBInfo
         For Each row In srvtable.Rows
             For Each col In srvtable.Columns
                 ' Opens one message box per column for every server found.
-                MessageBox.Show(col.ColumnName.ToString() _
+                MessageBox.Show(col.ColumnName _
                                     & ": " & row(col).ToString())
             Next col
         Next row

@@ -41,7 +41,7 @@ Module modFunktionen
         Try
             While i < strFormat.Length
 
-                Format = strFormat.Substring(i, 1).ToString
+                Format = strFormat.Substring(i, 1)
 
                 Select Case Format
                     Case "!" 'Numerischer Wert
@@ -64,7 +64,7 @@ Module modFunktionen
                             Case Else
                                 FormatPos = 1
                                 Zaehlen += 1
-                                strTempFormat += strFormat.Substring(i, FormatPos).ToString
+                                strTempFormat += strFormat.Substring(i, FormatPos)
                         End Select
 
 
@@ -110,14 +110,14 @@ Module modFunktionen
                             Case Else
                                 FormatPos = 1
                                 Zaehlen += 1
-                                strTempFormat += strFormat.Substring(i, FormatPos).ToString
+                                strTempFormat += strFormat.Substring(i, FormatPos)
                         End Select
 
 
                     Case Else 'Literalzeichen
                         FormatPos = 1
                         Zaehlen += 1
-                        strTempFormat += strFormat.Substring(i, 1).ToString
+                        strTempFormat += strFormat.Substring(i, 1)
 
                 End Select
 
@@ -171,7 +171,7 @@ Module modFunktionen
                     Exit While
                 End If
 
-                Format = strFormat.Substring(i, 1).ToString
+                Format = strFormat.Substring(i, 1)
 
                 Select Case Format
                     Case "!" 'Numerischer Wert
@@ -369,7 +369,7 @@ Module modFunktionen
         Try
             While i < strFormat.Length
 
-                Format = strFormat.Substring(i, 1).ToString
+                Format = strFormat.Substring(i, 1)
 
                 Select Case Format
                     Case "!" 'Numerischer Wert
@@ -392,7 +392,7 @@ Module modFunktionen
                             Case Else
                                 FormatPos = 1
                                 Zaehlen += 1
-                                strTempFormat += strFormat.Substring(i, FormatPos).ToString
+                                strTempFormat += strFormat.Substring(i, FormatPos)
                         End Select
 
                     Case ":" 'Datum, Monatsformat, letzte Zahl des Jahres (N!)
@@ -437,14 +437,14 @@ Module modFunktionen
                             Case Else
                                 FormatPos = 1
                                 Zaehlen += 1
-                                strTempFormat += strFormat.Substring(i, FormatPos).ToString
+                                strTempFormat += strFormat.Substring(i, FormatPos)
                         End Select
 
 
                     Case Else 'Literalzeichen
                         FormatPos = 1
                         Zaehlen += 1
-                        strTempFormat += strFormat.Substring(i, FormatPos).ToString
+                        strTempFormat += strFormat.Substring(i, FormatPos)
 
                 End Select
 

@@ -28,7 +28,7 @@ Module modSettings
 
 
                 row = dvSetting.AddNew
-                row.Item("Name") = objItem.Name.ToString
+                row.Item("Name") = objItem.Name
                 row.Item("UserIdent") = 0
                 ' The last segment of the full type name becomes the type, so
                 ' "System.Drawing.Size" gives "Size".

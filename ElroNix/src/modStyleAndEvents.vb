@@ -75,7 +75,7 @@ Module modStyleAndEvents
 
                         ' A control whose Name has fewer than three characters gets a shorter
                         ' prefix here and falls through to Case Else.
-                        Select Case Microsoft.VisualBasic.Left(ctrl.Name.ToString, 3)
+                        Select Case Microsoft.VisualBasic.Left(ctrl.Name, 3)
                             Case "_01"
 
                                 ctrl.Font = New Font("Microsoft Sans Serif", 18, FontStyle.Regular)
@@ -153,7 +153,7 @@ Module modStyleAndEvents
                         nb.ShortcutsEnabled = False
                         ctrl.Font = New Font("Arial", 10, FontStyle.Regular)
 
-                        Select Case Microsoft.VisualBasic.Left(ctrl.Name.ToString, 3)
+                        Select Case Microsoft.VisualBasic.Left(ctrl.Name, 3)
                             Case "_01"
                                 ctrl.Font = New Font("Arial", 9, FontStyle.Bold)
                             Case "_02"
@@ -202,7 +202,7 @@ Module modStyleAndEvents
 
                         End With
 
-                        Select Case Microsoft.VisualBasic.Left(ctrl.Name.ToString, 3)
+                        Select Case Microsoft.VisualBasic.Left(ctrl.Name, 3)
 
                             ' "_05" combo boxes keep their designer state and are not disabled by
                             ' bolNoChange.
@@ -234,7 +234,7 @@ Module modStyleAndEvents
 
                 Case "Label"
 
-                    Select Case Microsoft.VisualBasic.Left(ctrl.Name.ToString, 3)
+                    Select Case Microsoft.VisualBasic.Left(ctrl.Name, 3)
 
                         Case "_01" 'Hilfetext in Tahoma, schwarz, 9er
 
@@ -255,7 +255,7 @@ Module modStyleAndEvents
 
                             ' This is reached only after the three-character prefixes. Any other
                             ' name starting with "_" gets black text and keeps its font.
-                            Select Case Microsoft.VisualBasic.Left(ctrl.Name.ToString, 1)
+                            Select Case Microsoft.VisualBasic.Left(ctrl.Name, 1)
 
                                 Case "_" 'Labels in Grundfarbe anzeigen
 
@@ -265,7 +265,7 @@ Module modStyleAndEvents
 
                                     ' Names are compared in upper case, and Option Compare Text
                                     ' also makes the comparison case-insensitive.
-                                    Select Case ctrl.Name.ToString.ToUpper
+                                    Select Case ctrl.Name.ToUpper
 
                                         Case "LBLGROSSSCHRIFT", "LBLBIGFONT"
                                             ctrl.BackColor = SelColor
@@ -430,7 +430,7 @@ Module modStyleAndEvents
 
                     ' Option Compare Text makes these names match regardless of case, so "panfuss"
                     ' also matches "panFuss".
-                    Select Case ctrl.Name.ToString
+                    Select Case ctrl.Name
 
                         Case "panGrossschrift", "panBigFont" 'Steuerbereich
                             pan.BackColor = Color.LightSteelBlue
