@@ -521,15 +521,15 @@ Public Class frmLaender
 
         ' Begriffspruefung
         If txbLandKB.Text.Trim.Length = 0 Then
-            MessageBox.Show("Das Feld Land-Kurzbezeichnung ist leer" & Chr(13) & Chr(10) & _
-                Chr(13) & Chr(10) & " Bitte die Daten anpassen", "Validierung")
+            MessageBox.Show("Das Feld Land-Kurzbezeichnung ist leer" & vbCrLf & _
+                vbCrLf & " Bitte die Daten anpassen", "Validierung")
             txbLandKB.Focus()
             Return True
         End If
 
         If txbLand.Text.Trim.Length = 0 Then
-            MessageBox.Show("Das Feld Land ist leer" & Chr(13) & Chr(10) & _
-                Chr(13) & Chr(10) & "Bitte die Daten anpassen", "Validierung")
+            MessageBox.Show("Das Feld Land ist leer" & vbCrLf & _
+                vbCrLf & "Bitte die Daten anpassen", "Validierung")
             txbLand.Focus()
             Return True
         End If
@@ -598,28 +598,28 @@ Public Class frmLaender
 
         If bolLandVorhanden Then
             If bolLandDoppelt Then
-                MessageBox.Show("Das Land ist schon vorhanden!" & Chr(13) & Chr(10) & _
-                    "Duplikat ist gesperrt!" & Chr(13) & Chr(10) & _
-                    Chr(13) & Chr(10) & "Bitte die Daten anpassen", "Validierung")
+                MessageBox.Show("Das Land ist schon vorhanden!" & vbCrLf & _
+                    "Duplikat ist gesperrt!" & vbCrLf & _
+                    vbCrLf & "Bitte die Daten anpassen", "Validierung")
                 Return True
             Else
-                MessageBox.Show("Das Land ist schon vorhanden!" & Chr(13) & Chr(10) & _
-                    Chr(13) & Chr(10) & "Bitte die Daten anpassen", "Validierung")
+                MessageBox.Show("Das Land ist schon vorhanden!" & vbCrLf & _
+                    vbCrLf & "Bitte die Daten anpassen", "Validierung")
                 Return True
             End If
 
         End If
         ' Nur wenn Land nicht unique wäre
         If bolLandKBVorhanden Then
-            MessageBox.Show("Das Land-Kurzzeichen kommt mehrfach vor!" & Chr(13) & Chr(10) & _
-                "Duplikat ist gesperrt!" & Chr(13) & Chr(10) & _
-                Chr(13) & Chr(10) & "Bitte die Daten anpassen", "Validierung")
+            MessageBox.Show("Das Land-Kurzzeichen kommt mehrfach vor!" & vbCrLf & _
+                "Duplikat ist gesperrt!" & vbCrLf & _
+                vbCrLf & "Bitte die Daten anpassen", "Validierung")
             Return True
         End If
         If bolLandKBDoppelt Then
-            MessageBox.Show("Das Land kommt mehrfach vor!" & Chr(13) & Chr(10) & _
-            "Duplikat ist gesperrt!" & Chr(13) & Chr(10) & _
-            Chr(13) & Chr(10) & "Bitte die Daten anpassen", "Validierung")
+            MessageBox.Show("Das Land kommt mehrfach vor!" & vbCrLf & _
+            "Duplikat ist gesperrt!" & vbCrLf & _
+            vbCrLf & "Bitte die Daten anpassen", "Validierung")
             Return True
         End If
         Return False
