@@ -862,14 +862,14 @@ Public Class frmUmsatzsteuer
             ' The checks read the bound controls' text, not the DataSet, so the edit must already
             ' have been committed to the same values.
             If Me.txbUStNr.Text.Trim.Length = 0 Then
-                MessageBox.Show("Das Feld Ust.-Nr. ist leer" & Chr(13) & Chr(10) & Chr(13) & Chr(10) & " Bitte die Daten anpassen", "Validierung")
+                MessageBox.Show("Das Feld Ust.-Nr. ist leer" & vbCrLf & vbCrLf & " Bitte die Daten anpassen", "Validierung")
                 Me.txbUStNr.Focus()
 
                 Return True
             End If
 
             If Me.nbUStSatz.Text.Trim.Length = 0 Then
-                MessageBox.Show("Das Feld Umsatzsteuer-Satz ist leer" & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "Bitte die Daten anpassen", "Validierung")
+                MessageBox.Show("Das Feld Umsatzsteuer-Satz ist leer" & vbCrLf & vbCrLf & "Bitte die Daten anpassen", "Validierung")
                 Me.nbUStSatz.Focus()
 
                 Return True
@@ -922,7 +922,7 @@ Public Class frmUmsatzsteuer
             Next
 
             If bolDuplikat = True Then
-                MessageBox.Show("Der Umsatzsteuer-Satz kommt mehrfach vor!" & Chr(13) & Chr(10) & "Duplikat ist gesperrt!" & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "Bitte die Daten anpassen", "Validierung")
+                MessageBox.Show("Der Umsatzsteuer-Satz kommt mehrfach vor!" & vbCrLf & "Duplikat ist gesperrt!" & vbCrLf & vbCrLf & "Bitte die Daten anpassen", "Validierung")
                 Return True
             End If
 
