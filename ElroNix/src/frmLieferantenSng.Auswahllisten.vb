@@ -250,7 +250,7 @@ Partial Public Class frmLieferantenSng
         Catch ex As Exception
             ' Any failure in the lookup or assignment ends here and leaves the combo boxes in
             ' whatever state they had reached.
-            MessageBox.Show("Fehler bei der Zuweisung der" & Chr(13) & Chr(10) & _
+            MessageBox.Show("Fehler bei der Zuweisung der" & vbCrLf & _
                             "Standard-Briefanrede und -Briefgruss")
         End Try
 
