@@ -151,8 +151,7 @@ Public Class frmLaender
             bs.DataMember = strTabelle
             ' Soft-deleted rows stay in the DataSet but are hidden from the grid and the bound
             ' fields.
-            Dim bsFilter As String = "DelFlag = 0"
-            bs.Filter = bsFilter
+            bs.Filter = "DelFlag = 0"
             Const strNoUpdate As String = "LandIdent"
             For Each dc As DataColumn In ds.Tables(strTabelle).Columns
                 If dc.ColumnName = strNoUpdate Then dc.ReadOnly = False
