@@ -190,10 +190,9 @@ Public Class frmMe
             bs = New BindingSource()
             bs.DataSource = ds
             bs.DataMember = strTabelle
-            Dim strFilter As String = "DelFlag = 0"
             ' Flag-deleted rows stay in the table but are never shown. A row whose DelFlag becomes
             ' True leaves the grid once its edit ends.
-            bs.Filter = strFilter
+            bs.Filter = "DelFlag = 0"
 
             ' btnInsert_Click writes 0 and subNewRecord writes the new identity into MeIdent, so
             ' the column must be writable.
