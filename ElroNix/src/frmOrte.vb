@@ -178,10 +178,9 @@ Public Class frmOrte
             bs.DataSource = ds
             bs.DataMember = strTabelle
             ' eliminieren der Einträge mit dem Löschfeld (soft-delete-Verfahren)
-            Dim strFilter As String = "DelFlag = 0"
             ' Soft delete: rows with DelFlag stay in ds but are hidden from the grid and the
             ' detail controls.
-            bs.Filter = strFilter
+            bs.Filter = "DelFlag = 0"
 
             ' Einzelne Spaltenfelder als lesbar (nur beim Einlesen) = ReadOnly Eigenschaft ausschalten
             For Each DC As DataColumn In ds.Tables(strTabelle).Columns
