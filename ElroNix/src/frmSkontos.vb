@@ -150,10 +150,9 @@ Public Class frmSkontos
             bs.DataSource = ds
             bs.DataMember = strTabelle
 
-            Dim strFilterAnzeige As String = "DelFlag = 0"
             ' Deleting only sets DelFlag, so flagged rows stay in the table and are merely hidden
             ' here.
-            bs.Filter = strFilterAnzeige
+            bs.Filter = "DelFlag = 0"
 
             'jetzt nur noch die Bearbeitung der Spalte ermöglichen, 
             'die die Relation zur neu einzufügenden enthält
