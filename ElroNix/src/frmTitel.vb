@@ -189,10 +189,9 @@ Public Class frmTitel
             bs.DataSource = ds
             bs.DataMember = strTabelle
 
-            Dim strCondition As String = "DelFlag = 0"
             ' Soft-deleted rows stay in the DataSet but are hidden from the grid and the bound
             ' controls. Setting DelFlag True makes a row vanish after EndEdit.
-            bs.Filter = strCondition
+            bs.Filter = "DelFlag = 0"
 
             ' Prüfung auf nicht aktualisierbare Spalten
             For Each dc As DataColumn In ds.Tables(strTabelle).Columns
