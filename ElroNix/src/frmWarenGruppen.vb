@@ -201,8 +201,7 @@ Public Class frmWarenGruppen
             bs.DataMember = strTabelle
             ' Soft-deleted rows are hidden. After a delete has been saved, the row leaves the grid
             ' but stays in ds.
-            Dim Filter As String = ("DelFlag = 0")
-            bs.Filter = Filter
+            bs.Filter = "DelFlag = 0"
 
             'Spalte WarenGruppeIdent schreibbar machen
             '-----------------------------------------
