@@ -151,11 +151,10 @@ Public Class frmZustellungsvermerke
             bs.DataMember = strTabelle
 
             ''' 1.7.1 Filter für das Binding - es werden nur die Datensätze ge-bound, welche nicht als gelöscht markiert sind
-            Dim strFilter1 As String = "DelFlag = 0"
             ' Soft delete: rows with DelFlag set stay in the DataSet but are hidden from the grid
             ' and the bound fields. A delete therefore reaches the database as an update of
             ' DelFlag.
-            bs.Filter = strFilter1
+            bs.Filter = "DelFlag = 0"
 
             ''' 1.8.1 ReadOnly-Flag des Primärkeywertes setzen
             For Each pcol As DataColumn In ds.Tables(strTabelle).Columns
