@@ -54,10 +54,9 @@ Public Class frmRTBEinzug
             RTBEinzugRechts <> CInt(nupEinzugRechts.Text) Or _
             RTBEinzugZeile1 <> CInt(nupEinzugZeile1.Text) Then
 
-            ' CInt rounds a fractional result to whole twips.
-            RTBEinzugLinks = CInt(CStr(fctMillimeterToTwips(Me, CInt(nupEinzugLinks.Text.Trim))))
-            RTBEinzugRechts = CInt(CStr(fctMillimeterToTwips(Me, CInt(nupEinzugRechts.Text.Trim))))
-            RTBEinzugZeile1 = CInt(CStr(fctMillimeterToTwips(Me, CInt(nupEinzugZeile1.Text.Trim))))
+            RTBEinzugLinks = fctMillimeterToTwips(Me, CInt(nupEinzugLinks.Text.Trim))
+            RTBEinzugRechts = fctMillimeterToTwips(Me, CInt(nupEinzugRechts.Text.Trim))
+            RTBEinzugZeile1 = fctMillimeterToTwips(Me, CInt(nupEinzugZeile1.Text.Trim))
             Me.DialogResult = DialogResult.OK
         Else
             Me.DialogResult = DialogResult.No
