@@ -371,9 +371,9 @@ Public Class frmRTBSng
         ' Empty or Nothing values count as 0. RTF \li, \ri and \fi values are in twips, 1440 per
         ' inch, so 567 twips is about 10 mm. A non-numeric value throws in CInt here, before any
         ' Try.
-        objAbsatzEinzug.RTBEinzugLinks = CStr(fctTwipsToMillimeter(CInt(IIf(String.IsNullOrEmpty(arrLi(1)), 0, (arrLi(1))))))
-        objAbsatzEinzug.RTBEinzugRechts = CStr(fctTwipsToMillimeter(CInt(IIf(String.IsNullOrEmpty(arrRi(1)), 0, arrRi(1)))))
-        objAbsatzEinzug.RTBEinzugZeile1 = CStr(fctTwipsToMillimeter(CInt(IIf(String.IsNullOrEmpty(arrFi(1)), 0, arrFi(1)))))
+        objAbsatzEinzug.RTBEinzugLinks = fctTwipsToMillimeter(CInt(IIf(String.IsNullOrEmpty(arrLi(1)), 0, (arrLi(1)))))
+        objAbsatzEinzug.RTBEinzugRechts = fctTwipsToMillimeter(CInt(IIf(String.IsNullOrEmpty(arrRi(1)), 0, arrRi(1))))
+        objAbsatzEinzug.RTBEinzugZeile1 = fctTwipsToMillimeter(CInt(IIf(String.IsNullOrEmpty(arrFi(1)), 0, arrFi(1))))
 
         If objAbsatzEinzug.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
