@@ -594,7 +594,7 @@ Public Class frmLieferantenDuplizieren
         End Try
     End Sub
 
-    Private Sub frmOrte_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmLieferantenDuplizieren_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ''Speichern Settings
         Try
             Call subSchreibenSettings()
