@@ -47,7 +47,7 @@ Public Class frmLieferantenQuickSng
 	''' The order matters. The row must be filled before binding, and subDoAction needs the
 	''' BindingSource created in subDatenBindung, so it must come after it.
 	''' </summary>
-	Private Sub frmAdressenQuickSng_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+	Private Sub frmLieferantenQuickSng_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 		'Datenpool für die CrossReference-Daten erzeugen. DatenPool ist Public im Module
 		'============================================================================================================================
 		MakeDatenPool(False)
@@ -516,7 +516,7 @@ Public Class frmLieferantenQuickSng
 		End Try
 	End Function
 
-	Private Sub frmArtikelSng_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
+	Private Sub frmLieferantenQuickSng_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
 		'Abfangroutine für leeres Array => Immer aussteigen und sonst nichts weiter <=
 		'=================================================================================
 		If intAnzahlAdressenQuick = 0 And strAktion <> "NEW" Then
@@ -1102,7 +1102,7 @@ Public Class frmLieferantenQuickSng
 	''' By the time this runs, Load has already added the new row, so Current exists for the
 	''' generated number.
 	''' </summary>
-	Private Sub frmAdressenQuickSng_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
+	Private Sub frmLieferantenQuickSng_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
 		'Sicherung für die Erzeugung einer neuen Adressennummer
 		'Muss als Eventhandler angelegt sein !!!
 		'==========================================================================================================================
