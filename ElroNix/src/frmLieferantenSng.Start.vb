@@ -25,7 +25,7 @@ Partial Public Class frmLieferantenSng
     Public Property AAGruppe As String ' Alternative Adressen Gruppe ID
     ' -------------------------------------------------------------
 
-    Public Sub AdressenSng_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Public Sub frmLieferantenSng_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         modDB.MakeDatenPool(False)
 
@@ -152,7 +152,7 @@ Partial Public Class frmLieferantenSng
 
 
     End Sub
-    Private Sub frmArtikelSng_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+    Private Sub frmLieferantenSng_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         If strAktion = ConstAction.conNEW Then
             ' An automatic number is fetched only for new suppliers and only when the number range
             ' is set to generate one.
