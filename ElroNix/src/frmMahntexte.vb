@@ -1021,7 +1021,7 @@ Public Class frmMahntexte
         Return True
     End Function
 
-    Private Sub frmOrte_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing   'Damit Daten auch bei Close des Fensters ohne OK oder Abbrechen gesichert werden
+    Private Sub frmMahntexte_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing   'Damit Daten auch bei Close des Fensters ohne OK oder Abbrechen gesichert werden
         ' A close with CloseReason.None (as when a button's DialogResult closes a modal form;
         ' btnInsert and btnAbbrechen carry Cancel) is refused, so only explicit Close calls reach
         ' the save logic below. Mono raises that close before the button's Click, as UserClosing
