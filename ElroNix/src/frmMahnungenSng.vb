@@ -408,7 +408,7 @@ Public Class frmMahnungenSng
     End Function
 
 
-    Private Sub frmArtikelSng_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmMahnungenSng_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Try
             If (intAnzahlMahnungen = 0) And (strAktion <> "NEW") Then
                 subUpdateMulti("DEL")
