@@ -157,7 +157,7 @@ Public Class frmMahnungenSteuerung
                                 "Schreiben Einstellungen", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         End Try
     End Sub
-    Private Sub frmOrte_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub frmMahnungenSteuerung_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles MyBase.FormClosing
         Try
             'Schreiben der Einstellungen
             subSchreibenSettings()
