@@ -944,7 +944,7 @@ Public Class frmMe
     ''' In NEW mode every close path only ends the insert and cancels the close. The form really
     ''' closes only from EDIT mode, after pending changes were saved or discarded.
     ''' </summary>
-    Private Sub frmOrte_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmMe_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Try
             ' Closes with CloseReason.None are always cancelled, and the one a button's DialogResult
             ' raises under Mono (before the Click, as UserClosing with the DialogResult set).
@@ -1103,7 +1103,7 @@ Public Class frmMe
         End Try
     End Sub
 
-    Private Sub txbOrt_LostFocus(sender As Object, e As EventArgs) Handles txbMeBez.LostFocus
+    Private Sub txbMeBez_LostFocus(sender As Object, e As EventArgs) Handles txbMeBez.LostFocus
         Try
             ' The trimmed value is written straight into the row, so validation and saving see it
             ' without surrounding blanks.
@@ -1117,7 +1117,7 @@ Public Class frmMe
 
     End Sub
 
-    Private Sub txbPostleitzahl_LostFocus(sender As Object, e As EventArgs) Handles txbMeKB.LostFocus
+    Private Sub txbMeKB_LostFocus(sender As Object, e As EventArgs) Handles txbMeKB.LostFocus
         Try
             bs.Current("MeBezeichnungKurz") = txbMeKB.Text.Trim
             txbMeKB.Text = txbMeKB.Text.Trim
