@@ -61,7 +61,7 @@ Public Class frmNotizenGlobalSng
     '********************************************************************************************************
     '******                                     Form angezeigt                                     **********
     '********************************************************************************************************
-    Private Sub frmNotizenSng_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+    Private Sub frmNotizenGlobalSng_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         ' Nothing was loaded for an existing note, or the read failed (-1), so the dialog closes at
         ' once. FormClosing meets the same condition and removes a missing entry from the overview.
         If intAnzahlNotizen <= 0 And strAktion <> "NEW" Then
@@ -231,7 +231,7 @@ Public Class frmNotizenGlobalSng
     '********************************************************************************************************
     '******                     Formular wird geschlossen und Datenspeicherung                    **********
     '********************************************************************************************************
-    Private Sub frmArtikelSng_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmNotizenGlobalSng_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Try
             ' Kontrolle falls kein Datensatz vorhanden ist
             If intAnzahlNotizen < 0 And strAktion <> "NEW" Then Exit Sub
