@@ -7,7 +7,7 @@ Public Class frmNotizenSMMulti
 
     Public Property Ident As Integer
 
-    Private Sub frmArtikelSMMulti_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub frmNotizenSMMulti_Load(sender As Object, e As EventArgs) Handles Me.Load
 
         '.. Daten vom Server holen
         Call modDB.MakeDatenPool(False)
@@ -97,7 +97,7 @@ Public Class frmNotizenSMMulti
     ''' Bei Shown auf Form dieser Ereignisprozedur
     ''' Dient dem Darstellen und Positionieren (Synchronisieren) der Daten bei der Anzeige der Form
     ''' </summary>
-    Private Sub frmArtikelSMMulti_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+    Private Sub frmNotizenSMMulti_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         Me.dgvNotizen.Focus()
 
         '.. Positionieren (Synchronisieren)
@@ -222,7 +222,7 @@ Public Class frmNotizenSMMulti
     ''' <summary>
     ''' Settings are saved on every close, whichever button closed the form.
     ''' </summary>
-    Private Sub frmArtikelSMMulti_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmNotizenSMMulti_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         Call subSchreibenSettings()
     End Sub
 
