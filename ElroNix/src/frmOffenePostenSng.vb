@@ -477,7 +477,7 @@ Public Class frmOffenePostenSng
         Return bolReturnValue
     End Function
 
-    Private Sub frmArtikelSng_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmOffenePostenSng_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         'Cancel-buttonbedarfsabhängige Abfrage 
         If intAnzahlOP = 0 And strAktion <> "NEW" Then   ' Kein Record ?
             'Monitoringmessage anzeigen ...
