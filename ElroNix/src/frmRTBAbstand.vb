@@ -12,7 +12,7 @@ Public Class frmRTBAbstand
     Public Property RTBsaPosition As Integer
     Public Property RTBsaWert As String
 
-    Private Sub frmRTBSuchen_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmRTBAbstand_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
 
         Call subLesenSettings()
         Call modStyleAndEvents.subControlStyle(Me, False, False)
@@ -24,7 +24,7 @@ Public Class frmRTBAbstand
     ''' <summary>
     ''' Runs on every close, so the window position is saved after OK and Cancel alike.
     ''' </summary>
-    Private Sub frmRTBTabs_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmRTBAbstand_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         Call subSchreibenSettings()
 
@@ -69,7 +69,7 @@ Public Class frmRTBAbstand
     End Sub
 
     ' Standardwerte anzeigen beim Laden des Frames
-    Private Sub frmRTBTabs_Shown(sender As Object, e As System.EventArgs) Handles Me.Shown
+    Private Sub frmRTBAbstand_Shown(sender As Object, e As System.EventArgs) Handles Me.Shown
 
         ' Werte anzeigen
         nudAbstandVor.Text = If(String.IsNullOrEmpty(Me.RTBsbWert), "0", Me.RTBsbWert)
