@@ -10,14 +10,14 @@ Public Class frmRTBEinzug
     Public Property RTBEinzugRechts As Integer
     Public Property RTBEinzugZeile1 As Integer
 
-    Private Sub frmRTBSuchen_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmRTBEinzug_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         subLesenSettings()
         subControlStyle(Me, False, False)
         Me.Icon = My.Resources.Indent
         nupEinzugLinks.Focus()
     End Sub
 
-    Private Sub frmRTBTabs_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmRTBEinzug_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' The position is saved on every close, including cancel.
         subSchreibenSettings()
     End Sub
@@ -38,7 +38,7 @@ Public Class frmRTBEinzug
         End Try
     End Sub
 
-    Private Sub frmRTBTabs_Shown(sender As Object, e As System.EventArgs) Handles Me.Shown
+    Private Sub frmRTBEinzug_Shown(sender As Object, e As System.EventArgs) Handles Me.Shown
         nupEinzugLinks.Text = If(String.IsNullOrEmpty(RTBEinzugLinks), "0", RTBEinzugLinks)
         nupEinzugRechts.Text = If(String.IsNullOrEmpty(RTBEinzugRechts), "0", RTBEinzugRechts)
         nupEinzugZeile1.Text = If(String.IsNullOrEmpty(RTBEinzugZeile1), "0", RTBEinzugZeile1)
