@@ -6,7 +6,7 @@ Public Class frmRTBEinzug_Twips
     Public Property RTBEinzugRechts As Integer
     Public Property RTBEinzugZeile1 As Integer
 
-    Private Sub frmRTBSuchen_Load(sender As Object, e As System.EventArgs) Handles Me.Load
+    Private Sub frmRTBEinzug_Twips_Load(sender As Object, e As System.EventArgs) Handles Me.Load
         subLesenSettings()
         subControlStyle(Me, False, False)
 
@@ -14,7 +14,7 @@ Public Class frmRTBEinzug_Twips
         Me.nbEinzugLinks.Focus()
     End Sub
 
-    Private Sub frmRTBTabs_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmRTBEinzug_Twips_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         subSchreibenSettings()
     End Sub
 
@@ -39,7 +39,7 @@ Public Class frmRTBEinzug_Twips
     ''' The properties must be set before the dialog is shown; they are copied into the boxes only
     ''' once, here.
     ''' </summary>
-    Private Sub frmRTBTabs_Shown(sender As Object, e As System.EventArgs) Handles Me.Shown
+    Private Sub frmRTBEinzug_Twips_Shown(sender As Object, e As System.EventArgs) Handles Me.Shown
         Me.nbEinzugLinks.Text = CStr(RTBEinzugLinks)
         Me.nbEinzugRechts.Text = CStr(RTBEinzugRechts)
         Me.nbEinzugZeile1.Text = CStr(RTBEinzugZeile1)
