@@ -13,13 +13,13 @@ Public Class frmRTBZeilenabstand
             _RTBZeilenabstand = Value
         End Set
     End Property
-    Private Sub frmRTBSuchen_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmRTBZeilenabstand_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         subLesenSettings()
         subControlStyle(Me, False, False)
         Me.Icon = My.Resources.Zeilenabstand
         cbZeilenabstand.Focus()
     End Sub
-    Private Sub frmRTBTabs_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub frmRTBZeilenabstand_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         subSchreibenSettings()
     End Sub
     Public Sub subLesenSettings()
@@ -38,7 +38,7 @@ Public Class frmRTBZeilenabstand
         End Try
     End Sub
 
-    Private Sub frmRTBTabs_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
+    Private Sub frmRTBZeilenabstand_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
         ' 240 matches the "1,0 - fach" entry and the others are that base times the listed factor,
         ' e.g. 240 × 1.15 = 276. A stored 0 also shows as single spacing; any other value leaves
         ' no entry selected.
