@@ -16,7 +16,7 @@ Public Class frmRTBSuchenErsetzen
     Private StartPosition1 As Integer = 0
     Private StartPositionNext As Integer = 0
 
-    Private Sub frmRTBSuchen_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmRTBSuchenErsetzen_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         subLesenSettings()
         Call subControlStyle(Me, False, IIf(strAktion = "DEL", True, False))
         Me.Icon = My.Resources.Replace
