@@ -22,7 +22,7 @@ Public Class frmRTBTabs
         End Set
     End Property
 
-    Private Sub frmRTBSuchen_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmRTBTabs_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Einstellungslesen
         Call subLesenSettings()
 
