@@ -1158,7 +1158,7 @@ Public Class frmSkontos
         Return True
     End Function
 
-    Private Sub frmOrte_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmSkontos_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim strMessage() As String
         Try
 
