@@ -806,7 +806,7 @@ weiter:
         Return True
     End Function
 
-    Private Sub frmOrte_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmTitel_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         '-----------------------------------------------
         ' Sicherheitsabfrage 
         ' Moeglichkeit zur Verweigerung des Schliessens
@@ -1023,7 +1023,7 @@ weiter:
         End Try
     End Sub
 
-    Private Sub txbPostleitzahl_LostFocus(sender As Object, e As EventArgs) Handles txbTitel.LostFocus
+    Private Sub txbTitel_LostFocus(sender As Object, e As EventArgs) Handles txbTitel.LostFocus
         Try
             ' Stores the trimmed title so saves and duplicate checks see no leading or trailing
             ' blanks. Errors are ignored.
