@@ -938,7 +938,7 @@ Public Class frmWarenGruppen
         Return True
     End Function
 
-    Private Sub frmOrte_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmWarenGruppen_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Try
             ' A close with CloseReason.None, which is what a modal dialog reports when it ends
             ' only because a DialogResult was set, is always cancelled. The save logic below
