@@ -729,7 +729,7 @@ Public Class frmZustellungsvermerke
         Return True
     End Function
 
-    Private Sub frmLand_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub frmZustellungsvermerke_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         Try
             ''' Wenn die Form durch die Formelogik aufgerufen wird (OK, Cancel oder Verwerfung sind als Aufruf unterbunden.
             ''' Daher kann nur KREUZ (strCloseWoher) zum Form-Close führen
@@ -930,7 +930,7 @@ Public Class frmZustellungsvermerke
         End Try
     End Sub
 
-    Private Sub txbBriefanredeKBZ_LostFocus(sender As Object, e As EventArgs) Handles txbZustellungsvermerk.LostFocus
+    Private Sub txbZustellungsvermerk_LostFocus(sender As Object, e As EventArgs) Handles txbZustellungsvermerk.LostFocus
         Try
             ' The note is stored trimmed. Validation also compares trimmed text.
             bs.Current("Zustellungsvermerk") = txbZustellungsvermerk.Text.Trim
@@ -940,7 +940,7 @@ Public Class frmZustellungsvermerke
         End Try
     End Sub
 
-    Private Sub txbLand_LostFocus(sender As Object, e As EventArgs) Handles txbGruppe.LostFocus
+    Private Sub txbGruppe_LostFocus(sender As Object, e As EventArgs) Handles txbGruppe.LostFocus
         Try
             ' The group is stored trimmed; the text box limits it to 2 characters.
             bs.Current("Gruppe") = txbGruppe.Text.Trim
