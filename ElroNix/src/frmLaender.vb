@@ -934,7 +934,7 @@ Public Class frmLaender
         Catch exc As Exception
         End Try
     End Sub
-    Private Sub txbBriefanredeKBZ_LostFocus(sender As Object, e As EventArgs) Handles txbLandKB.LostFocus
+    Private Sub txbLandKB_LostFocus(sender As Object, e As EventArgs) Handles txbLandKB.LostFocus
         Try
             ' Stores the trimmed code, so values saved to the table carry no surrounding spaces.
             bs.Current("LandKurzBezeichnung") = txbLandKB.Text.Trim
