@@ -140,7 +140,7 @@ Public Class frmLieferantenSMMulti
     End Sub
 
     'Übertragen durch Doppelklick auf eine Zeile des Grids
-    Private Sub dgvAdressen_DoubleClick(sender As Object, e As System.EventArgs) Handles dgvLieferanten.DoubleClick
+    Private Sub dgvLieferanten_DoubleClick(sender As Object, e As System.EventArgs) Handles dgvLieferanten.DoubleClick
         ' An empty filtered list has no CurrentRow, so a message is shown instead of a transfer.
         If bsLieferantenSMMulti.Count = 0 Then
             fctLeeresDGV("Lieferanten")
@@ -155,7 +155,7 @@ Public Class frmLieferantenSMMulti
     End Sub
 
     'Übertragen nach Drücken der Enter-Taste im Grid
-    Private Sub dgvAdressen_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles dgvLieferanten.KeyDown
+    Private Sub dgvLieferanten_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles dgvLieferanten.KeyDown
         If e.KeyCode = Keys.Enter Then
             ' Stops the grid moving to the next row on Enter, so the highlighted row is the one
             ' transferred.
