@@ -383,23 +383,23 @@ Public Class frmWiedervorlagenSMMulti
 
 #Region " Contextmenu Argument - Events"
 
-    Private Sub cmstNotizen_miBearbeiten_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmstWV_miBearbeiten.Click
+    Private Sub cmstWV_miBearbeiten_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmstWV_miBearbeiten.Click
         Call subShowWiedervorlagen("EDIT")
     End Sub
 
-    Private Sub cmstNotizen_miNeu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmstWV_miNeu.Click
+    Private Sub cmstWV_miNeu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmstWV_miNeu.Click
         Call subShowWiedervorlagen("NEW")
     End Sub
 
-    Private Sub cmstNotizen_miLoeschen_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmstWV_miLoeschen.Click
+    Private Sub cmstWV_miLoeschen_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmstWV_miLoeschen.Click
         Call subShowWiedervorlagen("DEL")
     End Sub
 
-    Private Sub cmstNotizen_miKopieren_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmstWV_miKopieren.Click
+    Private Sub cmstWV_miKopieren_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmstWV_miKopieren.Click
         Call subShowWiedervorlagen("COPY")
     End Sub
 
-    Private Sub dgvNotizen_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgvWV.KeyDown
+    Private Sub dgvWV_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgvWV.KeyDown
 
         Try
             If e.KeyCode = Keys.Enter Then
@@ -418,7 +418,7 @@ Public Class frmWiedervorlagenSMMulti
         End Try
     End Sub
 
-    Private Sub cmstNotizen_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles cmstWV.Opening
+    Private Sub cmstWV_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles cmstWV.Opening
         Try
             ' Wenn keine Datensaetze vorhanden, dann wird auch kein Edit angezeigt
             If dgvWV.Rows.Count < 1 Then
