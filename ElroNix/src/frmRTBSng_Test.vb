@@ -86,7 +86,7 @@ Public Class frmRTBSng_Test
         End Set
     End Property
 
-    Private Sub frmRTBSng_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmRTBSng_Test_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         strAktion = RTBAktion
         subLesenSettings()
         ' With Option Compare Text, "del" matches "DEL" as well.
@@ -198,7 +198,7 @@ Public Class frmRTBSng_Test
     ''' RTB must be assigned before the form is shown, because this handler has no guard. Modified
     ''' is cleared so that loading the caller's text is not treated as an edit.
     ''' </summary>
-    Private Sub frmRTBSng_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub frmRTBSng_Test_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         rtbGD.Rtf = RTB.Rtf
         rtbGD.Focus()
         rtbGD.Modified = False
