@@ -244,9 +244,7 @@ Public Class frmWiedervorlagenSng
         Dim strFormTitle As String = "Wiedervorlagen"
 
         Try
-            Dim strStartwert As String = strAktion
-
-            Select Case strStartwert
+            Select Case strAktion
                 Case "NEW"
                     Me.Text = strFormTitle + " neu anlegen"
                     Exit Sub
@@ -271,8 +269,7 @@ Public Class frmWiedervorlagenSng
 
     Public Sub subDoAction()
         Try
-            Dim strStartwert As String = strAktion
-            Select Case strStartwert
+            Select Case strAktion
                 Case "EDIT"
                     Exit Sub
                 Case "NEW"
