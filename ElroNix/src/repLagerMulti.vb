@@ -435,8 +435,7 @@ Public Class repLagerMulti
     ''' </summary>
     Private Sub btnNeueWahl_Click(sender As Object, e As EventArgs) Handles btnNeueWahl.Click
         ' Report erzeugen
-        Dim SelectionText As String = fctCreateFilter()
-        subReportErzeugen(SelectionText)
+        subReportErzeugen(fctCreateFilter())
     End Sub
 
     ''' <summary>
