@@ -125,7 +125,7 @@ Public Class frmRTBSuchen
     End Sub
 
 
-    Private Sub btnAbbrechen_Click1(sender As Object, e As EventArgs) Handles btnAbbrechen.Click
+    Private Sub btnAbbrechen_Click(sender As Object, e As EventArgs) Handles btnAbbrechen.Click
         Me.Close()
     End Sub
 
