@@ -113,7 +113,7 @@ Public Class frmRTBSuchenErsetzen
     End Sub
 
 
-    Private Sub btnAbbrechen_Click1(sender As Object, e As EventArgs) Handles btnAbbrechen.Click
+    Private Sub btnAbbrechen_Click(sender As Object, e As EventArgs) Handles btnAbbrechen.Click
         Me.Close()
     End Sub
 
