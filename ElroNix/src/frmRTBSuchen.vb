@@ -29,7 +29,7 @@ Public Class frmRTBSuchen
         txbSuchtext.Focus()
     End Sub
 
-    Private Sub frmRTBFinden_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmRTBSuchen_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         subSchreibenSettings()
     End Sub
 
