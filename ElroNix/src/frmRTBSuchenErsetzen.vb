@@ -29,7 +29,7 @@ Public Class frmRTBSuchenErsetzen
         txbSuchtext.Focus()
     End Sub
 
-    Private Sub frmRTBFinden_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmRTBSuchenErsetzen_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' Runs on every close, including Abbrechen.
         subSchreibenSettings()
     End Sub
