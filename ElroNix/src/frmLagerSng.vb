@@ -718,9 +718,8 @@ Public Class frmLagerSng
                     modDialoge.fctNoIncludeMonitoring()
                 Case "DEL"
                     'Prüfen, ob tatsächlich gelöscht werden kann Neubildung intAnzahlArtikel und Löschen
-                    Dim intAnzahlLager As Int32 = fctdsLagerSngFill()
                     ' No row left means it is already gone, so only the overviews are updated.
-                    If intAnzahlLager = 0 Then
+                    If fctdsLagerSngFill() = 0 Then
                         modDialoge.fctDeleteNoRecordMonitoring()
                         subUpdateMulti()
                     Else
@@ -737,8 +736,7 @@ Public Class frmLagerSng
 
                     End If
                 Case "EDIT"
-                    Dim intAnzahlLager As Int32 = fctdsLagerSngFill()
-                    If intAnzahlLager = 0 Then
+                    If fctdsLagerSngFill() = 0 Then
                         modDialoge.fctEditNoRecordMonitoring()
                         subUpdateMulti("DEL")
                     Else
