@@ -51,7 +51,7 @@ Public Class frmSystemInfo
 
     End Sub
 
-    Private Sub frmAnmeldung_Shown(ByVal sender As Object, _
+    Private Sub frmSystemInfo_Shown(ByVal sender As Object, _
                                    ByVal e As System.EventArgs) _
                                Handles MyBase.Shown
 
