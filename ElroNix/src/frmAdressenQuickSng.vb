@@ -691,7 +691,7 @@ __NeueBeziehung: '============================== Typ ===========================
                 Case "NEW"
                     fctNoIncludeMonitoring()
                 Case "DEL"
-                    If fctdsArtikelSngFill() = 0 Then
+                    If fctdsAdressenQuickSngFill() = 0 Then
                         fctDeleteNoRecordMonitoring()
                     Else
                         If fctDeleteChangeRecordMonitoring() = Windows.Forms.DialogResult.Yes Then
@@ -701,7 +701,7 @@ __NeueBeziehung: '============================== Typ ===========================
                         End If
                     End If
                 Case "EDIT"
-                    If fctdsArtikelSngFill() = 0 Then
+                    If fctdsAdressenQuickSngFill() = 0 Then
                         fctEditNoRecordMonitoring()
                     Else
                         If fctEditChangeRecordMonitoring() = Windows.Forms.DialogResult.Yes Then
@@ -727,7 +727,7 @@ __NeueBeziehung: '============================== Typ ===========================
     ''' Reads the record again and updates intAnzahlAdressenQuick; 0 means the address no longer
     ''' exists.
     ''' </summary>
-    Function fctdsArtikelSngFill() As Integer
+    Function fctdsAdressenQuickSngFill() As Integer
         ' Cleared first so only the freshly read row remains in the table.
         dsAdressenQuickSng.Clear()
         dsAdressenQuickSng.EnforceConstraints = False

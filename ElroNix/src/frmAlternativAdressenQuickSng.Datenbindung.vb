@@ -512,7 +512,7 @@ line9:
                     fctNoIncludeMonitoring()
                 Case "DEL"
                     ' Reloading returns 0 when the record was removed elsewhere.
-                    If fctdsArtikelSngFill() = 0 Then
+                    If fctdsAlternativAdressenQuickSngFill() = 0 Then
                         fctDeleteNoRecordMonitoring()
                     Else
                         If fctDeleteChangeRecordMonitoring() = DialogResult.Yes Then
@@ -522,7 +522,7 @@ line9:
                         End If
                     End If
                 Case "EDIT"
-                    If fctdsArtikelSngFill() = 0 Then
+                    If fctdsAlternativAdressenQuickSngFill() = 0 Then
                         fctEditNoRecordMonitoring()
                         subUpdateMulti("")
                     Else
@@ -549,7 +549,7 @@ line9:
     ''' Reloads the single record and returns the row count. The count is also stored in
     ''' intAnzahlAlternativAdressen, which FormClosing checks.
     ''' </summary>
-    Public Function fctdsArtikelSngFill() As Integer
+    Public Function fctdsAlternativAdressenQuickSngFill() As Integer
         ' Clearing first stops reloaded rows from merging with stale ones.
         dsAlternativAdressenSng.Clear()
         ' Constraints are off during Fill so partial loading cannot throw. Turning them back on

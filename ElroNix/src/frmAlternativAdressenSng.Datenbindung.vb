@@ -438,7 +438,7 @@ BG:         With cbBriefgruss
                 Case "DEL"
                     ' Refilling shows whether the row still exists. A count of 0 means it was
                     ' deleted elsewhere.
-                    If fctdsArtikelSngFill() = 0 Then
+                    If fctdsAlternativAdressenSngFill() = 0 Then
                         fctDeleteNoRecordMonitoring()
                         Call subUpdateMulti("")
                     Else
@@ -450,7 +450,7 @@ BG:         With cbBriefgruss
                         End If
                     End If
                 Case "EDIT"
-                    If fctdsArtikelSngFill() = 0 Then
+                    If fctdsAlternativAdressenSngFill() = 0 Then
                         fctEditNoRecordMonitoring()
                         Call subUpdateMulti("")
                     Else
@@ -478,7 +478,7 @@ BG:         With cbBriefgruss
     ''' FormClosing checks. If an exception occurs, constraints are switched back on and the
     ''' exception passes to the caller.
     ''' </summary>
-    Public Function fctdsArtikelSngFill() As Integer
+    Public Function fctdsAlternativAdressenSngFill() As Integer
         Try
             ' Clearing first keeps the fill from merging the new rows with the rows already
             ' loaded.

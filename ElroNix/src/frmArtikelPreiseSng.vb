@@ -465,13 +465,13 @@ Public Class frmArtikelPreiseSng
                 Case "DEL"
                     ' Re-reading finds 0 rows when the record is gone. The overview is then
                     ' updated with the current action.
-                    If fctdsArtikelSngFill() = 0 Then Call fctDeleteNoRecordMonitoring() : subUpdateMulti() : Exit Function
+                    If fctdsArtikelPreiseSngFill() = 0 Then Call fctDeleteNoRecordMonitoring() : subUpdateMulti() : Exit Function
                     ' Another user changed the record before this delete. The overview row is
                     ' refreshed as EDIT with the re-read values.
                     If fctDeleteChangeRecordMonitoring() = Windows.Forms.DialogResult.Yes Then subUpdateMulti("EDIT") : Return True
                     subUpdateMulti("EDIT")
                 Case "EDIT"
-                    If fctdsArtikelSngFill() = 0 Then Call fctEditNoRecordMonitoring() : subUpdateMulti() : Exit Function
+                    If fctdsArtikelPreiseSngFill() = 0 Then Call fctEditNoRecordMonitoring() : subUpdateMulti() : Exit Function
                     If fctEditChangeRecordMonitoring() = Windows.Forms.DialogResult.Yes Then Return True
                     subUpdateMulti()
             End Select
@@ -482,7 +482,7 @@ Public Class frmArtikelPreiseSng
     ''' Clear drops pending changes before Fill, so the data set holds only what the database
     ''' returns now.
     ''' </summary>
-    Public Function fctdsArtikelSngFill() As Integer
+    Public Function fctdsArtikelPreiseSngFill() As Integer
         'liest den Datensatz erneut ein und gibt die Anzahl der Datensätze zurück
         dsSonderPreiseSng.Clear()
         dsSonderPreiseSng.EnforceConstraints = False

@@ -561,7 +561,7 @@ Public Class frmArtikelPreiseStdSng
                 Case "NEW"
                     fctNoIncludeMonitoring()
                 Case "DEL"
-                    If fctdsArtikelSngFill() = 0 Then
+                    If fctdsArtikelPreiseStdSngFill() = 0 Then
                         fctDeleteNoRecordMonitoring()
                         subUpdateMulti()
                     Else
@@ -575,7 +575,7 @@ Public Class frmArtikelPreiseStdSng
                         End If
                     End If
                 Case "EDIT"
-                    If fctdsArtikelSngFill() = 0 Then
+                    If fctdsArtikelPreiseStdSngFill() = 0 Then
                         fctEditNoRecordMonitoring()
                         subUpdateMulti()
                     Else
@@ -596,7 +596,7 @@ Public Class frmArtikelPreiseStdSng
         End Try
     End Function
 
-    Public Function fctdsArtikelSngFill() As Integer
+    Public Function fctdsArtikelPreiseStdSngFill() As Integer
         ' Clear discards local pending changes, so the reloaded row reflects the database. The
         ' refill also replaces intAnzahlArtikelPreiseStd.
         dsArtikelPreiseStdSng.Clear()

@@ -688,7 +688,7 @@ Public Class frmArtikelRabatteSng
                 Case "DEL"
                     ' The row was changed or removed elsewhere. Reloading tells which: if no row
                     ' comes back, the record is gone.
-                    If fctdsArtikelSngFill() = 0 Then
+                    If fctdsArtikelRabatteSngFill() = 0 Then
                         fctDeleteNoRecordMonitoring()
                         subUpdateMulti()
                     Else
@@ -703,7 +703,7 @@ Public Class frmArtikelRabatteSng
                     End If
 
                 Case "EDIT"
-                    If fctdsArtikelSngFill() = 0 Then
+                    If fctdsArtikelRabatteSngFill() = 0 Then
                         fctEditNoRecordMonitoring()
                         subUpdateMulti()
                     Else
@@ -725,7 +725,7 @@ Public Class frmArtikelRabatteSng
     ''' Reloads the single record. The count also updates intAnzahlArtikelRabatte, which Shown and
     ''' FormClosing read.
     ''' </summary>
-    Public Function fctdsArtikelSngFill() As Integer
+    Public Function fctdsArtikelRabatteSngFill() As Integer
 
         dsArtikelRabatteSng.Clear()
 

@@ -240,7 +240,7 @@ Validierung:
                 Case "DEL"
                     ' es ginge hier auch kürzer, aber das Aktualisieren aller Tabellen kann weggelassen werden
                     ' nur, damit es im Systemverlauf nachvollzogen werden kann
-                    If fctdsArtikelSngFill() = 0 Then
+                    If fctdsFENBETOEinstellungenDetailsSngFill() = 0 Then
                         fctDeleteNoRecordMonitoring()
                         subUpdateMulti()
                     Else
@@ -256,7 +256,7 @@ Validierung:
                         End If
                     End If
                 Case "EDIT"
-                    If fctdsArtikelSngFill() = 0 Then
+                    If fctdsFENBETOEinstellungenDetailsSngFill() = 0 Then
                         fctEditNoRecordMonitoring()
                         subUpdateMulti()
                     Else
@@ -280,7 +280,7 @@ Validierung:
     End Function
 
 
-    Function fctdsArtikelSngFill() As Integer
+    Function fctdsFENBETOEinstellungenDetailsSngFill() As Integer
 
         dsFENBETOEinstellungenDetailsSng.Clear()                    ' Dataset leeren und neu befüllen
         ' Constraints are off while filling into the cleared DataSet. Re-enabling them checks the

@@ -394,7 +394,7 @@ Public Class frmFENBETOEinstellungenSng
                 Case "DEL"
                     ' The reload discards the local changes. 0 rows means the record no longer
                     ' exists, so it is also removed from the calling list.
-                    If fctdsArtikelSngFill() = 0 Then
+                    If fctdsFENBETOEinstellungenSngFill() = 0 Then
                         fctDeleteNoRecordMonitoring()
                         subUpdateMulti()
                     Else
@@ -410,7 +410,7 @@ Public Class frmFENBETOEinstellungenSng
 
                 Case "EDIT"
                     ' 0 rows after the reload means the record was deleted elsewhere.
-                    If fctdsArtikelSngFill() = 0 Then
+                    If fctdsFENBETOEinstellungenSngFill() = 0 Then
                         fctEditNoRecordMonitoring()
                         subUpdateMulti()
                     Else
@@ -424,7 +424,7 @@ Public Class frmFENBETOEinstellungenSng
         End Try
     End Function
 
-    Public Function fctdsArtikelSngFill() As Integer
+    Public Function fctdsFENBETOEinstellungenSngFill() As Integer
         ' Clear throws away unsaved edits before the reload. The return value is the new row
         ' count.
         dsFENBETOEinstellungenSng.Clear()

@@ -894,9 +894,9 @@ Partial Public Class frmKundenpreiseAdresseSng
                     fctNoIncludeMonitoring()
 
                 Case "DEL"
-                    ' fctdsArtikelSngFill discards the local changes and reloads. A result of 0
+                    ' fctdsKundenpreiseAdresseSngFill discards the local changes and reloads. A result of 0
                     ' rows means the price no longer exists.
-                    If fctdsArtikelSngFill() = 0 Then
+                    If fctdsKundenpreiseAdresseSngFill() = 0 Then
                         fctDeleteNoRecordMonitoring()
                         subUpdateMulti("")
                     Else
@@ -910,7 +910,7 @@ Partial Public Class frmKundenpreiseAdresseSng
                     End If
 
                 Case "EDIT"
-                    If fctdsArtikelSngFill() = 0 Then
+                    If fctdsKundenpreiseAdresseSngFill() = 0 Then
                         fctEditNoRecordMonitoring()
                         subUpdateMulti("DEL")
                     Else
@@ -942,7 +942,7 @@ Partial Public Class frmKundenpreiseAdresseSng
     ''' </summary>
     ''' <returns>Anzahl der gelesenen Datensätze</returns>
     ''' <remarks></remarks>
-    Public Function fctdsArtikelSngFill() As Integer
+    Public Function fctdsKundenpreiseAdresseSngFill() As Integer
         ' Clear drops all local rows and pending changes before refilling. intAnzahlKundenPreise
         ' is updated as well.
         dsKundenpreiseSng.Clear()

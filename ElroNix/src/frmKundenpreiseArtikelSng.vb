@@ -773,7 +773,7 @@ Public Class frmKundenpreiseArtikelSng
                 Case "DEL"
                     ' The row is reloaded by its id to tell whether the record still exists; 0
                     ' rows means it is gone.
-                    If fctdsArtikelSngFill() = 0 Then
+                    If fctdsKundenpreiseArtikelSngFill() = 0 Then
                         fctDeleteNoRecordMonitoring()
                         subUpdateMulti()
                     Else
@@ -785,7 +785,7 @@ Public Class frmKundenpreiseArtikelSng
                         End If
                     End If
                 Case "EDIT"
-                    If fctdsArtikelSngFill() = 0 Then
+                    If fctdsKundenpreiseArtikelSngFill() = 0 Then
                         fctEditNoRecordMonitoring()
                         subUpdateMulti("DEL")
                     Else
@@ -812,7 +812,7 @@ Public Class frmKundenpreiseArtikelSng
 
     End Function
 
-    Public Function fctdsArtikelSngFill() As Integer
+    Public Function fctdsKundenpreiseArtikelSngFill() As Integer
 
         ' Clears and refills with the field command. Its parameter still holds the id given at
         ' load time. intAnzahlKundenPreise is updated as well.

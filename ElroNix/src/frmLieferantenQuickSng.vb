@@ -620,7 +620,7 @@ Public Class frmLieferantenQuickSng
 				Case "NEW"
 					Call fctNoIncludeMonitoring()
 				Case "DEL"
-					If fctdsArtikelSngFill() = 0 Then
+					If fctdsLieferantenQuickSngFill() = 0 Then
 						Call fctDeleteNoRecordMonitoring()
 					Else
 						If fctDeleteChangeRecordMonitoring() = DialogResult.Yes Then
@@ -630,7 +630,7 @@ Public Class frmLieferantenQuickSng
 						End If
 					End If
 				Case "EDIT"
-					If fctdsArtikelSngFill() = 0 Then
+					If fctdsLieferantenQuickSngFill() = 0 Then
 						fctEditNoRecordMonitoring()
 					Else
 						If fctEditChangeRecordMonitoring() = DialogResult.Yes Then
@@ -653,7 +653,7 @@ Public Class frmLieferantenQuickSng
 		End Try
 	End Function
 
-	Public Function fctdsArtikelSngFill() As Integer
+	Public Function fctdsLieferantenQuickSngFill() As Integer
 		' Clearing first discards local edits, so only the current database state is shown after
 		' the refill.
 		dsLieferantenQuickSng.Clear()

@@ -354,7 +354,7 @@ Public Class frmNotizenGlobalSng
 
                 Case "DEL"
                     ' Wurde von einem anderen User gelöscht
-                    If fctdsArtikelSngFill() = 0 Then
+                    If fctdsNotizenGlobalSngFill() = 0 Then
                         fctDeleteNoRecordMonitoring()
                         Me.subUpdateMulti()
                     Else
@@ -368,7 +368,7 @@ Public Class frmNotizenGlobalSng
                     End If
                 Case "EDIT"
                     ' Wurde von einem anderen User gelöscht
-                    If fctdsArtikelSngFill() = 0 Then
+                    If fctdsNotizenGlobalSngFill() = 0 Then
                         fctEditNoRecordMonitoring()
                         Me.subUpdateMulti()
                     Else
@@ -393,7 +393,7 @@ Public Class frmNotizenGlobalSng
     '********************************************************************************************************
     '******                                   DataSet für Übersicht füllen                           **********
     '********************************************************************************************************
-    Public Function fctdsArtikelSngFill() As Integer
+    Public Function fctdsNotizenGlobalSngFill() As Integer
         ' Clear drops local rows and pending edits, so the refill shows only the server state. It
         ' also updates intAnzahlNotizen.
         dsNotizenSng.Clear()

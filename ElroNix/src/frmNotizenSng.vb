@@ -702,7 +702,7 @@ Public Class frmNotizenSng
                 Case "NEW"
                     Call fctNoIncludeMonitoring()
                 Case "DEL"
-                    If fctdsArtikelSngFill() = 0 Then
+                    If fctdsNotizenSngFill() = 0 Then
                         Call fctDeleteNoRecordMonitoring()
                         Call subUpdateMulti()
                     Else
@@ -718,7 +718,7 @@ Public Class frmNotizenSng
 
                     End If
                 Case "EDIT"
-                    If fctdsArtikelSngFill() = 0 Then
+                    If fctdsNotizenSngFill() = 0 Then
                         Call fctEditNoRecordMonitoring()
                         Call subUpdateMulti()
                     Else
@@ -748,7 +748,7 @@ Public Class frmNotizenSng
 
     End Function
 
-    Public Function fctdsArtikelSngFill() As Integer
+    Public Function fctdsNotizenSngFill() As Integer
 
         ' Clear drops the local rows and their unsaved changes. The adapter reruns the same select
         ' with the original @NotizenIdent.

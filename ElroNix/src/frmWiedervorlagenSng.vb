@@ -633,7 +633,7 @@ Public Class frmWiedervorlagenSng
                 Case "DEL"
                     ' Zero rows after the reload means the row is already gone, so only the pooled
                     ' lists are refreshed.
-                    If fctdsArtikelSngFill() = 0 Then
+                    If fctdsWiedervorlagenSngFill() = 0 Then
                         Call fctDeleteNoRecordMonitoring()
                         Call subUpdateMulti()
                     Else
@@ -647,7 +647,7 @@ Public Class frmWiedervorlagenSng
                         End If
                     End If
                 Case "EDIT"
-                    If fctdsArtikelSngFill() = 0 Then
+                    If fctdsWiedervorlagenSngFill() = 0 Then
                         Call fctEditNoRecordMonitoring()
                         Call subUpdateMulti("DEL")
                     Else
@@ -665,7 +665,7 @@ Public Class frmWiedervorlagenSng
         End Try
     End Function
 
-    Function fctdsArtikelSngFill() As Integer
+    Function fctdsWiedervorlagenSngFill() As Integer
         ' The DataSet is cleared before refilling, and intAnzahlWV is updated with the new row
         ' count.
         Call dsWVSng.Clear()
