@@ -785,10 +785,13 @@ Partial Public Class frmKundenpreiseAdresseSng
     Private Sub frmKundenpreiseAdresseSng_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         'Kein Datensatz vorhanden
-        If intAnzahlKundenPreise <= 0 And Not strAktion = "NEW" Then
-            ' An existing price that the select did not find is removed from the parent list; one
-            ' whose read failed stays. The form then closes without saving window settings.
-            If intAnzahlKundenPreise = 0 Then fctNoRecordMonitoring(0) : subUpdateMulti("DEL")
+        ' One whose read failed (-1) stays in the parent list.
+        If intAnzahlKundenPreise < 0 And Not strAktion = "NEW" Then Exit Sub
+        If intAnzahlKundenPreise = 0 And Not strAktion = "NEW" Then
+            ' An existing price that the select did not find is removed from the parent list. The form
+            ' then closes without saving window settings.
+            fctNoRecordMonitoring(0)
+            subUpdateMulti("DEL")
             Exit Sub
         End If
 

@@ -671,10 +671,12 @@ Public Class frmKundenpreiseArtikelSng
     ''' </summary>
     Private Sub frmKundenpreiseArtikelSng_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' No row was found for an existing price. The entry is removed from the caller's list (not
-        ' after a failed read) and the settings are not written.
-        If intAnzahlKundenPreise <= 0 And strAktion <> "NEW" Then
+        ' after a failed read, -1) and the settings are not written.
+        If intAnzahlKundenPreise < 0 And strAktion <> "NEW" Then Exit Sub
+        If intAnzahlKundenPreise = 0 And strAktion <> "NEW" Then
+            fctNoRecordMonitoring(0)
             ' Updates der Multi-Einträge rückgängig machen
-            If intAnzahlKundenPreise = 0 Then fctNoRecordMonitoring(0) : subUpdateMulti("DEL")
+            subUpdateMulti("DEL")
             Exit Sub
         End If
         Select Case strAktion
