@@ -388,7 +388,7 @@ Public Class frmAlternativAdressenSMMulti
             ' reading CurrentRow.
             If dvAAdressen.Count > 0 Then
                 AASMMulti_AlternativadressenIdent = dgvAAdressen.CurrentRow.Cells.Item("AlternativAdressenIdent").Value
-                AASMMulti_AdressenIdent = dgvAAdressen.CurrentRow.Cells.Item("AdressenIdent").Value
+                AASMMulti_AdressenIdent = dgvAAdressen.CurrentRow.Cells.Item(If(AASMMulti_BuchungsArt = eSysBuchart.Bestellung, "LieferantenIdent", "AdressenIdent")).Value
                 ' The Übernehmen button has DialogResult Cancel in the designer. Only this
                 ' assignment hands OK to the caller.
                 DialogResult = DialogResult.OK

@@ -125,6 +125,7 @@ Public Class LieferantenTests
         NeueDatenbank()
         Ausfuehren("INSERT INTO tblAdressen (AdressenNummer, Adresse, DelFlag) VALUES ('L2', 'Kunde', 0)")
         Ausfuehren("INSERT INTO tblLieferanten (LieferantenNummer, Adresse, AdressTyp, OrtIdent, PFOrtIdent, DelFlag) VALUES ('L1', 'Holz', 0, 0, 0, 0), ('L3', 'Stein', 0, 0, 0, 0)")
+        Ausfuehren("INSERT INTO tblAlternativAdressen (AdressenIdent, LieferantenIdent, LfdNummer, Adresse) VALUES (0, 2, 1, 'Lager Stein')")
         Using b As New Bediener
             b.Wenn(Of frmDataCenter)(
                 Sub(dc)
@@ -150,6 +151,12 @@ Public Class LieferantenTests
                     Using m As New frmLieferantenSMMulti
                         Assert.Equal(DialogResult.OK, m.ShowDialog())
                         Assert.Equal(2, m.LieferantenSMMulti_LieferantenIdent)
+                    End Using
+                    ' The order's alternative address list (frmBuchungenSng) hands back the supplier, as the order keeps it
+                    b.Wenn(Of frmAlternativAdressenSMMulti)(Sub(m) m.btnUebernehmen.PerformClick())
+                    Using m As New frmAlternativAdressenSMMulti With {.AASMMulti_BuchungsArt = 6, .AASMMulti_AdressenIdent = 2}
+                        Assert.Equal(DialogResult.OK, m.ShowDialog())
+                        Assert.Equal({1, 2}, {m.AASMMulti_AlternativadressenIdent, m.AASMMulti_AdressenIdent})
                     End Using
                     dc.Close()
                 End Sub)
