@@ -63,13 +63,13 @@ Partial Public Class frmBuchungenSng
 
                 'Überarbeitung der Darstellung HG POS
                 oRow("HG_POS") = IIf(oRow("BuchungsDetailHGIdent") = 0, oRow("PositionsNummer"), _
-                                          IIf(IsDBNull(oRow("HGKennung")), "", Trim(oRow("HGKennung"))) & fctReadString("DefPosTZ", "S", Nothing) & oRow("PositionsNummer"))
+                                          If(IsDBNull(oRow("HGKennung")), "", Trim(oRow("HGKennung"))) & fctReadString("DefPosTZ", "S", Nothing) & oRow("PositionsNummer"))
 
                 ' The sort key pads the number to 5 digits so text order matches number order:
                 ' "00002" sorts before "00010", where "2" would sort after "10". Sub-group rows
                 ' get the HGKennung and the DefPosTZ separator in front.
                 oRow("HG_POS_SORT") = IIf(oRow("BuchungsDetailHGIdent") = 0, NewPosNummer.ToString("D5"), _
-                IIf(IsDBNull(oRow("HGKennung")), "", Trim(oRow("HGKennung"))) & fctReadString("DefPosTZ", "S", Nothing) & NewPosNummer.ToString("D5"))
+                If(IsDBNull(oRow("HGKennung")), "", Trim(oRow("HGKennung"))) & fctReadString("DefPosTZ", "S", Nothing) & NewPosNummer.ToString("D5"))
 
                 count += 1
             Next

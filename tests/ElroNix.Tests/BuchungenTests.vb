@@ -152,6 +152,30 @@ Public Class BuchungenTests
     End Sub
 
     <Fact>
+    Public Sub Neu_nummerierte_Zeilen_einer_gespeicherten_Rechnung_werden_gespeichert()
+        Grunddaten("RG")
+        Einstellung("DefPosNumericOnly", "True")
+        Einstellung("DefPosStartwert", "10")
+        Using b As New Bediener
+            b.Wenn(Of frmDataCenter)(
+                Sub(dc)
+                    Neu(b, dc, "Rechnungen", "RE-C2", {{1, "3"}, {2, "2"}})
+                    b.Wenn(Of frmBuchungenSng)(
+                        Sub(f)
+                            Position(b, f, f.cmstPositionen_miNeu, 2, "4")
+                            f.cmstPositionen_miNeuNumAlle.PerformClick()
+                            f.btnOK.PerformClick()
+                        End Sub)
+                    Auf(dc, "Rechnungen", "RE-C2", dc.cmstDaten_miBearbeiten)
+                    dc.Close()
+                End Sub)
+            Starten(b)
+            Assert.DoesNotContain(b.Meldungen, Function(m) m <> "Die Anwendung schließen?")
+        End Using
+        Assert.Equal("10 A-100 3.000 # 11 A-200 2.000 # 12 A-200 4.000", Zeilen("SELECT BuchDetailIdent AS o, CONCAT_WS(' ', PositionsNummer, ArtikelNummer, Menge) AS x FROM tblBuchungsDetails"))
+    End Sub
+
+    <Fact>
     Public Sub Zwischensumme_vor_einer_Zeile_wird_gedruckt()
         Grunddaten("RG")
         Dim text As String = Nothing
