@@ -176,6 +176,27 @@ Public Class BuchungenTests
     End Sub
 
     <Fact>
+    Public Sub Umsatzsteuerbefreite_Rechnung_mit_Summenrabatt_zeigt_keine_Umsatzsteuer()
+        Grunddaten("RG")
+        Using b As New Bediener
+            b.Wenn(Of frmDataCenter)(
+                Sub(dc)
+                    Neu(b, dc, "Rechnungen", "RE-C4", {{1, "3"}, {2, "2"}})
+                    b.Wenn(Of frmBuchungenSng)(
+                        Sub(f)
+                            f.chbUmsatzsteuerBefreit.Checked = True
+                            Eingabe(f._03nbSummenRabatt, "10")
+                            Assert.Equal("0,00|0,00|24,75", f._03nbUmsatzsteuerES.Text & "|" & f._03nbUmsatzsteuerNS.Text & "|" & f._04nbGesamtUmsatz.Text)
+                            f.btnOK.PerformClick()
+                        End Sub)
+                    Auf(dc, "Rechnungen", "RE-C4", dc.cmstDaten_miBearbeiten)
+                    dc.Close()
+                End Sub)
+            Starten(b)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Zwischensumme_vor_einer_Zeile_wird_gedruckt()
         Grunddaten("RG")
         Dim text As String = Nothing
