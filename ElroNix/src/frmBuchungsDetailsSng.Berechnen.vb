@@ -54,7 +54,7 @@ Partial Public Class frmBuchungsDetailsSng
                                 ' A quantity of 0 throws DivideByZeroException, which ends in the
                                 ' general message box.
                                 nbVerkaufsPreis.Text = (CDec(_02nbPreisGesamt.Text) / CDec(nbBuchMenge.Text)).ToString("N" & ADSPreisNetto)
-                                bsDetailsSng.Current("PreisGesamt") = CDec(nbVerkaufsPreis.Text)
+                                bsDetailsSng.Current("PreisGesamt") = Math.Round(CDec(_02nbPreisGesamt.Text), ADSPreisNetto)
                             End If
                             ' The discount is stored as an amount, the list price minus the unit
                             ' price, which is why the discount type is set to 2. List price 12 and

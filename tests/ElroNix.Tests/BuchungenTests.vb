@@ -560,4 +560,26 @@ Public Class BuchungenTests
         Assert.Equal("50.000 125.0000 125.0000 148.7500 50.000", Wert("SELECT CONCAT_WS(' ', d.Menge, d.PreisGesamt, b.Umsatz, b.GesamtUmsatz, l.LagerBestand) " &
                      "FROM tblBuchungsDetails d JOIN tblBuchungen b ON b.BuchungsIdent = d.BuchungsIdent JOIN tblLager l"))
     End Sub
+
+    <Fact>
+    Public Sub Getippter_Gesamt_oder_Einzelpreis_ergibt_die_Netto_Zeilensumme()
+        Grunddaten()
+        Dim tippe = Function(feld As String, wert As String) New Action(Of frmBuchungsDetailsSng)(
+            Sub(d)
+                Waehle(d.cbArtikelIdent, 2)
+                d.txbPosition.Text = "1"
+                Eingabe(d.nbBuchMenge, "2")
+                Dim nb = If(feld = "Gesamt", d._02nbPreisGesamt, d.nbVerkaufsPreis)
+                nb.Focus()
+                Eingabe(nb, wert)
+            End Sub)
+        Dim meldungen = Hauptfenster(
+            Sub(dc, b)
+                ' Net: 2 books, the total typed as 30,00
+                Neu(b, dc, "Rechnungen", "RE-E1", New Object(-1, 1) {}, Sub(f) Position(b, f, f.cmstPositionen_miNeu, vorher:=tippe("Gesamt", "30")))
+            End Sub)
+        Assert.DoesNotContain(meldungen, Function(m) m <> "Die Anwendung schließen?")
+        Assert.Equal("RE-E1 15.0000 30.0000 30.0000", Zeilen("SELECT b.BuchungsIdent AS o, CONCAT_WS(' ', BuchungsNummer, Preis, PreisGesamt, Umsatz) AS x " &
+                     "FROM tblBuchungen b JOIN tblBuchungsDetails d ON d.BuchungsIdent = b.BuchungsIdent"))
+    End Sub
 End Class
