@@ -79,7 +79,7 @@ Partial Public Class frmBuchungsDetailsSng
                             ' quantity. 10.00 at 19 % gives 11.90, and 3 of them give 35.70.
                             dblPreisBrutto = Math.Round(CDec(nbVerkaufsPreis.Text) * (1 + ((CDbl(nbMwstSatz.Text) / 100))), ADSPreisBrutto)
                             _02nbPreisGesamt.Text = (dblPreisBrutto * CDec(nbBuchMenge.Text)).ToString("N" & ADSPreisBrutto)
-                            bsDetailsSng.Current("PreisGesamt") = Math.Round(CDec(_02nbPreisGesamt.Text), ADSPreisBrutto)
+                            bsDetailsSng.Current("PreisGesamt") = dblPreisNetto
                         Else
                             _02nbPreisGesamt.Text = (CDec(nbVerkaufsPreis.Text) * CDec(nbBuchMenge.Text)).ToString("N" & ADSPreisNetto)
                             bsDetailsSng.Current("PreisGesamt") = Math.Round(CDec(_02nbPreisGesamt.Text), ADSPreisNetto)

@@ -575,11 +575,13 @@ Public Class BuchungenTests
             End Sub)
         Dim meldungen = Hauptfenster(
             Sub(dc, b)
-                ' Net: 2 books, the total typed as 30,00
+                ' Net: 2 books, the total typed as 30,00; gross (basis 2): the unit price typed as 12,00
                 Neu(b, dc, "Rechnungen", "RE-E1", New Object(-1, 1) {}, Sub(f) Position(b, f, f.cmstPositionen_miNeu, vorher:=tippe("Gesamt", "30")))
+                Ausfuehren("UPDATE tblAdressen SET BuchungsbasisIdent = 2")
+                Neu(b, dc, "Rechnungen", "RE-E2", New Object(-1, 1) {}, Sub(f) Position(b, f, f.cmstPositionen_miNeu, vorher:=tippe("Einzel", "12")))
             End Sub)
         Assert.DoesNotContain(meldungen, Function(m) m <> "Die Anwendung schließen?")
-        Assert.Equal("RE-E1 15.0000 30.0000 30.0000", Zeilen("SELECT b.BuchungsIdent AS o, CONCAT_WS(' ', BuchungsNummer, Preis, PreisGesamt, Umsatz) AS x " &
+        Assert.Equal("RE-E1 15.0000 30.0000 30.0000 32.1000 # RE-E2 12.0000 24.0000 24.0000 25.6800", Zeilen("SELECT b.BuchungsIdent AS o, CONCAT_WS(' ', BuchungsNummer, Preis, PreisGesamt, Umsatz, GesamtUmsatz) AS x " &
                      "FROM tblBuchungen b JOIN tblBuchungsDetails d ON d.BuchungsIdent = b.BuchungsIdent"))
     End Sub
 End Class
