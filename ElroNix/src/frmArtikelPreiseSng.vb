@@ -34,7 +34,7 @@ Public Class frmArtikelPreiseSng
         Call subDatenBindung()
         ' The stored unit is read before subDoAction. For NEW no row exists until AddNew, so
         ' MeOrig stays 0.
-        If strAktion <> "NEW" Then MeOrig = bsSonderPreiseSng.Current("MeIdent")
+        If strAktion <> "NEW" AndAlso bsSonderPreiseSng.Current IsNot Nothing Then MeOrig = bsSonderPreiseSng.Current("MeIdent")
         Call subDoAction()
 
         ' Pickers take the loaded dates only when they parse. An empty date leaves the picker at
@@ -502,7 +502,7 @@ Public Class frmArtikelPreiseSng
             Dim bsMe As New BindingSource
             bsMe.DataSource = dsCrossRefArtikel
             bsMe.DataMember = "MeAlle"
-            bsMe.Position = bsMe.Find("MeIdent", bsSonderPreiseSng.Current("MeIdent"))
+            If bsSonderPreiseSng.Current IsNot Nothing Then bsMe.Position = bsMe.Find("MeIdent", bsSonderPreiseSng.Current("MeIdent"))
 
             Select Case strAktionNow
                 Case "NEW", "COPY"

@@ -55,7 +55,7 @@ Public Class frmArtikelRabatteSng
         'Elementspezifische Vorgaben
         subDatenBindung()
 
-        If strAktion <> "NEW" Then
+        If strAktion <> "NEW" AndAlso bsArtikelRabatteSng.Current IsNot Nothing Then
             ' Read the stored unit before subDoAction runs. For every record that is not new,
             ' subDoAction overwrites MeIdent with the sales unit, or with 255. Shown compares
             ' against this saved value.
@@ -233,7 +233,7 @@ Public Class frmArtikelRabatteSng
 
     Public Sub subDoAction()
         Try
-            If strAktion <> "NEW" Then
+            If strAktion <> "NEW" AndAlso bsArtikelRabatteSng.Current IsNot Nothing Then
                 ' For a record that is not new, the unit is always reset: to 255 when the basis is
                 ' not quantity, otherwise to the article's sales unit.
                 If ArtikelRabatteSng_RabattBasis <> 1 Then
@@ -750,7 +750,7 @@ Public Class frmArtikelRabatteSng
         bsUpdateMulti.DataMember = "MeAlle"
         ' Positions on the unit's row in MeAlle so that the short unit name can be read from it
         ' below.
-        bsUpdateMulti.Position = bsUpdateMulti.Find("MeIdent", bsArtikelRabatteSng.Current("MeIdent"))
+        If bsArtikelRabatteSng.Current IsNot Nothing Then bsUpdateMulti.Position = bsUpdateMulti.Find("MeIdent", bsArtikelRabatteSng.Current("MeIdent"))
 
         Select Case strAktion
             Case "NEW", "COPY"

@@ -196,6 +196,34 @@ Public Class ArtikelTests
     End Sub
 
     <Fact>
+    Public Sub Rabatt_und_Sonderpreis_die_ein_anderer_loeschte()
+        Grunddaten()
+        Artikel("A-1", "Schraube")
+        Ausfuehren("UPDATE tblArtikel SET Artikelrabatt = 1, ArtikelrabattBasis = 1, ArtikelrabattVerfahren = 1, ArtikelrabattArt = 1")
+        Ausfuehren("INSERT INTO tblArtikelVarianten (ArtikelIdent, LieferantenIdent, QualID1, PreisEKNetto) VALUES (1, 1, '', 2.5)")
+        Ausfuehren("INSERT INTO tblArtikelRabatte (ArtikelIdent, ArtikelvariantenIdent, MengeBis, ArtikelRabatt, MEIdent) VALUES (1, 1, 100, 10, 1)")
+        Ausfuehren("INSERT INTO tblArtikelPreise (ArtikelIdent, ArtikelvariantenIdent, MengeBis, ArtikelPreis, MEIdent) VALUES (1, 1, 10, 4.5, 1)")
+        Using b As New Bediener
+            b.Wenn(Of frmDataCenter)(
+                Sub(dc)
+                    Karte(b, dc, "A-1",
+                        Sub(f)
+                            ' Another user deleted them after the card was opened: each dialog reports it and the row leaves the card
+                            Ausfuehren("DELETE FROM tblArtikelRabatte; DELETE FROM tblArtikelPreise")
+                            Zeile(f.dgvArtikelRabatte, "AR_ArtikelRabatt", 10D)
+                            f.cmstArtikelRabatte_miBearbeiten.PerformClick()
+                            Zeile(f.dgvSonderPreise, "SP_ArtikelPreis", 4.5D)
+                            f.cmstSonderPreise_miBearbeiten.PerformClick()
+                            Assert.Equal(2, Gezeigt(b).Split("|"c).Count(Function(m) m.Contains("Die Informationen wurden bereits von")))
+                            Assert.Equal({0, 0}, {f.dgvArtikelRabatte.Rows.Count, f.dgvSonderPreise.Rows.Count})
+                        End Sub)
+                    dc.Close()
+                End Sub)
+            Starten(b)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Einheiten_Varianten_Kundenpreise_und_Notizen_der_Karte()
         Grunddaten()
         Artikel("A-1", "Schraube")
