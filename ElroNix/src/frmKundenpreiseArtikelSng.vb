@@ -72,7 +72,7 @@ Public Class frmKundenpreiseArtikelSng
         subDBZugriff() ' Abfragen datenbankzugriff initialisieren
         subDatenBindung() ' Objekte zum Formular verbinden
 
-        If strAktion <> "NEW" Then
+        If strAktion <> "NEW" AndAlso bsKundenPreiseSng.Current IsNot Nothing Then
             ' Read after binding and before subDoAction, because NEW has no row until AddNew.
             ' Shown compares this stored unit with the article's sales unit.
             MeOrig = bsKundenPreiseSng.Current("MeIdent")
