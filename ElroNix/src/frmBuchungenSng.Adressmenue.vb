@@ -170,8 +170,8 @@ Partial Public Class frmBuchungenSng
     End Sub
 
     ''' <summary>
-    ''' Edits the alternative address and reloads its tax settings into the booking. The master
-    ''' address stays unchanged.
+    ''' Edits the alternative address and reloads its tax settings into the booking (an order, type
+    ''' 6, takes none). The master address stays unchanged.
     ''' </summary>
     Public Sub subBearbeiten_KD_AlternativAdresse()
         Dim strMessage() As String
@@ -198,9 +198,13 @@ Partial Public Class frmBuchungenSng
                 If frmAA.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                     Me.bsBuchungenSng.Current("AlternativadressenIdent") = frmAA.AAQuickSng_AlternativAdressenIdent
 
-                    Me.arrAdressenWerte = fctSelectBuchungen_KD_Adresse_AA("AA", frmAA.AAQuickSng_AlternativAdressenIdent, False)
+                    If Me.byteBuchungsArt = eSysBuchart.Bestellung Then
+                        Me.arrAdressenWerte = fctSelectBuchungen_LI_Adresse_AA("AA", frmAA.AAQuickSng_AlternativAdressenIdent, False)
+                    Else
+                        Me.arrAdressenWerte = fctSelectBuchungen_KD_Adresse_AA("AA", frmAA.AAQuickSng_AlternativAdressenIdent, False)
 
-                    subSetSteuerfelder_KD()
+                        subSetSteuerfelder_KD()
+                    End If
 
                     Me._lblAdresse.Text = fctFormatAdresseIntern(Me.arrAdressenWerte)
                     Me.gbAdresse.Text = "Alternativ-Adresse"
@@ -256,9 +260,13 @@ Partial Public Class frmBuchungenSng
                         ' ident, so both always come from the same choice.
                         Me.bsBuchungenSng.Current("AdressenIdent") = frm.AASMMulti_AdressenIdent
 
-                        Me.arrAdressenWerte = fctSelectBuchungen_KD_Adresse_AA("AA", frm.AASMMulti_AlternativadressenIdent, False)
+                        If Me.byteBuchungsArt = eSysBuchart.Bestellung Then
+                            Me.arrAdressenWerte = fctSelectBuchungen_LI_Adresse_AA("AA", frm.AASMMulti_AlternativadressenIdent, False)
+                        Else
+                            Me.arrAdressenWerte = fctSelectBuchungen_KD_Adresse_AA("AA", frm.AASMMulti_AlternativadressenIdent, False)
 
-                        subSetSteuerfelder_KD()
+                            subSetSteuerfelder_KD()
+                        End If
 
                         Me._lblAdresse.Text = fctFormatAdresseIntern(Me.arrAdressenWerte)
                         Me.gbAdresse.Text = "Alternativ-Adresse"
@@ -301,10 +309,14 @@ Partial Public Class frmBuchungenSng
                 If frmAA.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                     Me.bsBuchungenSng.Current("AlternativadressenIdent") = frmAA.AAQuickSng_AlternativAdressenIdent
 
-                    Me.arrAdressenWerte = fctSelectBuchungen_KD_Adresse_AA("AA", frmAA.AAQuickSng_AlternativAdressenIdent, False)
+                    If Me.byteBuchungsArt = eSysBuchart.Bestellung Then
+                        Me.arrAdressenWerte = fctSelectBuchungen_LI_Adresse_AA("AA", frmAA.AAQuickSng_AlternativAdressenIdent, False)
+                    Else
+                        Me.arrAdressenWerte = fctSelectBuchungen_KD_Adresse_AA("AA", frmAA.AAQuickSng_AlternativAdressenIdent, False)
 
-                    'Set all Steuergroessen new:
-                    subSetSteuerfelder_KD()
+                        'Set all Steuergroessen new:
+                        subSetSteuerfelder_KD()
+                    End If
 
                     Me._lblAdresse.Text = fctFormatAdresseIntern(Me.arrAdressenWerte)
                     Me.gbAdresse.Text = "Alternativ-Adresse"

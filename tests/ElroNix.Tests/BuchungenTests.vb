@@ -356,6 +356,30 @@ Public Class BuchungenTests
     End Sub
 
     <Fact>
+    Public Sub Bestellung_an_die_Alternativadresse_des_Lieferanten()
+        Grunddaten()
+        Ausfuehren("INSERT INTO tblAdressArten (AdressartIdent, Adressart, AdressenSperre, LieferantenSperre, SRF) VALUES (4, 'Lieferadresse', 0, 0, 4)")
+        Ausfuehren("INSERT INTO tblAlternativAdressen (AdressenIdent, LieferantenIdent, LfdNummer, Adresse, Strasse) VALUES (0, 1, 1, 'Schulz Lager', 'Kai 3')")
+        ' Chosen from the list, then edited, then a new one: the order keeps the supplier and takes no customer's terms
+        Hauptfenster(Sub(dc, b) Neu(b, dc, "Bestellungen", "BE-A1", {{1, "1"}},
+                                    Sub(f)
+                                        b.Wenn(Of frmAlternativAdressenSMMulti)(Sub(a) a.subUebertragen())
+                                        f.cmstAdresse_miAAUebersicht.PerformClick()
+                                        Assert.Equal("Alternativ-Adresse: Schulz Lager", f.gbAdresse.Text & ": " & f._lblAdresse.Text.Trim().Split({vbLf}, StringSplitOptions.None)(0))
+                                        b.Wenn(Of frmAlternativAdressenQuickSng)(Sub(q) q.btnOK.PerformClick())
+                                        f.cmstAdresse_miBearbeiten.PerformClick()
+                                        b.Wenn(Of frmAlternativAdressenQuickSng)(Sub(q)
+                                                                                     Eingabe(q.txbName, "Schulz Buero")
+                                                                                     Wahl(q.cbAdressArt, "Lieferadresse")
+                                                                                     q.btnOK.PerformClick()
+                                                                                 End Sub)
+                                        f.cmstAdresse_miAANeu.PerformClick()
+                                    End Sub))
+        Assert.Equal("1 2 255 255 255", Wert("SELECT CONCAT_WS(' ', AdressenIdent, AlternativadressenIdent, SkontobasisIdent, SkontoIdent, BuchungsbasisIdent) " &
+                                             "FROM tblBuchungen WHERE BuchungsNummer = 'BE-A1'"))
+    End Sub
+
+    <Fact>
     Public Sub Rechnung_wird_in_zwei_Schritten_geloescht_ein_Angebot_in_einem()
         Grunddaten()
         Using b As New Bediener
