@@ -53,9 +53,9 @@ Partial Public Class frmEinstellungen
             scSteuerung__Grafiken.SplitterDistance = If(fctReadInt32("frmEinstellungen_scSteuerung__Grafik_SD") = 0, scSteuerung__Grafiken.SplitterDistance, fctReadInt32("frmEinstellungen_scSteuerung__Grafik_SD"))
 
 
-            subWriteInt32("frmEinstellungen_scALL_Steuerung__Grafiken_SD", scAll_Steuerung__Grafiken.SplitterDistance)
+            scAll_Steuerung__Grafiken.SplitterDistance = If(fctReadInt32("frmEinstellungen_scALL_Steuerung__Grafiken_SD") = 0, scAll_Steuerung__Grafiken.SplitterDistance, fctReadInt32("frmEinstellungen_scALL_Steuerung__Grafiken_SD"))
 
-            subWriteInt32("frmEinstellungen_scALL_StrgGrafiken__Drucken_SD", scAll_StrgGrafiken__Drucken.SplitterDistance)
+            scAll_StrgGrafiken__Drucken.SplitterDistance = If(fctReadInt32("frmEinstellungen_scALL_StrgGrafiken__Drucken_SD") = 0, scAll_StrgGrafiken__Drucken.SplitterDistance, fctReadInt32("frmEinstellungen_scALL_StrgGrafiken__Drucken_SD"))
 
 
             scAll_Kopf__Folgeseiten.SplitterDistance = If(fctReadInt32("frmEinstellungen_scALL_Kopf__Folgeseiten_SD") = 0, scAll_Kopf__Folgeseiten.SplitterDistance, fctReadInt32("frmEinstellungen_scALL_Kopf__Folgeseiten_SD"))

@@ -315,6 +315,14 @@ Public Class AnwenderTests
                                  f.ALL_tcAlle.SelectedTab = f.tpDEExterneGrafik
                                  Application.DoEvents()
                                  Assert.True(Lesbar(f.ALL_cbGrafik))
+                                 f.scAll_Steuerung__Grafiken.SplitterDistance = 250
+                                 f.scAll_StrgGrafiken__Drucken.SplitterDistance = 200
+                                 f.btnAbbrechen.PerformClick()
+                             End Sub)
+                         ' The next opening shows the splitters as they were left
+                         Einstellungen(b, dc.mstDataCenter_miDrucken,
+                             Sub(f)
+                                 Assert.Equal({250, 200}, {f.scAll_Steuerung__Grafiken.SplitterDistance, f.scAll_StrgGrafiken__Drucken.SplitterDistance})
                                  f.btnAbbrechen.PerformClick()
                              End Sub)
                      End Sub)
