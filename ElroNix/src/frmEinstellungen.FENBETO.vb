@@ -185,6 +185,10 @@ Partial Public Class frmEinstellungen
                     frmFENBETOEinstellungenDetailsSng.FENBETOEinstellungenDetailsSng_FENBETOMerkmalIdent = 0
                     ' A new detail entry takes its parent from the selected FENBETO row, because the
                     ' filtered detail grid may have no rows.
+                    If dgvFENBETO.CurrentRow Is Nothing Then
+                        MessageBox.Show("Es sind keine FENBETO vorhanden")
+                        Exit Sub
+                    End If
                     frmFENBETOEinstellungenDetailsSng.FENBETOEinstellungenDetailsSng_FENBETOIdent = CInt(dgvFENBETO.CurrentRow.Cells("FENBETOIdent").Value)
                 Else
                     ' EDIT, DEL and COPY take both ids from the detail row itself.

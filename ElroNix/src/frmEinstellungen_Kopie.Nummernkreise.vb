@@ -413,7 +413,8 @@ Partial Public Class frmEinstellungen_Kopie
 
     Private Sub subShowFENBETODetails(strAktion As String)
 
-        If strAktion <> "NEW" AndAlso dgvFENBETODetails.CurrentRow Is Nothing Then
+        ' NEW needs a current main row, the other actions a current details row.
+        If If(strAktion = "NEW", dgvFENBETO, dgvFENBETODetails).CurrentRow Is Nothing Then
             MessageBox.Show("Es sind keine FENBETO vorhanden")
             Exit Sub
         End If

@@ -281,6 +281,8 @@ Public Class LagerFenbetoTests
             Sub(dc, b)
                 b.Wenn(Of frmEinstellungen)(
                     Sub(e)
+                        ' No bar yet: a new feature has none to belong to
+                        e.cmstFENBETOEinstellungenDetails_miNeu.PerformClick()
                         Leiste(b, e, "L1")
                         Leiste(b, e, "L2")
                         ' Without a main group: refused, then Abbrechen
@@ -367,6 +369,7 @@ Public Class LagerFenbetoTests
         Assert.Equal("1|2|M6", Zeilen("tblFENBETOData WHERE Wert <> ''", "FENBETOMerkmalIdent", "FENBETODataIdent, FENBETOMerkmalIdent, Wert"))
         Assert.Equal("L1|Leiste L1|2|0|1; L2|Zweite|2|1|1; L4|Leiste L4|2|0|1", Leisten())
         Assert.Equal("1|1|Merkmal 1|1|1|1|1|1; 1|2|Länge|1|1|1|1|0; 1|3|Länge|1|1|1|1|0", Merkmale())
+        Assert.Single(m, Function(t) t.StartsWith("Es sind keine FENBETO vorhanden"))
         Assert.Single(m, Function(t) t.StartsWith("Die Hauptgruppe darf nicht leer sein!"))
         Assert.Single(m, Function(t) t.StartsWith("Die Merkmalnummer >> 1 << " & vbNewLine & "ist bereits vorhanden!"))
         Assert.Single(m, Function(t) t.StartsWith("Die Merkmalnummer >> 1  << "))
