@@ -1012,7 +1012,6 @@ Public Class frmRTBSng
             End If
         Else
             rtbGD.SelectionBackColor = Control.DefaultBackColor
-            rtbGD.SelectedText = "\r"
 
         End If
 

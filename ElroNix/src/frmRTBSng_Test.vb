@@ -762,9 +762,6 @@ Public Class frmRTBSng_Test
             End If
         Else
             rtbGD.SelectionBackColor = Windows.Forms.Control.DefaultBackColor
-            ' In Visual Basic, "\r" is the two characters backslash and r, not a carriage return.
-            ' This line replaces the selected text with them.
-            rtbGD.SelectedText = "\r"
         End If
     End Sub
     Private Sub tsbFont_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbFont.Click

@@ -393,6 +393,10 @@ Public Class NotizenTests
                                                                  t.btnOK.PerformClick()
                                                              End Sub)
                                         ed.tsAbsatz_miTabs.PerformClick()
+                                        ' A highlight taken off again through the menu keeps its text
+                                        ed.rtbGD.Select(7, 4)
+                                        ed.rtbGD.SelectionBackColor = Drawing.Color.Red
+                                        ed.tsFont_miHintergrundfarbe.PerformClick()
                                         ed.btnOK.PerformClick()
                                     End Sub)
                                 GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g.rtbNotiz, {EventArgs.Empty})
