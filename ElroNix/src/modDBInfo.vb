@@ -41,15 +41,14 @@ Module modDBInfo
             row = srvtable.Rows(i)
             strServer = CStr(row("ServerName"))
             strInstance = ""
-            ' Rows without an instance name are left out, but ZE has already counted them, so
-            ' listed numbers can skip.
+            ' A default instance has no instance name and is listed under the server name alone.
             If row("InstanceName") IsNot System.DBNull.Value Then
                 ' The leading backslash matches the ServerName\InstanceName form of a server
                 ' address.
                 strInstance = CStr("\" & row("InstanceName"))
-                s = s & "Server-Name " & ZE.ToString & ": " & vbTab & strServer.ToString & vbNewLine
-                s = s & "Instanzen-Name " & ZE.ToString & ": " & vbTab & strInstance.ToString & vbNewLine
             End If
+            s = s & "Server-Name " & ZE.ToString & ": " & vbTab & strServer.ToString & vbNewLine
+            s = s & "Instanzen-Name " & ZE.ToString & ": " & vbTab & strInstance.ToString & vbNewLine
             row = Nothing
         Next
 
