@@ -844,7 +844,8 @@ Module modFormatRTB
                     lastparpos = 0
                 End If
             Next
-            Return True
+            If is_ok Then RTB.Rtf = Rtf
+            Return is_ok
         Catch ex As Exception
             Return False
         End Try
