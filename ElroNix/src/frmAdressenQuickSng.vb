@@ -556,8 +556,9 @@ __NeueBeziehung: '============================== Typ ===========================
                 Return True
             End If
             ' Uniqueness is checked only when the number differs from the one shown at load, so an
-            ' unchanged number is not reported as a duplicate of its own address.
-            If strAdressennummerOld <> _01txbAdressennummer.Text Then
+            ' unchanged number is not reported as a duplicate of its own address. A copy is saved
+            ' as a new address, so its number is always checked.
+            If strAdressennummerOld <> _01txbAdressennummer.Text Or strAktion = "COPY" Then
                 Dim intLfdnummer As Integer = fctSearchAdressenNummer(_01txbAdressennummer.Text)
                 ' A result above 0 means another address already uses the number.
                 If intLfdnummer > 0 Then

@@ -491,6 +491,17 @@ Public Class AdressenTests
                     Using q As New frmAdressenQuickSng With {.intAdressenIdent = 3, .strAktion = "EDIT", .intBuchungsArt = 8}
                         Assert.Equal(DialogResult.OK, q.ShowDialog())
                     End Using
+                    ' A copy keeps the number it was made from: saved only under a number of its own
+                    b.Wenn(Of frmAdressenQuickSng)(
+                        Sub(q)
+                            q.btnOK.PerformClick()
+                            Assert.StartsWith("Die Adressennummer ist nicht eindeutig!", Gezeigt(b))
+                            Eingabe(q._01txbAdressennummer, "K4")
+                            q.btnOK.PerformClick()
+                        End Sub)
+                    Using q As New frmAdressenQuickSng With {.intAdressenIdent = 3, .strAktion = "COPY"}
+                        Assert.Equal(DialogResult.OK, q.ShowDialog())
+                    End Using
                     b.Wenn(Of frmAlternativAdressenQuickSng)(
                         Sub(q)
                             Wahl(q.cbAdressArt, "Projekt")
@@ -520,6 +531,7 @@ Public Class AdressenTests
             Starten(b)
         End Using
         Assert.Equal("K3 Schnell Weg 3", Wert("SELECT CONCAT_WS(' ', AdressenNummer, Adresse, Strasse) FROM tblAdressen WHERE AdressenIdent = 3"))
+        Assert.Equal("K4 Schnell Weg 3", Wert("SELECT CONCAT_WS(' ', AdressenNummer, Adresse, Strasse) FROM tblAdressen WHERE AdressenIdent = 4"))
         Assert.Equal("3 1 4 Baustelle", Wert("SELECT CONCAT_WS(' ', AdressenIdent, LfdNummer, AdressartIdent, Adresse) FROM tblAlternativAdressen"))
     End Sub
 End Class
