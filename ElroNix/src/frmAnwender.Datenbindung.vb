@@ -404,6 +404,7 @@ Partial Public Class frmAnwender
                 .ValueMember = "AnwenderdetailsIdent"
                 .DataSource = dvDetails
                 .EndUpdate()
+                .DataBindings.Clear()
                 .DataBindings.Add("SelectedValue", bs, "ZRAnwenderVerweis")
             End With
             ' When the bound value matches no list entry, the first entry is shown instead. With

@@ -173,6 +173,11 @@ Public Class AnwenderTests
         ' The users to refer to are read at the start: the next start makes a user with the rights of "lager"
         Verwaltung(Sub(f, b)
                        Neu(f, "vertreter", "pw", "Vertreter")
+                       ' One list bound anew (the referral list, then the salutations) keeps its binding and the grid its columns
+                       Dim spalten = f.dgvDatenAnzeige.Columns.Count
+                       f.subDatenBindung("VERWEIS")
+                       f.subDatenBindung("ANREDE")
+                       Assert.Equal(spalten, f.dgvDatenAnzeige.Columns.Count)
                        f.cbAnwenderVerweis.Focus()
                        f.cbAnwenderVerweis.SelectedIndex = f.cbAnwenderVerweis.FindStringExact("lager")
                        f.btnOK.Focus()
