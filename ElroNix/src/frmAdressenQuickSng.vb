@@ -542,8 +542,8 @@ __NeueBeziehung: '============================== Typ ===========================
     End Sub
 
     ''' <summary>
-    ''' Returns True when a check fails, after moving focus to the offending field. It returns False
-    ''' when all checks pass and also after an exception, so an error here does not block saving.
+    ''' Returns True when a check fails, after moving focus to the offending field, and after an
+    ''' exception, so an error here blocks saving. It returns False when all checks pass.
     ''' </summary>
     Function fctValidierung() As Boolean
         Dim strError(4) As String
@@ -578,6 +578,7 @@ __NeueBeziehung: '============================== Typ ===========================
             strError(3) = Err.Description
             strError(4) = "Fehler bei der Validierung"
             fctShowMessageError(strError, strTitelError, MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
+            Return True
         End Try
     End Function
 

@@ -363,8 +363,8 @@ line9:
         Me.Close()
     End Sub
     ''' <summary>
-    ''' Returns True when a check fails. Callers treat True as "keep the form open". It returns
-    ''' False when every check passes.
+    ''' Returns True when a check fails or an exception is reported. Callers treat True as "keep
+    ''' the form open". It returns False when every check passes.
     ''' </summary>
     Public Function fctValidierung() As Boolean
         Try
@@ -407,6 +407,7 @@ line9:
             Dim strMethode As String = "Validierung"
             Dim strError() As String = {Me.Name, "subValidierung", Err.Number, Err.Description, "Fehler bei der Validierung"}
             fctShowMessageError(strError, strMethode, MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
+            Return True
         End Try
     End Function
     Private Sub frmAlternativAdressenQuickSng_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing

@@ -285,8 +285,8 @@ BG:         With cbBriefgruss
         Me.Close()
     End Sub
     ''' <summary>
-    ''' Returns True when a check fails, and the caller then keeps the dialog open. Returns False
-    ''' when both checks pass or an exception is reported. Focus moves to the first failing control.
+    ''' Returns True when a check fails or an exception is reported, and the caller then keeps the
+    ''' dialog open. Returns False when both checks pass. Focus moves to the first failing control.
     ''' </summary>
     Public Function fctValidierung() As Boolean
         Try
@@ -315,6 +315,7 @@ BG:         With cbBriefgruss
             Dim strProcedure As String = "Validierung"
             Dim strError() As String = {"frmAlternativAdressen", "subValidierung", Err.Number, Err.Description, "Fehler bei der Validierung"}
             fctShowMessageError(strError, strProcedure, MessageBoxButtons.OK, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1)
+            Return True
         End Try
     End Function
 
