@@ -1061,6 +1061,7 @@ __NeueBeziehung: '============================== Typ ===========================
                 Else
                     cbPFPostleitzahl.DisplayMember = "Postleitzahl"
                     cbPFPostleitzahl.DropDownWidth = cbPFPostleitzahl.Size.Width
+                    cbPFPostleitzahl.SelectedValue = intOrtIdent
                 End If
             End If
         Catch ex As Exception

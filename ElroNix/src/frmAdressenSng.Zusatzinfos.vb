@@ -283,6 +283,7 @@ Partial Public Class frmAdressenSng
                 Else
                     cbPFPostleitzahl.DisplayMember = "Postleitzahl"
                     cbPFPostleitzahl.DropDownWidth = cbPFPostleitzahl.Size.Width
+                    cbPFPostleitzahl.SelectedValue = intPostleitzahlIdent
                 End If
             End If
 

@@ -266,6 +266,7 @@ Partial Public Class frmAlternativAdressenSng
                 Else
                     cbPFPostleitzahl.DisplayMember = "Postleitzahl"
                     cbPFPostleitzahl.DropDownWidth = cbPFPostleitzahl.Size.Width
+                    cbPFPostleitzahl.SelectedValue = idx
                 End If
 
             End If
