@@ -625,7 +625,7 @@ Public Class frmOrte
             .Add(New SqlParameter("@Sperre", SqlDbType.Bit, 1, "Sperre"))
 
             ' Where-Parameter mit der Original-Version
-            Dim param As New SqlParameter("@OrtIdent", SqlDbType.SmallInt, 2, "OrtIdent")
+            Dim param As New SqlParameter("@OrtIdent", SqlDbType.Int, 4, "OrtIdent")
             .Add(param)
             param.SourceVersion = DataRowVersion.Original
         End With

@@ -103,7 +103,7 @@ Public Class ReferenzenTests
     Public Sub Referenztabellen_anlegen_aendern_loeschen()
         Im_Programm(
             Sub(b, dc)
-                Ausfuehren("ALTER TABLE tblOrte AUTO_INCREMENT = 300") ' places beyond the tinyint range
+                Ausfuehren("ALTER TABLE tblOrte AUTO_INCREMENT = 40000") ' places beyond the tinyint and smallint ranges
                 For Each r In Alle
                     r.Oeffne(b, Sub(f)
                                     For i = 1 To 2
