@@ -381,6 +381,9 @@ Public Class frmAdressArten
     Private Sub btnInsert_Click(sender As Object, e As EventArgs) Handles btnInsert.Click
 
         Try
+            ' An edit of the current row is saved (or dropped) first, as on a row change; the
+            ' insert ends with AcceptChanges or RejectChanges on the whole DataSet.
+            If fctAktion() Then Exit Sub
             gbDaten.Enabled = True
             gbSteuerung.Enabled = True
 

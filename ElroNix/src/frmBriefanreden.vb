@@ -395,6 +395,9 @@ Public Class frmBriefanreden
     ''' </summary>
     Private Sub btnInsert_Click(sender As Object, e As EventArgs) Handles btnInsert.Click
         Try
+            ' An edit of the current row is saved (or dropped) first, as on a row change; the
+            ' insert ends with AcceptChanges or RejectChanges on the whole DataSet.
+            If fctAktion() Then Exit Sub
             gbDaten.Enabled = True
             gbSteuerung.Enabled = True
             ' bolStart is false while the row is prepared, so the position change from AddNew does

@@ -430,6 +430,9 @@ Public Class frmOrte
     ' Event Insert-Button
     Private Sub btnInsert_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnInsert.Click
         Try
+            ' An edit of the current row is saved (or dropped) first, as on a row change; the
+            ' insert ends with AcceptChanges or RejectChanges on the whole DataSet.
+            If fctAktion() Then Exit Sub
             ' Binded-Panels
             gbDaten.Enabled = True
             gbSteuerung.Enabled = True

@@ -132,6 +132,30 @@ Public Class ReferenzenTests
             End Sub)
     End Sub
 
+    ''' <summary>A row changed in the detail fields and then a new row saved: the change is asked for and stored too.</summary>
+    <Fact>
+    Public Sub Aenderung_vor_dem_Einfuegen_bleibt()
+        Im_Programm(
+            Sub(b, dc)
+                For Each r In Alle.Where(Function(x) {"tblOrte", "tblTitel", "tblBriefanreden", "tblAdressArten"}.Contains(x.Tabelle))
+                    r.Oeffne(b, Sub(f)
+                                    Knopf(f, "btnInsert")
+                                    r.Fuellen(f, r.Name(1))
+                                    Knopf(f, "btnOK")
+                                    Zeile(f, r, r.Name(1))
+                                    r.Fuellen(f, r.Name(2))
+                                    Knopf(f, "btnInsert")
+                                    r.Fuellen(f, r.Name(3))
+                                    Knopf(f, "btnOK")
+                                    Knopf(f, "btnOK")
+                                End Sub)
+                    r.Menue(dc).PerformClick()
+                    Assert.Equal(r.Tabelle & " 0,1,1", r.Tabelle & " " & CStr(Wert($"SELECT CONCAT(SUM({r.Spalte} = @p0), ',', SUM({r.Spalte} = @p1), ',', " &
+                                                                   $"SUM({r.Spalte} = @p2)) FROM {r.Tabelle}", r.Name(1), r.Name(2), r.Name(3))))
+                Next
+            End Sub)
+    End Sub
+
     ''' <summary>The visible fields in c (no labels), at any depth.</summary>
     Private Shared Function Felder(c As Control) As IEnumerable(Of Control)
         Return c.Controls.Cast(Of Control).Where(Function(k) k.Visible AndAlso Not TypeOf k Is Label).SelectMany(Function(k) If(k.HasChildren, Felder(k), {k}))
