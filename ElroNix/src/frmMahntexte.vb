@@ -656,6 +656,9 @@ Public Class frmMahntexte
     ''' </summary>
     Private Sub btnInsert_Click(sender As Object, e As EventArgs) Handles btnInsert.Click
         Try
+            ' A pending edit of the row being left is saved or discarded first, as on a row change;
+            ' the AcceptChanges or RejectChanges that ends the insert would drop it unwritten.
+            If fctAktion() Then Exit Sub
             gbDaten.Enabled = True
             gbSteuerung.Enabled = True
             ' Off while the row is filled, so RowValidating does not run the change check on the

@@ -600,6 +600,9 @@ Public Class frmUmsatzsteuer
     Private Sub btnInsert_Click(sender As Object, e As EventArgs) Handles btnInsert.Click
 
         Try
+            ' A pending edit of the row being left is saved or discarded first, as on a row change;
+            ' the AcceptChanges or RejectChanges that ends the insert would drop it unwritten.
+            If fctAktion() Then Exit Sub
 
             Me.gbDaten.Enabled = True
             Me.gbSteuerung.Enabled = True

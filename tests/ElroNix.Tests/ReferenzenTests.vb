@@ -132,26 +132,29 @@ Public Class ReferenzenTests
             End Sub)
     End Sub
 
-    ''' <summary>A row changed in the detail fields and then a new row saved: the change is asked for and stored too.</summary>
+    ''' <summary>An edit in the detail fields that is pending when Insert is pressed is kept, whether the new row is saved or discarded.</summary>
     <Fact>
     Public Sub Aenderung_vor_dem_Einfuegen_bleibt()
         Im_Programm(
             Sub(b, dc)
-                For Each r In Alle.Where(Function(x) {"tblOrte", "tblTitel", "tblBriefanreden", "tblAdressArten"}.Contains(x.Tabelle))
+                For Each r In Alle.Where(Function(x) {"tblMahntexte", "tblSkontos", "tblUmsatzsteuer", "tblOrte", "tblTitel", "tblBriefanreden", "tblAdressArten"}.Contains(x.Tabelle))
                     r.Oeffne(b, Sub(f)
                                     Knopf(f, "btnInsert")
                                     r.Fuellen(f, r.Name(1))
                                     Knopf(f, "btnOK")
-                                    Zeile(f, r, r.Name(1))
-                                    r.Fuellen(f, r.Name(2))
-                                    Knopf(f, "btnInsert")
                                     r.Fuellen(f, r.Name(3))
+                                    Knopf(f, "btnInsert")
+                                    r.Fuellen(f, r.Name(2))
                                     Knopf(f, "btnOK")
+                                    Zeile(f, r, r.Name(2))
+                                    r.Fuellen(f, r.Name(4))
+                                    Knopf(f, "btnInsert")
+                                    Knopf(f, "btnAbbrechen")
                                     Knopf(f, "btnOK")
                                 End Sub)
                     r.Menue(dc).PerformClick()
-                    Assert.Equal(r.Tabelle & " 0,1,1", r.Tabelle & " " & CStr(Wert($"SELECT CONCAT(SUM({r.Spalte} = @p0), ',', SUM({r.Spalte} = @p1), ',', " &
-                                                                   $"SUM({r.Spalte} = @p2)) FROM {r.Tabelle}", r.Name(1), r.Name(2), r.Name(3))))
+                    Assert.Equal(r.Tabelle & " " & r.Name(3) & "," & r.Name(4), r.Tabelle & " " & CStr(Wert($"SELECT GROUP_CONCAT({r.Spalte} ORDER BY {r.Spalte}) FROM {r.Tabelle} " &
+                                                                                           $"WHERE {r.Spalte} IN (@p0, @p1, @p2, @p3)", r.Name(1), r.Name(2), r.Name(3), r.Name(4))))
                 Next
             End Sub)
     End Sub
