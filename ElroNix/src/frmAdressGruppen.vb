@@ -323,6 +323,9 @@ Public Class frmAdressGruppen
 
     Private Sub btnInsert_Click(sender As Object, e As System.EventArgs) Handles btnInsert.Click
         Try
+            ' A pending edit of the row being left is saved or discarded first, as on a row change;
+            ' the AcceptChanges or RejectChanges that ends the insert would drop it unwritten.
+            If fctAktion() Then Exit Sub
 
             gbDaten.Enabled = True
             gbSteuerung.Enabled = True

@@ -296,6 +296,9 @@ Public Class frmBerufsbezeichnungen
     Private Sub btnInsert_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInsert.Click
         'Die Einfügeposition wird über die Position des CurrentRow festgelegt
         Try
+            ' A pending edit of the row being left is saved or discarded first, as on a row change;
+            ' the AcceptChanges or RejectChanges that ends the insert would drop it unwritten.
+            If fctAktion() Then Exit Sub
             gbDaten.Enabled = True
             gbSteuerung.Enabled = True
             ' RowValidating ignores events while bolStart is False, so the row change caused by

@@ -328,6 +328,9 @@ Public Class frmLaender
     ''' </summary>
     Private Sub btnInsert_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnInsert.Click
         Try
+            ' A pending edit of the row being left is saved or discarded first, as on a row change;
+            ' the AcceptChanges or RejectChanges that ends the insert would drop it unwritten.
+            If fctAktion() Then Exit Sub
             gbDaten.Enabled = True
             gbSteuerung.Enabled = True
             ' Keeps RowValidating quiet while AddNew moves the current row.

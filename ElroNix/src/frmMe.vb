@@ -473,6 +473,9 @@ Public Class frmMe
     Private Sub btnInsert_Click(sender As Object, e As EventArgs) Handles btnInsert.Click
         ' Notwendige zeitweise Initialisierungen
         Try
+            ' A pending edit of the row being left is saved or discarded first, as on a row change;
+            ' the AcceptChanges or RejectChanges that ends the insert would drop it unwritten.
+            If fctAktion() Then Exit Sub
 
             ' The groups are enabled even if ZR(1) is False. FormClosing calls subZR again when
             ' the new row is finished.

@@ -394,8 +394,8 @@ Public Class frmTitel
 
     Private Sub btnInsert_Click(sender As Object, e As EventArgs) Handles btnInsert.Click
         Try
-            ' An edit of the current row is saved (or dropped) first, as on a row change; the
-            ' insert ends with AcceptChanges or RejectChanges on the whole DataSet.
+            ' A pending edit of the row being left is saved or discarded first, as on a row change;
+            ' the AcceptChanges or RejectChanges that ends the insert would drop it unwritten.
             If fctAktion() Then Exit Sub
             gbDaten.Enabled = True
             gbSteuerung.Enabled = True

@@ -375,6 +375,9 @@ Public Class frmZustellungsvermerke
 
     Private Sub btnInsert_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnInsert.Click
         Try
+            ' A pending edit of the row being left is saved or discarded first, as on a row change;
+            ' the AcceptChanges or RejectChanges that ends the insert would drop it unwritten.
+            If fctAktion() Then Exit Sub
             ''' Start für das Einfügen
             gbDaten.Enabled = True
             gbSteuerung.Enabled = True

@@ -137,7 +137,7 @@ Public Class ReferenzenTests
     Public Sub Aenderung_vor_dem_Einfuegen_bleibt()
         Im_Programm(
             Sub(b, dc)
-                For Each r In Alle.Where(Function(x) {"tblMahntexte", "tblSkontos", "tblUmsatzsteuer", "tblOrte", "tblTitel", "tblBriefanreden", "tblAdressArten"}.Contains(x.Tabelle))
+                For Each r In Alle
                     r.Oeffne(b, Sub(f)
                                     Knopf(f, "btnInsert")
                                     r.Fuellen(f, r.Name(1))
