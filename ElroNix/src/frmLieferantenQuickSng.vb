@@ -1011,6 +1011,7 @@ Public Class frmLieferantenQuickSng
 				Else
 					cbPFPostleitzahl.DisplayMember = "Postleitzahl"
 					cbPFPostleitzahl.DropDownWidth = cbPFPostleitzahl.Size.Width
+					cbPFPostleitzahl.SelectedValue = intIndex
 				End If
 			End If
 

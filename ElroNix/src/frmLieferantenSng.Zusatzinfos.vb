@@ -296,6 +296,7 @@ Partial Public Class frmLieferantenSng
                 Else
                     cbPFPostleitzahl.DisplayMember = "Postleitzahl"
                     cbPFPostleitzahl.DropDownWidth = cbPFPostleitzahl.Size.Width
+                    cbPFPostleitzahl.SelectedValue = intID
                 End If
             End If
         Catch ex As Exception
