@@ -283,8 +283,8 @@ Public Class frmBerufsbezeichnungen
                 Throw
             End Try
         Finally
-            ' The connection is closed even when the insert fails. The error is only shown here,
-            ' so callers go on as if the row was stored.
+            ' The connection is closed even when the insert fails. The error is shown here and
+            ' passed on, so the callers keep the form open.
             con.Close()
         End Try
     End Sub
