@@ -227,7 +227,9 @@ Partial Public Class frmArtikelSng
 					lbxZu.SelectedItem = strMeStaffel
 				End If
 			Catch ex As Exception
-
+				Dim strT = "Speichern MeStaffel"
+				Dim strFehler() As String = {Name, "subMeStaffelUpdate", CStr(Err.Number), Err.Description, "Fehler beim Speichern der Staffel-Daten"}
+				fctShowMessageError(strFehler, strT, MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
 			End Try
 		End If
 	End Sub

@@ -312,6 +312,30 @@ Public Class ArtikelTests
     End Sub
 
     <Fact>
+    Public Sub Einheit_die_ein_anderer_schon_zuordnete()
+        Grunddaten()
+        Artikel("A-1", "Schraube")
+        Ausfuehren("UPDATE tblArtikel SET MeStaffelAktiv = 1, VKMeIdent = 0, EKMeIdent = 0, LagerMeIdent = 0")
+        Ausfuehren("INSERT INTO tblMeStaffel (ArtikelIdent, MeIdent, VKMe, EKMe, LagerMe) VALUES (1, 2, 1, 1, 1)")
+        Using b As New Bediener
+            b.Wenn(Of frmDataCenter)(
+                Sub(dc)
+                    Karte(b, dc, "A-1",
+                        Sub(f)
+                            ' Another user gave the article the unit Stück after the card was opened: saving the tier fails and says so
+                            Ausfuehren("INSERT INTO tblMeStaffel (ArtikelIdent, MeIdent) VALUES (1, 1)")
+                            Zeige(f.lbxVon)
+                            f.lbxVon.SelectedIndex = f.lbxVon.FindStringExact("Stück")
+                            f.btnMeHinzu.PerformClick()
+                            Assert.Contains("Fehler beim Speichern der Staffel-Daten", Gezeigt(b))
+                        End Sub)
+                    dc.Close()
+                End Sub)
+            Starten(b)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Kopie_mit_Varianten_Preisen_und_Karte_der_Kopie()
         Grunddaten()
         Artikel("A-1", "Schraube")
