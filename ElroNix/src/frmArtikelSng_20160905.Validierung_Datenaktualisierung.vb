@@ -316,6 +316,7 @@ Partial Public Class frmArtikelSng_20160905
                                         "Fehler bei der Validierung"}
 
             fctShowMessageError(strError, strModul, MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
+            Return True
         End Try
 
     End Function
