@@ -359,8 +359,8 @@ Partial Public Class frmArtikelVariantenSng
     End Sub
 
     ''' <summary>
-    ''' Returns True when saving or deleting must be blocked, after showing a message and moving the
-    ''' focus. Returns False when the action may go ahead. For EDIT, NEW and COPY without a
+    ''' Returns True when saving or deleting must be blocked, after showing a message (a failed check also moves the
+    ''' focus). Returns False when the action may go ahead. For EDIT, NEW and COPY without a
     ''' duplicate, the Select ends without a Return, so the result is False.
     ''' </summary>
     Public Function fctValidierung(VonWem As Object) As Boolean
