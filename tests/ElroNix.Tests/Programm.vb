@@ -44,6 +44,10 @@ Public Module Programm
     ''' </summary>
     Public Sub Starten(b As Bediener, Optional vorStart As Action(Of frmAnmeldung) = Nothing)
         modDB.bolDatenPoolExists = False
+        ' The fonts of the windows before are finalized now, while no window draws (libgdiplus deletes fonts
+        ' on the finalizer thread; see ./test).
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
         Dim f As New frmAnmeldung
         f.Show()
         Application.DoEvents()
