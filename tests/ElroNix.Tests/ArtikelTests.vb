@@ -203,24 +203,20 @@ Public Class ArtikelTests
         Ausfuehren("INSERT INTO tblArtikelVarianten (ArtikelIdent, LieferantenIdent, QualID1, PreisEKNetto) VALUES (1, 1, '', 2.5)")
         Ausfuehren("INSERT INTO tblArtikelRabatte (ArtikelIdent, ArtikelvariantenIdent, MengeBis, ArtikelRabatt, MEIdent) VALUES (1, 1, 100, 10, 1)")
         Ausfuehren("INSERT INTO tblArtikelPreise (ArtikelIdent, ArtikelvariantenIdent, MengeBis, ArtikelPreis, MEIdent) VALUES (1, 1, 10, 4.5, 1)")
-        Using b As New Bediener
-            b.Wenn(Of frmDataCenter)(
-                Sub(dc)
-                    Karte(b, dc, "A-1",
-                        Sub(f)
-                            ' Another user deleted them after the card was opened: each dialog reports it and the row leaves the card
-                            Ausfuehren("DELETE FROM tblArtikelRabatte; DELETE FROM tblArtikelPreise")
-                            Zeile(f.dgvArtikelRabatte, "AR_ArtikelRabatt", 10D)
-                            f.cmstArtikelRabatte_miBearbeiten.PerformClick()
-                            Zeile(f.dgvSonderPreise, "SP_ArtikelPreis", 4.5D)
-                            f.cmstSonderPreise_miBearbeiten.PerformClick()
-                            Assert.Equal(2, Gezeigt(b).Split("|"c).Count(Function(m) m.Contains("Die Informationen wurden bereits von")))
-                            Assert.Equal({0, 0}, {f.dgvArtikelRabatte.Rows.Count, f.dgvSonderPreise.Rows.Count})
-                        End Sub)
-                    dc.Close()
-                End Sub)
-            Starten(b)
-        End Using
+        Hauptfenster(
+            Sub(dc, b)
+                Karte(b, dc, "A-1",
+                    Sub(f)
+                        ' Another user deleted them after the card was opened: each dialog reports it and the row leaves the card
+                        Ausfuehren("DELETE FROM tblArtikelRabatte; DELETE FROM tblArtikelPreise")
+                        Zeile(f.dgvArtikelRabatte, "AR_ArtikelRabatt", 10D)
+                        f.cmstArtikelRabatte_miBearbeiten.PerformClick()
+                        Zeile(f.dgvSonderPreise, "SP_ArtikelPreis", 4.5D)
+                        f.cmstSonderPreise_miBearbeiten.PerformClick()
+                        Assert.Equal(2, Gezeigt(b).Split("|"c).Count(Function(m) m.Contains("Die Informationen wurden bereits von")))
+                        Assert.Equal({0, 0}, {f.dgvArtikelRabatte.Rows.Count, f.dgvSonderPreise.Rows.Count})
+                    End Sub)
+            End Sub)
     End Sub
 
     <Fact>
@@ -317,22 +313,18 @@ Public Class ArtikelTests
         Artikel("A-1", "Schraube")
         Ausfuehren("UPDATE tblArtikel SET MeStaffelAktiv = 1, VKMeIdent = 0, EKMeIdent = 0, LagerMeIdent = 0")
         Ausfuehren("INSERT INTO tblMeStaffel (ArtikelIdent, MeIdent, VKMe, EKMe, LagerMe) VALUES (1, 2, 1, 1, 1)")
-        Using b As New Bediener
-            b.Wenn(Of frmDataCenter)(
-                Sub(dc)
-                    Karte(b, dc, "A-1",
-                        Sub(f)
-                            ' Another user gave the article the unit Stück after the card was opened: saving the tier fails and says so
-                            Ausfuehren("INSERT INTO tblMeStaffel (ArtikelIdent, MeIdent) VALUES (1, 1)")
-                            Zeige(f.lbxVon)
-                            f.lbxVon.SelectedIndex = f.lbxVon.FindStringExact("Stück")
-                            f.btnMeHinzu.PerformClick()
-                            Assert.Contains("Fehler beim Speichern der Staffel-Daten", Gezeigt(b))
-                        End Sub)
-                    dc.Close()
-                End Sub)
-            Starten(b)
-        End Using
+        Hauptfenster(
+            Sub(dc, b)
+                Karte(b, dc, "A-1",
+                    Sub(f)
+                        ' Another user gave the article the unit Stück after the card was opened: saving the tier fails and says so
+                        Ausfuehren("INSERT INTO tblMeStaffel (ArtikelIdent, MeIdent) VALUES (1, 1)")
+                        Zeige(f.lbxVon)
+                        f.lbxVon.SelectedIndex = f.lbxVon.FindStringExact("Stück")
+                        f.btnMeHinzu.PerformClick()
+                        Assert.Contains("Fehler beim Speichern der Staffel-Daten", Gezeigt(b))
+                    End Sub)
+            End Sub)
     End Sub
 
     <Fact>
