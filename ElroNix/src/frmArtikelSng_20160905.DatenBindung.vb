@@ -6,9 +6,8 @@ Partial Public Class frmArtikelSng_20160905
     ''' Binds the form in one fixed sequence: article fields, the lookup lists, then the unit, tax
     ''' and discount lists. strFeldname picks where the sequence starts, through the GoTo jumps, and
     ''' where it stops, through the "If strFeldname = ..." checks, so one named list can be rebound
-    ''' alone. A name with no jump target, such as "", "FLAECHEME" or "UMSATZSTEUER", takes Case
-    ''' Else and starts at the very beginning. A Nothing argument throws at ToUpper and ends in the
-    ''' error message.
+    ''' alone. A name with no jump target, such as "", takes Case Else and starts at the very
+    ''' beginning. A Nothing argument throws at ToUpper and ends in the error message.
     ''' </summary>
     Public Sub subDatenBindung(ByVal strFeldname As String)
         Try
@@ -36,6 +35,18 @@ Partial Public Class frmArtikelSng_20160905
                     GoTo ME_EK
                 Case "LAGERME"
                     GoTo ME_LAGER
+                Case "FLAECHEME"
+                    GoTo ME_FLAECHE
+                Case "GEWICHTME"
+                    GoTo ME_GEWICHT
+                Case "VOLUMENME"
+                    GoTo ME_VOLUMEN
+                Case "ANZAHLME"
+                    GoTo ME_ANZAHL
+                Case "ANZAHLMEPRO"
+                    GoTo ME_ANZAHLPRO
+                Case "UMSATZSTEUER"
+                    GoTo ME_UMSATZSTEUER
                 Case Else
                     Me._01txbArtikelnummer.DataBindings.Add("Text", Me.bsArtikel, "Artikelnummer")
                     ' This must run after the binding is added. If the box were cleared first, the
@@ -173,6 +184,7 @@ ME_LAGER:
 
             ' From here the unit lists and numeric boxes bind to bsMeStaffel, not bsArtikel, so
             ' they follow bsMeStaffel's current row.
+ME_FLAECHE:
             With cbFlaecheMeIdent
                 .BeginUpdate()
                 .DisplayMember = "MeBezeichnungKurz"
@@ -184,6 +196,7 @@ ME_LAGER:
             If cbFlaecheMeIdent.SelectedIndex = -1 Then cbFlaecheMeIdent.SelectedIndex = 0
             If strFeldname = "FLAECHEME" Then Exit Sub
 
+ME_GEWICHT:
             With cbGewichtMeIdent
                 .BeginUpdate()
                 .DisplayMember = "MeBezeichnungKurz"
@@ -195,6 +208,7 @@ ME_LAGER:
             If cbGewichtMeIdent.SelectedIndex = -1 Then cbGewichtMeIdent.SelectedIndex = 0
             If strFeldname = "GEWICHTME" Then Exit Sub
 
+ME_VOLUMEN:
             With cbVolumenMeIdent
                 .BeginUpdate()
                 .DisplayMember = "MeBezeichnungKurz"
@@ -209,6 +223,7 @@ ME_LAGER:
 
             ' All units are offered here. Unlike the sale, purchase and stock lists, there is no
             ' 'Sonstige' filter.
+ME_ANZAHL:
             dvAnzMeIdent = New System.Data.DataView(dsCrossRefArtikel.Tables("MeAlle"))
             With cbAnzahlMeIdent
                 .BeginUpdate()
@@ -221,6 +236,7 @@ ME_LAGER:
             If cbAnzahlMeIdent.SelectedIndex = -1 Then cbAnzahlMeIdent.SelectedIndex = 0
             If strFeldname = "ANZAHLME" Then Exit Sub
 
+ME_ANZAHLPRO:
             With Me.cbAnzahlMeIdentPro
                 .BeginUpdate()
                 .DisplayMember = "MeBezeichnungKurz"
@@ -233,6 +249,7 @@ ME_LAGER:
             If strFeldname = "ANZAHLMEPRO" Then Exit Sub
 
 
+ME_UMSATZSTEUER:
             With cbUmsatzsteuer
                 .BeginUpdate()
                 .DisplayMember = "Umsatzsteuersatz"
