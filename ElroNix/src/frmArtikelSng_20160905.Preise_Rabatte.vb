@@ -363,6 +363,10 @@ Partial Public Class frmArtikelSng_20160905
             If strAktion = "NEW" Then
                 intArtikelIdentRabatt = intArtikelIdent
             Else
+                If dgvArtikelRabatte.CurrentRow Is Nothing Then
+                    fctLeeresDGV("Artikelrabatte")
+                    Exit Sub
+                End If
                 intArtikelIdentRabatt = dgvArtikelRabatte.CurrentRow.Cells("AR_ArtikelIdent").Value.ToString
                 strArtikelRabattIdentRabatt = dgvArtikelRabatte.CurrentRow.Cells("AR_ArtikelRabattIdent").Value.ToString
                 intArtikelvariantenIdent = dgvArtikelRabatte.CurrentRow.Cells("AR_ArtikelvariantenIdent").Value
