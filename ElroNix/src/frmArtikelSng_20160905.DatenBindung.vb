@@ -11,11 +11,11 @@ Partial Public Class frmArtikelSng_20160905
     ''' </summary>
     Public Sub subDatenBindung(ByVal strFeldname As String)
         Try
-            ' A new source is created on every call. Controls bound in an earlier call keep
-            ' pointing at the previous instance; only the controls bound in this call follow this
-            ' one. DataBindings.Add throws if a property is already bound, so repeating a call
+            ' The full binding (empty name, from Load) creates a new source for this form; a
+            ' rebind of one list reuses it, so the list refers to the same instance as the other
+            ' controls. DataBindings.Add throws if a property is already bound, so repeating a call
             ' over bound controls ends in the Catch.
-            bsArtikel = New Windows.Forms.BindingSource
+            If bsArtikel Is Nothing OrElse strFeldname.Length = 0 Then bsArtikel = New Windows.Forms.BindingSource
             bsArtikel.DataMember = "Artikel"
             bsArtikel.DataSource = dsArtikelSng
 
