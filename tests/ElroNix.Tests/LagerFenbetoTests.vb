@@ -281,8 +281,9 @@ Public Class LagerFenbetoTests
             Sub(dc, b)
                 b.Wenn(Of frmEinstellungen)(
                     Sub(e)
-                        ' No bar yet: a new feature has none to belong to
+                        ' No bar yet: a new feature has none to belong to, and there is none to edit
                         e.cmstFENBETOEinstellungenDetails_miNeu.PerformClick()
+                        e.cmstFENBETOEinstellungen_miBearbeiten.PerformClick()
                         Leiste(b, e, "L1")
                         Leiste(b, e, "L2")
                         ' Without a main group: refused, then Abbrechen
@@ -369,7 +370,7 @@ Public Class LagerFenbetoTests
         Assert.Equal("1|2|M6", Zeilen("tblFENBETOData WHERE Wert <> ''", "FENBETOMerkmalIdent", "FENBETODataIdent, FENBETOMerkmalIdent, Wert"))
         Assert.Equal("L1|Leiste L1|2|0|1; L2|Zweite|2|1|1; L4|Leiste L4|2|0|1", Leisten())
         Assert.Equal("1|1|Merkmal 1|1|1|1|1|1; 1|2|Länge|1|1|1|1|0; 1|3|Länge|1|1|1|1|0", Merkmale())
-        Assert.Single(m, Function(t) t.StartsWith("Es sind keine FENBETO vorhanden"))
+        Assert.Equal(2, m.Where(Function(t) t.StartsWith("Es sind keine FENBETO vorhanden")).Count)
         Assert.Single(m, Function(t) t.StartsWith("Die Hauptgruppe darf nicht leer sein!"))
         Assert.Single(m, Function(t) t.StartsWith("Die Merkmalnummer >> 1 << " & vbNewLine & "ist bereits vorhanden!"))
         Assert.Single(m, Function(t) t.StartsWith("Die Merkmalnummer >> 1  << "))
