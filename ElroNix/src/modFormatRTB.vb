@@ -58,12 +58,11 @@ Module modFormatRTB
             str_Blau = Nothing
             str_colortbls = Nothing
             Try
-                ' For a color built from ARGB values, Color.ToString gives "Color [A=255, R=255,
-                ' G=255, B=255]". Dropping the final "]" and splitting on "," yields " R=255" and
-                ' so on, and Substring(3) skips " R=". The result is "\red255\green255\blue255". A
-                ' named color prints as "Color [Window]" and has nothing past index 0, so it ends
-                ' in the Catch with 0.
-                strBackcolorStd = RTB.BackColor.ToString.Substring(0, RTB.BackColor.ToString.Length - 1)
+                ' The back color is taken by its ARGB value, so a named color such as Window also
+                ' prints as "Color [A=255, R=255, G=255, B=255]". Dropping the final "]" and
+                ' splitting on "," yields " R=255" and so on, and Substring(3) skips " R=". The
+                ' result is "\red255\green255\blue255".
+                strBackcolorStd = Color.FromArgb(RTB.BackColor.ToArgb).ToString.TrimEnd("]"c)
                 With strBackcolorStd
                     strFarb_Standard = .Split(",")
                     str_Rot = "\red" & strFarb_Standard(1).Substring(3)
@@ -208,7 +207,7 @@ Module modFormatRTB
             '
             ' Farbwert der Abschnitte nach der RTF-Definition finden
             '
-            strBackcolorStd = RTB.BackColor.ToString.Substring(0, RTB.BackColor.ToString.Length - 1)
+            strBackcolorStd = Color.FromArgb(RTB.BackColor.ToArgb).ToString.TrimEnd("]"c)
             With strBackcolorStd
                 strFarb_Standard = .Split(",")
                 str_Rot = "\red" & strFarb_Standard(1).Substring(3)
