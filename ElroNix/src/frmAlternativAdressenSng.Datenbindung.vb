@@ -385,7 +385,7 @@ BG:         With cbBriefgruss
                                     e.Cancel = True
                                     Exit Sub
                                 End If
-                                Call fctIncludeRecord()
+                                If Not fctIncludeRecord() Then e.Cancel = True : Exit Sub
                             End If
                         ElseIf strClose = "OK" Then
                             If fctOKMonitoring(strAktion, False, False) = DialogResult.Yes Then
@@ -393,7 +393,7 @@ BG:         With cbBriefgruss
                                     e.Cancel = True
                                     Exit Sub
                                 End If
-                                Call fctIncludeRecord()
+                                If Not fctIncludeRecord() Then e.Cancel = True : Exit Sub
                             End If
                         End If
 
@@ -408,6 +408,7 @@ BG:         With cbBriefgruss
             Dim strProcedure As String = "FormClosing"
             Dim strError() As String = {"frmAlternativAdressen", "FormClosing", Err.Number, Err.Description, "Fehler beim Schliessen"}
             fctShowMessageError(strError, strProcedure, MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1)
+            e.Cancel = True
         End Try
 
     End Sub
