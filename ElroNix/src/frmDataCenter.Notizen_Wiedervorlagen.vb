@@ -176,7 +176,7 @@ Partial Public Class frmDataCenter
                 If CInt(dgvDaten.CurrentRow.Cells("StammIdent").Value) > 0 Then
                     Dim Art As New frmArtikelSng
                     Art.ArtikelIdent = CInt(dgvDaten.CurrentRow.Cells("StammIdent").Value)
-                    Art.ArtikelNummer = dgvDaten.CurrentRow.Cells("VerweisIdent").Value.ToString
+                    Art.ArtikelNummer = dgvDaten.CurrentRow.Cells("VerweisNummer").Value.ToString
                     Art.Aktion = "EDIT"
                     Art.OnlyRead = True
                     Art.TP = "Notizen"

@@ -296,7 +296,11 @@ Public Class NotizenTests
     Public Sub Wiedervorlage_zur_globalen_Notiz_und_das_Kontextmenue_der_Uebersicht()
         NeueDatenbank()
         KundeMitNotizUndWiedervorlage()
-        Dim karte = 0, notiz = ""
+        Ausfuehren("INSERT INTO tblArtikel (Artikelnummer, Artikelbezeichnung1) VALUES ('A1', 'Schraube')")
+        Ausfuehren("INSERT INTO tblNotizen (AdressenIdent, ArtikelIdent, LieferantenIdent, Kurznotiz) VALUES (0, 1, 0, 'Artikelnotiz')")
+        Ausfuehren("INSERT INTO tblWiedervorlagen (VerweisIdent, VerweisNummer, VerweisbasisIdent, StammIdent, StdAnzeigeDatum, Kurzbeschreibung, " &
+                   "VerantwortlicherIdent, PrioIdent, DatenAnlageVon) VALUES (3, 'A1', 1, 1, @p0, 'Nachbestellen', 1, 2, 'sa')", Today.AddDays(2))
+        Dim karte = 0, notiz = "", artikel = ""
         Hauptfenster(
             Sub(dc, b)
                 b.Wenn(Of frmNotizenSMMulti)(Sub(uv)
@@ -335,11 +339,20 @@ Public Class NotizenTests
                                                    w.btnOK.PerformClick()
                                                End Sub)
                 dc.cmstDCWV_miDirektanzeige.PerformClick()
+                ' The follow-up of the article note shows its article
+                Gitter(dc).CurrentCell = Gitter(dc).Rows(2).Cells("Kurzbeschreibung")
+                Menue(Gitter(dc))
+                b.Wenn(Of frmArtikelSng)(Sub(a)
+                                             artikel = a.ArtikelNummer
+                                             a.btnCancel.PerformClick()
+                                         End Sub)
+                dc.cmstDCWV_miNotizOverArt.PerformClick()
             End Sub)
         Assert.Equal(1, karte)
         Assert.Equal("Kundennotiz+Global", notiz)
-        Assert.Equal("Anrufen|0|1|2|" & Today.ToString("yyyy-MM-dd") & "|2|1|sa; Global|0|0|0|" & Today.AddDays(1).ToString("yyyy-MM-dd") & "|1|1|Nicht angefangen|sa",
-                     Wiedervorlagen())
+        Assert.Equal("A1", artikel)
+        Assert.Equal("Anrufen|0|1|2|" & Today.ToString("yyyy-MM-dd") & "|2|1|sa; Nachbestellen|0|3|1|" & Today.AddDays(2).ToString("yyyy-MM-dd") & "|2|1|sa; Global|0|0|0|" &
+                     Today.AddDays(1).ToString("yyyy-MM-dd") & "|1|1|Nicht angefangen|sa", Wiedervorlagen())
     End Sub
 
     <Fact>
