@@ -169,7 +169,7 @@ Public Class frmArtikelPreiseSng
                     ' DEL only sets DelFlag and keeps the row. The row is then Modified, not
                     ' Deleted, so the adapter sends an UPDATE. EndEdit commits it so
                     ' fctHatGeaendert sees a change on closing.
-                    bsSonderPreiseSng.Current("DelFlag") = True
+                    If bsSonderPreiseSng.Current IsNot Nothing Then bsSonderPreiseSng.Current("DelFlag") = True
                     bsSonderPreiseSng.EndEdit()
                 Case "COPY"
             End Select
@@ -471,7 +471,7 @@ Public Class frmArtikelPreiseSng
                     If fctDeleteChangeRecordMonitoring() = Windows.Forms.DialogResult.Yes Then subUpdateMulti("EDIT") : Return True
                     subUpdateMulti("EDIT")
                 Case "EDIT"
-                    If fctdsArtikelPreiseSngFill() = 0 Then Call fctEditNoRecordMonitoring() : subUpdateMulti() : Exit Function
+                    If fctdsArtikelPreiseSngFill() = 0 Then Call fctEditNoRecordMonitoring() : subUpdateMulti("DEL") : Exit Function
                     If fctEditChangeRecordMonitoring() = Windows.Forms.DialogResult.Yes Then Return True
                     subUpdateMulti()
             End Select

@@ -212,7 +212,7 @@ Public Class frmArtikelPreiseStdSng
                     ' Deleting only sets DelFlag, and the row stays in the table. The adapter
                     ' therefore sends an UPDATE, not a DELETE, and fctHatGeaendert sees the row as
                     ' changed.
-                    bsArtikelPreiseStdSng.Current("DelFlag") = True
+                    If bsArtikelPreiseStdSng.Current IsNot Nothing Then bsArtikelPreiseStdSng.Current("DelFlag") = True
                     bsArtikelPreiseStdSng.EndEdit()
                 Case "COPY"
             End Select
@@ -577,7 +577,7 @@ Public Class frmArtikelPreiseStdSng
                 Case "EDIT"
                     If fctdsArtikelPreiseStdSngFill() = 0 Then
                         fctEditNoRecordMonitoring()
-                        subUpdateMulti()
+                        subUpdateMulti("DEL")
                     Else
                         If fctEditChangeRecordMonitoring() = DialogResult.Yes Then
                             Return True

@@ -276,7 +276,7 @@ Public Class frmArtikelRabatteSng
                     cbQualID1.SelectedIndex = 0
 
                 Case "DEL" 'Datensatz löschen
-                    bsArtikelRabatteSng.Current("DelFlag") = True
+                    If bsArtikelRabatteSng.Current IsNot Nothing Then bsArtikelRabatteSng.Current("DelFlag") = True
                     ' Committing the flag leaves the row Modified, so the change check and the
                     ' adapter see it.
                     bsArtikelRabatteSng.EndEdit()
@@ -705,7 +705,7 @@ Public Class frmArtikelRabatteSng
                 Case "EDIT"
                     If fctdsArtikelRabatteSngFill() = 0 Then
                         fctEditNoRecordMonitoring()
-                        subUpdateMulti()
+                        subUpdateMulti("DEL")
                     Else
                         ' Yes keeps the dialog open showing the reloaded values. No closes after
                         ' copying them into the list.

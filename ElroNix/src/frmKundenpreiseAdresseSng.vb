@@ -438,6 +438,7 @@ Partial Public Class frmKundenpreiseAdresseSng
                 cbQualID1.SelectedIndex = 0
 
             Case "DEL"
+                If bsKundenPreiseSng.Current Is Nothing Then Exit Select
                 Select Case strGruppe
                     Case "Adresse"
                         ' A delete only sets the flag of this side and keeps the row.

@@ -298,6 +298,7 @@ Public Class frmKundenpreiseArtikelSng
 
                 Case "DEL"
 
+                    If bsKundenPreiseSng.Current Is Nothing Then Exit Select
                     Select Case strGruppe
                         Case "Adresse"
                             ' In DEL mode the database row is not removed. The flag for the

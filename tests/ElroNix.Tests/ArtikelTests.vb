@@ -195,26 +195,54 @@ Public Class ArtikelTests
                           "(SELECT CONCAT_WS(' ', Artikelrabatt, ArtikelrabattBasis, ArtikelrabattVerfahren, ArtikelrabattArt) FROM tblArtikel))"))
     End Sub
 
+    ''' <summary>Another user deletes the record (sql) while the dialog that the menu item opens shows it; the user changes the field and saves.</summary>
+    Private Shared Sub Aendern_nachdem_ein_anderer_loeschte(Of T As Form)(b As Bediener, menu As ToolStripMenuItem, sql As String, feld As Func(Of T, Control), wert As String)
+        Dialog(Of T)(b, menu,
+            Sub(p)
+                Ausfuehren(sql)
+                Eingabe(feld(p), wert)
+                p.AcceptButton.PerformClick()
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub Rabatt_und_Sonderpreis_die_ein_anderer_loeschte()
         Grunddaten()
         Artikel("A-1", "Schraube")
         Ausfuehren("UPDATE tblArtikel SET Artikelrabatt = 1, ArtikelrabattBasis = 1, ArtikelrabattVerfahren = 1, ArtikelrabattArt = 1")
         Ausfuehren("INSERT INTO tblArtikelVarianten (ArtikelIdent, LieferantenIdent, QualID1, PreisEKNetto) VALUES (1, 1, '', 2.5)")
-        Ausfuehren("INSERT INTO tblArtikelRabatte (ArtikelIdent, ArtikelvariantenIdent, MengeBis, ArtikelRabatt, MEIdent) VALUES (1, 1, 100, 10, 1)")
-        Ausfuehren("INSERT INTO tblArtikelPreise (ArtikelIdent, ArtikelvariantenIdent, MengeBis, ArtikelPreis, MEIdent) VALUES (1, 1, 10, 4.5, 1)")
+        Ausfuehren("INSERT INTO tblArtikelRabatte (ArtikelIdent, ArtikelvariantenIdent, MengeBis, ArtikelRabatt, MEIdent) VALUES (1, 1, 100, 10, 1), (1, 1, 200, 20, 1), (1, 1, 300, 30, 1)")
+        Ausfuehren("INSERT INTO tblArtikelPreise (ArtikelIdent, ArtikelvariantenIdent, MengeBis, ArtikelPreis, MEIdent) VALUES (1, 1, 10, 4.5, 1), (1, 1, 20, 3.5, 1), (1, 1, 30, 2.5, 1)")
+        Ausfuehren("INSERT INTO tblArtikelPreiseStd (ArtikelIdent, ArtikelvariantenIdent, VKPreisNetto, MEIdent) VALUES (1, 1, 5, 1), (1, 1, 6, 2)")
+        Ausfuehren("INSERT INTO tblKundenPreise (AdressenIdent, ArtikelIdent, ArtikelvariantenIdent, MengeBis, Kundenpreis, MEIdent) VALUES (1, 1, 1, 5, 3.9, 1)")
         Hauptfenster(
             Sub(dc, b)
                 Karte(b, dc, "A-1",
                     Sub(f)
+                        ' Another user deletes one while its dialog is open: saving the change reports it and the row leaves the card
+                        Zeile(f.dgvArtikelRabatte, "AR_ArtikelRabatt", 30D)
+                        Aendern_nachdem_ein_anderer_loeschte(Of frmArtikelRabatteSng)(b, f.cmstArtikelRabatte_miBearbeiten, "DELETE FROM tblArtikelRabatte WHERE ArtikelRabatt = 30", Function(p) p.nbArtikelRabatt, "15")
+                        Zeile(f.dgvSonderPreise, "SP_ArtikelPreis", 2.5D)
+                        Aendern_nachdem_ein_anderer_loeschte(Of frmArtikelPreiseSng)(b, f.cmstSonderPreise_miBearbeiten, "DELETE FROM tblArtikelPreise WHERE ArtikelPreis = 2.5", Function(p) p.nbArtikelPreis, "2")
+                        Zeile(f.dgvArtikelPreiseStd, "APS_VKPreisNetto", 6D)
+                        Aendern_nachdem_ein_anderer_loeschte(Of frmArtikelPreiseStdSng)(b, f.cmstArtikelPreiseStd_miBearbeiten, "DELETE FROM tblArtikelPreiseStd WHERE VKPreisNetto = 6", Function(p) p.nbVKPreisNetto, "7")
+                        Dim meldungen = Gezeigt(b)
+                        Assert.Equal(3, meldungen.Split("|"c).Count(Function(m) m.Contains("Der Datensatz wurde von einem")))
+                        Assert.DoesNotContain("Fehler-Nr", meldungen)
+                        Assert.Equal({2, 2, 1}, {f.dgvArtikelRabatte.Rows.Count, f.dgvSonderPreise.Rows.Count, f.dgvArtikelPreiseStd.Rows.Count})
                         ' Another user deleted them after the card was opened: each dialog reports it and the row leaves the card
-                        Ausfuehren("DELETE FROM tblArtikelRabatte; DELETE FROM tblArtikelPreise")
+                        Ausfuehren("DELETE FROM tblArtikelRabatte; DELETE FROM tblArtikelPreise; DELETE FROM tblArtikelPreiseStd; DELETE FROM tblKundenPreise")
                         Zeile(f.dgvArtikelRabatte, "AR_ArtikelRabatt", 10D)
                         f.cmstArtikelRabatte_miBearbeiten.PerformClick()
                         Zeile(f.dgvSonderPreise, "SP_ArtikelPreis", 4.5D)
                         f.cmstSonderPreise_miBearbeiten.PerformClick()
                         Assert.Equal(2, Gezeigt(b).Split("|"c).Count(Function(m) m.Contains("Die Informationen wurden bereits von")))
-                        Assert.Equal({0, 0}, {f.dgvArtikelRabatte.Rows.Count, f.dgvSonderPreise.Rows.Count})
+                        ' So does a delete, and shows no error
+                        For Each m In {f.cmstArtikelRabatte_miLoeschen, f.cmstSonderPreise_miLoeschen, f.cmstArtikelPreiseStd_miLoeschen, f.cmstKundenpreise_miLoeschen}
+                            m.PerformClick()
+                        Next
+                        Assert.DoesNotContain("Fehler-Nr", Gezeigt(b))
+                        Assert.Equal({0, 0, 0, 0}, {f.dgvArtikelRabatte.Rows.Count, f.dgvSonderPreise.Rows.Count, f.dgvArtikelPreiseStd.Rows.Count, f.dgvKundenPreise.Rows.Count})
                     End Sub)
             End Sub)
     End Sub
