@@ -9,8 +9,8 @@ Partial Public Class frmBuchungsDetailsSng
 
     ''' <summary>
     ''' This inserts the current row of bsDetailsSng as a new booking position. The result is
-    ''' returned only through the row and intBuchDetailIdent. Errors are shown to the user and not
-    ''' passed on to the caller.
+    ''' returned through the row and intBuchDetailIdent. Errors are shown to the user, and the
+    ''' function returns True only when the insert succeeded.
     ''' </summary>
     Public Function fctIncludeRecord() As Boolean
 
@@ -111,6 +111,8 @@ Partial Public Class frmBuchungsDetailsSng
             ' The refresh runs only after a successful insert. If it raises an error, the same
             ' "cannot create" message appears even though the record is already written.
             subUpdateMulti("")
+
+            fctIncludeRecord = True
         Catch ex As Exception
             ' The array holds the form name, method name, error number, error text and the message
             ' for the user, in that order.

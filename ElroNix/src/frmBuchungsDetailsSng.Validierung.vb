@@ -161,7 +161,7 @@ Partial Public Class frmBuchungsDetailsSng
                                     Exit Sub
                                 Else
                                     ' - Funktionsaufruf -------------------------------------------------------------------
-                                    fctIncludeRecord()
+                                    If Not fctIncludeRecord() Then e.Cancel = True : Exit Sub
                                 End If
                             End If
                         Case "OK"
@@ -173,7 +173,7 @@ Partial Public Class frmBuchungsDetailsSng
                                     Exit Sub
                                 Else
                                     ' - Funktionsaufruf -------------------------------------------------------------------
-                                    fctIncludeRecord()
+                                    If Not fctIncludeRecord() Then e.Cancel = True : Exit Sub
                                 End If
                             End If
                     End Select

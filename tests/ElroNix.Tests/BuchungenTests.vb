@@ -307,12 +307,18 @@ Public Class BuchungenTests
                     Neu(b, dc, "Rechnungen", "RE-C4", {{2, "1"}})
                     Menge(b, dc, "RE-C4", 1, "2", Sub(f)
                                                       f.dgvPositionen.CurrentCell = f.dgvPositionen.Rows(0).Cells("BD_Artikelbezeichnung1")
-                                                      Position(b, f, f.cmstPositionen_miKopieren, vorher:=Sub(d) d.txbPosition.Text = "2")
+                                                      ' The first OK of the copy finds the lines' table away (the insert fails); the second saves it
+                                                      Position(b, f, f.cmstPositionen_miKopieren, vorher:=Sub(d)
+                                                                                                             d.txbPosition.Text = "2"
+                                                                                                             Ausfuehren("RENAME TABLE tblBuchungsDetails TO tblBuchungsDetailsWeg")
+                                                                                                             d.btnOK.PerformClick()
+                                                                                                             Ausfuehren("RENAME TABLE tblBuchungsDetailsWeg TO tblBuchungsDetails")
+                                                                                                         End Sub)
                                                   End Sub)
                     dc.Close()
                 End Sub)
             Starten(b)
-            Assert.DoesNotContain(b.Meldungen, Function(m) m <> "Die Anwendung schließen?")
+            Assert.EndsWith("Anlegen eines Datensatzes nicht möglich", b.Meldungen.Single(Function(m) m <> "Die Anwendung schließen?"))
         End Using
         Assert.Equal("1 1.000 8.0000 1 # 2 2.000 16.0000 1", Zeilen("SELECT BuchDetailIdent AS o, CONCAT_WS(' ', PositionsNummer, Menge, PreisGesamt, KundenPreis) AS x FROM tblBuchungsDetails"))
         Assert.Equal("24.0000 25.6800", Wert("SELECT CONCAT_WS(' ', Umsatz, GesamtUmsatz) FROM tblBuchungen"))
