@@ -396,7 +396,7 @@ Public Class frmBuchungsDetailsHGSng
                         End If
 
                         'Datentransfer
-                        fctIncludeRecord()
+                        If Not fctIncludeRecord() Then e.Cancel = True : Exit Sub
                     End If
                 ElseIf strClose = "OK" Then
 
@@ -408,7 +408,7 @@ Public Class frmBuchungsDetailsHGSng
                         End If
 
                         'Datentransfer
-                        fctIncludeRecord()
+                        If Not fctIncludeRecord() Then e.Cancel = True : Exit Sub
                     End If
                 End If
 #End Region
@@ -586,6 +586,10 @@ Public Class frmBuchungsDetailsHGSng
         End If
         Try
             cmd.ExecuteNonQuery()
+        Catch ex As Exception
+            ' The dialog stays open (the caller cancels the close), so OK can insert again.
+            fctShowMessageError(New String() {Me.Name, "fctIncludeRecord", CStr(Err.Number), Err.Description, "Anlegen eines Datensatzes nicht möglich"}, "Neue Hauptgruppe", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
+            Return False
         Finally
             con.Close()
         End Try

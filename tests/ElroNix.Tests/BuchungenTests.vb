@@ -231,7 +231,8 @@ Public Class BuchungenTests
             b.Wenn(Of frmDataCenter)(
                 Sub(dc)
                     Dim skonto As String = Nothing
-                    ' The line goes into a new section "A Montage" and takes the variant B of the screw from the pick list
+                    ' The line goes into a new section "A Montage" (saved on its second OK, the first finds the sections' table away)
+                    ' and takes the variant B of the screw from the pick list
                     Neu(b, dc, "Angebote", "AG-C7", {}, Sub(f)
                                                           b.Wenn(Of frmSkontos)(Sub(k) k.Close())
                                                           f.btnSkonto.PerformClick()
@@ -241,6 +242,9 @@ Public Class BuchungenTests
                                                                        b.Wenn(Of frmBuchungsDetailsHGSng)(Sub(h)
                                                                                                              Eingabe(h.txbHGKennung, "A")
                                                                                                              Eingabe(h.txbHGText, "Montage")
+                                                                                                             Ausfuehren("RENAME TABLE tblBuchungsDetailsHG TO tblBuchungsDetailsHGWeg")
+                                                                                                             h.btnOK.PerformClick()
+                                                                                                             Ausfuehren("RENAME TABLE tblBuchungsDetailsHGWeg TO tblBuchungsDetailsHG")
                                                                                                              h.btnOK.PerformClick()
                                                                                                          End Sub)
                                                                        d.cmstHauptgruppe_miNeu.PerformClick()
@@ -283,7 +287,9 @@ Public Class BuchungenTests
                     dc.Close()
                 End Sub)
             Starten(b)
-            Assert.DoesNotContain(b.Meldungen, Function(m) m <> "Die Anwendung schließen?")
+            ' Under Mono the failed OK closes twice (DialogResult and Close), each time refused with the message
+            Assert.Contains(b.Meldungen, Function(m) m.EndsWith("Anlegen eines Datensatzes nicht möglich"))
+            Assert.DoesNotContain(b.Meldungen, Function(m) m <> "Die Anwendung schließen?" AndAlso Not m.EndsWith("Anlegen eines Datensatzes nicht möglich"))
         End Using
         For Each teil In {"Variable Nummer = AG-C7", "Variable Adresse = Meier GmbH", "Variable SummeGesamtBetrag = 5,95",
                           "Variable Skontotext = Bis " & frist & " 2,00 % Skonto = 5,83 EUR", "Bezeichnung=Güte: B", "Bezeichnung=Montage; Einzelpreis=0; FreiraumHoehe=0; Gesamtpreis=5,0000"}
