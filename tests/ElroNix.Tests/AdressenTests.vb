@@ -285,6 +285,11 @@ Public Class AdressenTests
                             Zeile(f.dgvKundenPreise, "KP_Artikelnummer", "A1")
                             f.cmstKundenPreise_miLoeschen.PerformClick()
                             Assert.Equal("A2", f.dgvKundenPreise.Rows.Cast(Of DataGridViewRow).Single().Cells("KP_Artikelnummer").Value)
+                            ' Another user deleted it meanwhile: the delete reports that, shows no error, and the row leaves the card
+                            Ausfuehren("DELETE FROM tblKundenPreise WHERE ArtikelIdent = 2")
+                            f.cmstKundenPreise_miLoeschen.PerformClick()
+                            Assert.DoesNotContain("Fehler", Gezeigt(b))
+                            Assert.Empty(f.dgvKundenPreise.Rows)
                             f.btnOK.PerformClick()
                         End Sub)
                     dc.cmstDaten_miBearbeiten.PerformClick()
@@ -293,7 +298,7 @@ Public Class AdressenTests
             Starten(b)
             Assert.Equal("Die Anwendung schließen?", Gezeigt(b))
         End Using
-        Assert.Equal("1 1 1 1 12.5000|1 0 2 1 7.0000", Wert("SELECT GROUP_CONCAT(CONCAT_WS(' ', AdressenIdent, DelFlagAdressenIdent, ArtikelIdent, MEIdent, Kundenpreis) ORDER BY ArtikelIdent SEPARATOR '|') FROM tblKundenPreise"))
+        Assert.Equal("1 1 1 1 12.5000", Wert("SELECT GROUP_CONCAT(CONCAT_WS(' ', AdressenIdent, DelFlagAdressenIdent, ArtikelIdent, MEIdent, Kundenpreis) ORDER BY ArtikelIdent SEPARATOR '|') FROM tblKundenPreise"))
     End Sub
 
     ''' <summary>
