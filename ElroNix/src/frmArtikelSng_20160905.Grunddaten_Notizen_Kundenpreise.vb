@@ -592,9 +592,9 @@ cbLagerMe.Resize
 
     Private Sub lbxGroup_SelectedValueChanged(sender As Object, e As EventArgs) Handles lbxGrouped.SelectedValueChanged
 
-        ' Index 0 counts as the "-- Alle anzeigen --" entry. Because the list is sorted, this
-        ' holds only while no group text sorts before that entry.
-        If lbxGrouped.SelectedIndex = 0 Then
+        ' The "-- Alle anzeigen --" entry is recognised by its text: the list is sorted, and a
+        ' group text may sort before it.
+        If lbxGrouped.Text = "-- Alle anzeigen --" Then
             strLoadGroupFilter = ""
             subGroupFilter()
             dgvKundenPreise.Columns("KP_Adressennummer").Visible = True
@@ -666,10 +666,10 @@ cbLagerMe.Resize
             Else
                 intLoadGroup = 1
             End If
-            ' Setting index 0 raises SelectedValueChanged. That handler clears strLoadGroupFilter
-            ' and shows all customer prices, so after a reload the grid is never left filtered by
-            ' a group that may no longer be listed.
-            lbxGrouped.SelectedIndex = 0
+            ' Selecting the show-all entry raises SelectedValueChanged. That handler clears
+            ' strLoadGroupFilter and shows all customer prices, so after a reload the grid is never
+            ' left filtered by a group that may no longer be listed.
+            lbxGrouped.SelectedItem = "-- Alle anzeigen --"
             dgvKundenPreise.Columns("KP_Adressennummer").Visible = True
 
         Catch ex As Exception
