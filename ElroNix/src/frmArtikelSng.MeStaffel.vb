@@ -235,7 +235,7 @@ Partial Public Class frmArtikelSng
 	End Sub
 	Private Sub btnMeEntfernen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMeEntfernen.Click
 		Try
-			If lbxZu.Items.Count > 0 Then
+			If lbxZu.Items.Count > 0 AndAlso lbxZu.SelectedItem IsNot Nothing Then
 				Dim dt = dsCrossRefArtikel.Tables("MeAlleLBox")
 				' RemoveCurrent removes the binding source's current row. This relies on
 				' lbxZu_Click having moved that position to the unit selected in lbxZu.
