@@ -27,10 +27,10 @@ Partial Public Class frmArtikelSng
 	Private Sub lbxGroup_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbxGrouped.SelectedValueChanged
 		'=================================================
 		'Auswahl einer Gruppe (Eigenschaft)
-		'list index: 0 = alles
+		'"-- Alle anzeigen --" = alles (the list is sorted, a group may come first)
 		'=================================================
 
-		If lbxGrouped.SelectedIndex = 0 Then
+		If lbxGrouped.Text = "-- Alle anzeigen --" Then
 			strLoadGroupFilter = ""
 			Call subGroupFilter()
 			' The address number column is shown only while all groups are listed and hidden while
@@ -112,9 +112,9 @@ Partial Public Class frmArtikelSng
 				intLoadGroup = 1
 			End If
 
-			' Moving from -1 to 0 raises SelectedValueChanged, which again clears the filter and
-			' shows the address number column.
-			lbxGrouped.SelectedIndex = 0
+			' Selecting the show-all entry raises SelectedValueChanged, which again clears the filter
+			' and shows the address number column.
+			lbxGrouped.SelectedItem = "-- Alle anzeigen --"
 			dgvKundenPreise.Columns("KP_Adressennummer").Visible = True
 
 		Catch ex As Exception
