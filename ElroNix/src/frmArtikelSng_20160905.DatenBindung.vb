@@ -7,7 +7,8 @@ Partial Public Class frmArtikelSng_20160905
     ''' and discount lists. strFeldname picks where the sequence starts, through the GoTo jumps, and
     ''' where it stops, through the "If strFeldname = ..." checks, so one named list can be rebound
     ''' alone. A name with no jump target, such as "", takes Case Else and starts at the very
-    ''' beginning. A Nothing argument throws at ToUpper and ends in the error message.
+    ''' beginning. A Nothing argument throws (at ToUpper, or on a rebind at Length) and ends in the
+    ''' error message.
     ''' </summary>
     Public Sub subDatenBindung(ByVal strFeldname As String)
         Try
