@@ -542,9 +542,11 @@ Partial Public Class frmAdressenSng
     Private Sub dgvAlternativAdressen_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgvAlternativAdressen.KeyDown
         If e.KeyCode = Keys.Enter Then
             e.Handled = True
+            If dgvAlternativAdressen.CurrentRow Is Nothing Then Exit Sub
             Call subShowAlternativAdressen("EDIT")
         ElseIf e.KeyCode = Keys.Delete Then
             e.Handled = True
+            If dgvAlternativAdressen.CurrentRow Is Nothing Then Exit Sub
             Call subShowAlternativAdressen("DEL")
         ElseIf e.KeyCode = Keys.Insert Then
             e.Handled = True
@@ -646,9 +648,11 @@ Partial Public Class frmAdressenSng
     Private Sub dgvAnsprechpartner_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgvAnsprechpartner.KeyDown
         If e.KeyCode = Keys.Enter Then
             e.Handled = True
+            If dgvAnsprechpartner.CurrentRow Is Nothing Then Exit Sub
             Call subShowAnsprechpartner("EDIT")
         ElseIf e.KeyCode = Keys.Delete Then
             e.Handled = True
+            If dgvAnsprechpartner.CurrentRow Is Nothing Then Exit Sub
             Call subShowAnsprechpartner("DEL")
         ElseIf e.KeyCode = Keys.Insert Then
             e.Handled = True

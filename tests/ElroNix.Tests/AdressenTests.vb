@@ -196,6 +196,12 @@ Public Class AdressenTests
                     Klick(dc, "Stammdaten", "Adressen")
                     b.Wenn(Of frmAdressenSng)(
                         Sub(f)
+                            ' Enter and Delete in the still empty lists open nothing
+                            For Each g In {f.dgvNotizen, f.dgvAlternativAdressen, f.dgvAnsprechpartner}
+                                Taste(g, Keys.Enter)
+                                Taste(g, Keys.Delete)
+                            Next
+                            Assert.Equal("", Gezeigt(b))
                             For Each namen In {({"Baustelle", "Schulz"}), ({"Lager", "Weg"})}
                                 b.Wenn(Of frmAlternativAdressenSng)(
                                     Sub(a)
