@@ -1004,14 +1004,14 @@ Public Class frmRTBSng
 
 
         ' Toggle. A selection whose background equals rtbGD's back colour gets a chosen colour.
-        ' Any other is set to Control.DefaultBackColor, the system control colour.
+        ' Any other is set back to rtbGD's back colour, which removes the highlight.
         If rtbGD.SelectionBackColor = rtbGD.BackColor Then
             ColorDialog1.Color = rtbGD.SelectionBackColor
             If ColorDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 rtbGD.SelectionBackColor = ColorDialog1.Color
             End If
         Else
-            rtbGD.SelectionBackColor = Control.DefaultBackColor
+            rtbGD.SelectionBackColor = rtbGD.BackColor
 
         End If
 

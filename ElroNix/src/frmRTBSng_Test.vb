@@ -754,14 +754,14 @@ Public Class frmRTBSng_Test
     Private Sub tsFont_miHintergrundfarbe_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsFont_miHintergrundfarbe.Click
         Dim dlg As New ColorDialog
         ' This is a toggle. With no highlight (the selection back colour equals the box colour) it
-        ' asks for a colour; otherwise it resets to the system default back colour.
+        ' asks for a colour; otherwise it resets to the box colour.
         If rtbGD.SelectionBackColor = rtbGD.BackColor Then
             dlg.Color = rtbGD.SelectionBackColor
             If dlg.ShowDialog = Windows.Forms.DialogResult.OK Then
                 rtbGD.SelectionBackColor = dlg.Color
             End If
         Else
-            rtbGD.SelectionBackColor = Windows.Forms.Control.DefaultBackColor
+            rtbGD.SelectionBackColor = rtbGD.BackColor
         End If
     End Sub
     Private Sub tsbFont_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbFont.Click

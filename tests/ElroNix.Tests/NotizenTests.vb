@@ -410,6 +410,7 @@ Public Class NotizenTests
                                         ed.rtbGD.Select(7, 4)
                                         ed.rtbGD.SelectionBackColor = Drawing.Color.Red
                                         ed.tsFont_miHintergrundfarbe.PerformClick()
+                                        Assert.Equal(ed.rtbGD.BackColor.ToArgb(), ed.rtbGD.SelectionBackColor.ToArgb())
                                         ed.btnOK.PerformClick()
                                     End Sub)
                                 GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g.rtbNotiz, {EventArgs.Empty})
