@@ -642,6 +642,7 @@ Public Class frmRTBSng
                                         & "Möchten Sie ohne Sicherung fortfahren?", "Ungesicherter Text", _
                                         MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = System.Windows.Forms.DialogResult.Yes Then
                         Me.rtbGD.Text = ""
+                        Me.currentFile = ""
                     End If
 
                 Else
@@ -649,6 +650,7 @@ Public Class frmRTBSng
                                         & "Möchten Sie ohne Sicherung fortfahren?", "Ungesicherte Datei", _
                                         MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = System.Windows.Forms.DialogResult.Yes Then
                         Me.rtbGD.Text = ""
+                        Me.currentFile = ""
                     End If
                 End If
                 ' After a prompt the method always ends here. The unconditional clear below runs
@@ -658,6 +660,7 @@ Public Class frmRTBSng
             End If
 
             Me.rtbGD.Text = ""
+            Me.currentFile = ""
         Catch objError As Exception
             MessageBox.Show("Fehler aufgetreten beim Dialog - Datei Neu -", "Dialog-Fehler")
         End Try

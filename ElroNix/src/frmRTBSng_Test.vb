@@ -476,17 +476,20 @@ Public Class frmRTBSng_Test
                                        "Text-Feld und wurde noch nicht gesichert!" & vbNewLine & vbNewLine & _
                                        "Möchten Sie ohne Sicherung fortfahren?", "Ungesicherter Text", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
                         rtbGD.Text = ""
+                        currentFile = ""
                     End If
                 Else
                     If MessageBox.Show("Das aktuelle Text stammt aus einer externen Datei" & vbNewLine & _
                                        "und wurde noch nicht gesichert!" & vbNewLine & vbNewLine & _
                                        "Möchten Sie ohne Sicherung fortfahren?", "Ungesicherte Datei", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
                         rtbGD.Text = ""
+                        currentFile = ""
                     End If
                 End If
                 Exit Sub
             End If
             rtbGD.Text = ""
+            currentFile = ""
         Catch ex As Exception
             MessageBox.Show("Fehler aufgetreten beim Dialog - Datei Neu -", "Dialog-Fehler")
         End Try

@@ -359,7 +359,9 @@ Public Class NotizenTests
     Public Sub Editor_sucht_ersetzt_sichert_oeffnet_und_gibt_den_Text_zurueck()
         NeueDatenbank()
         Dim rtf = IO.Path.Combine(IO.Path.GetTempPath(), "ElroNixNotiz.rtf"), txt = IO.Path.ChangeExtension(rtf, "txt")
+        Dim neu = IO.Path.Combine(IO.Path.GetTempPath(), "ElroNixNeu.txt")
         IO.File.Delete(rtf)
+        IO.File.Delete(neu)
         IO.File.WriteAllText(txt, "Aus der Datei")
         Dim m = Hauptfenster(
             Sub(dc, b)
@@ -422,6 +424,13 @@ Public Class NotizenTests
                                                         Datei(txt)
                                                         ed.msDatei_miOeffnen.PerformClick()
                                                         Assert.Equal("Aus der Datei", ed.rtbGD.Text)
+                                                        ' New after opening a file: Save asks for a name and leaves that file alone
+                                                        ed.msDatei_miNeu.PerformClick()
+                                                        ed.rtbGD.Text = "Neuer Text"
+                                                        Datei(neu)
+                                                        ed.msDatei_miSichern.PerformClick()
+                                                        Assert.Equal("Aus der Datei", IO.File.ReadAllText(txt))
+                                                        Assert.Equal("Neuer Text", IO.File.ReadAllText(neu))
                                                         b.Antworte(DialogResult.No)
                                                         ed.btnAbbrechen.PerformClick()
                                                     End Sub)
