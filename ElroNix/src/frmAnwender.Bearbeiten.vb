@@ -81,6 +81,7 @@ Partial Public Class frmAnwender
             fctShowMessageError(strErrorInfo, "Neuer Ort", _
             MessageBoxButtons.OK, MessageBoxIcon.Exclamation, _
             MessageBoxDefaultButton.Button1)
+            Throw
         Finally
             ' Runs on success and on failure, so the connection never stays open after this
             ' method.

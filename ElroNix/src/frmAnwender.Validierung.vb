@@ -400,7 +400,11 @@ Partial Public Class frmAnwender
                                 Me.txbPasswort.Enabled = True
                                 Exit Sub
                             End If
-                            subNewRecord()
+                            Try
+                                subNewRecord()
+                            Catch
+                                e.Cancel = True : txbLogInName.Enabled = True : txbPasswort.Enabled = True : Exit Sub
+                            End Try
                             bs.EndEdit()
                             ds.AcceptChanges()
                             bolChanges = True
@@ -467,7 +471,11 @@ Partial Public Class frmAnwender
                                 Me.txbPasswort.Enabled = True
                                 Exit Sub
                             End If
-                            subNewRecord()
+                            Try
+                                subNewRecord()
+                            Catch
+                                e.Cancel = True : txbLogInName.Enabled = True : txbPasswort.Enabled = True : Exit Sub
+                            End Try
                             bs.EndEdit()
                             ds.AcceptChanges()
                             bolChanges = True

@@ -47,7 +47,12 @@ Public Class AnwenderTests
                                      End Sub)
             b.Wenn(Of frmAnwender)(
                 Sub(f)
+                    ' The first save finds the users' table away: the error is shown and the new user is kept to save again
+                    Ausfuehren("RENAME TABLE tblAnwenderDetails TO tblAnwenderDetailsWeg")
                     Neu(f, "meier", "geheim", "Meier")
+                    Ausfuehren("RENAME TABLE tblAnwenderDetailsWeg TO tblAnwenderDetails")
+                    Assert.True(f.txbLogInName.Enabled AndAlso f.txbPasswort.Enabled)
+                    f.btnOK.PerformClick()
                     Neu(f, "schulz", "", "Schulz")
                     Tippe(f.txbPasswort, "pw2", f.btnOK)
                     f.btnOK.PerformClick()
@@ -80,7 +85,7 @@ Public Class AnwenderTests
                     f.btnOK.PerformClick()
                 End Sub)
             Starten(b)
-            Assert.Equal({"Das Feld Passwort muss gefüllt sein", "Der Anmelde-Name ist schon vorhanden!", "Die Anwendung schließen?"}, Meldungen(b))
+            Assert.Equal({"Form/Modul:" & vbTab & "frmAnwender", "Das Feld Passwort muss gefüllt sein", "Der Anmelde-Name ist schon vorhanden!", "Die Anwendung schließen?"}, Meldungen(b))
         End Using
         Assert.True(CBool(Wert("SELECT DelFlag FROM tblAnwenderDetails WHERE LogInName = 'meier'")))
         Assert.Equal("Hans", Wert("SELECT Vorname FROM tblAnwenderDetails WHERE LogInName = 'schulz'"))
