@@ -91,6 +91,9 @@ Partial Public Class frmAnwender
 
     Private Sub btnInsert_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnInsert.Click
         Try
+            ' A pending edit of the row being left is saved or discarded first, as on a row change;
+            ' the AcceptChanges or RejectChanges that ends the insert would drop it unwritten.
+            If fctAktion() Then Exit Sub
             ' Keeps RowValidating from running fctAktion while AddNew moves the current row. It is
             ' set back only after strAktion is "NEW", which keeps the check off from then on.
             bolStart = False

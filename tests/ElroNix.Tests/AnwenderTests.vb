@@ -56,6 +56,10 @@ Public Class AnwenderTests
                     Neu(f, "schulz", "", "Schulz")
                     Tippe(f.txbPasswort, "pw2", f.btnOK)
                     f.btnOK.PerformClick()
+                    ' An edit still pending when Neu is pressed is saved first, though the new user is then discarded
+                    f.tcAnwender.SelectedTab = f.tpBuero
+                    Tippe(f.txbAbteilung, "Lager", f.btnOK)
+                    f.tcAnwender.SelectedTab = f.tpAnmeldung
                     Neu(f, "meier", "x", "Doppelt")
                     ' The refused name can be corrected
                     Assert.True(f.txbLogInName.Enabled AndAlso f.txbPasswort.Enabled)
@@ -88,7 +92,7 @@ Public Class AnwenderTests
             Assert.Equal({"Form/Modul:" & vbTab & "frmAnwender", "Das Feld Passwort muss gefüllt sein", "Der Anmelde-Name ist schon vorhanden!", "Die Anwendung schließen?"}, Meldungen(b))
         End Using
         Assert.True(CBool(Wert("SELECT DelFlag FROM tblAnwenderDetails WHERE LogInName = 'meier'")))
-        Assert.Equal("Hans", Wert("SELECT Vorname FROM tblAnwenderDetails WHERE LogInName = 'schulz'"))
+        Assert.Equal("Hans Lager", Wert("SELECT CONCAT_WS(' ', Vorname, Abteilung) FROM tblAnwenderDetails WHERE LogInName = 'schulz'"))
         ' The password as the login compares it, and a new password is asked for at the first login
         Assert.Equal(modDBZugriffe.fctDBMakePWWithMD5("pw2"), Wert("SELECT Passwort FROM tblAnwenderDetails WHERE LogInName = 'schulz'"))
         Assert.True(CBool(Wert("SELECT NewPWAfterReset FROM tblAnwenderDetails WHERE LogInName = 'schulz'")))
