@@ -736,6 +736,9 @@ Partial Public Class frmAnwenderZugriffsrechte
         Dim drZugriffkennungen As DataRow
 
         Try
+            ' A pending edit of the row being left is saved or discarded first, as on a row change;
+            ' the AcceptChanges or RejectChanges that ends the insert would drop it unwritten.
+            If fctAktion() Then Exit Sub
             'Designformierung
             gbDaten.Enabled = True
             gbSteuerung.Enabled = True

@@ -80,6 +80,12 @@ Public Class AnwenderTests
                             z.chkNew.Checked = True
                             Zeile(z.dgvDatenAnzeige, "ZRKennung", "SD_ADR")
                             z.btnDelete.PerformClick()
+                            ' A right still pending when Insert is pressed is saved with the new row
+                            Zeile(z.dgvDatenAnzeige, "ZRKennung", "SD_ART")
+                            z.chkDelete.Focus()
+                            z.chkDelete.Checked = True
+                            z.btnInsert.Focus()
+                            Recht(b, z, "Alternativ", Sub() z.chkRead.Checked = True)
                             z.btnOK.PerformClick()
                         End Sub)
                     f.btnZR.PerformClick()
@@ -96,7 +102,7 @@ Public Class AnwenderTests
         ' The password as the login compares it, and a new password is asked for at the first login
         Assert.Equal(modDBZugriffe.fctDBMakePWWithMD5("pw2"), Wert("SELECT Passwort FROM tblAnwenderDetails WHERE LogInName = 'schulz'"))
         Assert.True(CBool(Wert("SELECT NewPWAfterReset FROM tblAnwenderDetails WHERE LogInName = 'schulz'")))
-        Assert.Equal("SD_ART:1:1:1", Wert("SELECT GROUP_CONCAT(CONCAT_WS(':', z.ZRKennung, z.ZRRead, z.ZRWrite, z.ZRNew)) FROM tblAnwenderZugriffsrechte z " &
+        Assert.Equal("ADR_AA:1:0:0:0,SD_ART:1:1:1:1", Wert("SELECT GROUP_CONCAT(CONCAT_WS(':', z.ZRKennung, z.ZRRead, z.ZRWrite, z.ZRNew, z.ZRDelete) ORDER BY z.ZRKennung) FROM tblAnwenderZugriffsrechte z " &
                                           "JOIN tblAnwenderDetails a ON a.AnwenderdetailsIdent = z.AnwenderdetailsIdent WHERE a.LogInName = 'schulz'"))
     End Sub
 
