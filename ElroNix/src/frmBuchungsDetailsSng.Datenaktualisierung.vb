@@ -10,9 +10,10 @@ Partial Public Class frmBuchungsDetailsSng
 
     ''' <summary>
     ''' Saves the current line (strAktion NEW, EDIT or DEL), the booking's totals and, for stocked
-    ''' articles, the stock record. Returns True only when a check stops the save, which always
-    ''' happens before anything is written to the database. After a commit, when nothing changed, or
-    ''' on an error, it returns False.
+    ''' articles, the stock record. Returns True, so the dialog stays open, when a check stops the
+    ''' save before anything is written to the database, or when the database refused a write and
+    ''' the transaction was rolled back, so that OK can save the line again. After a commit, when
+    ''' nothing changed, after a concurrency conflict, or on any other error, it returns False.
     ''' </summary>
     Public Function fctDatenaktualisierung() As Boolean
         '=========================
@@ -864,11 +865,13 @@ Partial Public Class frmBuchungsDetailsSng
                 "Wegen technischer Probleme wurde die Aktualisierung abgebrochen"}
             fctShowMessageError(strErrorInfo, strMsgBoxText, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
             ' trans is still Nothing when the connection could not be opened, so a rollback is
-            ' only tried when a transaction exists.
+            ' only tried when a transaction exists. After it the header and stock are as before
+            ' this save, and the dialog stays open with the line.
             If trans IsNot Nothing Then
                 trans.Rollback()
                 dsBuchungsStammSng.Tables("Buchungen").RejectChanges()
                 If intAnzahlLagerSng > 0 Then dsLagerSng.Tables("Lager").RejectChanges()
+                fctDatenaktualisierung = True
             End If
             Exit Function
         Catch expError As Exception

@@ -331,6 +331,37 @@ Public Class BuchungenTests
     End Sub
 
     <Fact>
+    Public Sub Neue_Zeile_deren_Speichern_scheitert_bleibt_offen_und_wird_einmal_gebucht()
+        Grunddaten()
+        Using b As New Bediener
+            b.Wenn(Of frmDataCenter)(
+                Sub(dc)
+                    Neu(b, dc, "Rechnungen", "RE-C5", {{2, "1"}})
+                    b.Wenn(Of frmBuchungenSng)(
+                        Sub(f)
+                            ' The first OK of the new screw line finds the lines' table away (the save fails); the second saves it
+                            Position(b, f, f.cmstPositionen_miNeu, 1, "3", vorher:=Sub(d)
+                                                                                     Waehle(d.cbArtikelIdent, 1)
+                                                                                     d.txbPosition.Text = "2"
+                                                                                     Eingabe(d.nbBuchMenge, "3")
+                                                                                     Ausfuehren("RENAME TABLE tblBuchungsDetails TO tblBuchungsDetailsWeg")
+                                                                                     d.btnOK.PerformClick()
+                                                                                     Ausfuehren("RENAME TABLE tblBuchungsDetailsWeg TO tblBuchungsDetails")
+                                                                                 End Sub)
+                            f.btnOK.PerformClick()
+                        End Sub)
+                    Auf(dc, "Rechnungen", "RE-C5", dc.cmstDaten_miBearbeiten)
+                    dc.Close()
+                End Sub)
+            Starten(b)
+            Assert.EndsWith("Wegen technischer Probleme wurde die Aktualisierung abgebrochen", b.Meldungen.Single(Function(m) m <> "Die Anwendung schließen?"))
+        End Using
+        ' Saved once: the line, and the totals and the stock took it once
+        Assert.Equal("1 A-200 1.000 10.0000 # 2 A-100 3.000 7.5000", Zeilen("SELECT BuchDetailIdent AS o, CONCAT_WS(' ', PositionsNummer, ArtikelNummer, Menge, PreisGesamt) AS x FROM tblBuchungsDetails"))
+        Assert.Equal("17.5000 1.4200 0.7000 19.6200 97.000", Wert("SELECT CONCAT_WS(' ', Umsatz, UmsatzsteuerNS, UmsatzsteuerES, GesamtUmsatz, (SELECT LagerBestand FROM tblLager)) FROM tblBuchungen"))
+    End Sub
+
+    <Fact>
     Public Sub Bestellung_Lieferschein_und_Gutschrift()
         Grunddaten("BG", "GS")
         Ausfuehren("INSERT INTO tblAlternativAdressen (AdressenIdent, LfdNummer, Adresse, Strasse) VALUES (1, 1, 'Meier Lager', 'Hafen 2')")
