@@ -31,6 +31,10 @@ Partial Public Class frmBuchungsDetailsSng
         ' Stays Nothing until the transaction begins; the rollback in the SqlException handler
         ' checks for that.
         Dim trans As SqlTransaction = Nothing
+        ' The header row is frmBuchungenSng's own, with its edits not saved yet; the SqlException
+        ' handler puts its values from before this save back (but for read-only columns) after
+        ' rejecting it.
+        Dim arrHauptSng As Object() = Nothing
 
 
 
@@ -46,6 +50,7 @@ Partial Public Class frmBuchungsDetailsSng
                 Dim bsBuchungsDetailsHauptSng As New BindingSource
                 bsBuchungsDetailsHauptSng.DataMember = "Buchungen"
                 bsBuchungsDetailsHauptSng.DataSource = dsBuchungsStammSng
+                arrHauptSng = dsBuchungsStammSng.Tables("Buchungen").Rows(0).ItemArray
 
                 Select Case strAktion
                     Case "NEW"
@@ -865,11 +870,15 @@ Partial Public Class frmBuchungsDetailsSng
                 "Wegen technischer Probleme wurde die Aktualisierung abgebrochen"}
             fctShowMessageError(strErrorInfo, strMsgBoxText, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
             ' trans is still Nothing when the connection could not be opened, so a rollback is
-            ' only tried when a transaction exists. After it the header and stock are as before
-            ' this save, and the dialog stays open with the line.
+            ' only tried when a transaction exists. After it the header (with the edits made in
+            ' frmBuchungenSng) and the stock are as before this save, and the dialog stays open
+            ' with the line.
             If trans IsNot Nothing Then
                 trans.Rollback()
                 dsBuchungsStammSng.Tables("Buchungen").RejectChanges()
+                For Each dcHauptSng As DataColumn In dsBuchungsStammSng.Tables("Buchungen").Columns
+                    If Not dcHauptSng.ReadOnly Then dsBuchungsStammSng.Tables("Buchungen").Rows(0)(dcHauptSng) = arrHauptSng(dcHauptSng.Ordinal)
+                Next
                 If intAnzahlLagerSng > 0 Then dsLagerSng.Tables("Lager").RejectChanges()
                 fctDatenaktualisierung = True
             End If

@@ -339,7 +339,9 @@ Public Class BuchungenTests
                     Neu(b, dc, "Rechnungen", "RE-C5", {{2, "1"}})
                     b.Wenn(Of frmBuchungenSng)(
                         Sub(f)
-                            ' The first OK of the new screw line finds the lines' table away (the save fails); the second saves it
+                            ' The first OK of the new screw line finds the lines' table away (the save fails); the second saves it,
+                            ' with the header's match code changed before
+                            Eingabe(f._01txbMatchCode, "MEIER-2")
                             Position(b, f, f.cmstPositionen_miNeu, 1, "3", vorher:=Sub(d)
                                                                                      Waehle(d.cbArtikelIdent, 1)
                                                                                      d.txbPosition.Text = "2"
@@ -358,7 +360,7 @@ Public Class BuchungenTests
         End Using
         ' Saved once: the line, and the totals and the stock took it once
         Assert.Equal("1 A-200 1.000 10.0000 # 2 A-100 3.000 7.5000", Zeilen("SELECT BuchDetailIdent AS o, CONCAT_WS(' ', PositionsNummer, ArtikelNummer, Menge, PreisGesamt) AS x FROM tblBuchungsDetails"))
-        Assert.Equal("17.5000 1.4200 0.7000 19.6200 97.000", Wert("SELECT CONCAT_WS(' ', Umsatz, UmsatzsteuerNS, UmsatzsteuerES, GesamtUmsatz, (SELECT LagerBestand FROM tblLager)) FROM tblBuchungen"))
+        Assert.Equal("MEIER-2 17.5000 1.4200 0.7000 19.6200 97.000", Wert("SELECT CONCAT_WS(' ', MatchCode, Umsatz, UmsatzsteuerNS, UmsatzsteuerES, GesamtUmsatz, (SELECT LagerBestand FROM tblLager)) FROM tblBuchungen"))
     End Sub
 
     <Fact>
