@@ -336,9 +336,11 @@ Partial Public Class frmBuchungsDetailsSng
         ' The text the dialog was closed with, "OK" here and "CANCEL" for Abbrechen.
         strClose = "OK"
         ' Setting this to 0 stops any further recalculation from field events while the form
-        ' closes.
+        ' closes. A close that FormClosing cancels (a failed check or save) leaves the form open
+        ' for corrections, so the field events recalculate again.
         intStart = 0
         Me.Close()
+        If Me.DialogResult = DialogResult.None Then intStart = 1
     End Sub
 #End Region
 

@@ -364,6 +364,30 @@ Public Class BuchungenTests
     End Sub
 
     <Fact>
+    Public Sub Zeile_mit_Unterdeckung_wird_mit_kleinerer_Menge_neu_berechnet()
+        Grunddaten()
+        Using b As New Bediener
+            b.Wenn(Of frmDataCenter)(
+                Sub(dc)
+                    ' 150 screws are more than the 100 in stock: OK is refused and the line stays open; its quantity is
+                    ' lowered to 5 and booked
+                    Neu(b, dc, "Rechnungen", "RE-C6", {}, Sub(f) Position(b, f, f.cmstPositionen_miNeu, 1, "5", vorher:=Sub(d)
+                                                                                                                  Waehle(d.cbArtikelIdent, 1)
+                                                                                                                  d.txbPosition.Text = "1"
+                                                                                                                  Eingabe(d.nbBuchMenge, "150")
+                                                                                                                  d.btnOK.PerformClick()
+                                                                                                              End Sub))
+                    dc.Close()
+                End Sub)
+            Starten(b)
+            Assert.StartsWith("Buchung wegen Unterdeckung im Bestand nicht möglich", b.Meldungen.Single(Function(m) m <> "Die Anwendung schließen?"))
+        End Using
+        ' The line has the price of its 5 screws and took them from the stock
+        Assert.Equal("1 A-100 5.000 12.5000 95.000", Wert("SELECT CONCAT_WS(' ', PositionsNummer, ArtikelNummer, Menge, PreisGesamt, (SELECT LagerBestand FROM tblLager)) FROM tblBuchungsDetails"))
+        Assert.Equal("12.5000 14.8800", Wert("SELECT CONCAT_WS(' ', Umsatz, GesamtUmsatz) FROM tblBuchungen"))
+    End Sub
+
+    <Fact>
     Public Sub Bestellung_Lieferschein_und_Gutschrift()
         Grunddaten("BG", "GS")
         Ausfuehren("INSERT INTO tblAlternativAdressen (AdressenIdent, LfdNummer, Adresse, Strasse) VALUES (1, 1, 'Meier Lager', 'Hafen 2')")
