@@ -421,8 +421,9 @@ Public Class frmBuchungsDetailsHGSng
     End Sub
 
     ''' <summary>
-    ''' Returns True to keep the dialog open. Returns False after a save, when nothing changed, or
-    ''' once a concurrency conflict has been settled by updating the parent list.
+    ''' Returns True to keep the dialog open, also after an error message. Returns False after a
+    ''' save, when nothing changed, or once a concurrency conflict has been settled by updating the
+    ''' parent list.
     ''' </summary>
     Public Function fctDatenaktualisierung() As Boolean
         Try
@@ -490,6 +491,11 @@ Public Class frmBuchungsDetailsHGSng
                         End If
                     End If
             End Select
+        Catch ex As Exception
+            ' Any other failure, e.g. the database refusing the update, is shown, and the dialog stays
+            ' open so OK can save again.
+            fctShowMessageError(New String() {Me.Name, "fctDatenaktualisierung", CStr(Err.Number), Err.Description, "Probleme beim Aktualisieren der Daten"}, "Datenaktualisierung", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
+            Return True
         End Try
     End Function
 

@@ -388,6 +388,41 @@ Public Class BuchungenTests
     End Sub
 
     <Fact>
+    Public Sub Geaenderter_Abschnitt_wird_nach_gescheitertem_Speichern_gespeichert()
+        Grunddaten()
+        Einstellung("DefPosMitHG", "True")
+        Using b As New Bediener
+            b.Wenn(Of frmDataCenter)(
+                Sub(dc)
+                    ' The book's line goes into the new section "A Montage", renamed then to "Aufbau": the first OK of the change
+                    ' finds the sections' table away (the update fails, the dialog stays open), the second saves it
+                    Neu(b, dc, "Rechnungen", "RE-C8", {}, Sub(f) Position(b, f, f.cmstPositionen_miNeu, 2, "1", Sub(d)
+                                                                                                                 b.Wenn(Of frmBuchungsDetailsHGSng)(Sub(h)
+                                                                                                                                                       Eingabe(h.txbHGKennung, "A")
+                                                                                                                                                       Eingabe(h.txbHGText, "Montage")
+                                                                                                                                                       ' Saved at once
+                                                                                                                                                       h.btnOK.PerformClick()
+                                                                                                                                                   End Sub)
+                                                                                                                 d.cmstHauptgruppe_miNeu.PerformClick()
+                                                                                                                 b.Wenn(Of frmBuchungsDetailsHGSng)(Sub(h)
+                                                                                                                                                       Eingabe(h.txbHGText, "Aufbau")
+                                                                                                                                                       Ausfuehren("RENAME TABLE tblBuchungsDetailsHG TO tblBuchungsDetailsHGWeg")
+                                                                                                                                                       h.btnOK.PerformClick()
+                                                                                                                                                       Ausfuehren("RENAME TABLE tblBuchungsDetailsHGWeg TO tblBuchungsDetailsHG")
+                                                                                                                                                       h.btnOK.PerformClick()
+                                                                                                                                                   End Sub)
+                                                                                                                 d.cmstHauptgruppe_miBearbeiten.PerformClick()
+                                                                                                             End Sub))
+                    dc.Close()
+                End Sub)
+            Starten(b)
+            Assert.Contains(b.Meldungen, Function(m) m.EndsWith("Probleme beim Aktualisieren der Daten"))
+            Assert.DoesNotContain(b.Meldungen, Function(m) m <> "Die Anwendung schließen?" AndAlso Not m.EndsWith("Probleme beim Aktualisieren der Daten"))
+        End Using
+        Assert.Equal("A Aufbau A-200", Wert("SELECT CONCAT_WS(' ', h.HGKennung, h.HGText, d.ArtikelNummer) FROM tblBuchungsDetails d JOIN tblBuchungsDetailsHG h ON h.BuchDetailHGIdent = d.BuchungsDetailHGIdent"))
+    End Sub
+
+    <Fact>
     Public Sub Bestellung_Lieferschein_und_Gutschrift()
         Grunddaten("BG", "GS")
         Ausfuehren("INSERT INTO tblAlternativAdressen (AdressenIdent, LfdNummer, Adresse, Strasse) VALUES (1, 1, 'Meier Lager', 'Hafen 2')")
