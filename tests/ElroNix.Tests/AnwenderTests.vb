@@ -48,9 +48,7 @@ Public Class AnwenderTests
             b.Wenn(Of frmAnwender)(
                 Sub(f)
                     ' The first save finds the users' table away: the error is shown and the new user is kept to save again
-                    Ausfuehren("RENAME TABLE tblAnwenderDetails TO tblAnwenderDetailsWeg")
-                    Neu(f, "meier", "geheim", "Meier")
-                    Ausfuehren("RENAME TABLE tblAnwenderDetailsWeg TO tblAnwenderDetails")
+                    OhneTabelle("tblAnwenderDetails", Sub() Neu(f, "meier", "geheim", "Meier"))
                     Assert.True(f.txbLogInName.Enabled AndAlso f.txbPasswort.Enabled)
                     f.btnOK.PerformClick()
                     Neu(f, "schulz", "", "Schulz")

@@ -119,4 +119,11 @@ Public Module Programm
             cmd.ExecuteNonQuery()
         End Using
     End Sub
+
+    ' Runs a step while the table is renamed away, so that the program's writes to it fail.
+    Public Sub OhneTabelle(tabelle As String, schritt As Action)
+        Ausfuehren($"RENAME TABLE {tabelle} TO {tabelle}Weg")
+        schritt()
+        Ausfuehren($"RENAME TABLE {tabelle}Weg TO {tabelle}")
+    End Sub
 End Module

@@ -110,9 +110,7 @@ Public Class ReferenzenTests
                                         Knopf(f, "btnInsert")
                                         r.Fuellen(f, r.Name(i))
                                         If i = 1 Then ' the first save finds the table away: the error is shown and the row is kept to save again
-                                            Ausfuehren($"RENAME TABLE {r.Tabelle} TO {r.Tabelle}Weg")
-                                            Knopf(f, "btnOK")
-                                            Ausfuehren($"RENAME TABLE {r.Tabelle}Weg TO {r.Tabelle}")
+                                            OhneTabelle(r.Tabelle, Sub() Knopf(f, "btnOK"))
                                             Assert.EndsWith("Anlegen eines Datensatzes nicht möglich", E.Gezeigt(b))
                                         End If
                                         Knopf(f, "btnOK")
